@@ -1,0 +1,191 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class idShapeLayerRenameDia
+    Inherits System.Windows.Forms.Form
+
+    'Form 覆寫 Dispose 以清除元件清單。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    '為 Windows Form 設計工具的必要項
+    Private components As System.ComponentModel.IContainer
+
+    '注意: 以下為 Windows Form 設計工具所需的程序
+    '可以使用 Windows Form 設計工具進行修改。
+    '請不要使用程式碼編輯器進行修改。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(idShapeLayerRenameDia))
+        Me.idRegionComboBox = New System.Windows.Forms.ComboBox()
+        Me.idObjectComboBox = New System.Windows.Forms.ComboBox()
+        Me.idGetEntity = New System.Windows.Forms.Button()
+        Me.idCompleteButton = New System.Windows.Forms.Button()
+        Me.idRenameOK = New System.Windows.Forms.Button()
+        Me.idQuit = New System.Windows.Forms.Button()
+        Me.idActiveLayerNameShowLabel = New System.Windows.Forms.Label()
+        Me.idActiveLayerNameLabel = New System.Windows.Forms.Label()
+        Me.idALayerNameLabel = New System.Windows.Forms.Label()
+        Me.idNLayerNameLabel = New System.Windows.Forms.Label()
+        Me.idRegionNameLabel = New System.Windows.Forms.Label()
+        Me.idRegionNameTitleLabel = New System.Windows.Forms.Label()
+        Me.SuspendLayout()
+        '
+        'idRegionComboBox
+        '
+        Me.idRegionComboBox.FormattingEnabled = True
+        Me.idRegionComboBox.Location = New System.Drawing.Point(281, 36)
+        Me.idRegionComboBox.Name = "idRegionComboBox"
+        Me.idRegionComboBox.Size = New System.Drawing.Size(260, 30)
+        Me.idRegionComboBox.TabIndex = 42
+        '
+        'idObjectComboBox
+        '
+        Me.idObjectComboBox.FormattingEnabled = True
+        Me.idObjectComboBox.Location = New System.Drawing.Point(281, 81)
+        Me.idObjectComboBox.Name = "idObjectComboBox"
+        Me.idObjectComboBox.Size = New System.Drawing.Size(260, 30)
+        Me.idObjectComboBox.TabIndex = 41
+        '
+        'idGetEntity
+        '
+        Me.idGetEntity.Location = New System.Drawing.Point(64, 179)
+        Me.idGetEntity.Name = "idGetEntity"
+        Me.idGetEntity.Size = New System.Drawing.Size(130, 40)
+        Me.idGetEntity.TabIndex = 32
+        Me.idGetEntity.Text = "選取物件"
+        Me.idGetEntity.UseVisualStyleBackColor = True
+        '
+        'idCompleteButton
+        '
+        Me.idCompleteButton.Font = New System.Drawing.Font("微軟正黑體", 10.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(136, Byte))
+        Me.idCompleteButton.ForeColor = System.Drawing.Color.Red
+        Me.idCompleteButton.Location = New System.Drawing.Point(226, 179)
+        Me.idCompleteButton.Name = "idCompleteButton"
+        Me.idCompleteButton.Size = New System.Drawing.Size(130, 40)
+        Me.idCompleteButton.TabIndex = 40
+        Me.idCompleteButton.Text = "更名完成"
+        Me.idCompleteButton.UseVisualStyleBackColor = True
+        '
+        'idRenameOK
+        '
+        Me.idRenameOK.Enabled = False
+        Me.idRenameOK.Location = New System.Drawing.Point(226, 179)
+        Me.idRenameOK.Name = "idRenameOK"
+        Me.idRenameOK.Size = New System.Drawing.Size(130, 40)
+        Me.idRenameOK.TabIndex = 33
+        Me.idRenameOK.Text = "更名"
+        Me.idRenameOK.UseVisualStyleBackColor = True
+        '
+        'idQuit
+        '
+        Me.idQuit.Location = New System.Drawing.Point(388, 179)
+        Me.idQuit.Name = "idQuit"
+        Me.idQuit.Size = New System.Drawing.Size(130, 40)
+        Me.idQuit.TabIndex = 31
+        Me.idQuit.Text = "結束"
+        Me.idQuit.UseVisualStyleBackColor = True
+        '
+        'idActiveLayerNameShowLabel
+        '
+        Me.idActiveLayerNameShowLabel.AutoSize = True
+        Me.idActiveLayerNameShowLabel.Location = New System.Drawing.Point(195, 130)
+        Me.idActiveLayerNameShowLabel.Name = "idActiveLayerNameShowLabel"
+        Me.idActiveLayerNameShowLabel.Size = New System.Drawing.Size(0, 22)
+        Me.idActiveLayerNameShowLabel.TabIndex = 39
+        '
+        'idActiveLayerNameLabel
+        '
+        Me.idActiveLayerNameLabel.AutoSize = True
+        Me.idActiveLayerNameLabel.Location = New System.Drawing.Point(195, 85)
+        Me.idActiveLayerNameLabel.Name = "idActiveLayerNameLabel"
+        Me.idActiveLayerNameLabel.Size = New System.Drawing.Size(82, 22)
+        Me.idActiveLayerNameLabel.TabIndex = 38
+        Me.idActiveLayerNameLabel.Text = "Z_名稱00"
+        '
+        'idALayerNameLabel
+        '
+        Me.idALayerNameLabel.AutoSize = True
+        Me.idALayerNameLabel.Location = New System.Drawing.Point(41, 130)
+        Me.idALayerNameLabel.Name = "idALayerNameLabel"
+        Me.idALayerNameLabel.Size = New System.Drawing.Size(163, 22)
+        Me.idALayerNameLabel.TabIndex = 37
+        Me.idALayerNameLabel.Text = "目前物件名稱圖層："
+        '
+        'idNLayerNameLabel
+        '
+        Me.idNLayerNameLabel.AutoSize = True
+        Me.idNLayerNameLabel.Location = New System.Drawing.Point(41, 85)
+        Me.idNLayerNameLabel.Name = "idNLayerNameLabel"
+        Me.idNLayerNameLabel.Size = New System.Drawing.Size(163, 22)
+        Me.idNLayerNameLabel.TabIndex = 36
+        Me.idNLayerNameLabel.Text = "更名物件名稱圖層："
+        '
+        'idRegionNameLabel
+        '
+        Me.idRegionNameLabel.AutoSize = True
+        Me.idRegionNameLabel.Location = New System.Drawing.Point(130, 40)
+        Me.idRegionNameLabel.Name = "idRegionNameLabel"
+        Me.idRegionNameLabel.Size = New System.Drawing.Size(0, 22)
+        Me.idRegionNameLabel.TabIndex = 35
+        '
+        'idRegionNameTitleLabel
+        '
+        Me.idRegionNameTitleLabel.AutoSize = True
+        Me.idRegionNameTitleLabel.Location = New System.Drawing.Point(41, 40)
+        Me.idRegionNameTitleLabel.Name = "idRegionNameTitleLabel"
+        Me.idRegionNameTitleLabel.Size = New System.Drawing.Size(95, 22)
+        Me.idRegionNameTitleLabel.TabIndex = 34
+        Me.idRegionNameTitleLabel.Text = "空間類別："
+        '
+        'idShapeLayerRenameDia
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(10.0!, 22.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(582, 255)
+        Me.Controls.Add(Me.idRegionComboBox)
+        Me.Controls.Add(Me.idObjectComboBox)
+        Me.Controls.Add(Me.idGetEntity)
+        Me.Controls.Add(Me.idCompleteButton)
+        Me.Controls.Add(Me.idRenameOK)
+        Me.Controls.Add(Me.idQuit)
+        Me.Controls.Add(Me.idActiveLayerNameShowLabel)
+        Me.Controls.Add(Me.idActiveLayerNameLabel)
+        Me.Controls.Add(Me.idALayerNameLabel)
+        Me.Controls.Add(Me.idNLayerNameLabel)
+        Me.Controls.Add(Me.idRegionNameLabel)
+        Me.Controls.Add(Me.idRegionNameTitleLabel)
+        Me.Font = New System.Drawing.Font("微軟正黑體", 10.2!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(136, Byte))
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Margin = New System.Windows.Forms.Padding(4)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "idShapeLayerRenameDia"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "draleLia室內設計師 專業版 - 編輯【外形名稱】圖層"
+        Me.TopMost = True
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+    Friend WithEvents idRegionComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents idObjectComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents idGetEntity As System.Windows.Forms.Button
+    Friend WithEvents idCompleteButton As System.Windows.Forms.Button
+    Friend WithEvents idRenameOK As System.Windows.Forms.Button
+    Friend WithEvents idQuit As System.Windows.Forms.Button
+    Friend WithEvents idActiveLayerNameShowLabel As System.Windows.Forms.Label
+    Friend WithEvents idActiveLayerNameLabel As System.Windows.Forms.Label
+    Friend WithEvents idALayerNameLabel As System.Windows.Forms.Label
+    Friend WithEvents idNLayerNameLabel As System.Windows.Forms.Label
+    Friend WithEvents idRegionNameLabel As System.Windows.Forms.Label
+    Friend WithEvents idRegionNameTitleLabel As System.Windows.Forms.Label
+End Class

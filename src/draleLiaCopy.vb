@@ -90,7 +90,7 @@ Module idDesignCenter
 
     Public Sub idDesignCenterE()
         On Error Resume Next
-        Dim idDesignCenter = New draleLia.idDesignCenterDia()
+        Dim idDesignCenter = New Global.draleLia.idDesignCenterDia()
         idDesignCenter.idDesignCenterBlocksDirectory = "立面圖庫"    '目錄名稱
         idDesignCenter.idDesignCenterBlocksFile = "立面圖庫"    '檔案名稱
         ' Show returns at once; the fields are set first because Load reads them.
@@ -98,28 +98,28 @@ Module idDesignCenter
     End Sub
     Public Sub idDesignCenterD()
         On Error Resume Next
-        Dim idDesignCenter = New draleLia.idDesignCenterDia()
+        Dim idDesignCenter = New Global.draleLia.idDesignCenterDia()
         idDesignCenter.idDesignCenterBlocksDirectory = "大樣圖庫"    '目錄名稱
         idDesignCenter.idDesignCenterBlocksFile = "大樣圖庫"    '檔案名稱
         idDesignCenter.Show()
     End Sub
     Public Sub idDesignCenterF()
         On Error Resume Next
-        Dim idDesignCenter = New draleLia.idDesignCenterDia()
+        Dim idDesignCenter = New Global.draleLia.idDesignCenterDia()
         idDesignCenter.idDesignCenterBlocksDirectory = "傢俱圖庫"    '目錄名稱
         idDesignCenter.idDesignCenterBlocksFile = "傢俱圖庫"    '檔案名稱
         idDesignCenter.Show()
     End Sub
     Public Sub idDesignCenterI()
         On Error Resume Next
-        Dim idDesignCenter = New draleLia.idDesignCenterDia()
+        Dim idDesignCenter = New Global.draleLia.idDesignCenterDia()
         idDesignCenter.idDesignCenterBlocksDirectory = "索引圖庫"    '目錄名稱
         idDesignCenter.idDesignCenterBlocksFile = "索引圖庫"    '檔案名稱
         idDesignCenter.Show()
     End Sub
     Public Sub idDesignCenterT()
         On Error Resume Next
-        Dim idDesignCenter = New draleLia.idDesignCenterDia()
+        Dim idDesignCenter = New Global.draleLia.idDesignCenterDia()
         idDesignCenter.idDesignCenterBlocksDirectory = "封面圖庫"    '目錄名稱
         idDesignCenter.idDesignCenterBlocksFile = "封面圖庫"    '檔案名稱
         idDesignCenter.Show()
@@ -134,7 +134,7 @@ Module idDesignCenter
         FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫組.txt", OpenMode.Input)
         Input(1, idMyBlocksName)
         FileClose(1)
-        Dim idDesignCenter = New draleLia.idDesignCenterDia()
+        Dim idDesignCenter = New Global.draleLia.idDesignCenterDia()
         idDesignCenter.idDesignCenterBlocksDirectory = "我的圖庫\" & idMyBlocksName    '目錄名稱
         idDesignCenter.idDesignCenterBlocksFile = idMyBlocksName    '檔案名稱
         idDesignCenter.Show()
@@ -142,35 +142,35 @@ Module idDesignCenter
 
     Public Sub idDesignCenterEditE()
         On Error Resume Next
-        Dim idDesignCenter = New draleLia.idDesignCenterEditDia()
+        Dim idDesignCenter = New Global.draleLia.idDesignCenterEditDia()
         idDesignCenter.idDesignCenterBlocksDirectory = "立面圖庫"    '目錄名稱
         idDesignCenter.idDesignCenterBlocksFile = "立面圖庫"    '檔案名稱
         idDesignCenter.Show()
     End Sub
     Public Sub idDesignCenterEditD()
         On Error Resume Next
-        Dim idDesignCenter = New draleLia.idDesignCenterEditDia()
+        Dim idDesignCenter = New Global.draleLia.idDesignCenterEditDia()
         idDesignCenter.idDesignCenterBlocksDirectory = "大樣圖庫"    '目錄名稱
         idDesignCenter.idDesignCenterBlocksFile = "大樣圖庫"    '檔案名稱
         idDesignCenter.Show()
     End Sub
     Public Sub idDesignCenterEditF()
         On Error Resume Next
-        Dim idDesignCenter = New draleLia.idDesignCenterEditDia()
+        Dim idDesignCenter = New Global.draleLia.idDesignCenterEditDia()
         idDesignCenter.idDesignCenterBlocksDirectory = "傢俱圖庫"    '目錄名稱
         idDesignCenter.idDesignCenterBlocksFile = "傢俱圖庫"    '檔案名稱
         idDesignCenter.Show()
     End Sub
     Public Sub idDesignCenterEditI()
         On Error Resume Next
-        Dim idDesignCenter = New draleLia.idDesignCenterEditDia()
+        Dim idDesignCenter = New Global.draleLia.idDesignCenterEditDia()
         idDesignCenter.idDesignCenterBlocksDirectory = "索引圖庫"    '目錄名稱
         idDesignCenter.idDesignCenterBlocksFile = "索引圖庫"    '檔案名稱
         idDesignCenter.Show()
     End Sub
     Public Sub idDesignCenterEditT()
         On Error Resume Next
-        Dim idDesignCenter = New draleLia.idDesignCenterEditDia()
+        Dim idDesignCenter = New Global.draleLia.idDesignCenterEditDia()
         idDesignCenter.idDesignCenterBlocksDirectory = "封面圖庫"    '目錄名稱
         idDesignCenter.idDesignCenterBlocksFile = "封面圖庫"    '檔案名稱
         idDesignCenter.Show()
@@ -183,7 +183,7 @@ Module idDesignCenter
         FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫組.txt", OpenMode.Input)
         Input(1, idMyBlocksName)
         FileClose(1)
-        Dim idDesignCenter = New draleLia.idDesignCenterEditDia()
+        Dim idDesignCenter = New Global.draleLia.idDesignCenterEditDia()
         idDesignCenter.idDesignCenterBlocksDirectory = "我的圖庫\" & idMyBlocksName    '目錄名稱
         idDesignCenter.idDesignCenterBlocksFile = idMyBlocksName    '檔案名稱
         idDesignCenter.Show()

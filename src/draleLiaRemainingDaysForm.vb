@@ -29,7 +29,7 @@ Public Class draleLiaRemainingDaysForm
             idDateString = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Classes\fennoBex\draleLia", "ExpiryDate", Nothing)
 
             '計算剩餘授權天數。
-            idDateDiff = DateDiff(DateInterval.Day, Today, idDateString)
+            idDateDiff = DateDiff(DateInterval.Day, Today, CDate(idDateString))
 
             '顯示剩餘授權天數。
             idRemainingDaysLabel.Text = "使用授權還有 " & idDateDiff & " 天到期"
@@ -56,7 +56,7 @@ Public Class draleLiaRemainingDaysForm
             idDateString = Encoding.Unicode.GetString(idByteArray)
 
             '計算剩餘授權天數。
-            idDateDiff = DateDiff(DateInterval.Day, Today, idDateString)
+            idDateDiff = DateDiff(DateInterval.Day, Today, CDate(idDateString))
 
             '顯示剩餘授權天數。
             idRemainingDaysLabel.Text = "使用授權還有 " & idDateDiff & " 天到期"

@@ -64,7 +64,7 @@ SelectBlocks:
         Dim FilterType As TypedValue() = New TypedValue(0) {}
         ' Filtering on the block name makes SelectAll return only references to the picked
         ' definition, so Count is the number of copies.
-        FilterType.SetValue(New TypedValue(DxfCode.BlockName, acadEnt.Name), 0)
+        FilterType.SetValue(New TypedValue(DxfCode.BlockName, CObj(acadEnt).Name), 0)
         Dim Filter As SelectionFilter = New SelectionFilter(FilterType)
         ' 選取所有畫面物件
         Dim Selection As PromptSelectionResult = idEditor.SelectAll(Filter)
@@ -74,8 +74,8 @@ SelectBlocks:
             idBlocksQut.Text = idSelectionSet.Count
             idBlockLayerNameShow.Text = acadEnt.Layer
 
-            idOldBlockNameLabelShow.Text = acadEnt.Name
-            idNewBlockNameTextBox.Text = acadEnt.Name
+            idOldBlockNameLabelShow.Text = CObj(acadEnt).Name
+            idNewBlockNameTextBox.Text = CObj(acadEnt).Name
             idCompleteButton.Visible = False
             ' Setting the textbox above fires TextChanged, which enables rename, so it has to be
             ' disabled again after that assignment.
@@ -89,7 +89,7 @@ SelectBlocks:
                     If id.ObjectClass.Name = "AcDbBlockReference" Then '圖塊
                         idBlockReference = tr.GetObject(id, OpenMode.ForRead)
                         ' 找出所選圖塊並亮顯
-                        If idBlockReference.Name = acadEnt.Name Then
+                        If idBlockReference.Name = CObj(acadEnt).Name Then
                             idBlockReference.AcadObject.Highlight(True)
                         End If
                         idBlocks = idBlocks + 1

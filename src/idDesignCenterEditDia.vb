@@ -36,7 +36,7 @@ Public Class idDesignCenterEditDia
 
         Dim BlocksFileToEdit As String = "C:\室內設計中心\" + idDesignCenterBlocksDirectory + "\" + idDesignCenterBlocksFile + ".txt"
         If My.Computer.FileSystem.FileExists(BlocksFileToEdit) Then
-            Microsoft.VisualBasic.FileSystem.FileOpen(1, BlocksFileToEdit, OpenMode.Input)
+            Microsoft.VisualBasic.FileSystem.FileOpen(1, BlocksFileToEdit, Microsoft.VisualBasic.OpenMode.Input)
             Do Until EOF(1)
                 ' Input reads comma-delimited fields, so a comma inside a line splits it into two
                 ' buttons.
@@ -108,7 +108,7 @@ Public Class idDesignCenterEditDia
             System.Diagnostics.Process.Start("notepad.exe", BlocksFileToEdit)
         Else
             ' Opening for Output creates an empty list file so Notepad opens an existing file.
-            Microsoft.VisualBasic.FileSystem.FileOpen(1, BlocksFileToEdit, OpenMode.Output)
+            Microsoft.VisualBasic.FileSystem.FileOpen(1, BlocksFileToEdit, Microsoft.VisualBasic.OpenMode.Output)
             Microsoft.VisualBasic.FileSystem.FileClose(1)
             System.Diagnostics.Process.Start("notepad.exe", BlocksFileToEdit)
         End If

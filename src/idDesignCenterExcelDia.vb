@@ -61,7 +61,7 @@ Public Class idDesignCenterExcelDia
             ' 設定Alitinote頁籍數量
             Dim idAlitinote As Integer = idWorksheet.UsedRange.Columns.Count
             ' Row 1 of each column gives the tab title; rows 2 to 31 give the button labels.
-            For i = 1 To idAlitinote
+            For i As Integer = 1 To idAlitinote
                 idTabPage(i) = New TabPage
                 idTabControl.Controls.Add(idTabPage(i))
                 ' 設定頁籍名稱

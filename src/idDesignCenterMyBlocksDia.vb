@@ -32,10 +32,10 @@ Partial Public Class idDesignCenterMyBlocksDia
             ' Creating the nested folder also creates the root. The group file then names this
             ' default group, so it is preselected.
             My.Computer.FileSystem.CreateDirectory("C:\室內設計中心\我的圖庫\我的圖庫")
-            FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫組.txt", OpenMode.Output)
+            FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫組.txt", Microsoft.VisualBasic.OpenMode.Output)
             PrintLine(1, "我的圖庫")
             FileClose(1)
-            FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫\我的圖庫.txt", OpenMode.Output)
+            FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫\我的圖庫.txt", Microsoft.VisualBasic.OpenMode.Output)
             PrintLine(1, "$我的圖庫")
             FileClose(1)
             idMyBlocksListBox.Items.Clear()
@@ -48,14 +48,14 @@ Partial Public Class idDesignCenterMyBlocksDia
         End If
 
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖庫\我的圖庫組.txt") Then
-            FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫組.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫組.txt", Microsoft.VisualBasic.OpenMode.Input)
             ' Input reads one field from the first line, which is the name last saved by
             ' idOK_Click.
             Input(1, idDesignCenterMyBlocksName)
             FileClose(1)
         Else
             ' This creates an empty file. The saved name stays Nothing, so no item is preselected.
-            FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫組.txt", OpenMode.Output)
+            FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫組.txt", Microsoft.VisualBasic.OpenMode.Output)
             FileClose(1)
         End If
 
@@ -83,7 +83,7 @@ Partial Public Class idDesignCenterMyBlocksDia
             Exit Sub
         Else
             ' Output mode truncates the file, so it holds only the chosen group name.
-            FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫組.txt", OpenMode.Output)
+            FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫組.txt", Microsoft.VisualBasic.OpenMode.Output)
             PrintLine(1, idDCMyBlocksName.Text)
             FileClose(1)
             MsgBox(" 設定使用【" & idDCMyBlocksName.Text & "】圖庫組。", MsgBoxStyle.Information, "draleLia室內設計師")

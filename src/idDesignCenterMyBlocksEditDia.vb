@@ -41,11 +41,11 @@ Public Class idDesignCenterMyBlocksEditDia
             ' First run: CreateDirectory also creates the root. A default group is seeded with the
             ' same layout as idNew_Click, plus an active-group file naming it.
             My.Computer.FileSystem.CreateDirectory("C:\室內設計中心\我的圖庫\我的圖庫")
-            FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫組.txt", OpenMode.Output)
+            FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫組.txt", Microsoft.VisualBasic.OpenMode.Output)
             PrintLine(1, "我的圖庫")
             FileClose(1)
 
-            FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫\我的圖庫.txt", OpenMode.Output)
+            FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫\我的圖庫.txt", Microsoft.VisualBasic.OpenMode.Output)
             PrintLine(1, "$我的圖庫")
             FileClose(1)
 
@@ -57,7 +57,7 @@ Public Class idDesignCenterMyBlocksEditDia
             Next subDirectory
         End If
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖庫\我的圖庫組.txt") Then
-            FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫組.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫組.txt", Microsoft.VisualBasic.OpenMode.Input)
             ' Input reads only up to the first comma or line end, so a stored name containing a
             ' comma comes back cut short.
             Input(1, idDesignCenterMyBlocksName)
@@ -65,7 +65,7 @@ Public Class idDesignCenterMyBlocksEditDia
         Else
             ' An empty active-group file is created so later reads find a file; the name stays
             ' unset.
-            FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫組.txt", OpenMode.Output)
+            FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫組.txt", Microsoft.VisualBasic.OpenMode.Output)
             FileClose(1)
         End If
 
@@ -110,7 +110,7 @@ Public Class idDesignCenterMyBlocksEditDia
             MsgBox("我的圖庫組名稱不能空白！", MsgBoxStyle.Critical, "draleLia室內設計師")
             Exit Sub
         End If
-        FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫組.txt", OpenMode.Output)
+        FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫組.txt", Microsoft.VisualBasic.OpenMode.Output)
         PrintLine(1, idDCMyBlocksName.Text)
         FileClose(1)
         MsgBox(" 設定使用【" & idDCMyBlocksName.Text & "】圖庫組。", MsgBoxStyle.Information, "draleLia室內設計師")
@@ -143,7 +143,7 @@ Public Class idDesignCenterMyBlocksEditDia
 
 
         ' The renamed group becomes the active group, whichever group was active before.
-        FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫組.txt", OpenMode.Output)
+        FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫組.txt", Microsoft.VisualBasic.OpenMode.Output)
         PrintLine(1, idRenameTextBox.Text)
         FileClose(1)
 
@@ -181,7 +181,7 @@ Public Class idDesignCenterMyBlocksEditDia
         My.Computer.FileSystem.CreateDirectory("C:\室內設計中心\我的圖庫\" & idNewTextBox.Text)
         ' The marker file is named after the group, with "$" + name as its first line. Rename
         ' depends on this file name.
-        FileOpen(1, "C:\室內設計中心\我的圖庫\" & idNewTextBox.Text & "\" & idNewTextBox.Text & ".txt", OpenMode.Output)
+        FileOpen(1, "C:\室內設計中心\我的圖庫\" & idNewTextBox.Text & "\" & idNewTextBox.Text & ".txt", Microsoft.VisualBasic.OpenMode.Output)
         PrintLine(1, "$" & idNewTextBox.Text)
         FileClose(1)
         idMyBlocksListBox.Items.Clear()
@@ -219,7 +219,7 @@ Public Class idDesignCenterMyBlocksEditDia
         My.Computer.FileSystem.DeleteDirectory("C:\室內設計中心\我的圖庫\" & idDeleteName.Text, FileIO.UIOption.AllDialogs, FileIO.RecycleOption.SendToRecycleBin)
         ' The active-group file is emptied after any delete, so no group is active until OK or
         ' Edit writes one.
-        FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫組.txt", OpenMode.Output)
+        FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫組.txt", Microsoft.VisualBasic.OpenMode.Output)
         PrintLine(1, "")
         FileClose(1)
 
@@ -245,7 +245,7 @@ Public Class idDesignCenterMyBlocksEditDia
     ''' </summary>
     Private Sub idEditBlocks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles idEditBlocks.Click
         On Error Resume Next
-        FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫組.txt", OpenMode.Output)
+        FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫組.txt", Microsoft.VisualBasic.OpenMode.Output)
         PrintLine(1, idDCMyBlocksName.Text)
         FileClose(1)
         MsgBox(" 設定使用【" & idDCMyBlocksName.Text & "】圖庫組。", MsgBoxStyle.Information, "draleLia室內設計師")

@@ -39,7 +39,7 @@ Public Class idDesignCenterPaperEditDia
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") Then
             ' The active set's name is stored as one line in this file; every action below
             ' rewrites it with PrintLine.
-            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
             Input(1, idMyPaperName)
             FileClose(1)
         End If
@@ -76,7 +76,7 @@ Public Class idDesignCenterPaperEditDia
             MsgBox("圖紙組名稱不能空白！", vbCritical, "draleLia室內設計師")
             Return
         End If
-        FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Output)
+        FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Output)
         PrintLine(1, idDCPaperName.Text)
         FileClose(1)
         MsgBox(" 設定使用【" & idDCPaperName.Text & "】圖紙組。", vbInformation, "draleLia室內設計師")
@@ -106,7 +106,7 @@ Public Class idDesignCenterPaperEditDia
         ' RenameDirectory takes a bare name, not a path, so the text box value is passed as is.
         My.Computer.FileSystem.RenameDirectory("C:\室內設計中心\我的圖紙\" & idDCPaperName.Text, idRenameTextBox.Text)
         ' The renamed set stays active, so the saved name follows the new folder name.
-        FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Output)
+        FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Output)
         PrintLine(1, idRenameTextBox.Text)
         FileClose(1)
         ' The list is rebuilt before selecting, because the old item no longer names a folder.
@@ -140,7 +140,7 @@ Public Class idDesignCenterPaperEditDia
         ' The new set starts as a full copy of the selected set. The target was checked as absent
         ' above.
         My.Computer.FileSystem.CopyDirectory("C:\室內設計中心\我的圖紙\" & idDCPaperName.Text, "C:\室內設計中心\我的圖紙\" & idNewTextBox.Text, True)
-        FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Output)
+        FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Output)
         PrintLine(1, idNewTextBox.Text)
         FileClose(1)
         idPaperListBox.Items.Clear()
@@ -176,7 +176,7 @@ Public Class idDesignCenterPaperEditDia
         ' The folder goes to the recycle bin with the shell dialogs, so a deleted set can still be
         ' restored.
         My.Computer.FileSystem.DeleteDirectory("C:\室內設計中心\我的圖紙\" & idDeleteName.Text, FileIO.UIOption.AllDialogs, FileIO.RecycleOption.SendToRecycleBin)
-        FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Output)
+        FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Output)
         ' After a delete, the active set falls back to the default set, which this dialog never
         ' renames or deletes.
         PrintLine(1, "我的圖紙")
@@ -197,7 +197,7 @@ Public Class idDesignCenterPaperEditDia
     Private Sub idEditPaper_Click(sender As Object, e As EventArgs) Handles idEditPaper.Click
         On Error Resume Next
         ' The selection is saved as active before editing starts.
-        FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Output)
+        FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Output)
         PrintLine(1, idDCPaperName.Text)
         FileClose(1)
         MsgBox(" 設定使用【" & idDCPaperName.Text & "】圖紙組。", vbInformation, "draleLia室內設計師")

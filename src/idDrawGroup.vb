@@ -41,7 +41,7 @@ Module idDrawGroup
         Dim idReadLon As Boolean
         Dim idFilepath As String = "C:\室內設計中心\我的圖面\繪圖群組圖面\" & idDrawGroupName & ".txt"
         If My.Computer.FileSystem.FileExists(idFilepath) = True Then
-            FileOpen(1, idFilepath, OpenMode.Input)
+            FileOpen(1, idFilepath, Microsoft.VisualBasic.OpenMode.Input)
             Dim idCountLine As Integer = 0
             ' Each record is four comma-separated fields in a fixed order: name pattern, colour
             ' index, linetype, on/off. The count is of records, not of physical lines.

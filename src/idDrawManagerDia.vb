@@ -84,7 +84,7 @@ Public Class idDrawManagerDia
         ' OpenMode.Output truncates an existing file, which is why the overwrite is confirmed
         ' above. File number 1 is also used by the reader below, so the two must not be open
         ' together.
-        FileOpen(1, "C:\室內設計中心\圖面檔案\" & idDrawNameTextBox.Text & ".txt", OpenMode.Output)
+        FileOpen(1, "C:\室內設計中心\圖面檔案\" & idDrawNameTextBox.Text & ".txt", Microsoft.VisualBasic.OpenMode.Output)
 
         For Each idAcadLayer In ThisDrawing.Layers
             ' Each line is "name, colour, linetype, 1|0". idDrawingShow_Click reads the four
@@ -246,7 +246,7 @@ Public Class idDrawManagerDia
         idFilenameS = "C:\室內設計中心\圖面檔案\" & idDrawNameTextBox.Text & ".txt"
 
         If My.Computer.FileSystem.FileExists(idFilenameS) Then
-            FileOpen(1, idFilenameS, OpenMode.Input)
+            FileOpen(1, idFilenameS, Microsoft.VisualBasic.OpenMode.Input)
             intLine = 0
             Do Until EOF(1)
                 Input(1, idLayerName)

@@ -791,7 +791,7 @@ Module idDrawToolBars
 
         txtFile = "C:\室內設計中心\我的圖面\繪圖圖面\A_平面配置圖.txt"
         If My.Computer.FileSystem.FileExists(txtFile) Then
-            FileOpen(1, txtFile, OpenMode.Input)
+            FileOpen(1, txtFile, Microsoft.VisualBasic.OpenMode.Input)
             Dim i As Integer = 0
             Do While Not EOF(1)
                 Input(1, MyName)
@@ -825,7 +825,7 @@ Module idDrawToolBars
 
         txtFile = "C:\室內設計中心\我的圖面\繪圖圖面\YZ_立面大樣圖.txt"
         If My.Computer.FileSystem.FileExists(txtFile) Then
-            FileOpen(1, txtFile, OpenMode.Input)
+            FileOpen(1, txtFile, Microsoft.VisualBasic.OpenMode.Input)
             Dim i As Integer = 0
             Do While Not EOF(1)
                 Input(1, MyName)
@@ -889,7 +889,7 @@ Module idDrawToolBars
         If My.Computer.FileSystem.FileExists(txtFile) Then
             ' File number 1 is fixed. It is closed on both the normal and the error path, so the
             ' next block can open number 1 again.
-            FileOpen(1, txtFile, OpenMode.Input)
+            FileOpen(1, txtFile, Microsoft.VisualBasic.OpenMode.Input)
             Dim i As Integer = 0
             Do While Not EOF(1)
                 Input(1, MyName)
@@ -931,7 +931,7 @@ Module idDrawToolBars
         ' win.
         txtFile = "C:\室內設計中心\我的圖面\繪圖圖面\YZ_立面大樣圖.txt"
         If My.Computer.FileSystem.FileExists(txtFile) Then
-            FileOpen(1, txtFile, OpenMode.Input)
+            FileOpen(1, txtFile, Microsoft.VisualBasic.OpenMode.Input)
             Dim i As Integer = 0
             Do While Not EOF(1)
                 Input(1, MyName)
@@ -987,7 +987,7 @@ Module idDrawToolBars
 
         txtFile = "C:\室內設計中心\我的圖面\繪圖圖面\B_天花配置圖.txt"
         If My.Computer.FileSystem.FileExists(txtFile) Then
-            FileOpen(1, txtFile, OpenMode.Input)
+            FileOpen(1, txtFile, Microsoft.VisualBasic.OpenMode.Input)
             Dim i As Integer = 0
             Do While Not EOF(1)
                 Input(1, MyName)
@@ -1020,7 +1020,7 @@ Module idDrawToolBars
         ' Applied after the ceiling file, so it overrides it for layers both files match.
         txtFile = "C:\室內設計中心\我的圖面\繪圖圖面\YZ_立面大樣圖.txt"
         If My.Computer.FileSystem.FileExists(txtFile) Then
-            FileOpen(1, txtFile, OpenMode.Input)
+            FileOpen(1, txtFile, Microsoft.VisualBasic.OpenMode.Input)
             Dim i As Integer = 0
             Do While Not EOF(1)
                 Input(1, MyName)
@@ -1093,7 +1093,7 @@ Module idDrawToolBars
         ' other views read last.
         txtFile = "C:\室內設計中心\我的圖面\繪圖參考圖面\DrawRefYZ_繪圖參考平面結構圖.txt"
         If My.Computer.FileSystem.FileExists(txtFile) Then
-            FileOpen(1, txtFile, OpenMode.Input)
+            FileOpen(1, txtFile, Microsoft.VisualBasic.OpenMode.Input)
             Dim i As Integer = 0
             Do While Not EOF(1)
                 Input(1, MyName)
@@ -1125,7 +1125,7 @@ Module idDrawToolBars
 
         txtFile = "C:\室內設計中心\我的圖面\繪圖圖面\YZ_立面大樣圖.txt"
         If My.Computer.FileSystem.FileExists(txtFile) Then
-            FileOpen(1, txtFile, OpenMode.Input)
+            FileOpen(1, txtFile, Microsoft.VisualBasic.OpenMode.Input)
             Dim i As Integer = 0
             Do While Not EOF(1)
                 Input(1, MyName)
@@ -1184,7 +1184,7 @@ Module idDrawToolBars
 
         txtFile = "C:\室內設計中心\我的圖面\繪圖圖面\YZ_立面大樣圖.txt"
         If My.Computer.FileSystem.FileExists(txtFile) Then
-            FileOpen(1, txtFile, OpenMode.Input)
+            FileOpen(1, txtFile, Microsoft.VisualBasic.OpenMode.Input)
             Dim i As Integer = 0
             Do While Not EOF(1)
                 Input(1, MyName)

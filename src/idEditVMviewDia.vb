@@ -29,7 +29,7 @@ Public Class idEditVMviewDia
         ' idMyPaperName takes the first field of the sheet-set file. It names the subfolder that
         ' holds idVMview.txt for both loading and saving.
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") Then
-            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
             Input(1, idMyPaperName)
             FileClose(1)
         End If
@@ -49,7 +49,7 @@ Public Class idEditVMviewDia
         ' The file is opened before its existence is checked. When it is missing, the open fails
         ' silently under On Error Resume Next, the Else branch fills every box with 0, and the
         ' FileClose at the end has nothing to close.
-        FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idVMview.txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idVMview.txt", Microsoft.VisualBasic.OpenMode.Input)
 
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idVMview.txt") Then
 
@@ -209,7 +209,7 @@ Public Class idEditVMviewDia
 
         ' Output mode empties an existing file before writing. The folder named after the sheet
         ' set must already exist for this open to succeed.
-        FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idVMview.txt", OpenMode.Output)
+        FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idVMview.txt", Microsoft.VisualBasic.OpenMode.Output)
 
         ' Write puts each value in quotes with comma separators, which is the form the Load
         ' handler's Input calls read back.

@@ -48,7 +48,7 @@ Public Class idEditXMviewDia
         On Error Resume Next
         '取得目前使用的【我的圖紙】組名稱...
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") Then
-            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
             ' Input reads only the first delimited field of the file, which is the name of the
             ' active sheet set.
             Input(1, idMyPaperName)
@@ -68,7 +68,7 @@ Public Class idEditXMviewDia
         ' The file is opened before its existence is checked. When it is missing, this open fails
         ' and is skipped under Resume Next, and the Else branch below fills every box with 0;
         ' FileClose at the end runs either way.
-        FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", Microsoft.VisualBasic.OpenMode.Input)
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt") Then
             ' The file holds 24 fields: six groups in the order A0, A1, A2, A3, A4, A4 portrait,
             ' each as Left, Right, Up, Down. This must stay in step with the Write order in
@@ -207,7 +207,7 @@ Public Class idEditXMviewDia
         Else
             ' Output mode replaces the whole file. All 24 fields are rewritten, never just the
             ' edited ones.
-            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", OpenMode.Output)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", Microsoft.VisualBasic.OpenMode.Output)
 
             ' Write stores each value as a quoted, comma-separated field, which Input in the Load
             ' handler reads back one field at a time.

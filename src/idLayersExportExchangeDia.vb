@@ -252,7 +252,7 @@ Public Class idLayersExportExchangeDia
         Dim idFileName As String = "C:\室內設計中心\轉換檔案\" & idExchangeNameTextBox.Text & ".txt"
 
         If My.Computer.FileSystem.FileExists(idFileName) = True Then
-            FileOpen(1, idFileName, OpenMode.Input)
+            FileOpen(1, idFileName, Microsoft.VisualBasic.OpenMode.Input)
             Dim i As Integer = 0
             ' Each record is a pair: the draleLia name first, then the drawing's own name. The
             ' same file is read in reverse by the revert button.
@@ -326,7 +326,7 @@ Public Class idLayersExportExchangeDia
         Dim idFileName As String = "C:\室內設計中心\轉換檔案\" & idExchangeNameTextBox.Text & ".txt"
 
         If My.Computer.FileSystem.FileExists(idFileName) = True Then
-            FileOpen(1, idFileName, OpenMode.Input)
+            FileOpen(1, idFileName, Microsoft.VisualBasic.OpenMode.Input)
             Dim i As Integer = 0
             Do While Not EOF(1)
                 Input(1, idNewLayer)
@@ -432,7 +432,7 @@ Public Class idLayersExportExchangeDia
 
         '產生標準圖層設定檔
 
-        FileOpen(1, "C:\室內設計中心\匯出檔案\" & idExportNameTextBox.Text & ".txt", OpenMode.Output)
+        FileOpen(1, "C:\室內設計中心\匯出檔案\" & idExportNameTextBox.Text & ".txt", Microsoft.VisualBasic.OpenMode.Output)
 
         For Each objADLayer In ThisDrawing.Layers
             ' Names are written without quotes. A layer name that contains a comma will not read
@@ -610,7 +610,7 @@ Public Class idLayersExportExchangeDia
         Dim idFileName As String = "C:\室內設計中心\匯出檔案\" & idExportNameTextBox.Text & ".txt"
 
         If My.Computer.FileSystem.FileExists(idFileName) = True Then
-            FileOpen(1, idFileName, OpenMode.Input)
+            FileOpen(1, idFileName, Microsoft.VisualBasic.OpenMode.Input)
             Dim i As Integer = 0
             Do While Not EOF(1)
 
@@ -687,7 +687,7 @@ Public Class idLayersExportExchangeDia
         Dim idFileName As String = "C:\室內設計中心\我的圖面\draleLia-標準圖層名稱\draleLia-標準圖層名稱.txt"
 
         If My.Computer.FileSystem.FileExists(idFileName) = True Then
-            FileOpen(1, idFileName, OpenMode.Input)
+            FileOpen(1, idFileName, Microsoft.VisualBasic.OpenMode.Input)
             Dim i As Integer = 0
             Do While Not EOF(1)
                 ' A blank record stops the run, and the layers already added stay in the drawing.

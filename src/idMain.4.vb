@@ -10,7 +10,6 @@ Partial Module idMain
     ''' This text is set as the HelpString of every plot item, so it is what the status bar shows
     ''' when an item is highlighted.
     ''' </summary>
-    Private Const idLicenseOrganization As String = "draleLia室內設計師  www.interior-tools.example"
 
     ''' <summary>
     ''' Builds the 列印出圖 popup in idMenuGroup. idMenuGroup must already be assigned, or every line

@@ -8,7 +8,6 @@ Imports Autodesk.AutoCAD.Geometry
 
 Partial Module idMain
 
-    Private Const idLicenseOrganization As String = "draleLia室內設計師  www.fennoBex.example"
 
     Private Sub idMenuAcad()
 
@@ -277,7 +276,7 @@ Partial Module idMain
 
         On Error Resume Next
         idMenuMove() '新增偵測選單，判斷是否在「繪圖新增」才顯示其他選單
-        idMainC3.l()
+        idMainC3.idDrawC3DCon()
         idActiveMain = "天設放樣圖"
 
     End Sub
@@ -295,7 +294,7 @@ Partial Module idMain
 
         On Error Resume Next
         idMenuMove() '新增偵測選單，判斷是否在「繪圖新增」才顯示其他選單
-        idMainD2.n()
+        idMainD2.Main()
         idActiveMain = "牆面材料圖"
 
     End Sub
@@ -304,7 +303,7 @@ Partial Module idMain
 
         On Error Resume Next
         idMenuMove() '新增偵測選單，判斷是否在「繪圖新增」才顯示其他選單
-        idMainD3.p()
+        idMainD3.idMainD3()
         idActiveMain = "地坪材料圖"
 
     End Sub

@@ -60,7 +60,7 @@ Partial Module idMain
     Public Sub idDrawL()
         On Error Resume Next
         Call idMenuMove()
-        Call idMainL.ab()
+        Call idMainL.idDrawL()
         idActiveMain = "資訊設備圖"
     End Sub
     Public Sub idDrawM()
@@ -73,7 +73,7 @@ Partial Module idMain
     Public Sub idDrawN()
         On Error Resume Next
         Call idMenuMove()
-        Call idMainN.ad()
+        Call idMainN.idDrawN()
         idActiveMain = "視聽設備圖"
     End Sub
 
@@ -107,13 +107,13 @@ Partial Module idMain
     Public Sub idDraw0A()
         On Error Resume Next
         Call idMenuMove()
-        Call idMain0A.f()
+        Call idMain0A.Main0A()
         idActiveMain = "原有平面圖"
     End Sub
     Public Sub idDraw0B()
         On Error Resume Next
         Call idMenuMove()
-        Call idMain0B.g()
+        Call idMain0B.idDraw0B()
         idActiveMain = "原有天花圖"
     End Sub
     Public Sub idDrawXA()
@@ -146,14 +146,14 @@ Partial Module idMain
     Public Sub idDrawV() '繪製傢俱圖
         On Error Resume Next
         Call idMenuMove()
-        Call idMainV.aj()
+        Call idMainV.CallMe()
         idActiveMain = "繪製傢俱圖"
     End Sub
 
     Public Sub idDrawW() '繪製索引表
         On Error Resume Next
         Call idMenuMove()
-        Call idMainW.ak()
+        Call idMainW.idOpenMainMenu()
         idActiveMain = "繪製索引表"
     End Sub
     Public Sub idDrawX() '繪製封面
@@ -189,7 +189,7 @@ Partial Module idMain
     Public Sub idEditPaper() '編輯我的圖紙
         On Error Resume Next
         Call idMenuMove()
-        Call idMainEditPaper.u()
+        Call idMainEditPaper.idEditPaperSetting()
         idActiveMain = "編輯我的圖紙"
     End Sub
     Public Sub idEditDCP() '選擇平面圖庫
@@ -204,7 +204,7 @@ Partial Module idMain
         Call idMenuMove()
         ' The library is chosen before r() runs, and the matching design-center call comes last.
         Call idMainEditDC.idActiveEditDCE()
-        Call idMainEditDC.r()
+        Call idMainEditDC.idMainEditDC()
         idActiveMain = "編輯立面圖庫"
 
         Call idDesignCenterEditE()
@@ -215,7 +215,7 @@ Partial Module idMain
         On Error Resume Next
         Call idMenuMove()
         Call idMainEditDC.idActiveEditDCD()
-        Call idMainEditDC.r()
+        Call idMainEditDC.idMainEditDC()
         idActiveMain = "編輯大樣圖庫"
 
         Call idDesignCenterEditD()
@@ -226,7 +226,7 @@ Partial Module idMain
         On Error Resume Next
         Call idMenuMove()
         Call idMainEditDC.idActiveEditDCF()
-        Call idMainEditDC.r()
+        Call idMainEditDC.idMainEditDC()
         idActiveMain = "編輯傢俱圖庫"
 
         Call idDesignCenterEditF()
@@ -236,7 +236,7 @@ Partial Module idMain
         On Error Resume Next
         Call idMenuMove()
         Call idMainEditDC.idActiveEditDCI()
-        Call idMainEditDC.r()
+        Call idMainEditDC.idMainEditDC()
         idActiveMain = "編輯索引圖庫"
 
         Call idDesignCenterEditI()
@@ -246,7 +246,7 @@ Partial Module idMain
         On Error Resume Next
         Call idMenuMove()
         Call idMainEditDC.idActiveEditDCT()
-        Call idMainEditDC.r()
+        Call idMainEditDC.idMainEditDC()
         idActiveMain = "編輯封面圖庫"
 
         Call idDesignCenterEditT()
@@ -257,7 +257,7 @@ Partial Module idMain
         On Error Resume Next
         Call idMenuMove()
         Call idMainEditDC.idActiveEditDCM()
-        Call idMainEditDC.r()
+        Call idMainEditDC.idMainEditDC()
         idActiveMain = "編輯我的圖庫"
 
         Call idDesignCenterEditM()

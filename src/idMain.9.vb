@@ -86,7 +86,7 @@ Partial Public Module idMain
         extraText = ""
         filePath = "C:\室內設計中心\我的圖面\draleLia-標準圖層名稱\draleLia-標準圖層名稱.txt"
         If My.Computer.FileSystem.FileExists(filePath) Then
-            FileOpen(1, filePath, OpenMode.Input)
+            FileOpen(1, filePath, Microsoft.VisualBasic.OpenMode.Input)
             Dim lineNumber As Integer = 0
             Do While Not EOF(1)
                 ' Input reads one comma-delimited field, not a whole line, so a name containing a
@@ -128,7 +128,7 @@ Partial Public Module idMain
         Dim extraText As String = ""
         Dim filePath As String = "C:\室內設計中心\我的圖面\draleLia-標準圖層名稱\draleLia-標準圖層名稱.txt"
         If My.Computer.FileSystem.FileExists(filePath) Then
-            FileOpen(1, filePath, OpenMode.Input)
+            FileOpen(1, filePath, Microsoft.VisualBasic.OpenMode.Input)
             Dim lineNumber As Integer = 0
             Do While Not EOF(1)
                 Input(1, lineText)

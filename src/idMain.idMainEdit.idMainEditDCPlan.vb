@@ -5,11 +5,6 @@ Imports Autodesk.AutoCAD.EditorInput
 
 Partial Module idMainEditDCPlan
 
-    ''' <summary>
-    ''' Status-bar help text given to every item in all three menus. Changing it here changes them
-    ''' all.
-    ''' </summary>
-    Const idLicenseOrganization As String = "draleLia室內設計師  www.design-studio.example"
 
     ''' <summary>
     ''' Builds the electrical popup. Command suffixes idEditDCPH1 to idEditDCPH17 follow item order

@@ -33,7 +33,7 @@ Partial Module idMain
 
         On Error Resume Next
 
-        圖面型式()
+        idLoadMenu()
         idMainPaper()
         idMainPlot()
         idMainStartupMenu()
@@ -141,7 +141,7 @@ Partial Module idMain
                                             '正常時段
                                             If idDay >= 0.0 Then
                                                 '顯示版面
-                                                圖面型式()
+                                                idLoadMenu()
                                                 idMainPaper()
                                                 idMainPlot()
                                                 idMainCountMenu()
@@ -220,7 +220,7 @@ Partial Module idMain
                 '正常時段
                 If idDay >= 0.0 Then
                     '顯示版面
-                    圖面型式()
+                    idLoadMenu()
                     idMainPaper()
                     idMainPlot()
                     idMainCountMenu()

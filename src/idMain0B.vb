@@ -343,7 +343,7 @@ Module idMain0B
     If My.Computer.FileSystem.FileExists(idFile) Then
       ' File number 1 is used for both settings files, so it must be closed before the second
       ' FileOpen. Every path out of this block calls FileClose(1).
-      FileOpen(1, idFile, OpenMode.Input)
+      FileOpen(1, idFile, Microsoft.VisualBasic.OpenMode.Input)
 
       Dim aii As Integer = 0
 
@@ -397,7 +397,7 @@ Module idMain0B
     idFile = "C:\室內設計中心\我的圖面\繪圖圖面\YZ_立面大樣圖.txt"
 
     If My.Computer.FileSystem.FileExists(idFile) Then
-      FileOpen(1, idFile, OpenMode.Input)
+      FileOpen(1, idFile, Microsoft.VisualBasic.OpenMode.Input)
 
       Dim aii As Integer = 0
 

@@ -54,7 +54,7 @@ Partial Module idMainA
             ' Each vbCr ends an input the way Enter does. It opens the browser, starts navigation,
             ' then answers the navigation prompt with the path.
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr &
-                                idAccessMeasure() & vbCr)
+                                "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
         End If
 
     End Sub
@@ -105,7 +105,7 @@ Partial Module idMainA
 
         If idDrawADC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr &
-                                idAccessMeasure() & vbCr)
+                                "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
         End If
 
     End Sub
@@ -156,7 +156,7 @@ Partial Module idMainA
 
         If idDrawADC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr &
-                                idAccessMeasure() & vbCr)
+                                "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
         End If
 
     End Sub

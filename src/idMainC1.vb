@@ -286,7 +286,7 @@ Module idMainC1
             ' File number 1 is shared with the second block. Every path out of this block calls
             ' FileClose(1) first, so the number is free when the next file or the next call opens
             ' it.
-            FileOpen(1, idC1LayerStr, OpenMode.Input)
+            FileOpen(1, idC1LayerStr, Microsoft.VisualBasic.OpenMode.Input)
             Dim idXStr As Integer
             idXStr = 0
             Do While Not EOF(1)
@@ -336,7 +336,7 @@ Module idMainC1
         ' files match a layer, this file's colour, linetype and on flag are the ones that remain.
         idC1LayerStr = "C:\室內設計中心\我的圖面\繪圖圖面\YZ_立面大樣圖.txt"
         If My.Computer.FileSystem.FileExists(idC1LayerStr) Then
-            FileOpen(1, idC1LayerStr, OpenMode.Input)
+            FileOpen(1, idC1LayerStr, Microsoft.VisualBasic.OpenMode.Input)
             Dim idXStr As Integer
             idXStr = 0
             Do While Not EOF(1)

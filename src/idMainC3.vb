@@ -167,7 +167,7 @@ Module idMainC3
             ' Each record is four fields read in order: name, colour number, linetype and a
             ' visible flag. File number 1 is reused by the second file, so it must be closed on
             ' every exit path before that file is opened.
-            FileOpen(1, idLayerTxt, OpenMode.Input)
+            FileOpen(1, idLayerTxt, Microsoft.VisualBasic.OpenMode.Input)
             idI = 0
             While Not EOF(1)
                 Input(1, idLayerNam)
@@ -206,7 +206,7 @@ Module idMainC3
         ' same layer.
         idLayerTxt = "C:\室內設計中心\我的圖面\繪圖圖面\YZ_立面大樣圖.txt"
         If My.Computer.FileSystem.FileExists(idLayerTxt) Then
-            FileOpen(1, idLayerTxt, OpenMode.Input)
+            FileOpen(1, idLayerTxt, Microsoft.VisualBasic.OpenMode.Input)
             idI = 0
             While Not EOF(1)
                 Input(1, idLayerNam)

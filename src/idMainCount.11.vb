@@ -30,7 +30,7 @@ Partial Module idMainCount
             '讀取牆高資料檔
             Err.Clear()
             ' If the settings file cannot be opened, the wall height falls back to 2.8 m.
-            FileOpen(1, "C:\室內設計中心\估算名稱\空間牆高.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\估算名稱\空間牆高.txt", Microsoft.VisualBasic.OpenMode.Input)
             If Err.Number <> 0 Then
                 '空間牆高
                 ht = 2.8

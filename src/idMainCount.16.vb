@@ -127,7 +127,7 @@ Partial Module idMainCount
                     For Each u In cmp  '第一層件數
                         Dim q As Integer = 0
                         Dim uu As Object = u
-                        For Each z In cmp2 '第二層件數
+                        For Each z As String In cmp2 '第二層件數
                             If uu = z Then
                                 Nm(zz) = uu
                                 Nm2(zz) = Nm2(zz) + 1
@@ -150,7 +150,7 @@ Partial Module idMainCount
                     Dim iy As Integer = 1
                     Dim iyy As Integer = -1
                     Dim num As Integer = 0
-                    For x = LBound(Nm) To UBound(Nm)
+                    For x As Integer = LBound(Nm) To UBound(Nm)
                         iyy = iyy + 1
                         ' Keys whose entries were already consumed stay empty, and the trailing
                         ' slot added after the last key is always empty. Both are skipped here.
@@ -167,7 +167,7 @@ Partial Module idMainCount
                     Array.Sort(s)
                     iy = 1
                     Dim oy As Integer = -1
-                    For x = LBound(s) To UBound(s)
+                    For x As Integer = LBound(s) To UBound(s)
                         oy = oy + 1
                         With NewExcelFile.Worksheets(1)
                             ' Data rows start at 2, under the header.

@@ -62,8 +62,8 @@ Quit:
         ' follows if the region moves to another layer.
         RegionLayer = "%<\AcObjProp Object(%<\_ObjId " & hrgnObj & ">%).Layer>%"
         RegionName = RgnObj.Layer
-        RegionArea = RgnObj.Area
-        RegionPeri = RgnObj.Perimeter
+        RegionArea = CObj(RgnObj).Area
+        RegionPeri = CObj(RgnObj).Perimeter
         ' Drawing units are centimetres: 32400 cm² is one ping (3.24 m²) and 10000 cm² is one
         ' square metre. An area of 3,240,000 gives 100.00 坪 and 324.00 ㎡.
         RegionArea1 = "面積：" & FormatNumber(RegionArea / 32400, 2) & " 坪"

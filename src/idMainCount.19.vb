@@ -48,7 +48,7 @@ Partial Module idMainCount
         ' This is a field that shows the new region's layer, so the label follows the region if
         ' its layer is changed later.
         Dim AreaA As Object = "%<\AcObjProp Object(%<\_ObjId " & oj & ">%).Layer>%"
-        Dim MJ As Object = acadEntity.Area, CJ As Object = acadEntity.Perimeter
+        Dim MJ As Object = CObj(acadEntity).Area, CJ As Object = CObj(acadEntity).Perimeter
         ' Drawing units are taken as centimetres: 10000 per square metre and 100 per metre. For
         ' example, an area of 324000 gives 10.00 坪 and 32.40 ㎡.
         Dim AreaB As Object = "面積：" & FormatNumber(MJ / 32400, 2) & " 坪"

@@ -73,7 +73,7 @@ Partial Module idMainCount
             ' Each record is four Input fields in this order: layer name pattern, colour index,
             ' linetype name, on/off flag. File number 1 is reused for the second file, so this one
             ' must be closed first.
-            FileOpen(idFn, idCountTxtL, OpenMode.Input)
+            FileOpen(idFn, idCountTxtL, Microsoft.VisualBasic.OpenMode.Input)
             Dim idCountLn As Integer = 0
             Do Until EOF(idFn)
                 Input(idFn, idCountTxt) ' 利用變數在 txt 檔上 讀取一行值
@@ -113,7 +113,7 @@ Partial Module idMainCount
         idCountTxtL = "C:\室內設計中心\我的圖面\計算圖面\Count_立面大樣.txt"
 
         If My.Computer.FileSystem.FileExists(idCountTxtL) Then
-            FileOpen(idFn, idCountTxtL, OpenMode.Input)
+            FileOpen(idFn, idCountTxtL, Microsoft.VisualBasic.OpenMode.Input)
             Dim idCountLn As Integer = 0
             Do Until EOF(idFn)
                 Input(idFn, idCountTxt) ' 利用變數在 txt 檔上 讀取一行值

@@ -53,7 +53,7 @@ Module idMainCountRef
 
         If My.Computer.FileSystem.FileExists(idFilePath) Then
 
-            FileOpen(1, idFilePath, OpenMode.Input)
+            FileOpen(1, idFilePath, Microsoft.VisualBasic.OpenMode.Input)
 
             Dim LineNumber As Integer = 0
 

@@ -176,7 +176,7 @@ Module idMainD1
 
         idFileName = "C:\室內設計中心\我的圖面\繪圖圖面\D1_天花材料標示圖.txt"
         If My.Computer.FileSystem.FileExists(idFileName) Then
-            FileOpen(1, idFileName, OpenMode.Input) '檔案為讀取 開啟檔案
+            FileOpen(1, idFileName, Microsoft.VisualBasic.OpenMode.Input) '檔案為讀取 開啟檔案
             Dim idLineCurrentRow As Integer = 0
             Do Until EOF(1) '如果不是檔案結束
                 ' Each record holds four comma- or line-separated fields in this order: layer
@@ -212,7 +212,7 @@ Module idMainD1
         ' It reuses file number 1, which is why the first file must be closed before this point.
         idFileName = "C:\室內設計中心\我的圖面\繪圖圖面\YZ_立面大樣圖.txt"
         If My.Computer.FileSystem.FileExists(idFileName) Then
-            FileOpen(1, idFileName, OpenMode.Input) '檔案為讀取 開啟檔案
+            FileOpen(1, idFileName, Microsoft.VisualBasic.OpenMode.Input) '檔案為讀取 開啟檔案
             Dim idLineCurrentRow As Integer = 0
             Do Until EOF(1) '如果不是檔案結束
                 Input(1, idTempLayer) : Input(1, idTempColor) : Input(1, idTempLinetype) : Input(1, idTempLayerOn)
@@ -358,7 +358,7 @@ Module idMainD1
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomExtents()
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative)
         ThisDrawing.Regen(AcRegenType.acActiveViewport)
-        draleLia.idMainCount.idBlocksManage()
+        Global.draleLia.idMainCount.idBlocksManage()
     End Sub
 
     Public Sub idDrawD1DCoff()

@@ -11,7 +11,6 @@ Partial Module idMainEditDCPlan
     ''' <summary>
     ''' Every item in all three menus shows this same help text.
     ''' </summary>
-    Private Const idLicenseOrganization As String = "draleLia室內設計師  www.interior-design.example"
     '----------------------[天花配置圖庫]---------------------
     Private Sub idEditDCPlanMenuB()
         ' A failing call does not stop the sub. Execution moves to the next line, so later items

@@ -3,7 +3,6 @@ Partial Module idMainEditDCPlan
     ''' <summary>
     ''' Shown as the help string of every menu entry, in place of a per-command description.
     ''' </summary>
-    Private Const idLicenseOrganization As String = "draleLia室內設計師  www.interiorstudio.example"
 
 
     ''' <summary>

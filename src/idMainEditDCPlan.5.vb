@@ -6,7 +6,6 @@ Partial Module idMainEditDCPlan
     ''' This text is the status-bar help for every entry in both menus, so editing it changes all of
     ''' them at once.
     ''' </summary>
-    Const idLicenseOrganization As String = "draleLia室內設計師  www.designstudio.example"
 
     Private Sub idEditDCPlanMenuF()
         ' Any failing call is skipped and the next line runs, so one bad entry doesn't stop the

@@ -6,8 +6,6 @@ Partial Module idMainEditDCPlan
     ''' Every item gets this same string as its HelpString, which the program shows as status-line
     ''' help when the item is highlighted.
     ''' </summary>
-    Private Const idLicenseOrganization As String = _
-                  "draleLia室內設計師  www.designstudio.example"
 
     '消防設備
     Private Sub idEditDCPlanMenuK()

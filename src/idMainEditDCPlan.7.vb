@@ -12,7 +12,6 @@ Partial Module idMainEditDCPlan
     ''' Every entry in all four menus gets this same text as its help string, whatever command the
     ''' entry runs.
     ''' </summary>
-    Private Const idLicenseOrganization$ = "draleLia室內設計師  www.interior-studio.example"
 
     ''' <summary>
     ''' Builds the audio-visual menu. The command suffix numbers N1 to N13 follow the order of the

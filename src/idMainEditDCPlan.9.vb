@@ -1,7 +1,6 @@
 Partial Module idMainEditDCPlan
 
 
-    Const idLicenseOrganization As String = "draleLia室內設計師  www.designstudio.example"
 
     Private Sub idEditDCPlanMenuXA()
         ' Errors are ignored, so one failed item does not stop the rest. A failed Menus.Add also

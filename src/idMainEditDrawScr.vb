@@ -47,7 +47,7 @@ Module idMainEditDrawScr
             ' This is reached only when the file is absent, so Output mode, which truncates,
             ' cannot wipe existing content here. File number 1 must not already be in use by
             ' another FileOpen, or this call fails and no file is created.
-            FileOpen(1, idScrFileName, OpenMode.Output)
+            FileOpen(1, idScrFileName, Microsoft.VisualBasic.OpenMode.Output)
             ' The file is closed at once without writing, which leaves a zero-byte file. Notepad
             ' then opens an existing file, and this process holds no handle while the user saves.
             FileClose(1)

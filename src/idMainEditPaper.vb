@@ -813,7 +813,7 @@ Module idMainEditPaper
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") = True Then
             ' File number 1 is fixed. FileClose must run before any other code here uses number 1
             ' again.
-            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
             ' Input reads only the first comma-delimited field of the file, so the group name ends
             ' at the first comma. If the file does not exist, the group keeps its initial value.
             Input(1, idMyPaperGroup)
@@ -843,7 +843,7 @@ Module idMainEditPaper
         Dim idMyPaperGroup As String = ""
 
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") = True Then
-            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
             Input(1, idMyPaperGroup)
             FileClose(1)
         End If
@@ -866,7 +866,7 @@ Module idMainEditPaper
         Dim idMyPaperGroup As String = ""
 
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") = True Then
-            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
             Input(1, idMyPaperGroup)
             FileClose(1)
         End If
@@ -889,7 +889,7 @@ Module idMainEditPaper
         Dim idMyPaperGroup As String = ""
 
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") = True Then
-            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
             Input(1, idMyPaperGroup)
             FileClose(1)
         End If
@@ -912,7 +912,7 @@ Module idMainEditPaper
         Dim idMyPaperGroup As String = ""
 
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") = True Then
-            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
             Input(1, idMyPaperGroup)
             FileClose(1)
         End If
@@ -935,7 +935,7 @@ Module idMainEditPaper
         Dim idMyPaperGroup As String = ""
 
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") = True Then
-            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
             Input(1, idMyPaperGroup)
             FileClose(1)
         End If
@@ -960,7 +960,7 @@ Module idMainEditPaper
         Dim idMyPaperGroup As String = ""
 
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") = True Then
-            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
             Input(1, idMyPaperGroup)
             FileClose(1)
         End If
@@ -983,7 +983,7 @@ Module idMainEditPaper
         Dim idMyPaperGroup As String = ""
 
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") = True Then
-            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
             Input(1, idMyPaperGroup)
             FileClose(1)
         End If
@@ -1006,7 +1006,7 @@ Module idMainEditPaper
         Dim idMyPaperGroup As String = ""
 
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") = True Then
-            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
             Input(1, idMyPaperGroup)
             FileClose(1)
         End If
@@ -1030,7 +1030,7 @@ Module idMainEditPaper
         Dim idMyPaperGroup As String = ""
 
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") = True Then
-            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
             Input(1, idMyPaperGroup)
             FileClose(1)
         End If
@@ -1053,7 +1053,7 @@ Module idMainEditPaper
         Dim idMyPaperGroup As String = ""
 
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") = True Then
-            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
             Input(1, idMyPaperGroup)
             FileClose(1)
         End If
@@ -1076,7 +1076,7 @@ Module idMainEditPaper
         Dim idMyPaperGroup As String = ""
 
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") = True Then
-            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
             Input(1, idMyPaperGroup)
             FileClose(1)
         End If

@@ -5,7 +5,6 @@ Partial Module idMainExchangeLayers
     '=======================================================
 
     '-------------------------------------------------------
-    Private Const idLicenseOrganization As String = "draleLia室內設計師  www.cadmenu.example"
     '=======================================================
     Private Sub idMainXLayers0B()
         ' Builds the existing-ceiling pull-down in idMenuGroup, which must already be set because

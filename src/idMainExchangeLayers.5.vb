@@ -2,7 +2,6 @@ Imports System.Reflection
 
 Partial Module idMainExchangeLayers
 
-    Private Const idLicenseOrganization As String = "draleLia室內設計師  www.designstudio.example"
 
     Private Sub idMainXLayersB()
         ' Every call below runs under Resume Next, so a failed call is skipped and the rest still

@@ -304,7 +304,7 @@ Module idMainG
         If My.Computer.FileSystem.FileExists(idINI) Then
 
             ' File number 1 serves both files. It is closed before the second file opens it again.
-            FileOpen(1, idINI, OpenMode.Input)
+            FileOpen(1, idINI, Microsoft.VisualBasic.OpenMode.Input)
 
             idLineCounter = 0
 
@@ -366,7 +366,7 @@ Module idMainG
 
         If My.Computer.FileSystem.FileExists(idINI) Then
 
-            FileOpen(1, idINI, OpenMode.Input)
+            FileOpen(1, idINI, Microsoft.VisualBasic.OpenMode.Input)
 
             idLineCounter = 0
 

@@ -226,7 +226,7 @@ Module idMainH
         Dim idOnOff As Boolean
         Dim FilName As String = "C:\室內設計中心\我的圖面\繪圖圖面\H_電力設備配置圖.txt"
         If My.Computer.FileSystem.FileExists(FilName) Then
-            FileOpen(1, FilName, OpenMode.Input)
+            FileOpen(1, FilName, Microsoft.VisualBasic.OpenMode.Input)
             Dim iCount As Integer = 0
             Do Until EOF(1)
                 ' Each record is four Input fields: layer name, color number, linetype name and
@@ -269,7 +269,7 @@ Module idMainH
         '平立面圖層比對
         FilName = "C:\室內設計中心\我的圖面\繪圖圖面\YZ_立面大樣圖.txt"
         If My.Computer.FileSystem.FileExists(FilName) Then
-            FileOpen(1, FilName, OpenMode.Input)
+            FileOpen(1, FilName, Microsoft.VisualBasic.OpenMode.Input)
             Dim iCount As Integer = 0
             Do Until EOF(1)
                 Input(1, idLayName)

@@ -219,7 +219,7 @@ Module idMainI
 
 
         If My.Computer.FileSystem.FileExists(strName) = True Then
-            FileOpen(1, strName, OpenMode.Input)
+            FileOpen(1, strName, Microsoft.VisualBasic.OpenMode.Input)
 
             idLayer1 = 0
             Do Until EOF(1)
@@ -266,7 +266,7 @@ Module idMainI
         If My.Computer.FileSystem.FileExists(strName) = True Then
             ' File number 1 is reused. Every path out of the first read closes it before this
             ' open.
-            FileOpen(1, strName, OpenMode.Input)
+            FileOpen(1, strName, Microsoft.VisualBasic.OpenMode.Input)
 
             idLayerCS = 0
             Do Until EOF(1)

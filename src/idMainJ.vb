@@ -268,7 +268,7 @@ Module idMainJ
         'edit layer  line type  show or off
         If My.Computer.FileSystem.FileExists(idFileName) Then
             ' Both files use file number 1, so each must be closed before the next FileOpen.
-            FileOpen(1, idFileName, OpenMode.Input)
+            FileOpen(1, idFileName, Microsoft.VisualBasic.OpenMode.Input)
             idNum = 0
             While Not EOF(1)
                 Input(1, idS)
@@ -313,7 +313,7 @@ Module idMainJ
         idFileName = "C:\室內設計中心\我的圖面\繪圖圖面\YZ_立面大樣圖.txt"
         'edit layer  line type  show or off
         If My.Computer.FileSystem.FileExists(idFileName) Then
-            FileOpen(1, idFileName, OpenMode.Input)
+            FileOpen(1, idFileName, Microsoft.VisualBasic.OpenMode.Input)
             idNum = 0
             While Not EOF(1)
                 Input(1, idS)

@@ -235,7 +235,7 @@ Module idMainK
         ' The settings path is fixed. A missing file shows a message and is skipped.
         Dim idFile As String = "C:\室內設計中心\我的圖面\繪圖圖面\K_消防設備配置圖.txt"
         If My.Computer.FileSystem.FileExists(idFile) Then
-            FileOpen(1, idFile, OpenMode.Input)
+            FileOpen(1, idFile, Microsoft.VisualBasic.OpenMode.Input)
             Dim idCount As Integer = 0
             Do While Not EOF(1)    ' Loop until end of file.
                 ' Each record is four comma-separated fields read in order: layer name, colour
@@ -281,7 +281,7 @@ Module idMainK
         ' A missing first file only shows a message, and this file is still read.
         idFile = "C:\室內設計中心\我的圖面\繪圖圖面\YZ_立面大樣圖.txt"
         If My.Computer.FileSystem.FileExists(idFile) Then
-            FileOpen(1, idFile, OpenMode.Input)
+            FileOpen(1, idFile, Microsoft.VisualBasic.OpenMode.Input)
             Dim idCount As Integer = 0
             Do While Not EOF(1)    ' Loop until end of file.
                 Input(1, idStr1)

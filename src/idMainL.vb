@@ -140,7 +140,7 @@ Module idMainL
         If My.Computer.FileSystem.FileExists(ilayerFileName) Then
             ' File number 1 is reused for the second file, so this file must be closed before that
             ' one is opened.
-            FileOpen(1, ilayerFileName, OpenMode.Input) : Dim ilayerCount As Integer = 0
+            FileOpen(1, ilayerFileName, Microsoft.VisualBasic.OpenMode.Input) : Dim ilayerCount As Integer = 0
             Do Until EOF(1)
                 ' Input reads comma-separated fields, not lines. Each record is a name, a colour
                 ' index, a linetype and an on flag, for example WALL,7,CONTINUOUS,True. The
@@ -175,7 +175,7 @@ Module idMainL
         ' settings win.
         ilayerFileName = "C:\室內設計中心\我的圖面\繪圖圖面\YZ_立面大樣圖.txt"
         If My.Computer.FileSystem.FileExists(ilayerFileName) Then
-            FileOpen(1, ilayerFileName, OpenMode.Input) : Dim ilayerCount As Integer = 0
+            FileOpen(1, ilayerFileName, Microsoft.VisualBasic.OpenMode.Input) : Dim ilayerCount As Integer = 0
             Do Until EOF(1)
                 Input(1, ilayerName) : Input(1, ilayerColor) : Input(1, ilayerLinetype) : Input(1, ilayerOnOff)
                 ilayerCount = ilayerCount + 1

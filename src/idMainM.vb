@@ -201,7 +201,7 @@ Module idMainM
             ' Each record is four fields in this order: name, color, linetype, on-flag. Input
             ' reads fields, not lines, so the counter below counts records. File number 1 is
             ' reused for both files, so it must be closed before the next FileOpen.
-            FileOpen(1, idFilePathName, OpenMode.Input)
+            FileOpen(1, idFilePathName, Microsoft.VisualBasic.OpenMode.Input)
             Dim idLiNumber As Integer = 0
             While Not EOF(1)
                 Input(1, idLayerName)
@@ -240,7 +240,7 @@ Module idMainM
         ' values win.
         idFilePathName = "C:\室內設計中心\我的圖面\繪圖圖面\YZ_立面大樣圖.txt"
         If My.Computer.FileSystem.FileExists(idFilePathName) = True Then
-            FileOpen(1, idFilePathName, OpenMode.Input)
+            FileOpen(1, idFilePathName, Microsoft.VisualBasic.OpenMode.Input)
             Dim idLiNumber As Integer = 0
             While Not EOF(1)
                 Input(1, idLayerName)

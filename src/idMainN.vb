@@ -243,7 +243,7 @@ Module idMainN
         Dim idCount As Integer
 
         If My.Computer.FileSystem.FileExists(NewFile) Then
-            FileOpen(1, NewFile, OpenMode.Input)            ' 開啟圖層資料檔
+            FileOpen(1, NewFile, Microsoft.VisualBasic.OpenMode.Input)            ' 開啟圖層資料檔
             idCount = 0
             Do While Not EOF(1)                         ' 讀取資料
                 Input(1, idLayerName)                       '圖層名稱
@@ -285,7 +285,7 @@ Module idMainN
         ' matched by both.
         NewFile = "C:\室內設計中心\我的圖面\繪圖圖面\YZ_立面大樣圖.txt"      ' 藉以讀取
         If My.Computer.FileSystem.FileExists(NewFile) Then
-            FileOpen(1, NewFile, OpenMode.Input)            ' 開啟圖層資料檔
+            FileOpen(1, NewFile, Microsoft.VisualBasic.OpenMode.Input)            ' 開啟圖層資料檔
             idCount = 0
             Do While Not EOF(1)                         ' 讀取資料
                 Input(1, idLayerName)                       '圖層名稱

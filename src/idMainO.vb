@@ -197,7 +197,7 @@ Module idMainO
         If My.Computer.FileSystem.FileExists(idFilename) Then
             ' File number 1 is used for both files, so the first must be closed before the second
             ' opens.
-            FileOpen(1, idFilename, OpenMode.Input)
+            FileOpen(1, idFilename, Microsoft.VisualBasic.OpenMode.Input)
             idCount = 0
             Do While Not EOF(1)
                 Input(1, idSearchLayer)
@@ -237,7 +237,7 @@ Module idMainO
         ' file's values win.
         idFilename = "C:\室內設計中心\我的圖面\繪圖圖面\YZ_立面大樣圖.txt"
         If My.Computer.FileSystem.FileExists(idFilename) Then
-            FileOpen(1, idFilename, OpenMode.Input)
+            FileOpen(1, idFilename, Microsoft.VisualBasic.OpenMode.Input)
             idCount = 0
             Do While Not EOF(1)
                 Input(1, idSearchLayer)

@@ -64,8 +64,8 @@ Module idMainP
 
         ' This runs after ZoomExtents. A relative scale of 0.95 zooms out a little, leaving a
         ' margin, e.g. 100 units across become 95% of the view.
-        Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.95, Ac.AcZoomScaleType.acZoomScaledRelative)
-        ThisDrawing.Regen(Ac.AcRegenType.acActiveViewport)
+        Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.95, Acad.Common.AcZoomScaleType.acZoomScaledRelative)
+        ThisDrawing.Regen(Acad.Common.AcRegenType.acActiveViewport)
         ' This lets every idDrawP command open DesignCenter until idDrawPDCoff clears it.
         idDrawPDC = True
     End Sub
@@ -261,7 +261,7 @@ Module idMainP
         ' Layer 0 becomes current before the file settings are read, so there is always a visible
         ' current layer.
         idLayer = ThisDrawing.Layers.Item("0")
-        idLayer.color = Ac.AcColor.acWhite
+        idLayer.color = Acad.Common.AcColor.acWhite
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
         ThisDrawing.ActiveLayer = idLayer
@@ -276,7 +276,7 @@ Module idMainP
         ' Each record has four comma-separated fields: layer name, colour number, linetype and an
         ' on/off flag.
         If My.Computer.FileSystem.FileExists(idTmpArray) Then
-            FileOpen(1, idTmpArray, OpenMode.Input)
+            FileOpen(1, idTmpArray, Microsoft.VisualBasic.OpenMode.Input)
             Dim idErr As Integer = 0
             Do Until EOF(1)
                 Input(1, idUpLayerName)
@@ -319,7 +319,7 @@ Module idMainP
         ' settings.
         idTmpArray = "C:\室內設計中心\我的圖面\繪圖圖面\YZ_立面大樣圖.txt"
         If My.Computer.FileSystem.FileExists(idTmpArray) Then
-            FileOpen(1, idTmpArray, OpenMode.Input)
+            FileOpen(1, idTmpArray, Microsoft.VisualBasic.OpenMode.Input)
             Dim idErr As Integer = 0
             Do Until EOF(1)
                 Input(1, idUpLayerName)
@@ -685,8 +685,8 @@ Module idMainP
         '執行 ZOOM Extents 指令。
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomExtents()
 
-        Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.95, Ac.AcZoomScaleType.acZoomScaledRelative)
-        ThisDrawing.Regen(Ac.AcRegenType.acActiveViewport)
+        Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.95, Acad.Common.AcZoomScaleType.acZoomScaledRelative)
+        ThisDrawing.Regen(Acad.Common.AcRegenType.acActiveViewport)
 
         idMainCount.idBlocksManage()
     End Sub

@@ -18,7 +18,7 @@ Partial Module idMainPaper
         ' The first field of this file names the title-block set folder that all later paths are
         ' built from.
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") = True Then
-            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
             Input(1, idMyPaperName)
             FileClose(1)
         End If
@@ -114,10 +114,10 @@ Partial Module idMainPaper
         Dim DBA3X As Object, DBA3Y As Object, VAcPaperWidth As Double, VAcPaperHeight As Object, VHAcPaperWidth As Double, VHAcPaperHeight As Object
 
         Err.Clear()
-        FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idHMview.txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idHMview.txt", Microsoft.VisualBasic.OpenMode.Input)
         If Err.Number <> 0 Then
             ' A new file gets 24 zeros, which makes the viewport cover the whole sheet.
-            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idHMview.txt", OpenMode.Output)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idHMview.txt", Microsoft.VisualBasic.OpenMode.Output)
             Write(1, "0")
             Write(1, "0")
             Write(1, "0")
@@ -143,7 +143,7 @@ Partial Module idMainPaper
             Write(1, "0")
             Write(1, "0")
             FileClose(1)
-            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idHMview.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idHMview.txt", Microsoft.VisualBasic.OpenMode.Input)
         End If
 
         Input(1, A3VBlockOXY(0))

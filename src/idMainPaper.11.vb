@@ -27,7 +27,7 @@ Partial Module idMainPaper
             Dim Pref As IAcadPreferencesFiles
             ' If this file is missing, idMyPaperName keeps whatever value it already had.
             If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") Then
-                FileSystem.FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Input)
+                FileSystem.FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
                 FileSystem.Input(1, idMyPaperName)
                 FileSystem.FileClose(1)
             End If
@@ -45,7 +45,7 @@ Partial Module idMainPaper
             If ThisDrawing.Layers.Add("W_視埠").Lock Then
                 MsgBox("圖紙已鎖護！", vbCritical + vbOKOnly, "draleLia室內設計師") : Exit Sub
             End If
-            For i = 0 To ThisDrawing.Layouts.Count - 1
+            For i As Integer = 0 To ThisDrawing.Layouts.Count - 1
                 If ThisDrawing.Layouts.Item(i).Name = "A4_橫框圖紙" Then
                     LayPara = ThisDrawing.Layouts.Item("A4_橫框圖紙")
                     ThisDrawing.ActiveLayout = LayPara
@@ -67,7 +67,7 @@ Partial Module idMainPaper
             LayPara = ThisDrawing.Layouts.Add("A4_橫框圖紙")
             ThisDrawing.ActiveLayout = LayPara
             ''=====================================
-            For i = 1 To ThisDrawing.PaperSpace.Count - 1 Step 1
+            For i As Integer = 1 To ThisDrawing.PaperSpace.Count - 1 Step 1
                 ThisDrawing.PaperSpace.Item(i).Delete()
             Next
             ''檢查原點的點O的位置
@@ -97,9 +97,9 @@ Partial Module idMainPaper
             ' Under On Error Resume Next, clearing first makes the check below reflect only this
             ' open.
             Err.Clear()
-            FileSystem.FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idHMview.txt", OpenMode.Input)
+            FileSystem.FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idHMview.txt", Microsoft.VisualBasic.OpenMode.Input)
             If Err.Number <> 0 Then
-                FileSystem.FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idHMview.txt", OpenMode.Output)
+                FileSystem.FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idHMview.txt", Microsoft.VisualBasic.OpenMode.Output)
                 ' Writes 24 zero values so the 24 reads below succeed. With zero margins the
                 ' viewport fills the whole sheet.
                 Write(1, "0") : Write(1, "0") : Write(1, "0") : Write(1, "0") : Write(1, "0") : Write(1, "0")
@@ -107,7 +107,7 @@ Partial Module idMainPaper
                 Write(1, "0") : Write(1, "0") : Write(1, "0") : Write(1, "0") : Write(1, "0") : Write(1, "0")
                 Write(1, "0") : Write(1, "0") : Write(1, "0") : Write(1, "0") : Write(1, "0") : Write(1, "0")
                 FileSystem.FileClose(1)
-                FileSystem.FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idHMview.txt", OpenMode.Input)
+                FileSystem.FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idHMview.txt", Microsoft.VisualBasic.OpenMode.Input)
             End If
             Input(1, idview(0))
             Input(1, idview(1))

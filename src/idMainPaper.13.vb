@@ -31,7 +31,7 @@ Partial Module idMainPaper
 
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") = True Then
 
-            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
             Input(1, idMyPaperName)
             FileClose(1)
 
@@ -121,13 +121,13 @@ Partial Module idMainPaper
         '設定 MultiViewport
         Dim idFromPaperS(23) As String
         Err.Clear()
-        FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", Microsoft.VisualBasic.OpenMode.Input)
 
         ' A failed open means no margin file exists yet, so one is written with 24 zero values and
         ' then read back.
         If Err.Number <> 0 Then
 
-            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", OpenMode.Output)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", Microsoft.VisualBasic.OpenMode.Output)
 
             Write(1, "0")
             Write(1, "0")
@@ -156,7 +156,7 @@ Partial Module idMainPaper
 
             FileClose(1)
 
-            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", Microsoft.VisualBasic.OpenMode.Input)
 
         End If
 

@@ -31,7 +31,7 @@ Partial Module idMainPaper
         If ThisDrawing.Layers.Add("W_視埠").Lock Then
             MsgBox("圖紙已鎖護！", vbCritical, "draleLia室內設計師")
         Else
-            For I = 0 To ThisDrawing.Layouts.Count - 1     '圖紙名稱
+            For I As Integer = 0 To ThisDrawing.Layouts.Count - 1     '圖紙名稱
                 If ThisDrawing.Layouts.Item(I).Name = "A1_無框圖紙" Then
                     idPaperSpace = ThisDrawing.Layouts.Item("A1_無框圖紙")
                     ' The found layout is made active first, because PaperSpace.Layout always

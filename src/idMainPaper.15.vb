@@ -31,7 +31,7 @@ Partial Module idMainPaper
 
         '---- 2222222222222222222222222222222222222222222222222222222222222222
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") = True Then
-            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
             Input(1, idMyPaperName)
             FileClose(1)
         End If
@@ -50,7 +50,7 @@ Partial Module idMainPaper
             MsgBox("圖紙已鎖護！", MsgBoxStyle.Critical, "draleLia室內設計師")
             Exit Sub
         Else
-            For i = 0 To (ThisDrawing.Layouts.Count - 1)
+            For i As Integer = 0 To (ThisDrawing.Layouts.Count - 1)
                 If ThisDrawing.Layouts.Item(i).Name = "A2_無框圖紙" Then
                     idLayout = ThisDrawing.Layouts.Item("A2_無框圖紙")
 
@@ -83,7 +83,7 @@ Partial Module idMainPaper
             '--- Activate m_Layout
             ThisDrawing.ActiveLayout = idLayout
 
-            For i = 1 To (ThisDrawing.PaperSpace.Count - 1)
+            For i As Integer = 1 To (ThisDrawing.PaperSpace.Count - 1)
                 ThisDrawing.PaperSpace.Item(i).Delete()
             Next
 
@@ -115,11 +115,11 @@ Partial Module idMainPaper
             '---  開啟紀錄視口大小/位置的檔案
             Dim idPSRecord(0 To 23) As String
             Err.Clear()
-            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", Microsoft.VisualBasic.OpenMode.Input)
             If Err.Number <> 0 Then
                 ' A missing record file is created with 24 zeros. All margins are then 0, and the
                 ' viewport fills the whole sheet.
-                FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", OpenMode.Output)
+                FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", Microsoft.VisualBasic.OpenMode.Output)
                 Write(1, "0")
                 Write(1, "0")
                 Write(1, "0")
@@ -145,7 +145,7 @@ Partial Module idMainPaper
                 Write(1, "0")
                 Write(1, "0")
                 FileClose(1)
-                FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", OpenMode.Input)
+                FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", Microsoft.VisualBasic.OpenMode.Input)
             End If
             ' All 24 entries are read in order, but only 8 to 11 are used below.
             Input(1, idPSRecord(0))

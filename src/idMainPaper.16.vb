@@ -16,7 +16,7 @@ Partial Friend Module idMainPaper
         On Error Resume Next
 
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") = True Then
-            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
             Input(1, idMyPaperName)
             FileClose(1)
         End If
@@ -81,11 +81,11 @@ Partial Friend Module idMainPaper
         Dim varItem(23) As String
         ' Clearing here makes the check below reflect only this open.
         Err.Clear()
-        FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", Microsoft.VisualBasic.OpenMode.Input)
         If Err.Number <> 0 Then
             ' Write 24 zero fields so that all 24 reads below succeed; zero margins make the
             ' viewport fill the sheet.
-            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", OpenMode.Output)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", Microsoft.VisualBasic.OpenMode.Output)
             Write(1, "0")
             Write(1, "0")
             Write(1, "0")
@@ -111,7 +111,7 @@ Partial Friend Module idMainPaper
             Write(1, "0")
             Write(1, "0")
             FileClose(1)
-            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", Microsoft.VisualBasic.OpenMode.Input)
         End If
 
         Input(1, varItem(0))

@@ -37,12 +37,12 @@ Partial Module idMainPaper
         Dim idXMarray() As String
         '取得目前之圖紙
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") Then
-            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
             Input(1, idMyPaperName)
             FileClose(1)
         End If
 
-        ThisDrawing.ActiveSpace = acPaperSpace
+        ThisDrawing.ActiveSpace = AcActiveSpace.acPaperSpace
         ThisDrawing.SendCommand("_adcclose" & vbCr)
         ' With this off, the new layout gets no automatic viewport and the one added below is the
         ' only one.
@@ -88,10 +88,10 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayout.StyleSheet = "acad.ctb"
         ThisDrawing.ActiveLayout.ConfigName = "DWG To PDF.pc3"
         ThisDrawing.ActiveLayout.CanonicalMediaName = "ISO_full_bleed_A4_(210.00_x_297.00_MM)"
-        ThisDrawing.ActiveLayout.PlotRotation = ac90degrees
-        ThisDrawing.ActiveLayout.PaperUnits = acMillimeters
-        ThisDrawing.ActiveLayout.StandardScale = ac1_1
-        ThisDrawing.ActiveLayout.PlotType = acLayout
+        ThisDrawing.ActiveLayout.PlotRotation = AcPlotRotation.ac90degrees
+        ThisDrawing.ActiveLayout.PaperUnits = AcPlotPaperUnits.acMillimeters
+        ThisDrawing.ActiveLayout.StandardScale = AcPlotScale.ac1_1
+        ThisDrawing.ActiveLayout.PlotType = AcPlotType.acLayout
         ThisDrawing.SetVariable("PSLTSCALE", 0)
 
         ReDim idPlotOrigin(1)
@@ -103,11 +103,11 @@ Partial Module idMainPaper
         ' Under On Error Resume Next, Err is cleared first so the test below reflects only this
         ' open.
         Err.Clear()
-        FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", Microsoft.VisualBasic.OpenMode.Input)
         If Err.Number Then
             ' A missing margin file is created with 24 zeros, so the viewport then fills the whole
             ' sheet.
-            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", OpenMode.Output)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", Microsoft.VisualBasic.OpenMode.Output)
             Write(1, "0")
             Write(1, "0")
             Write(1, "0")
@@ -133,7 +133,7 @@ Partial Module idMainPaper
             Write(1, "0")
             Write(1, "0")
             FileClose(1)
-            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", Microsoft.VisualBasic.OpenMode.Input)
         End If
         Input(1, idXMarray(0))
         Input(1, idXMarray(1))
@@ -185,17 +185,17 @@ Partial Module idMainPaper
         AcadApplication.AcadApplication.ZoomExtents()
         ' The extents zoom centres the model, and this fixed paper-relative scale then sets the
         ' magnification.
-        AcadApplication.AcadApplication.ZoomScaled(0.2, acZoomScaledRelativePSpace)
+        AcadApplication.AcadApplication.ZoomScaled(0.2, AcZoomScaleType.acZoomScaledRelativePSpace)
         ThisDrawing.MSpace = False
 
         idpViewLayer = ThisDrawing.Layers.Item("W_圖說")
-        idpViewLayer.color = acWhite
+        idpViewLayer.color = AcColor.acWhite
         idpViewLayer.Linetype = "CONTINUOUS"
         idpViewLayer.LayerOn = True
         ThisDrawing.ActiveLayer = idpViewLayer
 
         AcadApplication.AcadApplication.ZoomAll()
-        AcadApplication.AcadApplication.ZoomScaled(0.95, acZoomScaledRelative)
+        AcadApplication.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative)
 
     End Sub
 End Module

@@ -204,8 +204,8 @@ Partial Module idMainPaper
         '=============================================   在視埠中顯示FIXEDMODEL
         ThisDrawing.MSpace = True
         ThisDrawing.ActivePViewport = idViewports
-        AcadApplication.ZoomExtents()
-        AcadApplication.ZoomScaled(0.2, Autodesk.AutoCAD.Interop.Common.AcZoomScaleType.acZoomScaledRelativePSpace)
+        Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomExtents()
+        Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.2, Autodesk.AutoCAD.Interop.Common.AcZoomScaleType.acZoomScaledRelativePSpace)
         ThisDrawing.MSpace = False
         '=========== 將圖說物件設為應用層
         idLayer = ThisDrawing.Layers.Item("W_圖說")
@@ -213,8 +213,8 @@ Partial Module idMainPaper
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
         ThisDrawing.ActiveLayer = idLayer
-        AcadApplication.ZoomAll()
-        AcadApplication.ZoomScaled(0.95, Autodesk.AutoCAD.Interop.Common.AcZoomScaleType.acZoomScaledRelative)
+        Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomAll()
+        Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.95, Autodesk.AutoCAD.Interop.Common.AcZoomScaleType.acZoomScaledRelative)
 
     End Sub
 

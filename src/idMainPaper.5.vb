@@ -24,7 +24,7 @@ Partial Module idMainPaper
         ReDim idV(2)
 
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") = True Then
-            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
             Input(1, idMyPaperName)
             FileClose(1)
         End If
@@ -120,11 +120,11 @@ Partial Module idMainPaper
 
         Dim idVMviews(23) As String
         Err.Clear()
-        FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idVMview.txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idVMview.txt", Microsoft.VisualBasic.OpenMode.Input)
         ' This relies on On Error Resume Next. A failed open leaves Err set, so a file of 24 zeros
         ' is written and reopened, and every Input below succeeds with zero margins.
         If Err.Number <> 0 Then
-            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idVMview.txt", OpenMode.Output)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idVMview.txt", Microsoft.VisualBasic.OpenMode.Output)
             Write(1, "0")
             Write(1, "0")
             Write(1, "0")
@@ -156,7 +156,7 @@ Partial Module idMainPaper
             Write(1, "0")
 
             FileClose(1)
-            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idVMview.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idVMview.txt", Microsoft.VisualBasic.OpenMode.Input)
         End If
         Input(1, idVMviews(0)) ''第1層.眼睛
         Input(1, idVMviews(1))

@@ -18,7 +18,7 @@ Partial Module idMainPaper
         '------------------------
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") Then
             ' Without this file, idMyPaperName keeps whatever value it already held.
-            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
             Input(1, idMyPaperName)
             FileClose(1)
         End If
@@ -126,11 +126,11 @@ Partial Module idMainPaper
 
         ' 查詢  idHMview.txt  檔案！
         Err.Clear()
-        FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idHMview.txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idHMview.txt", Microsoft.VisualBasic.OpenMode.Input)
         If Err.Number <> 0 Then
             ' If the settings file cannot be opened, it is created with 24 zero entries. All
             ' margins are then 0 and the viewport fills the whole sheet.
-            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idHMview.txt", OpenMode.Output)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idHMview.txt", Microsoft.VisualBasic.OpenMode.Output)
             Write(1, "0")
             Write(1, "0")
             Write(1, "0")
@@ -156,7 +156,7 @@ Partial Module idMainPaper
             Write(1, "0")
             Write(1, "0")
             FileClose(1)
-            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idHMview.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idHMview.txt", Microsoft.VisualBasic.OpenMode.Input)
         End If
         ' Only the first four entries are used below, as left, right, top and bottom margins.
         Input(1, dimScaleName(0))

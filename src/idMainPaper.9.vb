@@ -19,7 +19,7 @@ Partial Module idMainPaper
         ' The first field of this file names the frame-set folder; if the file is absent,
         ' idMyPaperName keeps whatever value it already had.
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") Then
-            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
             Input(1, idMyPaperName)
             FileClose(1)
         End If
@@ -99,11 +99,11 @@ Partial Module idMainPaper
         ReDim idMViewLine(23)
         ' Clear Err first so that only a failure of the next FileOpen is tested.
         Err.Clear()
-        FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idHMview.txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idHMview.txt", Microsoft.VisualBasic.OpenMode.Input)
         If Err.Number Then
             ' If the file cannot be opened, write 24 zeros so the reads below always find values;
             ' zero margins make the viewport fill the sheet.
-            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idHMview.txt", OpenMode.Output)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idHMview.txt", Microsoft.VisualBasic.OpenMode.Output)
             Write(1, "0")
             Write(1, "0")
             Write(1, "0")
@@ -129,7 +129,7 @@ Partial Module idMainPaper
             Write(1, "0")
             Write(1, "0")
             FileClose(1)
-            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idHMview.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idHMview.txt", Microsoft.VisualBasic.OpenMode.Input)
         End If
         Input(1, idMViewLine(0))
         Input(1, idMViewLine(1))

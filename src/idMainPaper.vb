@@ -102,7 +102,7 @@ Partial Module idMainPaper
         ' Only the first field is read; if the file is missing, idMyPaperName keeps its value from
         ' the previous call.
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") Then
-            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
             '--讀取資料
             Input(1, idMyPaperName)
             '--關閉檔案()
@@ -202,9 +202,9 @@ Partial Module idMainPaper
         ' Clears any earlier error so Err.Number reflects only this open; if the file is missing,
         ' 24 zero margins are written and then read back.
         Err.Clear()
-        FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idVMview.txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idVMview.txt", Microsoft.VisualBasic.OpenMode.Input)
         If Err.Number <> 0 Then
-            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idVMview.txt", OpenMode.Output)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idVMview.txt", Microsoft.VisualBasic.OpenMode.Output)
             '--定義為0000
             Write(1, "0")
             Write(1, "0")
@@ -232,7 +232,7 @@ Partial Module idMainPaper
             Write(1, "0")
             '--關閉檔案()
             FileClose(1)
-            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idVMview.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idVMview.txt", Microsoft.VisualBasic.OpenMode.Input)
         End If
         '--讀取資料
         Input(1, idVMview(0))

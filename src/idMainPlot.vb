@@ -62,7 +62,7 @@ Module idMainPlot
         If My.Computer.FileSystem.FileExists(idOpenFileName) Then
             ' File number 1 is hard-coded. Each file is closed before the next one opens so the
             ' number can be reused.
-            FileOpen(1, idOpenFileName, OpenMode.Input)
+            FileOpen(1, idOpenFileName, Microsoft.VisualBasic.OpenMode.Input)
 
             Dim idCountLine As Integer = 0
             Do Until EOF(1)
@@ -113,7 +113,7 @@ Module idMainPlot
         idOpenFileName = "C:\室內設計中心\我的圖面\出圖圖面\PlotYZ_立面大樣圖.txt"
 
         If My.Computer.FileSystem.FileExists(idOpenFileName) Then
-            FileOpen(1, idOpenFileName, OpenMode.Input)
+            FileOpen(1, idOpenFileName, Microsoft.VisualBasic.OpenMode.Input)
 
             Dim idCountLine As Integer = 0
             Do Until EOF(1)

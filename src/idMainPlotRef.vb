@@ -48,7 +48,7 @@ Module idMainPlotRef
 
             ' File number 1 is fixed. It is closed on both exits so the next call can open it
             ' again.
-            FileOpen(1, idFilePath, OpenMode.Input)
+            FileOpen(1, idFilePath, Microsoft.VisualBasic.OpenMode.Input)
 
             Dim LineNumber As Integer = 0
 

@@ -74,7 +74,7 @@ Public Class idMainPublish
 
             ' File number 1 is fixed, so each file must be closed before the next open on the same
             ' number.
-            FileOpen(1, path, OpenMode.Input)
+            FileOpen(1, path, Microsoft.VisualBasic.OpenMode.Input)
             Dim _LineCount As Integer = 0
             While Not EOF(1)
 
@@ -129,7 +129,7 @@ Public Class idMainPublish
         ' PageCount has already been raised.
         If My.Computer.FileSystem.FileExists(path) Then
 
-            FileOpen(1, path, OpenMode.Input)
+            FileOpen(1, path, Microsoft.VisualBasic.OpenMode.Input)
             Dim _LineCount As Integer = 0
             While Not EOF(1)
 

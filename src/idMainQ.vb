@@ -269,7 +269,7 @@ Module idMainQ
         If My.Computer.FileSystem.FileExists(idShowLayerDoc) Then
             ' File number 1 is used for both files. Each must be closed before the next FileOpen
             ' with the same number.
-            FileOpen(1, idShowLayerDoc, OpenMode.Input)
+            FileOpen(1, idShowLayerDoc, Microsoft.VisualBasic.OpenMode.Input)
             Dim idLineIndex As Integer = 0
             Do Until EOF(1)
                 ' Each record is four fields read in order: layer name, colour number, linetype
@@ -319,7 +319,7 @@ Module idMainQ
             ' The second file is applied after the first, so for a layer that both files match,
             ' the values from YZ_立面大樣圖 win. Within one file, later records likewise override
             ' earlier ones.
-            FileOpen(1, idShowLayerDoc, OpenMode.Input)
+            FileOpen(1, idShowLayerDoc, Microsoft.VisualBasic.OpenMode.Input)
             Dim idLineIndex As Integer = 0
             Do Until EOF(1)
                 Input(1, idLayerName)

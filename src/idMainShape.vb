@@ -243,7 +243,7 @@ Module idMainShape
         If My.Computer.FileSystem.FileExists(idStr) = True Then
             ' File number 1 is used by every reader in this module. Only one of them may have a
             ' file open at a time.
-            FileOpen(1, idStr, OpenMode.Input)
+            FileOpen(1, idStr, Microsoft.VisualBasic.OpenMode.Input)
             Dim idLNum As Integer = 0
             While Not EOF(1)    '讀完檔案所有文字
                 Input(1, idLName)    '名稱
@@ -280,7 +280,7 @@ Module idMainShape
         idStr = "C:\室內設計中心\我的圖面\建立外形\Shape_立面造型.txt"
 
         If My.Computer.FileSystem.FileExists(idStr) = True Then
-            FileOpen(1, idStr, OpenMode.Input)
+            FileOpen(1, idStr, Microsoft.VisualBasic.OpenMode.Input)
             Dim idLNum As Integer = 0
             While Not EOF(1)    '讀完檔案所有文字
                 Input(1, idLName)    '名稱
@@ -1003,7 +1003,7 @@ Module idMainShape
         Err.Clear()
         ' Err was cleared just before this open, so the test below sees only whether this file
         ' could be opened. A missing file falls back to a text height of 18 and a line gap of 8.
-        FileOpen(1, "C:\室內設計中心\估算名稱\物件字型.txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\估算名稱\物件字型.txt", Microsoft.VisualBasic.OpenMode.Input)
         Dim idH As Integer
         Dim idV As Integer
         If Err.Number <> 0 Then
@@ -1108,7 +1108,7 @@ Module idMainShape
         If My.Computer.FileSystem.FileExists(idStr3) = True Then
             '＊不知何故下面只執行最後一行，修改為逐行執行
             '   100614 建立外形
-            FileOpen(1, idStr3, OpenMode.Input)
+            FileOpen(1, idStr3, Microsoft.VisualBasic.OpenMode.Input)
             Dim idLNum As Integer = 0
             While Not EOF(1)    '讀完檔案所有文字
                 Input(1, idStr)    '名稱
@@ -1143,7 +1143,7 @@ Module idMainShape
         If My.Computer.FileSystem.FileExists(idStr3) = True Then
             '＊不知何故下面只執行最後一行，修改為逐行執行
             '   100614 建立外形
-            FileOpen(1, idStr3, OpenMode.Input)
+            FileOpen(1, idStr3, Microsoft.VisualBasic.OpenMode.Input)
             Dim idLNum As Integer = 0
             While Not EOF(1)    '讀完檔案所有文字
                 Input(1, idStr)    '名稱
@@ -1208,7 +1208,7 @@ Module idMainShape
         If My.Computer.FileSystem.FileExists(idStr3) = True Then
             '＊不知何故下面只執行最後一行，修改為逐行執行
             '   100614 建立外形
-            FileOpen(1, idStr3, OpenMode.Input)
+            FileOpen(1, idStr3, Microsoft.VisualBasic.OpenMode.Input)
             Dim idLNum As Integer = 0
             While Not EOF(1)    '讀完檔案所有文字
                 Input(1, idStr)    '名稱
@@ -1239,7 +1239,7 @@ Module idMainShape
 
         If My.Computer.FileSystem.FileExists(idStr3) = True Then
             '   100614 建立外形
-            FileOpen(1, idStr3, OpenMode.Input)
+            FileOpen(1, idStr3, Microsoft.VisualBasic.OpenMode.Input)
             Dim idLNum As Integer = 0
             While Not EOF(1)    '讀完檔案所有文字
                 Input(1, idStr)    '名稱

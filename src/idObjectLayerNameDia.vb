@@ -66,20 +66,20 @@ Public Class idObjectLayerNameDia
 
         ' This file's first field names the file that holds the room-type list. If the open fails,
         ' the label is cleared and eng1 keeps its initial value.
-        Dim eng1 As String = "" : Err.Clear() : FileOpen(1, "C:\室內設計中心\估算名稱\空間類別.txt", OpenMode.Input)
+        Dim eng1 As String = "" : Err.Clear() : FileOpen(1, "C:\室內設計中心\估算名稱\空間類別.txt", Microsoft.VisualBasic.OpenMode.Input)
         If Err.Number <> 0 Then idRegionNameLabel.Text = "" : GoTo start
         Input(1, eng1) : idRegionNameLabel.Text = Replace(eng1, "Z_", "")
 ' File number 1 is reused for every read, so it is closed on both the success and failure paths
 ' before the next FileOpen.
 start:  FileClose(1) : Dim cht2 As String = "" : Err.Clear()
-        FileOpen(1, "C:\室內設計中心\估算名稱\" & eng1 & ".txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\估算名稱\" & eng1 & ".txt", Microsoft.VisualBasic.OpenMode.Input)
         ' A failed open leaves one blank entry, so the user can still build a layer name.
         If Err.Number <> 0 Then idRegionComboBox.Items.Add("") : GoTo start2
         ' Input reads one comma- or line-delimited field per call, so each field becomes one
         ' entry.
         Do While Not EOF(1) : Input(1, cht2) : idRegionComboBox.Items.Add(cht2) : Loop
 start2: FileClose(1) : Err.Clear()
-        FileOpen(1, "C:\室內設計中心\估算名稱\" & idCountFileName & ".txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\估算名稱\" & idCountFileName & ".txt", Microsoft.VisualBasic.OpenMode.Input)
         If Err.Number <> 0 Then idObjectComboBox.Items.Add("") : GoTo start3
         Do While Not EOF(1) : Input(1, cht2) : idObjectComboBox.Items.Add(cht2) : Loop
 start3: FileClose(1)
@@ -103,7 +103,7 @@ start3: FileClose(1)
         ' The TopMost dialog is hidden so the point can be picked in the drawing.
         Me.Hide()
 
-        Dim br, bu As Integer : Err.Clear() : FileOpen(1, "C:\室內設計中心\估算名稱\物件字型.txt", OpenMode.Input)
+        Dim br, bu As Integer : Err.Clear() : FileOpen(1, "C:\室內設計中心\估算名稱\物件字型.txt", Microsoft.VisualBasic.OpenMode.Input)
         ' When the settings file is missing, br falls back to 18. br is used as the text height.
         If Err.Number <> 0 Then br = 18 : bu = 8 : GoTo start
         Input(1, br) : Input(1, bu)

@@ -175,7 +175,7 @@ Public Class idObjectLayerRenameDia
         Err.Clear()
         ' File number 1 is reused for all three lists, so each file must be closed before the next
         ' opens.
-        FileOpen(1, "C:\室內設計中心\估算名稱\空間類別.txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\估算名稱\空間類別.txt", Microsoft.VisualBasic.OpenMode.Input)
         If Err.Number <> 0 Then
             idRegionNameLabel.Text = ""
         Else
@@ -188,7 +188,7 @@ Public Class idObjectLayerRenameDia
 
         tempRead = ""
         Err.Clear()
-        FileOpen(1, "C:\室內設計中心\估算名稱\" & tempList & ".txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\估算名稱\" & tempList & ".txt", Microsoft.VisualBasic.OpenMode.Input)
         If Err.Number <> 0 Then
             ' An empty item is added when the list cannot be opened, so the box still has one
             ' entry.
@@ -203,7 +203,7 @@ Public Class idObjectLayerRenameDia
         FileClose(1)
 
         Err.Clear()
-        FileOpen(1, "C:\室內設計中心\估算名稱\" & idCountFileName & ".txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\估算名稱\" & idCountFileName & ".txt", Microsoft.VisualBasic.OpenMode.Input)
         If Err.Number <> 0 Then
             idObjectComboBox.Items.Add("")
         Else

@@ -101,7 +101,7 @@ Public Class idObjectNameEditDia
         Dim idCountFileText = ""
         ' Errors are suppressed here, so a missing list file shows up only through Err.Number and
         ' leaves the box empty.
-        Err.Clear() : FileOpen(1, "C:\室內設計中心\估算名稱\" & idCountFileName & ".txt", OpenMode.Input)
+        Err.Clear() : FileOpen(1, "C:\室內設計中心\估算名稱\" & idCountFileName & ".txt", Microsoft.VisualBasic.OpenMode.Input)
         If Err.Number Then
             idEditLayerName.Text = ""
         Else
@@ -113,7 +113,7 @@ Public Class idObjectNameEditDia
         End If
         FileClose(1)
         Dim idFontSize As Integer, idFontSpace As Integer
-        Err.Clear() : FileOpen(1, "C:\室內設計中心\估算名稱\物件字型.txt", OpenMode.Input)
+        Err.Clear() : FileOpen(1, "C:\室內設計中心\估算名稱\物件字型.txt", Microsoft.VisualBasic.OpenMode.Input)
         If Err.Number Then
             ' With no settings file, the defaults are font size 18 and line spacing 8.
             idFontSizeTextBox.Text = 18 : idRowSpaceTextBox.Text = 8
@@ -172,9 +172,9 @@ Public Class idObjectNameEditDia
             MsgBox("請輸入適當行距大小：1 ~ 99。", vbInformation, "draleLia室內設計師") : Exit Sub
         End If
         ' Output mode replaces the whole file with the box contents.
-        FileOpen(1, "C:\室內設計中心\估算名稱\" & idCountFileName & ".txt", OpenMode.Output)
+        FileOpen(1, "C:\室內設計中心\估算名稱\" & idCountFileName & ".txt", Microsoft.VisualBasic.OpenMode.Output)
         PrintLine(1, idEditLayerName.Text) : FileClose(1)
-        FileOpen(1, "C:\室內設計中心\估算名稱\物件字型.txt", OpenMode.Output)
+        FileOpen(1, "C:\室內設計中心\估算名稱\物件字型.txt", Microsoft.VisualBasic.OpenMode.Output)
         PrintLine(1, idFontSizeTextBox.Text) : PrintLine(1, idRowSpaceTextBox.Text) : FileClose(1)
         ' idCompleteButton sits at the same spot as idSaveOK, so it covers the save button as a
         ' confirmation until the next edit hides it.

@@ -51,7 +51,7 @@ Public Class idRegionLayerNameDia
         End Select
         Err.Clear()
         ' The first field of this file names the list file opened next.
-        FileOpen(1, "C:\室內設計中心\估算名稱\空間類別.txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\估算名稱\空間類別.txt", Microsoft.VisualBasic.OpenMode.Input)
         If Err.Number <> 0 Then
             idRegionNameLabel.Text = ""
         Else
@@ -62,7 +62,7 @@ Public Class idRegionLayerNameDia
         Dim idRegionNameData As String
         idRegionNameData = ""
         Err.Clear()
-        FileOpen(1, "C:\室內設計中心\估算名稱\" & idRegionName & ".txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\估算名稱\" & idRegionName & ".txt", Microsoft.VisualBasic.OpenMode.Input)
         If Err.Number <> 0 Then
             ' If the list is missing, one empty item is added so the combo box is not empty.
             idRegionComboBox.Items.Add("")
@@ -75,7 +75,7 @@ Public Class idRegionLayerNameDia
         FileClose(1)
 
         Err.Clear()
-        FileOpen(1, "C:\室內設計中心\估算名稱\空間牆高.txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\估算名稱\空間牆高.txt", Microsoft.VisualBasic.OpenMode.Input)
         If Err.Number <> 0 Then
             idWallHeightTextBox.Text = ""
         Else
@@ -104,7 +104,7 @@ Public Class idRegionLayerNameDia
         Else
             idWallHeightValue = idWallHeightTextBox.Text
             ' Each accepted height is written straight back, so Load restores it next time.
-            FileOpen(1, "C:\室內設計中心\估算名稱\空間牆高.txt", OpenMode.Output)
+            FileOpen(1, "C:\室內設計中心\估算名稱\空間牆高.txt", Microsoft.VisualBasic.OpenMode.Output)
             Print(1, idWallHeightValue)
             FileClose(1)
         End If
@@ -163,7 +163,7 @@ Public Class idRegionLayerNameDia
             Dim idFontHigh As Integer
             Dim idFontWide As Integer
             Err.Clear()
-            FileOpen(1, "C:\室內設計中心\估算名稱\空間字型.txt", OpenMode.Input)
+            FileOpen(1, "C:\室內設計中心\估算名稱\空間字型.txt", Microsoft.VisualBasic.OpenMode.Input)
             If Err.Number <> 0 Then
                 idFontHigh = 18
                 idFontWide = 8
@@ -180,8 +180,8 @@ Public Class idRegionLayerNameDia
             ' A field expression, so the label follows the region's layer name, which is the
             ' renamed working layer.
             idEdit1 = "%<\AcObjProp Object(%<\_ObjId " & idEntObj2 & ">%).Layer>%"
-            idArea = idEnt.Area
-            idPerimeter = idEnt.Perimeter
+            idArea = CObj(idEnt).Area
+            idPerimeter = CObj(idEnt).Perimeter
             Dim idAreaPing As Object
             Dim idAreaSqMeter As Object
             Dim idPeriMeterText As Object

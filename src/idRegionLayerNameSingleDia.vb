@@ -47,7 +47,7 @@ Public Class idRegionLayerNameSingleDia
         Err.Clear()
         ' File number 1 is reused for every read, so each FileClose must run before the next
         ' FileOpen.
-        FileOpen(1, "C:\室內設計中心\估算名稱\空間類別.txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\估算名稱\空間類別.txt", Microsoft.VisualBasic.OpenMode.Input)
         If Err.Number <> 0 Then
             idRegionNameLabel.Text = ""
         Else
@@ -62,7 +62,7 @@ Public Class idRegionLayerNameSingleDia
         Err.Clear()
         ' The list file is named after the space type read above, so the two reads must stay in
         ' this order.
-        FileOpen(1, "C:\室內設計中心\估算名稱\" & idRegionName & ".txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\估算名稱\" & idRegionName & ".txt", Microsoft.VisualBasic.OpenMode.Input)
         If Err.Number <> 0 Then
             ' With no list file, the combo gets one empty item.
             idRegionComboBox.Items.Add("")
@@ -78,7 +78,7 @@ Public Class idRegionLayerNameSingleDia
         'Inputing 在記事本宣告【牆高值】
         '▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓
         Err.Clear()
-        FileOpen(1, "C:\室內設計中心\估算名稱\空間牆高.txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\估算名稱\空間牆高.txt", Microsoft.VisualBasic.OpenMode.Input)
         If Err.Number <> 0 Then
             idWallHeightTextBox.Text = ""
         Else
@@ -114,7 +114,7 @@ Public Class idRegionLayerNameSingleDia
             'Printing 在記事本宣告【牆高值】
             '▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓
 
-            FileOpen(1, "C:\室內設計中心\估算名稱\空間牆高.txt", OpenMode.Output)
+            FileOpen(1, "C:\室內設計中心\估算名稱\空間牆高.txt", Microsoft.VisualBasic.OpenMode.Output)
             ' The value is written back so the next Load shows it.
             Print(1, idWallHeightValue)
             FileClose(1)
@@ -198,7 +198,7 @@ Public Class idRegionLayerNameSingleDia
                 '▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓
                 Dim idTextSize, idTextDistance As Integer
                 Err.Clear()
-                FileOpen(1, "C:\室內設計中心\估算名稱\空間字型.txt", OpenMode.Input)
+                FileOpen(1, "C:\室內設計中心\估算名稱\空間字型.txt", Microsoft.VisualBasic.OpenMode.Input)
                 If Err.Number <> 0 Then
                     ' These defaults of 18 and 8 are used when the font settings file cannot be
                     ' opened.
@@ -214,8 +214,8 @@ Public Class idRegionLayerNameSingleDia
                 '以【坪----計算】
                 '▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓▓
                 Dim idAreaName = "%<\AcObjProp Object(%<\_ObjId " & idRegionName & ">%).Layer>%"
-                Dim idArea1 As Object = idPolySel.Area
-                Dim idLength1 As Object = idPolySel.Perimeter
+                Dim idArea1 As Object = CObj(idPolySel).Area
+                Dim idLength1 As Object = CObj(idPolySel).Perimeter
                 ' Drawing units are treated as centimetres: 324000 units² gives 10.00 坪 and 32.40
                 ' ㎡.
                 Dim idAreaText1 = "面積：" & FormatNumber(idArea1 / 32400, 2) & " 坪"

@@ -66,7 +66,7 @@ Public Class idRegionLayerRenameDia
         Err.Clear()
 
         ' 開啟空間類別檔。
-        FileOpen(1, "C:\室內設計中心\估算名稱\空間類別.txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\估算名稱\空間類別.txt", Microsoft.VisualBasic.OpenMode.Input)
         ' 如果有錯誤發生才要繼續執行。
         If Err.Number <> 0 Then
             idRegionNameLabel.Text = ""
@@ -86,7 +86,7 @@ Public Class idRegionLayerRenameDia
         Err.Clear()
 
         ' 開啟空間類別名稱檔。
-        FileOpen(1, "C:\室內設計中心\估算名稱\" & TXTid01 & ".txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\估算名稱\" & TXTid01 & ".txt", Microsoft.VisualBasic.OpenMode.Input)
         ' 如果有錯誤發生才要繼續執行。 
         If Err.Number <> 0 Then
             idRegionComboBox.Items.Add("")

@@ -79,7 +79,7 @@ Public Class idShapeLayerNameDia
 
         ' The first entry of this file names a second list file whose entries fill the space-type
         ' drop-down.
-        FileOpen(1, "C:\室內設計中心\估算名稱\空間類別.txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\估算名稱\空間類別.txt", Microsoft.VisualBasic.OpenMode.Input)
 
         If Err.Number <> 0 Then
             idRegionNameLabel.Text = ""
@@ -96,7 +96,7 @@ Public Class idShapeLayerNameDia
         idTempText = ""
         Err.Clear()
 
-        FileOpen(1, "C:\室內設計中心\估算名稱\" & idTempText1 & ".txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\估算名稱\" & idTempText1 & ".txt", Microsoft.VisualBasic.OpenMode.Input)
 
         If Err.Number <> 0 Then
             ' On a missing list, one blank item is added so the drop-down is never empty.
@@ -111,7 +111,7 @@ Public Class idShapeLayerNameDia
         FileClose(1)
         Err.Clear()
 
-        FileOpen(1, "C:\室內設計中心\估算名稱\" & idShapeFileName & ".txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\估算名稱\" & idShapeFileName & ".txt", Microsoft.VisualBasic.OpenMode.Input)
 
         If Err.Number <> 0 Then
             idObjectComboBox.Items.Add("")
@@ -156,7 +156,7 @@ Public Class idShapeLayerNameDia
 
         Err.Clear()
 
-        FileOpen(1, "C:\室內設計中心\估算名稱\物件字型.txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\估算名稱\物件字型.txt", Microsoft.VisualBasic.OpenMode.Input)
 
         If Err.Number <> 0 Then
             idFontNumber = 18

@@ -98,7 +98,7 @@ Public Class idShapeLayerRenameDia
         Microsoft.VisualBasic.Err.Clear()
         ' All three reads share file number 1, so each must be closed before the next FileOpen(1).
         ' Err is cleared first so the check sees only this open.
-        FileOpen(1, "C:\室內設計中心\估算名稱\空間類別.txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\估算名稱\空間類別.txt", Microsoft.VisualBasic.OpenMode.Input)
         If Microsoft.VisualBasic.Err.Number <> 0 Then
             idRegionNameLabel.Text = ""
         Else
@@ -114,7 +114,7 @@ Public Class idShapeLayerRenameDia
         Microsoft.VisualBasic.Err.Clear()
         ' If the previous read failed, idRegionName is still "", the open fails, and the list gets
         ' one empty item.
-        FileOpen(1, "C:\室內設計中心\估算名稱\" & idRegionName & ".txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\估算名稱\" & idRegionName & ".txt", Microsoft.VisualBasic.OpenMode.Input)
         If Microsoft.VisualBasic.Err.Number <> 0 Then
             idRegionComboBox.Items.Add("")
         Else
@@ -128,7 +128,7 @@ Public Class idShapeLayerRenameDia
 
         '顯示【在地用語】外形選項
         Microsoft.VisualBasic.Err.Clear()
-        FileOpen(1, "C:\室內設計中心\估算名稱\" & idShapeFileName & ".txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\估算名稱\" & idShapeFileName & ".txt", Microsoft.VisualBasic.OpenMode.Input)
         If Microsoft.VisualBasic.Err.Number <> 0 Then
             idObjectComboBox.Items.Add("")
         Else

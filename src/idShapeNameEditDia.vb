@@ -77,7 +77,7 @@ Public Class idShapeNameEditDia
 
         ' Clears earlier errors so only a failed FileOpen sends the branch below.
         Err.Clear()
-        FileOpen(1, "C:\室內設計中心\估算名稱\" & idShapeFileName & ".txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\估算名稱\" & idShapeFileName & ".txt", Microsoft.VisualBasic.OpenMode.Input)
 
         If Err.Number <> 0 Then
             idEditLayerName.Text = ""
@@ -95,7 +95,7 @@ Public Class idShapeNameEditDia
 
         Err.Clear()
         Dim idD1 As Integer, idD2 As Integer
-        FileOpen(1, "C:\室內設計中心\估算名稱\物件字型.txt", OpenMode.Input)
+        FileOpen(1, "C:\室內設計中心\估算名稱\物件字型.txt", Microsoft.VisualBasic.OpenMode.Input)
 
         ' Font size 18 and line spacing 8 are used when the settings file cannot be opened.
         If Err.Number <> 0 Then
@@ -189,11 +189,11 @@ Public Class idShapeNameEditDia
         End If
 
         ' Output mode replaces the whole file.
-        FileOpen(1, "C:\室內設計中心\估算名稱\" & idShapeFileName & ".txt", OpenMode.Output)
+        FileOpen(1, "C:\室內設計中心\估算名稱\" & idShapeFileName & ".txt", Microsoft.VisualBasic.OpenMode.Output)
         PrintLine(1, idEditLayerName.Text)
         FileClose(1)
 
-        FileOpen(1, "C:\室內設計中心\估算名稱\物件字型.txt", OpenMode.Output)
+        FileOpen(1, "C:\室內設計中心\估算名稱\物件字型.txt", Microsoft.VisualBasic.OpenMode.Output)
         PrintLine(1, idFontSizeTextBox.Text)
         PrintLine(1, idRowSpaceTextBox.Text)
         FileClose(1)

@@ -11,9 +11,10 @@ Public Class draleLiaClass
         Implements IExtensionApplication
 
     ''' <summary>
-    ''' Left empty, so loading the add-in never runs the licence check by itself.
+    ''' Runs the licence check when the add-in loads, which opens professional or trial mode.
     ''' </summary>
     Public Sub Initialize() Implements IExtensionApplication.Initialize
+        draleLiaGo()
     End Sub
 
     Public Sub Terminate() Implements IExtensionApplication.Terminate
@@ -28,9 +29,9 @@ Public Class draleLiaClass
         ' would set stay Nothing, and the check continues.
         On Error Resume Next
         ' GetValue returns Nothing when the key or value is absent.
-        Dim sSN As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Classes\idHome\draleLia", "SerialNumber", Nothing)
-        Dim sPK As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Classes\idHome\draleLia", "ProductKey", Nothing)
-        Dim sED As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Classes\idHome\draleLia", "ExpiryDate", Nothing)
+        Dim sSN As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Classes\fennoBex\draleLia", "SerialNumber", Nothing)
+        Dim sPK As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Classes\fennoBex\draleLia", "ProductKey", Nothing)
+        Dim sED As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Classes\fennoBex\draleLia", "ExpiryDate", Nothing)
         ' The empty name reads the key's default value, which must equal the disk serial found
         ' below.
         Dim sPCSN As String = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Classes\JALLEREL\Host", "", Nothing)

@@ -14,91 +14,91 @@ Public Class idcMainJ
     ''' </summary>
     <CommandMethod("idDrawJ1", CommandFlags.Session)>
     Public Sub idDrawJ1()
-        draleLia.idMainJ.idDrawJ1()
+        Global.draleLia.idMainJ.idDrawJ1()
     End Sub
     <CommandMethod("idDrawJ2", CommandFlags.Session)>
     Public Sub idDrawJ2()
-        draleLia.idMainJ.idDrawJ2()
+        Global.draleLia.idMainJ.idDrawJ2()
     End Sub
     <CommandMethod("idDrawJ3", CommandFlags.Session)>
     Public Sub idDrawJ3()
-        draleLia.idMainJ.idDrawJ3()
+        Global.draleLia.idMainJ.idDrawJ3()
     End Sub
     <CommandMethod("idDrawJ4", CommandFlags.Session)>
     Public Sub idDrawJ4()
-        draleLia.idMainJ.idDrawJ4()
+        Global.draleLia.idMainJ.idDrawJ4()
     End Sub
     <CommandMethod("idDrawJ5", CommandFlags.Session)>
     Public Sub idDrawJ5()
-        draleLia.idMainJ.idDrawJ5()
+        Global.draleLia.idMainJ.idDrawJ5()
     End Sub
     <CommandMethod("idDrawJ6", CommandFlags.Session)>
     Public Sub idDrawJ6()
-        draleLia.idMainJ.idDrawJ6()
+        Global.draleLia.idMainJ.idDrawJ6()
     End Sub
     <CommandMethod("idDrawJ7", CommandFlags.Session)>
     Public Sub idDrawJ7()
-        draleLia.idMainJ.idDrawJ7()
+        Global.draleLia.idMainJ.idDrawJ7()
     End Sub
     <CommandMethod("idDrawJ8", CommandFlags.Session)>
     Public Sub idDrawJ8()
-        draleLia.idMainJ.idDrawJ8()
+        Global.draleLia.idMainJ.idDrawJ8()
     End Sub
     <CommandMethod("idDrawJ9", CommandFlags.Session)>
     Public Sub idDrawJ9()
-        draleLia.idMainJ.idDrawJ9()
+        Global.draleLia.idMainJ.idDrawJ9()
     End Sub
     <CommandMethod("idDrawJ10", CommandFlags.Session)>
     Public Sub idDrawJ10()
-        draleLia.idMainJ.idDrawJ10()
+        Global.draleLia.idMainJ.idDrawJ10()
     End Sub
     <CommandMethod("idDrawJ11", CommandFlags.Session)>
     Public Sub idDrawJ11()
-        draleLia.idMainJ.idDrawJ11()
+        Global.draleLia.idMainJ.idDrawJ11()
     End Sub
     <CommandMethod("idDrawJ12", CommandFlags.Session)>
     Public Sub idDrawJ12()
-        draleLia.idMainJ.idDrawJ12()
+        Global.draleLia.idMainJ.idDrawJ12()
     End Sub
     <CommandMethod("idDrawJ13", CommandFlags.Session)>
     Public Sub idDrawJ13()
-        draleLia.idMainJ.idDrawJ13()
+        Global.draleLia.idMainJ.idDrawJ13()
     End Sub
     <CommandMethod("idDrawJ14", CommandFlags.Session)>
     Public Sub idDrawJ14()
-        draleLia.idMainJ.idDrawJ14()
+        Global.draleLia.idMainJ.idDrawJ14()
     End Sub
     <CommandMethod("idDrawJ15", CommandFlags.Session)>
     Public Sub idDrawJ15()
-        draleLia.idMainJ.idDrawJ15()
+        Global.draleLia.idMainJ.idDrawJ15()
     End Sub
     <CommandMethod("idDrawJ16", CommandFlags.Session)>
     Public Sub idDrawJ16()
-        draleLia.idMainJ.idDrawJ16()
+        Global.draleLia.idMainJ.idDrawJ16()
     End Sub
     <CommandMethod("idDrawJ17", CommandFlags.Session)>
     Public Sub idDrawJ17()
-        draleLia.idMainJ.idDrawJ17()
+        Global.draleLia.idMainJ.idDrawJ17()
     End Sub
     <CommandMethod("idDrawJ18", CommandFlags.Session)>
     Public Sub idDrawJ18()
-        draleLia.idMainJ.idDrawJ18()
+        Global.draleLia.idMainJ.idDrawJ18()
     End Sub
     <CommandMethod("idDrawJ19", CommandFlags.Session)>
     Public Sub idDrawJ19()
-        draleLia.idMainJ.idDrawJ19()
+        Global.draleLia.idMainJ.idDrawJ19()
     End Sub
     <CommandMethod("idDrawJ20", CommandFlags.Session)>
     Public Sub idDrawJ20()
-        draleLia.idMainJ.idDrawJ20()
+        Global.draleLia.idMainJ.idDrawJ20()
     End Sub
     <CommandMethod("idDrawJ21", CommandFlags.Session)>
     Public Sub idDrawJ21()
-        draleLia.idMainJ.idDrawJ21()
+        Global.draleLia.idMainJ.idDrawJ21()
     End Sub
     <CommandMethod("idDrawJ22", CommandFlags.Session)>
     Public Sub idDrawJ22()
-        draleLia.idMainJ.idDrawJ22()
+        Global.draleLia.idMainJ.idDrawJ22()
     End Sub
     ''' <summary>
     ''' Changing any of these strings breaks menus, scripts and macros that call the command by its
@@ -106,7 +106,7 @@ Public Class idcMainJ
     ''' </summary>
     <CommandMethod("idDrawJDCoff", CommandFlags.Session)>
     Public Sub idDrawJDCoff()
-        draleLia.idMainJ.idDrawJDCoff()
+        Global.draleLia.idMainJ.idDrawJDCoff()
     End Sub
 End Class
 End Namespace

@@ -14,83 +14,83 @@ Public Class idcMainK
     ''' </summary>
     <CommandMethod("idDrawK1", CommandFlags.Session)>
     Public Sub idDrawK1()
-        draleLia.idMainK.idDrawK1()
+        Global.draleLia.idMainK.idDrawK1()
     End Sub
     <CommandMethod("idDrawK2", CommandFlags.Session)>
     Public Sub idDrawK2()
-        draleLia.idMainK.idDrawK2()
+        Global.draleLia.idMainK.idDrawK2()
     End Sub
     <CommandMethod("idDrawK3", CommandFlags.Session)>
     Public Sub idDrawK3()
-        draleLia.idMainK.idDrawK3()
+        Global.draleLia.idMainK.idDrawK3()
     End Sub
     <CommandMethod("idDrawK4", CommandFlags.Session)>
     Public Sub idDrawK4()
-        draleLia.idMainK.idDrawK4()
+        Global.draleLia.idMainK.idDrawK4()
     End Sub
     <CommandMethod("idDrawK5", CommandFlags.Session)>
     Public Sub idDrawK5()
-        draleLia.idMainK.idDrawK5()
+        Global.draleLia.idMainK.idDrawK5()
     End Sub
     <CommandMethod("idDrawK6", CommandFlags.Session)>
     Public Sub idDrawK6()
-        draleLia.idMainK.idDrawK6()
+        Global.draleLia.idMainK.idDrawK6()
     End Sub
     <CommandMethod("idDrawK7", CommandFlags.Session)>
     Public Sub idDrawK7()
-        draleLia.idMainK.idDrawK7()
+        Global.draleLia.idMainK.idDrawK7()
     End Sub
     <CommandMethod("idDrawK8", CommandFlags.Session)>
     Public Sub idDrawK8()
-        draleLia.idMainK.idDrawK8()
+        Global.draleLia.idMainK.idDrawK8()
     End Sub
     <CommandMethod("idDrawK9", CommandFlags.Session)>
     Public Sub idDrawK9()
-        draleLia.idMainK.idDrawK9()
+        Global.draleLia.idMainK.idDrawK9()
     End Sub
     <CommandMethod("idDrawK10", CommandFlags.Session)>
     Public Sub idDrawK10()
-        draleLia.idMainK.idDrawK10()
+        Global.draleLia.idMainK.idDrawK10()
     End Sub
     <CommandMethod("idDrawK11", CommandFlags.Session)>
     Public Sub idDrawK11()
-        draleLia.idMainK.idDrawK11()
+        Global.draleLia.idMainK.idDrawK11()
     End Sub
     <CommandMethod("idDrawK12", CommandFlags.Session)>
     Public Sub idDrawK12()
-        draleLia.idMainK.idDrawK12()
+        Global.draleLia.idMainK.idDrawK12()
     End Sub
     <CommandMethod("idDrawK13", CommandFlags.Session)>
     Public Sub idDrawK13()
-        draleLia.idMainK.idDrawK13()
+        Global.draleLia.idMainK.idDrawK13()
     End Sub
     <CommandMethod("idDrawK14", CommandFlags.Session)>
     Public Sub idDrawK14()
-        draleLia.idMainK.idDrawK14()
+        Global.draleLia.idMainK.idDrawK14()
     End Sub
     <CommandMethod("idDrawK15", CommandFlags.Session)>
     Public Sub idDrawK15()
-        draleLia.idMainK.idDrawK15()
+        Global.draleLia.idMainK.idDrawK15()
     End Sub
     <CommandMethod("idDrawK16", CommandFlags.Session)>
     Public Sub idDrawK16()
-        draleLia.idMainK.idDrawK16()
+        Global.draleLia.idMainK.idDrawK16()
     End Sub
     <CommandMethod("idDrawK17", CommandFlags.Session)>
     Public Sub idDrawK17()
-        draleLia.idMainK.idDrawK17()
+        Global.draleLia.idMainK.idDrawK17()
     End Sub
     <CommandMethod("idDrawK18", CommandFlags.Session)>
     Public Sub idDrawK18()
-        draleLia.idMainK.idDrawK18()
+        Global.draleLia.idMainK.idDrawK18()
     End Sub
     <CommandMethod("idDrawK19", CommandFlags.Session)>
     Public Sub idDrawK19()
-        draleLia.idMainK.idDrawK19()
+        Global.draleLia.idMainK.idDrawK19()
     End Sub
     <CommandMethod("idDrawK20", CommandFlags.Session)>
     Public Sub idDrawK20()
-        draleLia.idMainK.idDrawK20()
+        Global.draleLia.idMainK.idDrawK20()
     End Sub
     ''' <summary>
     ''' This one is registered the same way as the numbered commands. Renaming its string breaks any
@@ -98,7 +98,7 @@ Public Class idcMainK
     ''' </summary>
     <CommandMethod("idDrawKDCoff", CommandFlags.Session)>
     Public Sub idDrawKDCoff()
-        draleLia.idMainK.idDrawKDCoff()
+        Global.draleLia.idMainK.idDrawKDCoff()
     End Sub
 End Class
 End Namespace

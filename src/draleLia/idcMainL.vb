@@ -13,63 +13,63 @@ Public Class idcMainL
     ''' </summary>
     <CommandMethod("idDrawL1", CommandFlags.Session)>
     Public Sub idDrawL1()
-        draleLia.idMainL.idDrawL1()
+        Global.draleLia.idMainL.idDrawL1()
     End Sub
     <CommandMethod("idDrawL2", CommandFlags.Session)>
     Public Sub idDrawL2()
-        draleLia.idMainL.idDrawL2()
+        Global.draleLia.idMainL.idDrawL2()
     End Sub
     <CommandMethod("idDrawL3", CommandFlags.Session)>
     Public Sub idDrawL3()
-        draleLia.idMainL.idDrawL3()
+        Global.draleLia.idMainL.idDrawL3()
     End Sub
     <CommandMethod("idDrawL4", CommandFlags.Session)>
     Public Sub idDrawL4()
-        draleLia.idMainL.idDrawL4()
+        Global.draleLia.idMainL.idDrawL4()
     End Sub
     <CommandMethod("idDrawL5", CommandFlags.Session)>
     Public Sub idDrawL5()
-        draleLia.idMainL.idDrawL5()
+        Global.draleLia.idMainL.idDrawL5()
     End Sub
     <CommandMethod("idDrawL6", CommandFlags.Session)>
     Public Sub idDrawL6()
-        draleLia.idMainL.idDrawL6()
+        Global.draleLia.idMainL.idDrawL6()
     End Sub
     <CommandMethod("idDrawL7", CommandFlags.Session)>
     Public Sub idDrawL7()
-        draleLia.idMainL.idDrawL7()
+        Global.draleLia.idMainL.idDrawL7()
     End Sub
     <CommandMethod("idDraw8L", CommandFlags.Session)>
     Public Sub idDrawL8()
-        draleLia.idMainL.idDrawL8()
+        Global.draleLia.idMainL.idDrawL8()
     End Sub
     <CommandMethod("idDrawL9", CommandFlags.Session)>
     Public Sub idDrawL9()
-        draleLia.idMainL.idDrawL9()
+        Global.draleLia.idMainL.idDrawL9()
     End Sub
     <CommandMethod("idDrawL10", CommandFlags.Session)>
     Public Sub idDrawL10()
-        draleLia.idMainL.idDrawL10()
+        Global.draleLia.idMainL.idDrawL10()
     End Sub
     <CommandMethod("idDrawL11", CommandFlags.Session)>
     Public Sub idDrawL11()
-        draleLia.idMainL.idDrawL11()
+        Global.draleLia.idMainL.idDrawL11()
     End Sub
     <CommandMethod("idDrawL12", CommandFlags.Session)>
     Public Sub idDrawL12()
-        draleLia.idMainL.idDrawL12()
+        Global.draleLia.idMainL.idDrawL12()
     End Sub
     <CommandMethod("idDrawL13", CommandFlags.Session)>
     Public Sub idDrawL13()
-        draleLia.idMainL.idDrawL13()
+        Global.draleLia.idMainL.idDrawL13()
     End Sub
     <CommandMethod("idDrawL14", CommandFlags.Session)>
     Public Sub idDrawL14()
-        draleLia.idMainL.idDrawL14()
+        Global.draleLia.idMainL.idDrawL14()
     End Sub
     <CommandMethod("idDrawLDCoff", CommandFlags.Session)>
     Public Sub idDrawLDCoff()
-        draleLia.idMainL.idDrawLDCoff()
+        Global.draleLia.idMainL.idDrawLDCoff()
     End Sub
 End Class
 End Namespace

@@ -13,63 +13,63 @@ Public Class idcMainM
     ''' </summary>
     <CommandMethod("idDrawM1", CommandFlags.Session)>
     Public Sub idDrawM1()
-        draleLia.idMainM.idDrawM1()
+        Global.draleLia.idMainM.idDrawM1()
     End Sub
     <CommandMethod("idDrawM2", CommandFlags.Session)>
     Public Sub idDrawM2()
-        draleLia.idMainM.idDrawM2()
+        Global.draleLia.idMainM.idDrawM2()
     End Sub
     <CommandMethod("idDrawM3", CommandFlags.Session)>
     Public Sub idDrawM3()
-        draleLia.idMainM.idDrawM3()
+        Global.draleLia.idMainM.idDrawM3()
     End Sub
     <CommandMethod("idDrawM4", CommandFlags.Session)>
     Public Sub idDrawM4()
-        draleLia.idMainM.idDrawM4()
+        Global.draleLia.idMainM.idDrawM4()
     End Sub
     <CommandMethod("idDrawM5", CommandFlags.Session)>
     Public Sub idDrawM5()
-        draleLia.idMainM.idDrawM5()
+        Global.draleLia.idMainM.idDrawM5()
     End Sub
     <CommandMethod("idDrawM6", CommandFlags.Session)>
     Public Sub idDrawM6()
-        draleLia.idMainM.idDrawM6()
+        Global.draleLia.idMainM.idDrawM6()
     End Sub
     <CommandMethod("idDrawM7", CommandFlags.Session)>
     Public Sub idDrawM7()
-        draleLia.idMainM.idDrawM7()
+        Global.draleLia.idMainM.idDrawM7()
     End Sub
     <CommandMethod("idDrawM8", CommandFlags.Session)>
     Public Sub idDrawM8()
-        draleLia.idMainM.idDrawM8()
+        Global.draleLia.idMainM.idDrawM8()
     End Sub
     <CommandMethod("idDrawM9", CommandFlags.Session)>
     Public Sub idDrawM9()
-        draleLia.idMainM.idDrawM9()
+        Global.draleLia.idMainM.idDrawM9()
     End Sub
     <CommandMethod("idDrawM10", CommandFlags.Session)>
     Public Sub idDrawM10()
-        draleLia.idMainM.idDrawM10()
+        Global.draleLia.idMainM.idDrawM10()
     End Sub
     <CommandMethod("idDrawM11", CommandFlags.Session)>
     Public Sub idDrawM11()
-        draleLia.idMainM.idDrawM11()
+        Global.draleLia.idMainM.idDrawM11()
     End Sub
     <CommandMethod("idDrawM12", CommandFlags.Session)>
     Public Sub idDrawM12()
-        draleLia.idMainM.idDrawM12()
+        Global.draleLia.idMainM.idDrawM12()
     End Sub
     <CommandMethod("idDrawM13", CommandFlags.Session)>
     Public Sub idDrawM13()
-        draleLia.idMainM.idDrawM13()
+        Global.draleLia.idMainM.idDrawM13()
     End Sub
     <CommandMethod("idDrawM14", CommandFlags.Session)>
     Public Sub idDrawM14()
-        draleLia.idMainM.idDrawM14()
+        Global.draleLia.idMainM.idDrawM14()
     End Sub
     <CommandMethod("idDrawMDCoff", CommandFlags.Session)>
     Public Sub idDrawMDCoff()
-        draleLia.idMainM.idDrawMDCoff()
+        Global.draleLia.idMainM.idDrawMDCoff()
     End Sub
 End Class
 End Namespace

@@ -1,0 +1,44 @@
+' Stand-in for the CAD host: a layer of the in-memory drawing.
+Namespace Autodesk.AutoCAD.Interop.Common
+
+    Public Class AcadLayer
+        Inherits AcadObject
+        Public Property Name As String
+        Public Property color As AcColor = AcColor.acWhite
+        Public Property Linetype As String = "Continuous"
+        Public Property LayerOn As Boolean = True
+        Public Property Freeze As Boolean
+        Public Property Lock As Boolean
+        Public Property Plottable As Boolean = True
+        Public Property Description As String = ""
+        Public Property Lineweight As Integer = -3
+        Public Property TrueColor As AcadAcCmColor
+
+        Public Overrides ReadOnly Property ObjectName As String
+            Get
+                Return "AcDbLayerTableRecord"
+            End Get
+        End Property
+
+        Public Overrides Sub Delete()
+            If Document IsNot Nothing Then
+                If Document.ActiveLayer Is Me Then Throw New InvalidOperationException("Object is referenced: current layer")
+                If String.Equals(Name, "0", StringComparison.OrdinalIgnoreCase) Then Throw New InvalidOperationException("Layer 0 can't be deleted")
+                Document.Layers.Remove(Me)
+            End If
+            MyBase.Delete()
+        End Sub
+    End Class
+
+    Public Class AcadAcCmColor
+        Public Property ColorIndex As AcColor
+        Public Property ColorMethod As Integer
+        Public Property Red As Integer
+        Public Property Green As Integer
+        Public Property Blue As Integer
+        Public Sub SetRGB(r As Integer, g As Integer, b As Integer)
+            Red = r : Green = g : Blue = b
+        End Sub
+    End Class
+
+End Namespace

@@ -6,8 +6,9 @@ cd "$(dirname "$0")/.."
 mkdir -p stubs/winpath/bin
 gcc -shared -fPIC -O2 -o stubs/winpath/bin/winpath.so stubs/winpath/winpath.c -ldl
 dotnet build src/draleLia.vbproj -nologo -v q >&2
+dotnet build stubs/Excel/Excel.vbproj -nologo -v q >&2
 rm -rf run && mkdir run && cp -r data/C: run/
 bin="$PWD/src/bin/Debug/net48"
 cd run
 LD_PRELOAD="$PWD/../stubs/winpath/bin/winpath.so" MONO_IOMAP=all PATH="$PWD/../stubs/notepad:$PATH" \
-  exec xvfb-run -a mono "$bin/acad.exe" "$bin/draleLia.dll"
+  exec xvfb-run -a mono "$bin/acad.exe" "$bin/draleLia.dll" "$PWD/../stubs/Excel/bin/Debug/net48/Excel.dll"

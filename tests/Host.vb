@@ -1,4 +1,6 @@
 Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
 Imports Autodesk.AutoCAD.Host
 Imports Autodesk.AutoCAD.Interop
 Imports Xunit
@@ -18,6 +20,8 @@ Public Class HostFixture
         WorkFolder = Path.Combine(Path.GetTempPath(), "draleLia-tests-" & Guid.NewGuid().ToString("N"))
         CopyTree(Path.Combine(root, "data"), WorkFolder)
         Directory.SetCurrentDirectory(WorkFolder)
+        ' The Excel stand-in is loaded as if registered on the machine, so CreateObject finds it.
+        Reflection.Assembly.Load(GetType(Excel.Application).Assembly.FullName)
         CommandLine.Load(GetType(Global.draleLia.draleLia.draleLiaClass).Assembly)
     End Sub
 
@@ -50,6 +54,42 @@ Public Class HostFixture
 
     Public Function Toolbar(name As String) As AcadToolbar
         Return AcadApplication.Instance.MenuGroups.Item(0).Toolbars.Find(name)
+    End Function
+
+    ''' <summary>
+    ''' Runs the typed lines while the handler answers each modal window that opens (message boxes
+    ''' and dialogs), once per window; gives the texts of the message boxes that were shown.
+    ''' </summary>
+    Public Function TypeAnswering(handler As Action(Of Form), ParamArray lines As String()) As List(Of String)
+        Dim seen As New HashSet(Of Form)
+        Dim messages As New List(Of String)
+        Using timer As New Timer With {.Interval = 50}
+            AddHandler timer.Tick,
+                Sub()
+                    For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+                        If f.Visible AndAlso f.Modal AndAlso seen.Add(f) Then
+                            Dim text = MessageText(f)
+                            If text IsNot Nothing Then messages.Add(text)
+                            handler(f)
+                        End If
+                    Next
+                End Sub
+            timer.Start()
+            Type(lines)
+        End Using
+        Return messages
+    End Function
+
+    ''' <summary>Closes every modal window, as Esc would.</summary>
+    Public Shared Sub CloseIt(f As Form)
+        f.DialogResult = DialogResult.Cancel
+        f.Close()
+    End Sub
+
+    ''' <summary>The text of a message box, or Nothing for another window.</summary>
+    Public Shared Function MessageText(f As Form) As String
+        Dim field = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Return If(field Is Nothing, Nothing, CStr(field.GetValue(f)))
     End Function
 
     ''' <summary>A path under the working folder's C:\室內設計中心.</summary>

@@ -1,5 +1,6 @@
-' Stand-in for the CAD host: acad.exe, its command line. Usage: acad.exe PLUGIN.dll
-' Loads the plug-in like NETLOAD, then runs standard input line by line; at the end of input it
+' Stand-in for the CAD host: acad.exe, its command line. Usage: acad.exe PLUGIN.dll [SERVER.dll …]
+' Loads the COM servers named after the plug-in (as if registered on the machine, so that
+' CreateObject finds them), then the plug-in like NETLOAD, then runs standard input line by line; at the end of input it
 ' prints the active drawing as plain text and exits.
 Imports System.Collections.Concurrent
 Imports System.Windows.Forms
@@ -39,6 +40,9 @@ Namespace Autodesk.AutoCAD.Host
                         Application.DoEvents()
                     Loop
                 End Function
+            For Each server In args.Skip(1)
+                Reflection.Assembly.LoadFrom(IO.Path.GetFullPath(server))
+            Next
             CommandLine.Load(Reflection.Assembly.LoadFrom(IO.Path.GetFullPath(args(0))))
             Do
                 Dim l = CommandLine.NextLine()

@@ -6,10 +6,6 @@ Imports System.Runtime.InteropServices.Marshal
 
 Partial Module idMain
 
-    ''' <summary>
-    ''' This text is set as the HelpString of every plot item, so it is what the status bar shows
-    ''' when an item is highlighted.
-    ''' </summary>
 
     ''' <summary>
     ''' Builds the 列印出圖 popup in idMenuGroup. idMenuGroup must already be assigned, or every line

@@ -8,9 +8,6 @@ Imports Autodesk.AutoCAD.Interop
 Imports Autodesk.AutoCAD.Interop.Common
 
 Partial Module idMainEditDCPlan
-    ''' <summary>
-    ''' Every item in all three menus shows this same help text.
-    ''' </summary>
     '----------------------[天花配置圖庫]---------------------
     Private Sub idEditDCPlanMenuB()
         ' A failing call does not stop the sub. Execution moves to the next line, so later items

@@ -1,8 +1,5 @@
 #Region " 工具列 "
 Partial Module idMainEditDCPlan
-    ''' <summary>
-    ''' Shown as the help string of every menu entry, in place of a per-command description.
-    ''' </summary>
 
 
     ''' <summary>

@@ -2,10 +2,6 @@ Imports Autodesk.AutoCAD.Interop
 Imports Autodesk.AutoCAD.Interop.Common
 
 Partial Module idMainEditDCPlan
-    ''' <summary>
-    ''' This text is the status-bar help for every entry in both menus, so editing it changes all of
-    ''' them at once.
-    ''' </summary>
 
     Private Sub idEditDCPlanMenuF()
         ' Any failing call is skipped and the next line runs, so one bad entry doesn't stop the

@@ -2,10 +2,6 @@ Imports Autodesk.AutoCAD.Interop
 Imports Autodesk.AutoCAD.Interop.Common
 
 Partial Module idMainEditDCPlan
-    ''' <summary>
-    ''' Every item gets this same string as its HelpString, which the program shows as status-line
-    ''' help when the item is highlighted.
-    ''' </summary>
 
     '消防設備
     Private Sub idEditDCPlanMenuK()

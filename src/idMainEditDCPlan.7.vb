@@ -8,10 +8,6 @@ Imports System.Math
 
 Partial Module idMainEditDCPlan
 
-    ''' <summary>
-    ''' Every entry in all four menus gets this same text as its help string, whatever command the
-    ''' entry runs.
-    ''' </summary>
 
     ''' <summary>
     ''' Builds the audio-visual menu. The command suffix numbers N1 to N13 follow the order of the

@@ -7,7 +7,27 @@ Namespace Autodesk.AutoCAD.Interop.Common
         Implements IEnumerable
 
         Private ReadOnly items As New List(Of AcadEntity)
+        Private _name As String
+
+        ''' <summary>Renaming a definition renames every reference to it; a name that another block
+        ''' holds raises, as the host does.</summary>
         Public Property Name As String
+            Get
+                Return _name
+            End Get
+            Set(value As String)
+                If Document IsNot Nothing AndAlso _name IsNot Nothing Then
+                    Dim other = Document.Blocks.Find(value)
+                    If other IsNot Nothing AndAlso other IsNot Me Then Throw New ArgumentException("Duplicate record name: " & value)
+                    For Each b As AcadBlock In Document.Blocks
+                        For Each r In b.items.OfType(Of AcadBlockReference)()
+                            If String.Equals(r.Name, _name, StringComparison.OrdinalIgnoreCase) Then r.Name = value
+                        Next
+                    Next
+                End If
+                _name = value
+            End Set
+        End Property
         Public Property Layout As AcadLayout
         Public Property Origin As Object = New Double() {0, 0, 0}
 

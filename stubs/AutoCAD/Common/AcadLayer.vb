@@ -3,7 +3,19 @@ Namespace Autodesk.AutoCAD.Interop.Common
 
     Public Class AcadLayer
         Inherits AcadObject
+        Private _name As String
+
+        ''' <summary>A name that another layer of the drawing holds raises, as the host does.</summary>
         Public Property Name As String
+            Get
+                Return _name
+            End Get
+            Set(value As String)
+                Dim other = If(Document Is Nothing, Nothing, Document.Layers.Find(value))
+                If other IsNot Nothing AndAlso other IsNot Me Then Throw New ArgumentException("Duplicate record name: " & value)
+                _name = value
+            End Set
+        End Property
         Public Property color As AcColor = AcColor.acWhite
         Public Property Linetype As String = "Continuous"
         Public Property LayerOn As Boolean = True

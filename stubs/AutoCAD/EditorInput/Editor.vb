@@ -128,15 +128,17 @@ Namespace Autodesk.AutoCAD.EditorInput
             Me.Values = values
         End Sub
 
-        ''' <summary>Entity kinds (DXF 0, with &lt;or … or&gt;) and layers (DXF 8), as the host filters.</summary>
+        ''' <summary>Entity kinds (DXF 0, with &lt;or … or&gt;), block names (DXF 2) and layers (DXF 8), as the host filters.</summary>
         Friend Function Accepts(e As AcadEntity) As Boolean
-            Dim kinds As New List(Of String), layers As New List(Of String)
+            Dim kinds As New List(Of String), layers As New List(Of String), blocks As New List(Of String)
             For Each v In Values
                 Select Case v.TypeCode
                     Case DxfCode.Start : kinds.AddRange(CStr(v.Value).Split(","c))
                     Case DxfCode.LayerName : layers.AddRange(CStr(v.Value).Split(","c))
+                    Case DxfCode.BlockName : blocks.AddRange(CStr(v.Value).Split(","c))
                 End Select
             Next
+            If blocks.Count > 0 AndAlso Not (TypeOf e Is AcadBlockReference AndAlso blocks.Exists(Function(b) String.Equals(b.Trim(), CType(e, AcadBlockReference).Name, StringComparison.OrdinalIgnoreCase))) Then Return False
             If kinds.Count > 0 AndAlso Not kinds.Exists(Function(k) String.Equals(k.Trim(), DxfName(e), StringComparison.OrdinalIgnoreCase)) Then Return False
             If layers.Count > 0 AndAlso Not layers.Exists(Function(l) Microsoft.VisualBasic.CompilerServices.LikeOperator.LikeString(e.Layer, l.Trim().Replace("#", "[#]"), CompareMethod.Text)) Then Return False
             Return True

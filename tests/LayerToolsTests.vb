@@ -62,6 +62,18 @@ Public Class LayerToolsTests
         Return l
     End Function
 
+    ''' <summary>A block reference in model space, as the host's INSERT leaves it.</summary>
+    Private Function Insert(block As String, onLayer As String, x As Double) As AcadBlockReference
+        Layer(onLayer)
+        Dim r = host.Drawing.ModelSpace.InsertBlock(New Double() {x, 0, 0}, block, 1, 1, 1, 0)
+        r.Layer = onLayer
+        Return r
+    End Function
+
+    Private Shared Function Items(form As Form, list As String) As List(Of String)
+        Return CType(form.Controls.Find(list, True)(0), ListBox).Items.Cast(Of Object)().Select(Function(i) CStr(i)).ToList()
+    End Function
+
     <Fact>
     Public Sub ManualConversionMenusMakeTheStandardLayersCurrent()
         host.Type("idLayersSelectRename", "idXLayerA2", "idXLayer0A172")
@@ -82,7 +94,6 @@ Public Class LayerToolsTests
     <Fact>
     Public Sub MappingFileConvertsLayersToTheStandardNamesAndBack()
         Dim file = host.DataPath("轉換檔案\客戶甲.txt")
-        If IO.File.Exists(file) Then IO.File.Delete(file)
         host.Drawing.ActiveLayer = host.Drawing.Layers.Item("0")
         host.Drawing.Layers.Find("0_窗戶")?.Delete()
         Layer("WINDOW", 3)
@@ -110,7 +121,6 @@ Public Class LayerToolsTests
         Dim folder = host.DataPath("轉換檔案")
         Directory.CreateDirectory(folder)
         IO.File.WriteAllText(Path.Combine(folder, "舊名.txt"), "0_窗戶, WINDOW")
-        If IO.File.Exists(Path.Combine(folder, "新名.txt")) Then IO.File.Delete(Path.Combine(folder, "新名.txt"))
         host.Type("idLayersAutoRename")
         Dim dia = Opened(Of idLayersExportExchangeDia)()
         Pick(dia, "idExchangeFileNameListBox", "舊名")
@@ -142,7 +152,7 @@ Public Class LayerToolsTests
     End Sub
 
     <Fact>
-    Public Sub ExportedLayerStatesAreShownAgain()
+    Public Sub ExportedLayerStatesAreShownAgainRenamedAndDeleted()
         Layer("方案牆", 5, True)
         Layer("方案燈", 2, False)
         host.Type("idLayersAutoRename")
@@ -153,17 +163,32 @@ Public Class LayerToolsTests
         Assert.Contains("方案牆, 5, Continuous, 1", lines)
         Assert.Contains("方案燈, 2, Continuous, 0", lines)
 
+        Pick(dia, "idExportFileNameListBox", "方案一")
+        Click(dia, "idExportRename")
+        Dim rename = Opened(Of idLayersExportRenameDia)()
+        SetText(rename, "idExportNewNameTextBox", "方案二")
+        Click(rename, "OK_Button")
+        Assert.False(IO.File.Exists(host.DataPath("匯出檔案\方案一.txt")))
+
         Layer("方案牆", 1, False)
         Layer("方案燈", 1, True)
-        Pick(dia, "idExportFileNameListBox", "方案一")
+        dia = Opened(Of idLayersExportExchangeDia)()
+        Pick(dia, "idExportFileNameListBox", "方案二")
         Answering(DialogResult.OK, Sub() Click(dia, "idDrawingShow"))
         Assert.Equal(5, CInt(host.Drawing.Layers.Item("方案牆").color))
         Assert.True(host.Drawing.Layers.Item("方案牆").LayerOn)
         Assert.False(host.Drawing.Layers.Item("方案燈").LayerOn)
+
+        host.Type("idLayersAutoRename")
+        dia = Opened(Of idLayersExportExchangeDia)()
+        Pick(dia, "idExportFileNameListBox", "方案二")
+        Answering(DialogResult.OK, Sub() Click(dia, "idExportDelete"))
+        Assert.False(IO.File.Exists(host.DataPath("匯出檔案\方案二.txt")))
+        dia.Close()
     End Sub
 
     <Fact>
-    Public Sub DrawManagerKeepsRenamesDeletesAndShowsLayerStates()
+    Public Sub DrawManagerKeepsRenamesShowsAndDeletesLayerStates()
         Layer("管理牆", 4, True)
         host.Type("idDrawManager")
         Dim dia = Opened(Of idDrawManagerDia)()
@@ -171,10 +196,162 @@ Public Class LayerToolsTests
         Answering(DialogResult.OK, Sub() Click(dia, "idDrawNew"))
         Assert.Contains("管理牆, 4, Continuous, 1", IO.File.ReadAllLines(host.DataPath("圖面檔案\圖面一.txt")))
 
-        Layer("管理牆", 1, False)
         Pick(dia, "idDrawNameListBox", "圖面一")
+        Click(dia, "idDrawRename")
+        Dim rename = Opened(Of idDrawManagerRenameDia)()
+        SetText(rename, "idDrawNewNameTextBox", "圖面二")
+        Click(rename, "OK_Button")
+        Assert.False(IO.File.Exists(host.DataPath("圖面檔案\圖面一.txt")))
+
+        Layer("管理牆", 1, False)
+        dia = Opened(Of idDrawManagerDia)()
+        Pick(dia, "idDrawNameListBox", "圖面二")
         Answering(DialogResult.OK, Sub() Click(dia, "idDrawingShow"))
         Assert.Equal(4, CInt(host.Drawing.Layers.Item("管理牆").color))
         Assert.True(host.Drawing.Layers.Item("管理牆").LayerOn)
+
+        host.Type("idDrawManager")
+        dia = Opened(Of idDrawManagerDia)()
+        Pick(dia, "idDrawNameListBox", "圖面二")
+        Answering(DialogResult.OK, Sub() Click(dia, "idDrawDelete"))
+        Assert.False(IO.File.Exists(host.DataPath("圖面檔案\圖面二.txt")))
+        dia.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PickedBlockShowsItsLayerAndCountAndIsRenamed()
+        Dim first = Insert("餐椅", "Q_單椅", 0)
+        Dim second = Insert("餐椅", "Q_單椅", 50)
+        host.Type("idBlockRename")
+        Dim dia = Opened(Of idBlockRenameDia)()
+        CommandLine.Feed(first.Handle)
+        Click(dia, "idGetBlockOne")
+        Assert.Equal("2", dia.Controls.Find("idBlocksQut", True)(0).Text)
+        Assert.Equal("Q_單椅", dia.Controls.Find("idBlockLayerNameShow", True)(0).Text)
+        Assert.Equal("餐椅", dia.Controls.Find("idOldBlockNameLabelShow", True)(0).Text)
+
+        SetText(dia, "idNewBlockNameTextBox", "餐椅甲")
+        Click(dia, "idRenameOK")
+        Assert.NotNull(host.Drawing.Blocks.Find("餐椅甲"))
+        Assert.Null(host.Drawing.Blocks.Find("餐椅"))
+        Assert.Equal("餐椅甲", second.Name)
+        Assert.True(dia.Controls.Find("idCompleteButton", True)(0).Visible)
+        dia.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BlockNamesWithMarkersOrInUseAreRefused()
+        Dim table = Insert("茶几", "Q_方桌几", 0)
+        Insert("邊几", "Q_方桌几", 50)
+        host.Type("idBlockRename")
+        Dim dia = Opened(Of idBlockRenameDia)()
+        CommandLine.Feed(table.Handle)
+        Click(dia, "idGetBlockOne")
+        Dim shown As New List(Of String)
+        For Each name In {"茶@几", "邊几"}
+            SetText(dia, "idNewBlockNameTextBox", name)
+            shown.AddRange(Answering(DialogResult.OK, Sub() Click(dia, "idRenameOK")))
+        Next
+        Assert.Contains(shown, Function(m) m.Contains("第 2 字不可使用特殊符號：@"))
+        Assert.Contains(shown, Function(m) m.Contains("【邊几】已經存在"))
+        Assert.Equal("茶几", table.Name)
+        Assert.NotNull(host.Drawing.Blocks.Find("邊几"))
+        dia.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BlockCounterListsSingleSelectedAndAllBlocksAndRenames()
+        Dim sofa = Insert("沙發", "Q_沙發", 0)
+        Insert("沙發", "Q_沙發", 100)
+        Dim lamp = Insert("檯燈", "G_檯燈", 200)
+        Insert("沙發", "Q_原沙發", 300)
+        host.Type("idBlocksManage")
+        Dim dia = Opened(Of idBlocksManageDia)()
+        CommandLine.Feed(sofa.Handle)
+        Click(dia, "idGetBlockOne")
+        Assert.Equal({"沙發@Q_原沙發〔1〕", "沙發@Q_沙發〔2〕"}, Items(dia, "idBlocksListBox").OrderBy(Function(i) i, StringComparer.Ordinal))
+
+        CommandLine.Feed(lamp.Handle & "," & sofa.Handle, "")
+        Click(dia, "idGetBlocksMany")
+        Assert.Equal({"檯燈@G_檯燈〔1〕", "沙發@Q_沙發〔1〕"}, Items(dia, "idBlocksListBox").OrderBy(Function(i) i, StringComparer.Ordinal))
+
+        Click(dia, "idGetBlocksAll")
+        Assert.Contains("沙發@Q_沙發〔2〕", Items(dia, "idBlocksListBox"))
+        Pick(dia, "idBlocksListBox", "檯燈@G_檯燈〔1〕")
+        Assert.Equal("G_檯燈", dia.Controls.Find("idBlockLayerNameShow", True)(0).Text)
+        SetText(dia, "idNewBlockNameTextBox", "立燈")
+        Click(dia, "idRenameOK")
+        Assert.Equal("立燈", lamp.Name)
+        Assert.Contains("立燈@G_檯燈〔1〕", Items(dia, "idBlocksListBox"))
+        dia.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BlockCountsGoToExcelAndToALegendTable()
+        Insert("洗手台", "E_臉盆", 0)
+        Insert("洗手台", "E_臉盆", 60)
+        host.Type("idBlocksManage")
+        Dim dia = Opened(Of idBlocksManageDia)()
+        Click(dia, "idGetBlocksAll")
+        Dim shown = Answering(DialogResult.OK, Sub() Click(dia, "idExcel"))
+        Assert.Contains(shown, Function(m) m.Contains("圖塊數量已匯出"))
+        Dim sheet = Excel.Workbooks.All.Last().Worksheets(1)
+        Assert.StartsWith("圖塊數量 ", sheet.Name)
+        Dim rows = Enumerable.Range(2, Items(dia, "idBlocksListBox").Count).Select(Function(r) sheet.Cells(r, 1).Text & "|" & sheet.Cells(r, 2).Text & "|" & sheet.Cells(r, 3).Text).ToList()
+        Assert.Contains("E_臉盆|洗手台|2", rows)
+
+        CommandLine.Feed("1000,500")
+        Click(dia, "idTable")
+        Dim legend = host.Drawing.ModelSpace.Cast(Of AcadEntity)().OfType(Of AcadTable)().Last()
+        Assert.Equal("設 備 圖 例 說 明", legend.GetText(0, 0))
+        Assert.Contains(Enumerable.Range(2, legend.Rows - 2), Function(r) legend.GetText(r, 1) = "<洗手台>" AndAlso legend.GetText(r, 2) = "洗手台" AndAlso legend.GetText(r, 3) = "2")
+        Assert.Equal(1000.0, CType(legend.InsertionPoint, Double())(0))
+        dia.Close()
+    End Sub
+
+    <Fact>
+    Public Sub EmptyOrTakenFileNamesAreRefused()
+        Dim folder = host.DataPath("轉換檔案")
+        Directory.CreateDirectory(folder)
+        IO.File.WriteAllText(Path.Combine(folder, "已有.txt"), "0_窗戶, WINDOW")
+        host.Type("idLayersAutoRename")
+        Dim dia = Opened(Of idLayersExportExchangeDia)()
+        Dim before = Directory.GetFiles(folder).Length
+        Dim shown = Answering(DialogResult.OK, Sub() Click(dia, "idExchangeNew"))
+        SetText(dia, "idExchangeNameTextBox", "已有")
+        shown.AddRange(Answering(DialogResult.OK, Sub() Click(dia, "idExchangeNew")))
+        shown.AddRange(Answering(DialogResult.OK, Sub() Click(dia, "idExport")))
+        Assert.Equal({"轉換圖層檔案名稱不能空白！", "【已有】已經有同名的轉換圖層檔案名稱！", "匯出圖層檔案名稱不能空白！"}, shown)
+        Assert.Equal(before, Directory.GetFiles(folder).Length)
+        Assert.Equal("0_窗戶, WINDOW", IO.File.ReadAllText(Path.Combine(folder, "已有.txt")))
+        dia.Close()
+
+        host.Type("idDrawManager")
+        Dim manager = Opened(Of idDrawManagerDia)()
+        Assert.Equal({"圖面檔案名稱不能空白！"}, Answering(DialogResult.OK, Sub() Click(manager, "idDrawNew")))
+        manager.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BadRecordsStopTheRunAndOpenTheFile()
+        Directory.CreateDirectory(host.DataPath("轉換檔案"))
+        Directory.CreateDirectory(host.DataPath("匯出檔案"))
+        IO.File.WriteAllText(host.DataPath("轉換檔案\壞對照.txt"), "隔間甲, PART" & vbCrLf & ", DOOR")
+        Layer("PART")
+        host.Type("idLayersAutoRename")
+        Dim dia = Opened(Of idLayersExportExchangeDia)()
+        Pick(dia, "idExchangeFileNameListBox", "壞對照")
+        Dim shown = Answering(DialogResult.OK, Sub() Click(dia, "idExchange"))
+        Assert.Contains(shown, Function(m) m.Contains("壞對照.txt 檔案不正確。") AndAlso m.Contains("第 2 行錯誤"))
+        Assert.NotNull(host.Drawing.Layers.Find("隔間甲"))
+
+        IO.File.WriteAllText(host.DataPath("匯出檔案\壞匯出.txt"), "PART, 0, Continuous, 1")
+        dia.Close()
+        host.Type("idLayersAutoRename")
+        dia = Opened(Of idLayersExportExchangeDia)()
+        Pick(dia, "idExportFileNameListBox", "壞匯出")
+        shown = Answering(DialogResult.OK, Sub() Click(dia, "idDrawingShow"))
+        Assert.Contains(shown, Function(m) m.Contains("第 1 行錯誤，名稱、顏色、線型項目不可以空白或空行"))
+        dia.Close()
     End Sub
 End Class

@@ -104,11 +104,15 @@ Namespace Excel
             Me.sheet = sheet : Me.r1 = r1 : Me.c1 = c1 : Me.r2 = r2 : Me.c2 = c2
         End Sub
 
-        ''' <summary>Cells(row, column) counted from this range's top left cell.</summary>
-        Default Public ReadOnly Property Item(row As Integer, Optional column As Integer = 1) As Range
+        ''' <summary>Cells(row, column) counted from this range's top left cell; assigning to it sets
+        ''' that cell's value, as Excel's default member does.</summary>
+        Default Public Property Item(row As Integer, Optional column As Integer = 1) As Object
             Get
                 Return New Range(sheet, r1 + row - 1, c1 + column - 1, r1 + row - 1, c1 + column - 1)
             End Get
+            Set(value As Object)
+                sheet.SetValue(r1 + row - 1, c1 + column - 1, value)
+            End Set
         End Property
 
         Public ReadOnly Property Cells As Range

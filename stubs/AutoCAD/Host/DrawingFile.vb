@@ -45,6 +45,7 @@ Namespace Autodesk.AutoCAD.Host
                         e = block.AddText(f(3), Nums(f(1)), Double.Parse(f(2), inv))
                     Case "INSERT"
                         Dim s = If(f.Length > 3, Double.Parse(f(3), inv), 1)
+                        If doc IsNot Nothing AndAlso doc.Blocks.Find(f(1)) Is Nothing Then doc.Blocks.Add(New Double() {0, 0, 0}, f(1))
                         e = block.AddEntity(New AcadBlockReference With {.Name = f(1), .InsertionPoint = Nums(f(2)), .XScaleFactor = s, .YScaleFactor = s, .ZScaleFactor = s})
                 End Select
                 If e IsNot Nothing Then e.Layer = f(0)

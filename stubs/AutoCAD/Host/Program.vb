@@ -1,6 +1,7 @@
-' Stand-in for the CAD host: acad.exe, its command line. Usage: acad.exe PLUGIN.dll [SERVER.dll …]
-' Loads the COM servers named after the plug-in (as if registered on the machine, so that
-' CreateObject finds them), then the plug-in like NETLOAD, then runs standard input line by line; at the end of input it
+' Stand-in for the CAD host: acad.exe, its command line. Usage: acad.exe PLUGIN.dll [SERVER.dll …] [DRAWING.dwg]
+' Opens the drawing named (in the stand-in's plain drawing form) as the active drawing, loads the
+' COM servers named (as if registered on the machine, so that CreateObject finds them), then the
+' plug-in like NETLOAD, then runs standard input line by line; at the end of input it
 ' prints the active drawing as plain text and exits.
 Imports System.Collections.Concurrent
 Imports System.Windows.Forms
@@ -40,8 +41,15 @@ Namespace Autodesk.AutoCAD.Host
                         Application.DoEvents()
                     Loop
                 End Function
-            For Each server In args.Skip(1)
-                Reflection.Assembly.LoadFrom(IO.Path.GetFullPath(server))
+            CommandLine.EnsureDocument()
+            For Each arg In args.Skip(1)
+                If arg.EndsWith(".dll", StringComparison.OrdinalIgnoreCase) Then
+                    Reflection.Assembly.LoadFrom(IO.Path.GetFullPath(arg))
+                Else
+                    Dim doc = AcadApplication.Instance.ActiveDocument
+                    DrawingFile.ReadInto(arg, doc.ModelSpace)
+                    doc.Name = IO.Path.GetFileName(arg)
+                End If
             Next
             CommandLine.Load(Reflection.Assembly.LoadFrom(IO.Path.GetFullPath(args(0))))
             Do

@@ -15,6 +15,8 @@ Public Class idDesignCenterPaperDia
     Private Sub idDesignCenterPaperDia_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         On Error Resume Next
+        ' The list shows and matches each folder by its name, which is not ToString on every runtime.
+        idPaperListBox.DisplayMember = "Name"
 
         '圖紙一覽：目前已存在哪些圖紙組
         If My.Computer.FileSystem.DirectoryExists("C:\室內設計中心\我的圖紙") = True Then

@@ -155,7 +155,7 @@ Public Class idDesignCenterMainExcelDia
             MsgBox(idExcelWorksheetsName & " 建置【" & sender.Text & "】圖庫完成。", MsgBoxStyle.Information, "draleLia室內設計師")
         End If
         ' Output mode overwrites the file, so it holds only the last library chosen.
-        FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Output)
+        FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫組.txt", Microsoft.VisualBasic.OpenMode.Output)
         PrintLine(1, sender.Text)
         FileClose(1)
         MsgBox(idExcelWorksheetsName & " 設定使用【" & sender.Text & "】圖庫。", MsgBoxStyle.Information, "draleLia室內設計師")

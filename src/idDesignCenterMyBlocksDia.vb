@@ -18,6 +18,8 @@ Partial Public Class idDesignCenterMyBlocksDia
 
     Private Sub idDesignCenterMyBlocksEditDia_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
+        ' The list shows and matches each folder by its name, which is not ToString on every runtime.
+        idMyBlocksListBox.DisplayMember = "Name"
         ' Only the root folder is checked, so a root that exists but has no subfolders gets no
         ' default group.
         If My.Computer.FileSystem.DirectoryExists("C:\室內設計中心\我的圖庫") Then

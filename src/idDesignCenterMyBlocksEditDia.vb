@@ -28,6 +28,8 @@ Public Class idDesignCenterMyBlocksEditDia
         ' Any failing step is skipped and the rest still runs, so a failed listing just leaves the
         ' list empty.
         On Error Resume Next
+        ' The list shows and matches each folder by its name, which is not ToString on every runtime.
+        idMyBlocksListBox.DisplayMember = "Name"
         If My.Computer.FileSystem.DirectoryExists("C:\室內設計中心\我的圖庫") = True Then
             idMyBlocksListBox.Items.Clear()
 

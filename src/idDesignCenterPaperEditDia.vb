@@ -23,6 +23,8 @@ Public Class idDesignCenterPaperEditDia
     End Property
     Private Sub idDesignCenterPaperEditDia_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         On Error Resume Next
+        ' The list shows and matches each folder by its name, which is not ToString on every runtime.
+        idPaperListBox.DisplayMember = "Name"
         ' Every set is a subfolder of this root, so the folder list is the list of sets.
         If My.Computer.FileSystem.DirectoryExists("C:\室內設計中心\我的圖紙") Then
             idPaperListBox.Items.Clear()

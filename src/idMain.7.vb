@@ -202,7 +202,7 @@ Partial Module idMain
     Public Sub idEditDCE() '編輯E圖庫
         On Error Resume Next
         Call idMenuMove()
-        ' The library is chosen before r() runs, and the matching design-center call comes last.
+        ' The library is chosen before idMainEditDC runs, and the matching design-center call comes last.
         Call idMainEditDC.idActiveEditDCE()
         Call idMainEditDC.idMainEditDC()
         idActiveMain = "編輯立面圖庫"

@@ -13,40 +13,6 @@ Public Class DesignCenterTests
         Me.host = host
     End Sub
 
-    Private Shared Function Opened(Of T As Form)() As T
-        Return Application.OpenForms.OfType(Of T)().Last()
-    End Function
-
-    ''' <summary>Runs the action while each modal window is answered with the given result; gives
-    ''' the texts of the message boxes shown.</summary>
-    Private Shared Function Answering(answer As DialogResult, action As Action) As List(Of String)
-        Dim seen As New HashSet(Of Form)
-        Dim messages As New List(Of String)
-        Using timer As New Timer With {.Interval = 50}
-            AddHandler timer.Tick,
-                Sub()
-                    For Each f In Application.OpenForms.Cast(Of Form)().ToList()
-                        If f.Visible AndAlso f.Modal AndAlso seen.Add(f) Then
-                            Dim text = HostFixture.MessageText(f)
-                            If text IsNot Nothing Then messages.Add(text)
-                            f.DialogResult = answer
-                        End If
-                    Next
-                End Sub
-            timer.Start()
-            action()
-        End Using
-        Return messages
-    End Function
-
-    Private Shared Sub Click(form As Form, button As String)
-        CType(form.Controls.Find(button, True)(0), Button).PerformClick()
-    End Sub
-
-    Private Shared Sub SetText(form As Form, box As String, text As String)
-        form.Controls.Find(box, True)(0).Text = text
-    End Sub
-
     Private Shared Function TextOf(form As Form, control As String) As String
         Return form.Controls.Find(control, True)(0).Text
     End Function
@@ -380,6 +346,18 @@ Public Class DesignCenterTests
         Assert.Equal({"不能更名系統圖紙組：我的圖紙！", "不能刪除系統圖紙組：我的圖紙！", "新建圖紙組名稱不能空白！"}, shown)
         Assert.True(Directory.Exists(host.DataPath("我的圖紙\我的圖紙")))
         Assert.False(Directory.Exists(host.DataPath("我的圖紙\改名")))
+    End Sub
+
+    <Fact>
+    Public Sub EditingAPaperSetMakesItActiveAndOpensThePaperMenus()
+        PaperSets("我的圖紙")
+        host.Type("idEditDCMyPapers")
+        Dim dia = Opened(Of Global.draleLia.idDesignCenterPaperEditDia)()
+        Assert.Equal("編輯 我的圖紙", TextOf(dia, "idEditPaper"))
+        Dim shown = Answering(DialogResult.OK, Sub() Click(dia, "idEditPaper"))
+        Assert.Equal({" 設定使用【我的圖紙】圖紙組。"}, shown)
+        Assert.Contains("開啟圖紙", host.MenuBarNames())
+        Assert.False(dia.Visible)
     End Sub
 
     ' ---- 5. Plan and equipment library editor ----

@@ -148,7 +148,9 @@ Public Class DrawingToolsTests
 
     <Fact>
     Public Sub PenMakesItsLayerCurrentAndStartsTheCommand()
-        host.Type("idDrawPen11")
+        Dim before = Drawing.ModelSpace.Count
+        host.Type("idDrawPen11", "0,0", "40,0", "")
+        Assert.Equal("T11", Added(Of AcadLine)(before).Single().Layer)
         Assert.Equal("T11", Drawing.ActiveLayer.Name)
         Assert.Equal(3, CInt(Drawing.ActiveLayer.color))
         Assert.Equal("HIDDEN", Drawing.ActiveLayer.Linetype)
@@ -174,6 +176,10 @@ Public Class DrawingToolsTests
         Dim bar = host.Toolbar("標準圖筆")
         Assert.True(bar.Visible)
         Assert.Contains(bar.Cast(Of AcadToolbarItem)(), Function(i) i.Macro = "idDrawProjection" & vbCr)
+        host.TypeAnswering(AddressOf HostFixture.CloseIt, "idActiveDrawDC")
+        Dim library = OpenForm(Of Global.draleLia.idDesignCenterDia)()
+        Assert.StartsWith("我的圖庫", library.idDesignCenterBlocksDirectory)
+        library.Close()
         host.Type("idNewPolyline")
         Assert.Equal(1, CInt(Drawing.GetVariable("HPBOUND")))
         Assert.Equal("_-boundary", LastHost())
@@ -240,12 +246,12 @@ Public Class DrawingToolsTests
 
     <Fact>
     Public Sub RegionAreaTableListsEachRegionInPingAndSquareMetres()
-        Layer("RGN_02-客廳")
-        Layer("RGN_01-廚房")
+        Layer("Z_區域02-客廳")
+        Layer("Z_區域01-廚房")
         Dim living = Drawing.ModelSpace.AddEntity(New AcadRegion With {.Area = 1000000})
-        living.Layer = "RGN_02-客廳"
+        living.Layer = "Z_區域02-客廳"
         Dim kitchen = Drawing.ModelSpace.AddEntity(New AcadRegion With {.Area = 16200})
-        kitchen.Layer = "RGN_01-廚房"
+        kitchen.Layer = "Z_區域01-廚房"
         Dim before = Drawing.ModelSpace.Count
         host.Type("idTableRegionArea", living.Handle & " " & kitchen.Handle, "", "0,0")
         Dim table = Added(Of AcadTable)(before).Single()
@@ -405,6 +411,12 @@ Public Class DrawingToolsTests
         host.Type("idShapeAreaOff")
         Assert.True(Drawing.Layers.Item("S_景觀01").LayerOn)
         Assert.False(Drawing.Layers.Item("0_區域編號").LayerOn)
+        Layer("Q_書桌", 7, True)
+        Layer("B_天花塗示白色", 7, False)
+        host.Type("idShapeDrawB")
+        Assert.Equal("S_景觀", Drawing.ActiveLayer.Name)
+        Assert.True(Drawing.Layers.Item("B_天花塗示白色").LayerOn)
+        Assert.False(Drawing.Layers.Item("Q_書桌").LayerOn)
         host.TypeAnswering(Answer(DialogResult.OK), "idShapeShowAll")
         Assert.Equal("S_00", Drawing.ActiveLayer.Name)
         Assert.True(Drawing.Layers.Item("S_景觀01").LayerOn)

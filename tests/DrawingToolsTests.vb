@@ -293,6 +293,8 @@ Public Class DrawingToolsTests
             Control(Of Button)(dialog, "idDrawZoneUnLock").PerformClick()
             Assert.False(frameLayer.Lock)
             Assert.Equal(1, CInt(frameLayer.color))
+            DoAnswering(Answer(DialogResult.Cancel), Sub() Control(Of Button)(dialog, "idDrawZoneDelete").PerformClick())
+            Assert.Equal(4, Drawing.ModelSpace.Cast(Of AcadEntity)().Count(Function(e) e.Layer = "0_圖面範圍"))
             DoAnswering(Answer(DialogResult.OK), Sub() Control(Of Button)(dialog, "idDrawZoneDelete").PerformClick())
             Assert.DoesNotContain(Drawing.ModelSpace.Cast(Of AcadEntity)(), Function(e) e.Layer = "0_圖面範圍")
         Finally
@@ -433,8 +435,10 @@ Public Class DrawingToolsTests
         Assert.Equal("T06", Drawing.ActiveLayer.Name)
         Assert.True(Drawing.Layers.Item("T06").LayerOn)
         Assert.False(Drawing.Layers.Item("T05").LayerOn)
-        host.Type("idLayersOnAll")
-        Assert.True(Drawing.Layers.Item("0").LayerOn)
+        Drawing.ActiveLayer = Drawing.Layers.Item("T05")
+        host.Type("idLayerOne")
+        Assert.True(Drawing.Layers.Item("T05").LayerOn)
+        Assert.False(Drawing.Layers.Item("T06").LayerOn)
     End Sub
 
     <Fact>

@@ -38,9 +38,11 @@ Public Class DrawingToolsTests
         Return all.Skip(before).OfType(Of T)().ToList()
     End Function
 
-    ''' <summary>Answers a modal window: a message box gets the given result, a dialog is closed.</summary>
+    ''' <summary>Answers a modal window with the given result, by its button where it has one.</summary>
     Private Shared Function Answer(result As DialogResult) As Action(Of Form)
         Return Sub(f)
+                   Dim button = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.DialogResult = result)
+                   If button IsNot Nothing Then button.PerformClick() : Return
                    f.DialogResult = result
                    f.Close()
                End Sub
@@ -217,10 +219,15 @@ Public Class DrawingToolsTests
         Dim baseLine = AddLine("0", 0, 0, 100, 0)
         Dim circle = Drawing.ModelSpace.AddEntity(New AcadCircle With {.Center = New Double() {50, 80, 0}, .Radius = 10})
         Dim edge = AddLine("0", 20, 60, 30, 90)
+        Dim outline = Drawing.ModelSpace.AddLightWeightPolyline(New Double() {5, 10, 7, 20, 9, 30})
+        Dim mark = Drawing.ModelSpace.AddEntity(New AcadPoint With {.Coordinates = New Double() {11, 40, 0}})
+        Dim bow = Drawing.ModelSpace.AddEntity(New AcadArc With {.Center = New Double() {80, 50, 0}, .Radius = 5, .StartAngle = 0, .EndAngle = Math.PI / 2})
+        Dim oval = Drawing.ModelSpace.AddEntity(New AcadEllipse With {.Center = New Double() {90, 40, 0}, .MajorRadius = 3, .MinorRadius = 1})
+        Dim picked = String.Join(",", {circle.Handle, edge.Handle, outline.Handle, mark.Handle, bow.Handle, oval.Handle})
         Dim before = Drawing.ModelSpace.Count
-        host.Type("idDrawProjectionSelection", baseLine.Handle, "", circle.Handle & "," & edge.Handle, "")
+        host.Type("idDrawProjectionSelection", baseLine.Handle, "", picked, "")
         Dim feet = Added(Of AcadLine)(before).Select(Function(l) Math.Round(CType(l.EndPoint, Double())(0), 6)).OrderBy(Function(x) x).ToList()
-        Assert.Equal({20.0, 30.0, 40.0, 60.0}, feet)
+        Assert.Equal({5.0, 7.0, 9.0, 11.0, 20.0, 30.0, 40.0, 60.0, 80.0, 85.0, 87.0, 93.0}, feet)
     End Sub
 
     ' ---- 5. tables ----
@@ -341,7 +348,7 @@ Public Class DrawingToolsTests
         host.Type("idShape01")
         Dim dialog = OpenForm(Of Global.draleLia.idShapeLayerNameDia)()
         Try
-            Assert.Equal({"客廳", "餐廳", "主臥室", "廚房", "浴室"}, Control(Of ComboBox)(dialog, "idRegionComboBox").Items.Cast(Of String)())
+            Assert.Equal(IO.File.ReadAllLines(host.DataPath("估算名稱\Z_住宅.txt")), Control(Of ComboBox)(dialog, "idRegionComboBox").Items.Cast(Of String)())
             Assert.Equal({"沙發", "餐桌"}, Control(Of ComboBox)(dialog, "idObjectComboBox").Items.Cast(Of String)())
         Finally
             dialog.Close()

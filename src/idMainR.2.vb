@@ -300,7 +300,7 @@ Partial Module idMainR
         idMenuItem.HelpString = idLicenseOrganization
         idMenuItem = idSubMenu.AddMenuItem(idSubMenu.Count + 1, "球場", "idDraw0R24" & vbCr)
         idMenuItem.HelpString = idLicenseOrganization
-        idMenuItem = idSubMenu.AddMenuItem(idSubMenu.Count + 1, "泳池", "idDrawR25" & vbCr)
+        idMenuItem = idSubMenu.AddMenuItem(idSubMenu.Count + 1, "泳池", "idDraw0R25" & vbCr)
         idMenuItem.HelpString = idLicenseOrganization
         idMenuItem = idSubMenu.AddSeparator(idSubMenu.Count + 1)
         idMenuItem = idSubMenu.AddMenuItem(idSubMenu.Count + 1, "橋樑", "idDraw0R26" & vbCr)

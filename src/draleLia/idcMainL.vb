@@ -39,7 +39,7 @@ Public Class idcMainL
     Public Sub idDrawL7()
         Global.draleLia.idMainL.idDrawL7()
     End Sub
-    <CommandMethod("idDraw8L", CommandFlags.Session)>
+    <CommandMethod("idDrawL8", CommandFlags.Session)>
     Public Sub idDrawL8()
         Global.draleLia.idMainL.idDrawL8()
     End Sub

@@ -67,7 +67,7 @@ Partial Module idMainCount
         idCountStrLt = 0
         ' If the box is cancelled the name is empty, the path ends in "\.txt", and the
         ' missing-file message is shown.
-        idCountName = InputBox("請打入擴充名稱", "draleLia室內設計師", "Count_立面大樣")
+        idCountName = InputBox("請打入擴充名稱", "draleLia室內設計師", idCountName)
         idCountTxtL = "C:\室內設計中心\我的圖面\計算圖面\" & idCountName & ".txt"
         If My.Computer.FileSystem.FileExists(idCountTxtL) Then
             ' Each record is four Input fields in this order: layer name pattern, colour index,

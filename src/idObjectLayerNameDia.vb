@@ -31,7 +31,7 @@ Public Class idObjectLayerNameDia
             Case "Z_隔間" : idCountFileName = "A02_隔間牆" : Me.Text = "draleLia室內設計師 專業版 - 建立【 隔間牆】的物件名稱圖層"
             Case "Z_設施" : idCountFileName = "A03_結構設施" : Me.Text = "draleLia室內設計師 專業版 - 建立【 結構設施】的物件名稱圖層"
             Case "Z_樓梯" : idCountFileName = "A04_電梯樓梯" : Me.Text = "draleLia室內設計師 專業版 - 建立【 電梯樓梯】的物件名稱圖層"
-            Case "Z_牆面" : idCountFileName = "A05_屋簷牆面" : Me.Text = "draleLia室內設計師 專業版 - 建立【 屋簷牆面】的物件名稱圖層"
+            Case "Z_牆台" : idCountFileName = "A05_屋簷牆面" : Me.Text = "draleLia室內設計師 專業版 - 建立【 屋簷牆面】的物件名稱圖層"
             Case "Z_門扇" : idCountFileName = "A06_門扇" : Me.Text = "draleLia室內設計師 專業版 - 建立【 門扇】的物件名稱圖層"
             Case "Z_窗戶" : idCountFileName = "A07_窗戶" : Me.Text = "draleLia室內設計師 專業版 - 建立【 窗戶】的物件名稱圖層"
             Case "Z_樑柱" : idCountFileName = "A08_樑柱造型" : Me.Text = "draleLia室內設計師 專業版 - 建立【 樑柱造型】的物件名稱圖層"

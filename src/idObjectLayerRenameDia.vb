@@ -73,7 +73,7 @@ Public Class idObjectLayerRenameDia
             Case "Z_樓梯"
                 idCountFileName = "A04_電梯樓梯"
                 Me.Text = "draleLia室內設計師 專業版 - 編輯 電梯樓梯 的【物件名稱圖層】"
-            Case "Z_牆面"
+            Case "Z_牆台"
                 idCountFileName = "A05_屋簷牆面"
                 Me.Text = "draleLia室內設計師 專業版 - 編輯 屋簷牆面 的【物件名稱圖層】"
             Case "Z_門扇"

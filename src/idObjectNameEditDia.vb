@@ -35,7 +35,7 @@ Public Class idObjectNameEditDia
                 idCountFileName = "A03_結構設施" : Me.Text = "建立【結構設施】選單"
             Case "Z_樓梯"
                 idCountFileName = "A04_電梯樓梯" : Me.Text = "建立【電梯樓梯】選單"
-            Case "Z_牆面"
+            Case "Z_牆台"
                 idCountFileName = "A05_屋簷牆面" : Me.Text = "建立【屋簷牆面】選單"
             Case "Z_門扇"
                 idCountFileName = "A06_門扇" : Me.Text = "建立【門扇】選單"

@@ -87,8 +87,15 @@ Namespace Excel
             Next
             list.Add(b)
             All.Add(b)
+            If app.Visible Then ShowAtExit(b)
             Return b
         End Function
+
+        ''' <summary>A workbook added while Excel is visible stays on screen: its cells as they are
+        ''' when the process ends are printed then.</summary>
+        Private Shared Sub ShowAtExit(b As Workbook)
+            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Console.Out.Write(b.ToText())
+        End Sub
 
         ''' <summary>Reads a workbook that this stand-in wrote; a missing file raises, as Excel does.</summary>
         Public Function Open(fileName As String, ParamArray rest As Object()) As Workbook
@@ -173,7 +180,7 @@ Namespace Excel
                 sb.AppendLine("-- " & s.Name)
                 Dim rows = s.Cells.Filled().GroupBy(Function(c) c.Key.Item1).OrderBy(Function(g) g.Key)
                 For Each r In rows
-                    sb.AppendLine(r.Key & ": " & String.Join(" | ", r.OrderBy(Function(c) c.Key.Item2).Select(Function(c) c.Value)))
+                    sb.AppendLine(r.Key & ": " & String.Join(" | ", r.OrderBy(Function(c) c.Key.Item2).Select(Function(c) s.Computed(c.Value))))
                 Next
             Next
             Return sb.ToString()

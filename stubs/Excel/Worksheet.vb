@@ -18,8 +18,10 @@ Namespace Excel
             Return New Range(Me, Math.Min(a.Item1, b.Item1), Math.Min(a.Item2, b.Item2), Math.Max(a.Item3, b.Item3), Math.Max(a.Item4, b.Item4))
         End Function
 
+        ''' <summary>A row by number, or rows "1:1000".</summary>
         Public Function Rows(index As Object) As Range
-            Return New Range(Me, CInt(index), 1, CInt(index), 16384)
+            Dim parts = CStr(index).Split(":"c)
+            Return New Range(Me, CInt(parts(0)), 1, CInt(parts(parts.Length - 1)), 16384)
         End Function
 
         ''' <summary>A column by number or letters ("B", "A:C").</summary>
@@ -47,7 +49,26 @@ Namespace Excel
 
         Friend Function GetValue(row As Integer, column As Integer) As Object
             Dim v As Object = Nothing
-            Return If(values.TryGetValue(Tuple.Create(row, column), v), v, Nothing)
+            Return Computed(If(values.TryGetValue(Tuple.Create(row, column), v), v, Nothing))
+        End Function
+
+        ''' <summary>A formula's result: "=I2*F2/3.24" multiplies and divides cells and numbers from
+        ''' left to right; any other value is itself.</summary>
+        Friend Function Computed(v As Object) As Object
+            Dim f = TryCast(v, String)
+            If f Is Nothing OrElse Not f.StartsWith("=") Then Return v
+            Dim parts = Text.RegularExpressions.Regex.Split(f.Substring(1), "([*/])")
+            Dim factor = Function(t As String) As Double
+                             Dim d As Double
+                             If Double.TryParse(t, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, d) Then Return d
+                             Dim a = ParseAddress(t.Trim())
+                             Return Convert.ToDouble(If(GetValue(a.Item1, a.Item2), 0), Globalization.CultureInfo.InvariantCulture)
+                         End Function
+            Dim result = factor(parts(0))
+            For i = 1 To parts.Length - 2 Step 2
+                result = If(parts(i) = "*", result * factor(parts(i + 1)), result / factor(parts(i + 1)))
+            Next
+            Return result
         End Function
 
         Friend Sub SetValue(row As Integer, column As Integer, value As Object)
@@ -105,10 +126,15 @@ Namespace Excel
         End Sub
 
         ''' <summary>Cells(row, column) counted from this range's top left cell.</summary>
-        Default Public ReadOnly Property Item(row As Integer, Optional column As Integer = 1) As Range
+        ''' <summary>Cells(row, column) counted from this range's top left cell; assigning to it sets
+        ''' that cell's value, as Excel's default member does.</summary>
+        Default Public Property Item(row As Integer, Optional column As Integer = 1) As Object
             Get
                 Return New Range(sheet, r1 + row - 1, c1 + column - 1, r1 + row - 1, c1 + column - 1)
             End Get
+            Set(value As Object)
+                sheet.SetValue(r1 + row - 1, c1 + column - 1, If(TypeOf value Is Range, CType(value, Range).Value, value))
+            End Set
         End Property
 
         Public ReadOnly Property Cells As Range

@@ -3,7 +3,19 @@ Namespace Autodesk.AutoCAD.Interop.Common
 
     Public Class AcadLayer
         Inherits AcadObject
+        Private _name As String
+        ''' <summary>Renaming refuses layer 0, an empty name and a name already in use, as the host does.</summary>
         Public Property Name As String
+            Get
+                Return _name
+            End Get
+            Set(value As String)
+                If Document IsNot Nothing AndAlso _name IsNot Nothing AndAlso Not String.Equals(_name, value, StringComparison.OrdinalIgnoreCase) Then
+                    If _name = "0" OrElse String.IsNullOrEmpty(value) OrElse Document.Layers.Find(value) IsNot Nothing Then Throw New ArgumentException("Invalid or duplicate layer name: " & value)
+                End If
+                _name = value
+            End Set
+        End Property
         Public Property color As AcColor = AcColor.acWhite
         Public Property Linetype As String = "Continuous"
         Public Property LayerOn As Boolean = True

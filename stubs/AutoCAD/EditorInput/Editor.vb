@@ -148,6 +148,7 @@ Namespace Autodesk.AutoCAD.EditorInput
                 Case TypeOf e Is AcadBlockReference : Return "INSERT"
                 Case TypeOf e Is AcadText : Return "TEXT"
                 Case TypeOf e Is AcadPViewport : Return "VIEWPORT"
+                Case TypeOf e Is AcadDimension : Return "DIMENSION"
             End Select
             Return e.GetType().Name.Replace("Acad", "").ToUpperInvariant()
         End Function

@@ -81,6 +81,7 @@ Namespace Autodesk.AutoCAD.Host
                 RunCommand(line)
             ElseIf line.Trim() <> "" Then
                 Record(line.Trim())
+                If HostCommands.Runs(line) Then HostCommands.Run(line)
             End If
         End Sub
 
@@ -112,6 +113,10 @@ Namespace Autodesk.AutoCAD.Host
                     End While
                     Dim joined = String.Join(" | ", hostText).Trim()
                     If joined <> "" AndAlso joined <> "|" Then Record(joined)
+                    If HostCommands.Runs(hostText(0)) Then
+                        Push(hostText.Skip(1).ToList())
+                        HostCommands.Run(hostText(0))
+                    End If
                 End If
             End While
         End Sub

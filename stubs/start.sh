@@ -9,6 +9,8 @@ dotnet build src/draleLia.vbproj -nologo -v q >&2
 dotnet build stubs/Excel/Excel.vbproj -nologo -v q >&2
 rm -rf run && mkdir run && cp -r data/C: run/
 bin="$PWD/src/bin/Debug/net48"
+# CreateObject finds a ProgId among the programs beside acad.exe, as if registered on the machine.
+cp stubs/Excel/bin/Debug/net48/Excel.dll "$bin/"
 cd run
 LD_PRELOAD="$PWD/../stubs/winpath/bin/winpath.so" MONO_IOMAP=all PATH="$PWD/../stubs/notepad:$PATH" \
   exec xvfb-run -a mono "$bin/acad.exe" "$bin/draleLia.dll" "$PWD/../stubs/Excel/bin/Debug/net48/Excel.dll"

@@ -73,7 +73,7 @@ Public Class CalculationTests
 
     <Fact>
     Public Sub ToolPaletteAndToolbarsOpen()
-        host.Type("idMainCountToolBar", "idZCNext3")
+        host.TypeAnswering(AddressOf HostFixture.CloseIt, "idMainCountToolBar", "idZCNext3")
         Dim palette = Opened(Of Global.draleLia.idMainCountDia)()
         Assert.Equal("計算工具", palette.Text)
         Dim bar = host.Toolbar("計算圖面")
@@ -183,7 +183,7 @@ Public Class CalculationTests
         StructureArea()
         Outline("0_結構牆柱", 5000, 0, 600, 600)
         Outline("0_結構牆柱", 5100, 100, 300, 300)
-        host.Type("idZA01")
+        host.TypeAnswering(AddressOf HostFixture.CloseIt, "idZA01")
         Dim dia = Opened(Of Global.draleLia.idRegionLayerNameDia)()
         Assert.Equal("Z_結構01", host.Drawing.ActiveLayer.Name)
         Assert.Contains("廚房", Find(Of ComboBox)(dia, "idRegionComboBox").Items.Cast(Of String)())
@@ -204,7 +204,7 @@ Public Class CalculationTests
     <Fact>
     Public Sub APointOutsideEveryOutlineMakesNoRegion()
         StructureArea()
-        host.Type("idZA02")
+        host.TypeAnswering(AddressOf HostFixture.CloseIt, "idZA02")
         Dim dia = Opened(Of Global.draleLia.idRegionLayerNameDia)()
         Find(Of ComboBox)(dia, "idRegionComboBox").Text = "陽台"
         Dim count = Regions().Count
@@ -220,7 +220,7 @@ Public Class CalculationTests
     Public Sub NewRegionAndItsLabelsFromAPoint()
         StructureArea()
         Outline("0_結構牆柱", 7000, 0, 200, 500)
-        host.Type("idNewRegionC", "7100,100")
+        host.TypeAnswering(AddressOf HostFixture.CloseIt, "idNewRegionC", "7100,100")
         Dim region = Regions().Last()
         Assert.Equal(100000.0, region.Area, 6)
         Assert.Contains("周長：14.00 公尺", Texts())
@@ -238,7 +238,7 @@ Public Class CalculationTests
         host.TypeAnswering(Press("OK"), "idCountA01")
         Assert.Equal("Z_牆柱", host.Drawing.ActiveLayer.Name)
         Assert.True(host.Toolbar("建立物件名稱圖層一").Visible)
-        host.Type("idZC07")
+        host.TypeAnswering(AddressOf HostFixture.CloseIt, "idZC07")
         Dim dia = Opened(Of Global.draleLia.idObjectLayerNameDia)()
         Find(Of ComboBox)(dia, "idRegionComboBox").Text = "客廳"
         Find(Of ComboBox)(dia, "idObjectComboBox").Text = "RC柱"
@@ -252,7 +252,7 @@ Public Class CalculationTests
     <Fact>
     Public Sub EavesCategoryOpensItsObjectList()
         host.TypeAnswering(Press("OK"), "idCountA05")
-        host.Type("idZC08")
+        host.TypeAnswering(AddressOf HostFixture.CloseIt, "idZC08")
         Dim dia = Opened(Of Global.draleLia.idObjectLayerNameDia)()
         Assert.Contains("屋簷牆面", dia.Text)
         Assert.Contains("屋簷", Find(Of ComboBox)(dia, "idObjectComboBox").Items.Cast(Of String)())
@@ -286,7 +286,7 @@ Public Class CalculationTests
     Public Sub RenamingARegionLayer()
         StructureArea()
         host.Drawing.ActiveLayer = host.Drawing.Layers.Add("Z_結構05-客廳")
-        host.Type("idRegionLayerRename")
+        host.TypeAnswering(AddressOf HostFixture.CloseIt, "idRegionLayerRename")
         Dim dia = Opened(Of Global.draleLia.idRegionLayerRenameDia)()
         Find(Of ComboBox)(dia, "idRegionComboBox").SelectedItem = "主臥室"
         Find(Of Button)(dia, "idRenameOK").PerformClick()
@@ -296,7 +296,7 @@ Public Class CalculationTests
 
     <Fact>
     Public Sub EditingTheRoomList()
-        host.Type("idRegionEditName")
+        host.TypeAnswering(AddressOf HostFixture.CloseIt, "idRegionEditName")
         Dim dia = Opened(Of Global.draleLia.idRegionNameEditDia)()
         Assert.Contains("客廳", Find(Of TextBox)(dia, "idEditLayerName").Text)
         Find(Of RadioButton)(dia, "idRadioButton2").Checked = True
@@ -311,7 +311,7 @@ Public Class CalculationTests
     <Fact>
     Public Sub EditingAnObjectListRefusesAFontSizeOutOfRange()
         host.Drawing.ActiveLayer = host.Drawing.Layers.Add("Z_門扇")
-        host.Type("idObjectEditName")
+        host.TypeAnswering(AddressOf HostFixture.CloseIt, "idObjectEditName")
         Dim dia = Opened(Of Global.draleLia.idObjectNameEditDia)()
         Find(Of TextBox)(dia, "idFontSizeTextBox").Text = "120"
         Dim messages = Answering(Press("OK"), Sub() Find(Of Button)(dia, "idSaveOK").PerformClick())
@@ -336,7 +336,7 @@ Public Class CalculationTests
         ' Its length in metres goes to Excel.
         host.TypeAnswering(Press("OK"), "idCalcLDimCM", dimension.Handle, "")
         Assert.Equal(4.0, CDbl(LastSheet().Cells(2, 2).Value), 6)
-        host.Type("idCountDimA", pl.Handle)
+        host.TypeAnswering(AddressOf HostFixture.CloseIt, "idCountDimA", pl.Handle)
         Assert.Equal("0_隔間牆", host.Drawing.ActiveLayer.Name)
         Assert.Equal("_dimaligned", CommandLine.HostLog.Last())
     End Sub
@@ -352,15 +352,15 @@ Public Class CalculationTests
         ' 平面配置圖 shows the plan's layers, and the category's own layers stay on.
         Assert.True(Layer("0_高櫃").LayerOn)
         Assert.True(Layer("Z_結構09-書房").LayerOn)
-        host.Type("idCalcAreaRegionSOn")
+        host.TypeAnswering(AddressOf HostFixture.CloseIt, "idCalcAreaRegionSOn")
         Assert.True(Layer("Z_結構09-書房").LayerOn)
-        host.Type("idCalcAreaRegionSOn")
+        host.TypeAnswering(AddressOf HostFixture.CloseIt, "idCalcAreaRegionSOn")
         Assert.False(Layer("Z_結構09-書房").LayerOn)
         host.Drawing.Layers.Add("E_馬桶").LayerOn = False
-        host.Type("idCountRefE")
+        host.TypeAnswering(AddressOf HostFixture.CloseIt, "idCountRefE")
         Assert.True(Layer("E_馬桶").LayerOn)
         host.Drawing.Layers.Add("A_區域編號").LayerOn = True
-        host.Type("idAreaNoOff")
+        host.TypeAnswering(AddressOf HostFixture.CloseIt, "idAreaNoOff")
         Assert.False(Layer("A_區域編號").LayerOn)
     End Sub
 
@@ -373,7 +373,7 @@ Public Class CalculationTests
         a.Layer = "Z_結構11-客廳"
         Dim b = ms.AddEntity(New AcadRegion With {.Area = 90000, .Perimeter = 1200})
         b.Layer = "Z_結構12-浴室"
-        host.Type("idDrawA179")
+        host.TypeAnswering(AddressOf HostFixture.CloseIt, "idDrawA179")
         Dim dia = Opened(Of Global.draleLia.idAreaTableDia)()
         CommandLine.Feed(a.Handle & "," & b.Handle, "", "0,-500")
         Find(Of Button)(dia, "idTableRegionArea").PerformClick()

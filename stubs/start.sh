@@ -12,6 +12,8 @@ rm -rf run && mkdir run && cp -r data/C: run/
 bin="$PWD/src/bin/Debug/net48"
 drawing=()
 [ $# -gt 0 ] && drawing=("$(realpath "$1")")
+# CreateObject finds a ProgId among the programs beside acad.exe, as if registered on the machine.
+cp stubs/Excel/bin/Debug/net48/Excel.dll "$bin/"
 cd run
 LD_PRELOAD="$PWD/../stubs/winpath/bin/winpath.so" MONO_IOMAP=all PATH="$PWD/../stubs/notepad:$PATH" \
-  exec xvfb-run -a mono "$bin/acad.exe" "$bin/draleLia.dll" "$PWD/../stubs/Excel/bin/Debug/net48/Excel.dll" "${drawing[@]}"
+  exec xvfb-run -a mono "$bin/acad.exe" "$bin/draleLia.dll" "${drawing[@]}"

@@ -41,10 +41,10 @@ Namespace Autodesk.AutoCAD.Host
                     Loop
                 End Function
             CommandLine.EnsureDocument()
-            For Each drawing In args.Skip(1)
+            For Each drawingFileName In args.Skip(1)
                 Dim doc = AcadApplication.Instance.ActiveDocument
-                DrawingFile.ReadInto(drawing, doc.ModelSpace)
-                doc.Name = IO.Path.GetFileName(drawing)
+                DrawingFile.ReadInto(drawingFileName, doc.ModelSpace)
+                doc.Name = IO.Path.GetFileName(drawingFileName)
             Next
             CommandLine.Load(Reflection.Assembly.LoadFrom(IO.Path.GetFullPath(args(0))))
             Do

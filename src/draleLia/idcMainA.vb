@@ -820,6 +820,10 @@ Public Class idcMainA
     Public Sub idDrawA0165()
         idMainA.idDrawA0165()
     End Sub
+    <CommandMethod("idDrawA0166", CommandFlags.Session)>
+    Public Sub idDrawA0166()
+        idMainA.idDrawA0166()
+    End Sub
     <CommandMethod("idDrawA0167", CommandFlags.Session)>
     Public Sub idDrawA0167()
         idMainA.idDrawA0167()

@@ -27,7 +27,13 @@ Namespace Autodesk.AutoCAD.Interop.Common
             End Get
         End Property
 
+        ''' <summary>The media's size as its name gives it, e.g. ISO_full_bleed_A0_(841.00_x_1189.00_MM).</summary>
         Public Sub GetPaperSize(ByRef width As Double, ByRef height As Double)
+            Dim m = Text.RegularExpressions.Regex.Match(If(CanonicalMediaName, ""), "([\d.]+)_x_([\d.]+)_MM")
+            If m.Success Then
+                PaperWidth = Double.Parse(m.Groups(1).Value, Globalization.CultureInfo.InvariantCulture)
+                PaperHeight = Double.Parse(m.Groups(2).Value, Globalization.CultureInfo.InvariantCulture)
+            End If
             width = PaperWidth
             height = PaperHeight
         End Sub

@@ -42,8 +42,14 @@ Namespace Autodesk.AutoCAD.Interop
             LastZoom = "all"
         End Sub
 
+        ''' <summary>Scaled relative to paper space inside a layout's viewport, the zoom is that viewport's scale.</summary>
         Public Sub ZoomScaled(scale As Double, scaleType As AcZoomScaleType)
             LastZoom = "scaled " & scale & " " & scaleType.ToString()
+            Dim doc = ActiveDocument
+            If scaleType <> AcZoomScaleType.acZoomScaledRelativePSpace OrElse doc Is Nothing OrElse Not doc.MSpace OrElse doc.ActiveLayout.ModelType Then Return
+            Dim vp = doc.ActivePViewport
+            If vp Is Nothing OrElse vp.Owner IsNot doc.ActiveLayout.Block Then vp = doc.ActiveLayout.Block.Cast(Of Object)().OfType(Of AcadPViewport)().FirstOrDefault()
+            If vp IsNot Nothing Then vp.CustomScale = scale
         End Sub
 
         Public Sub ZoomWindow(lowerLeft As Object, upperRight As Object)

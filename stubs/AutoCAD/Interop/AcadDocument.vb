@@ -25,6 +25,7 @@ Namespace Autodesk.AutoCAD.Interop
         Public Property ReadOnlyDocument As Boolean
         Private _activeLayer As AcadLayer
         Private _activeLayout As AcadLayout
+        Private _lastPaperLayout As AcadLayout
         Private _limits As Double() = {0, 0, 420, 297}
 
         Public Sub New(name As String)
@@ -72,6 +73,7 @@ Namespace Autodesk.AutoCAD.Interop
             End Get
             Set(value As AcadLayout)
                 _activeLayout = value
+                If Not value.ModelType Then _lastPaperLayout = value
                 vars("TILEMODE") = If(value.ModelType, 1, 0)
             End Set
         End Property
@@ -84,7 +86,7 @@ Namespace Autodesk.AutoCAD.Interop
                 If value = AcActiveSpace.acModelSpace Then
                     ActiveLayout = Layouts.Item("Model")
                 ElseIf _activeLayout.ModelType Then
-                    ActiveLayout = Layouts.Item(1)
+                    ActiveLayout = LastPaperLayout()
                 End If
             End Set
         End Property
@@ -97,10 +99,16 @@ Namespace Autodesk.AutoCAD.Interop
 
         Public ReadOnly Property PaperSpace As AcadPaperSpace
             Get
-                Dim l = If(_activeLayout.ModelType, Layouts.Item(1), _activeLayout)
+                Dim l = If(_activeLayout.ModelType, LastPaperLayout(), _activeLayout)
                 Return CType(l.Block, AcadPaperSpace)
             End Get
         End Property
+
+        ''' <summary>Paper space is the layout that was last active, as the host returns to it.</summary>
+        Private Function LastPaperLayout() As AcadLayout
+            If _lastPaperLayout IsNot Nothing AndAlso Layouts.Cast(Of AcadLayout)().Contains(_lastPaperLayout) Then Return _lastPaperLayout
+            Return Layouts.Item(1)
+        End Function
 
         Public Property Limits As Object
             Get

@@ -21,9 +21,10 @@ Public Class SheetsTests
     ''' <summary>Types the lines while each modal window is answered with the given result; gives the
     ''' texts of the message boxes shown.</summary>
     Private Function Typing(answer As DialogResult, ParamArray lines As String()) As List(Of String)
-        Return Answering(answer, Sub() host.Type(lines))
+        Return host.TypeAnswering(Sub(f) f.DialogResult = answer, lines)
     End Function
 
+    ''' <summary>The same for a click on a modeless dialog.</summary>
     Private Shared Function Answering(answer As DialogResult, action As Action) As List(Of String)
         Dim seen As New HashSet(Of Form)
         Dim messages As New List(Of String)

@@ -25,36 +25,9 @@ Public Class CalculationTests
         Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(Controls(x)))
     End Function
 
-    Private Shared Function Find(Of T As Control)(f As Control, name As String) As T
-        Return CType(f.Controls.Find(name, True).Single(), T)
-    End Function
-
     ''' <summary>Presses the button of that text in a modal window (OK keeps an input box's default).</summary>
     Private Shared Function Press(text As String) As Action(Of Form)
         Return Sub(f) Controls(f).OfType(Of Button)().First(Function(b) b.Text = text).PerformClick()
-    End Function
-
-    Private Shared Function Opened(Of T As Form)() As T
-        Return Application.OpenForms.OfType(Of T)().Last()
-    End Function
-
-    ''' <summary>Runs the action (a click in a modeless dialog) while the handler answers modal windows.</summary>
-    Private Function Answering(handler As Action(Of Form), act As Action) As List(Of String)
-        Dim messages As New List(Of String), seen As New HashSet(Of Form)
-        Using timer As New Timer With {.Interval = 50}
-            AddHandler timer.Tick,
-                Sub()
-                    For Each f In Application.OpenForms.Cast(Of Form)().ToList()
-                        If f.Visible AndAlso f.Modal AndAlso seen.Add(f) Then
-                            If HostFixture.MessageText(f) IsNot Nothing Then messages.Add(HostFixture.MessageText(f))
-                            handler(f)
-                        End If
-                    Next
-                End Sub
-            timer.Start()
-            act()
-        End Using
-        Return messages
     End Function
 
     Private Function Texts() As List(Of String)

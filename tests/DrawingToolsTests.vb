@@ -48,33 +48,6 @@ Public Class DrawingToolsTests
                End Sub
     End Function
 
-    ''' <summary>Runs the action (a click on a modeless dialog) while the handler answers each modal
-    ''' window that opens; gives the message box texts.</summary>
-    Private Shared Function DoAnswering(handler As Action(Of Form), action As Action) As List(Of String)
-        Dim seen As New HashSet(Of Form)
-        Dim messages As New List(Of String)
-        Using timer As New Timer With {.Interval = 50}
-            AddHandler timer.Tick,
-                Sub()
-                    For Each f In Application.OpenForms.Cast(Of Form)().ToList()
-                        If f.Visible AndAlso f.Modal AndAlso seen.Add(f) Then
-                            Dim text = HostFixture.MessageText(f)
-                            If text IsNot Nothing Then messages.Add(text)
-                            handler(f)
-                        End If
-                    Next
-                End Sub
-            timer.Start()
-            action()
-        End Using
-        Return messages
-    End Function
-
-    Private Shared Function OpenForm(Of T As Form)() As T
-        Application.DoEvents()
-        Return Application.OpenForms.OfType(Of T)().Last()
-    End Function
-
     Private Shared Function Control(Of T As Control)(f As Form, name As String) As T
         Return CType(f.Controls.Find(name, True).First(), T)
     End Function
@@ -179,7 +152,7 @@ Public Class DrawingToolsTests
         Assert.True(bar.Visible)
         Assert.Contains(bar.Cast(Of AcadToolbarItem)(), Function(i) i.Macro = "idDrawProjection" & vbCr)
         host.TypeAnswering(AddressOf HostFixture.CloseIt, "idActiveDrawDC")
-        Dim library = OpenForm(Of Global.draleLia.idDesignCenterDia)()
+        Dim library = Opened(Of Global.draleLia.idDesignCenterDia)()
         Assert.StartsWith("我的圖庫", library.idDesignCenterBlocksDirectory)
         library.Close()
         host.Type("idNewPolyline")
@@ -279,12 +252,12 @@ Public Class DrawingToolsTests
     <Fact>
     Public Sub DrawingZoneMakesLocksUnlocksAndDeletesTheFrame()
         host.Type("idDrawZoneDiaShow")
-        Dim dialog = OpenForm(Of Global.draleLia.idDrawZoneDia)()
+        Dim dialog = Opened(Of Global.draleLia.idDrawZoneDia)()
         Try
             Control(Of RadioButton)(dialog, "idPaperSizeA3").Checked = True
             Control(Of RadioButton)(dialog, "idPoltScale1_50").Checked = True
             Control(Of RadioButton)(dialog, "idPaperSheet2").Checked = True
-            Dim messages = DoAnswering(Answer(DialogResult.OK), Sub() Control(Of Button)(dialog, "idDrawZone").PerformClick())
+            Dim messages = Answering(Answer(DialogResult.OK), Sub() Control(Of Button)(dialog, "idDrawZone").PerformClick())
             Assert.Contains("A3", messages.Single())
             Dim frameLayer = Drawing.Layers.Item("0_圖面範圍")
             Assert.True(frameLayer.Lock)
@@ -300,9 +273,9 @@ Public Class DrawingToolsTests
             Control(Of Button)(dialog, "idDrawZoneUnLock").PerformClick()
             Assert.False(frameLayer.Lock)
             Assert.Equal(1, CInt(frameLayer.color))
-            DoAnswering(Answer(DialogResult.Cancel), Sub() Control(Of Button)(dialog, "idDrawZoneDelete").PerformClick())
+            Answering(Answer(DialogResult.Cancel), Sub() Control(Of Button)(dialog, "idDrawZoneDelete").PerformClick())
             Assert.Equal(4, Drawing.ModelSpace.Cast(Of AcadEntity)().Count(Function(e) e.Layer = "0_圖面範圍"))
-            DoAnswering(Answer(DialogResult.OK), Sub() Control(Of Button)(dialog, "idDrawZoneDelete").PerformClick())
+            Answering(Answer(DialogResult.OK), Sub() Control(Of Button)(dialog, "idDrawZoneDelete").PerformClick())
             Assert.DoesNotContain(Drawing.ModelSpace.Cast(Of AcadEntity)(), Function(e) e.Layer = "0_圖面範圍")
         Finally
             dialog.Close()
@@ -330,7 +303,7 @@ Public Class DrawingToolsTests
 
         host.Type("idShape05")
         Assert.Equal("S_天花05", Drawing.ActiveLayer.Name)
-        Dim dialog = OpenForm(Of Global.draleLia.idShapeLayerNameDia)()
+        Dim dialog = Opened(Of Global.draleLia.idShapeLayerNameDia)()
         Control(Of ComboBox)(dialog, "idRegionComboBox").Text = "客廳"
         Control(Of ComboBox)(dialog, "idObjectComboBox").Text = "平頂天花"
         Dim before = Drawing.ModelSpace.Count
@@ -346,7 +319,7 @@ Public Class DrawingToolsTests
     Public Sub ShapeNameListsOfferTheGroupsNames()
         host.Type("idShapeF")
         host.Type("idShape01")
-        Dim dialog = OpenForm(Of Global.draleLia.idShapeLayerNameDia)()
+        Dim dialog = Opened(Of Global.draleLia.idShapeLayerNameDia)()
         Try
             Assert.Equal(IO.File.ReadAllLines(host.DataPath("估算名稱\Z_住宅.txt")), Control(Of ComboBox)(dialog, "idRegionComboBox").Items.Cast(Of String)())
             Assert.Equal({"沙發", "餐桌"}, Control(Of ComboBox)(dialog, "idObjectComboBox").Items.Cast(Of String)())
@@ -354,7 +327,7 @@ Public Class DrawingToolsTests
             dialog.Close()
         End Try
         host.Type("idShapeEditName")
-        Dim editor = OpenForm(Of Global.draleLia.idShapeNameEditDia)()
+        Dim editor = Opened(Of Global.draleLia.idShapeNameEditDia)()
         Dim names = host.DataPath("估算名稱\Shape_傢俱配置.txt")
         Dim original = IO.File.ReadAllText(names)
         Try
@@ -380,10 +353,10 @@ Public Class DrawingToolsTests
     <Fact>
     Public Sub ShapeRenameGivesTheCurrentShapeANewName()
         host.Type("idShapeC", "idShape02")
-        OpenForm(Of Global.draleLia.idShapeLayerNameDia)().Close()
+        Opened(Of Global.draleLia.idShapeLayerNameDia)().Close()
         Drawing.ActiveLayer.Name = "S_固定02-客廳-高櫃"
         host.Type("idShapeRename")
-        Dim dialog = OpenForm(Of Global.draleLia.idShapeLayerRenameDia)()
+        Dim dialog = Opened(Of Global.draleLia.idShapeLayerRenameDia)()
         Try
             Control(Of ComboBox)(dialog, "idRegionComboBox").Text = "餐廳"
             Control(Of Button)(dialog, "idRenameOK").PerformClick()

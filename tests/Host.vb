@@ -61,6 +61,11 @@ Public Class HostFixture
     ''' and dialogs), once per window; gives the texts of the message boxes that were shown.
     ''' </summary>
     Public Function TypeAnswering(handler As Action(Of Form), ParamArray lines As String()) As List(Of String)
+        Return Answering(handler, Sub() Type(lines))
+    End Function
+
+    ''' <summary>The same for any action, such as a click in a modeless dialog.</summary>
+    Public Shared Function Answering(handler As Action(Of Form), action As Action) As List(Of String)
         Dim seen As New HashSet(Of Form)
         Dim messages As New List(Of String)
         Using timer As New Timer With {.Interval = 50}
@@ -75,7 +80,7 @@ Public Class HostFixture
                     Next
                 End Sub
             timer.Start()
-            Type(lines)
+            action()
         End Using
         Return messages
     End Function

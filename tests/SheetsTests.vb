@@ -24,36 +24,6 @@ Public Class SheetsTests
         Return host.TypeAnswering(Sub(f) f.DialogResult = answer, lines)
     End Function
 
-    ''' <summary>The same for a click on a modeless dialog.</summary>
-    Private Shared Function Answering(answer As DialogResult, action As Action) As List(Of String)
-        Dim seen As New HashSet(Of Form)
-        Dim messages As New List(Of String)
-        Using timer As New Timer With {.Interval = 50}
-            AddHandler timer.Tick,
-                Sub()
-                    For Each f In Application.OpenForms.Cast(Of Form)().ToList()
-                        If f.Visible AndAlso f.Modal AndAlso seen.Add(f) Then
-                            Dim text = HostFixture.MessageText(f)
-                            If text IsNot Nothing Then messages.Add(text)
-                            f.DialogResult = answer
-                        End If
-                    Next
-                End Sub
-            timer.Start()
-            action()
-        End Using
-        Return messages
-    End Function
-
-    Private Shared Function Opened(Of T As Form)() As T
-        Application.DoEvents()
-        Return Application.OpenForms.OfType(Of T)().Last()
-    End Function
-
-    Private Shared Function Find(Of T As Control)(form As Form, name As String) As T
-        Return CType(form.Controls.Find(name, True)(0), T)
-    End Function
-
     Private Function Layout(name As String) As AcadLayout
         Return host.Drawing.Layouts.Find(name)
     End Function

@@ -43,30 +43,6 @@ Public Class DesignCenterTests
         Return File.ReadAllText(host.DataPath("我的圖紙\我的圖紙組.txt")).Trim()
     End Function
 
-    ''' <summary>Runs the action with a text editor on the PATH that writes down each file it is
-    ''' given (without separators, as the process receives the path); gives those files.</summary>
-    Private Shared Function EditorOpens(action As Action) As List(Of String)
-        Dim folder = Path.Combine(Path.GetTempPath(), "notepad-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(folder)
-        Dim log = Path.Combine(folder, "log")
-        Dim editor = Path.Combine(folder, "notepad.exe")
-        File.WriteAllText(editor, "#!/bin/sh" & vbLf & "printf '%s\n' ""$1"" | tr -d '\\/' >> '" & log & "'" & vbLf)
-        Process.Start("chmod", "+x " & editor).WaitForExit()
-        Dim oldPath = Environment.GetEnvironmentVariable("PATH")
-        Environment.SetEnvironmentVariable("PATH", folder & ":" & oldPath)
-        Try
-            action()
-        Finally
-            Environment.SetEnvironmentVariable("PATH", oldPath)
-        End Try
-        Dim waited = 0
-        Do Until File.Exists(log) OrElse waited > 5000
-            Threading.Thread.Sleep(50) : waited += 50
-        Loop
-        Threading.Thread.Sleep(200)
-        Return If(File.Exists(log), File.ReadAllLines(log).ToList(), New List(Of String))
-    End Function
-
     Private Shared Function Flat(path As String) As String
         Return path.Replace("\", "").Replace("/", "")
     End Function

@@ -27,33 +27,19 @@ Public Class EquipmentTypesTests
         Me.host = host
     End Sub
 
-    ''' <summary>Types the lines; a modal window that opens is closed and fails the test.</summary>
-    Private Sub TypeQuietly(ParamArray lines As String())
-        Dim shown = host.TypeAnswering(AddressOf HostFixture.CloseIt, lines)
-        Assert.True(shown.Count = 0, String.Join(" / ", lines) & ": " & String.Join(" / ", shown))
-    End Sub
-
     Private Function Layer(name As String) As Common.AcadLayer
         Return host.Drawing.Layers.Add(name)
-    End Function
-
-    Private Function SettingsPath(file As String) As String
-        Return host.DataPath("我的圖面\繪圖圖面\" & file & ".txt")
-    End Function
-
-    Private Function LastNavigation(since As Integer) As String
-        Return CommandLine.HostLog.Skip(since).LastOrDefault(Function(l) l.Contains("_adcnavigate"))
     End Function
 
     <Fact>
     Public Sub SwitchingTypePutsItsMenuOnTheBarAndResetsLayersFromItsSettingsFile()
         For Each t In Types
-            Dim first = Regex.Match(File.ReadAllText(SettingsPath(t.File)), "^""([^""]+)"",(\d+),""([^""]+)""")
+            Dim first = Regex.Match(File.ReadAllText(host.SettingsPath(t.File)), "^""([^""]+)"",(\d+),""([^""]+)""")
             Dim listed = Layer(first.Groups(1).Value)
             listed.color = 5 : listed.LayerOn = False
             Dim other = Layer("測試_其它圖層")
             other.LayerOn = True
-            TypeQuietly("idDraw" & t.Key)
+            host.TypeQuietly("idDraw" & t.Key)
             Dim bar = host.MenuBarNames()
             Assert.Contains(t.Menu, bar)
             Assert.Contains("圖紙比列", bar)
@@ -70,12 +56,12 @@ Public Class EquipmentTypesTests
     <Fact>
     Public Sub EveryItemMakesItsLayerCurrentAndOpensItsLibrary()
         For Each t In Types
-            TypeQuietly("idDraw" & t.Key)
+            host.TypeQuietly("idDraw" & t.Key)
             Dim commands = Enumerable.Range(1, t.Items).Select(Function(n) "idDraw" & t.Key & n)
             If t.Key = "R" Then commands = commands.Concat(Enumerable.Range(1, 51).Select(Function(n) "idDraw0R" & n))
             For Each c In commands
                 Dim since = CommandLine.HostLog.Count
-                TypeQuietly(c)
+                host.TypeQuietly(c)
                 Dim current = host.Drawing.ActiveLayer
                 Assert.True(current.Name.StartsWith(t.Key & "_") AndAlso current.LayerOn, c & " → " & current.Name)
                 Assert.True(LastNavigation(since) IsNot Nothing, c & " opened no library")
@@ -84,7 +70,7 @@ Public Class EquipmentTypesTests
         ' The existing fixture's layer is shaded; the new one is red, current, and its library opens.
         Layer("E_原馬桶").color = 3
         Dim before = CommandLine.HostLog.Count
-        TypeQuietly("idDrawE2")
+        host.TypeQuietly("idDrawE2")
         Assert.Equal("E_馬桶", host.Drawing.ActiveLayer.Name)
         Assert.Equal(1, CInt(host.Drawing.ActiveLayer.color))
         Assert.Equal(14, CInt(host.Drawing.Layers.Item("E_原馬桶").color))
@@ -97,7 +83,7 @@ Public Class EquipmentTypesTests
         host.Drawing.Blocks.Add(New Double() {0, 0, 0}, "測試圖塊")
         For Each l In legends
             Dim key = l.TrimEnd("0123456789".ToCharArray())
-            TypeQuietly("idDraw" & key, "idDraw" & l)
+            host.TypeQuietly("idDraw" & key, "idDraw" & l)
             Assert.Equal(key & "_圖例說明", host.Drawing.ActiveLayer.Name)
             Dim dialogs = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "idBlocksManageDia").ToList()
             Assert.True(dialogs.Count = 1, l)
@@ -108,13 +94,13 @@ Public Class EquipmentTypesTests
     <Fact>
     Public Sub StoppingTheLibraryLastsUntilTheTypeIsChosenAgain()
         For Each t In Types
-            TypeQuietly("idDraw" & t.Key, "idDraw" & t.Key & "DCoff")
+            host.TypeQuietly("idDraw" & t.Key, "idDraw" & t.Key & "DCoff")
             Dim since = CommandLine.HostLog.Count
-            TypeQuietly("idDraw" & t.Key & "1")
+            host.TypeQuietly("idDraw" & t.Key & "1")
             Assert.True(LastNavigation(since) Is Nothing, t.Key)
-            TypeQuietly("idDraw" & t.Key)
+            host.TypeQuietly("idDraw" & t.Key)
             since = CommandLine.HostLog.Count
-            TypeQuietly("idDraw" & t.Key & "1")
+            host.TypeQuietly("idDraw" & t.Key & "1")
             Assert.True(LastNavigation(since) IsNot Nothing, t.Key)
         Next
     End Sub
@@ -128,7 +114,7 @@ Public Class EquipmentTypesTests
             host.Drawing.SetVariable("PSLTSCALE", 1)
             Dim pens = host.Toolbar("標準圖筆")
             If pens IsNot Nothing Then pens.Visible = False
-            TypeQuietly("idDraw" & s.Item1)
+            host.TypeQuietly("idDraw" & s.Item1)
             Assert.Contains(s.Item2, host.MenuBarNames())
             Assert.True(host.Toolbar("標準圖筆").Visible, s.Item1)
             Assert.Equal(s.Item3, CDbl(host.Drawing.GetVariable("LTSCALE")), 6)
@@ -139,7 +125,7 @@ Public Class EquipmentTypesTests
     <Fact>
     Public Sub EveryMacroOfTheTypeMenusNamesARegisteredCommand()
         For Each key In Types.Select(Function(t) t.Key).Concat({"Y", "Z", "V", "W", "X"})
-            TypeQuietly("idDraw" & key)
+            host.TypeQuietly("idDraw" & key)
         Next
         Dim menus = AcadApplication.Instance.MenuGroups.Item(0).Menus
         For Each name In Types.Select(Function(t) t.Menu).Concat({"繪製立面圖", "繪製大樣圖", "繪製傢俱圖", "繪製索引表", "繪製封面"})
@@ -161,17 +147,17 @@ Public Class EquipmentTypesTests
     <Fact>
     Public Sub EverySecondSwitchAddsTheReferenceOverlays()
         Dim sofa = Layer("Q_沙發")
-        TypeQuietly("idDrawE")
+        host.TypeQuietly("idDrawE")
         Dim first = sofa.LayerOn
-        TypeQuietly("idDrawE")
+        host.TypeQuietly("idDrawE")
         Assert.NotEqual(first, sofa.LayerOn)
-        If Not sofa.LayerOn Then TypeQuietly("idDrawE")
+        If Not sofa.LayerOn Then host.TypeQuietly("idDrawE")
         Assert.Equal(8, CInt(sofa.color))
     End Sub
 
     <Fact>
     Public Sub MissingSettingsFileIsReportedAndTheItemStillRuns()
-        Dim path = SettingsPath("E_衛浴設備配置圖")
+        Dim path = host.SettingsPath("E_衛浴設備配置圖")
         File.Move(path, path & ".away")
         Try
             Dim shown = host.TypeAnswering(AddressOf HostFixture.CloseIt, "idDrawE3")
@@ -184,7 +170,7 @@ Public Class EquipmentTypesTests
 
     <Fact>
     Public Sub BadRecordStopsTheResetAndNamesItsRecord()
-        Dim path = SettingsPath("E_衛浴設備配置圖")
+        Dim path = host.SettingsPath("E_衛浴設備配置圖")
         Dim kept = File.ReadAllText(path)
         File.WriteAllText(path, """E_馬桶"",3,""CONTINUOUS"",#TRUE#" & vbCrLf & """E_臉盆"",0,""CONTINUOUS"",#TRUE#" & vbCrLf & """E_浴缸"",4,""CONTINUOUS"",#TRUE#")
         Try

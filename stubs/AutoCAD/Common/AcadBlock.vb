@@ -1,5 +1,6 @@
 ' Stand-in for the CAD host: a block of the in-memory drawing (model space, a layout's paper space,
 ' or a block definition) holding entities.
+Imports Autodesk.AutoCAD.Host
 Namespace Autodesk.AutoCAD.Interop.Common
 
     Public Class AcadBlock
@@ -111,16 +112,11 @@ Namespace Autodesk.AutoCAD.Interop.Common
         End Sub
 
         Public Function Find(name As String) As AcadBlock
-            Return list.Find(Function(b) String.Equals(b.Name, name, StringComparison.OrdinalIgnoreCase))
+            Return FindIn(list, name, Function(b) b.Name)
         End Function
 
         Public Function Item(index As Object) As AcadBlock
-            If TypeOf index Is String Then
-                Dim found = Find(CStr(index))
-                If found Is Nothing Then Throw New ArgumentException("Key not found: " & CStr(index))
-                Return found
-            End If
-            Return list(CInt(index))
+            Return ItemIn(list, index, Function(x) x.Name)
         End Function
 
         Public ReadOnly Property Count As Integer

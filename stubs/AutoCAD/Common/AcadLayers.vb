@@ -1,4 +1,5 @@
 ' Stand-in for the CAD host: the layer table of the in-memory drawing.
+Imports Autodesk.AutoCAD.Host
 Namespace Autodesk.AutoCAD.Interop.Common
 
     Public Class AcadLayers
@@ -22,17 +23,12 @@ Namespace Autodesk.AutoCAD.Interop.Common
         End Function
 
         Public Function Find(name As String) As AcadLayer
-            Return list.Find(Function(l) String.Equals(l.Name, name, StringComparison.OrdinalIgnoreCase))
+            Return FindIn(list, name, Function(l) l.Name)
         End Function
 
         ''' <summary>By name or by zero-based index; a missing one raises, as the host does.</summary>
         Public Function Item(index As Object) As AcadLayer
-            If TypeOf index Is String Then
-                Dim found = Find(CStr(index))
-                If found Is Nothing Then Throw New ArgumentException("Key not found: " & CStr(index))
-                Return found
-            End If
-            Return list(CInt(index))
+            Return ItemIn(list, index, Function(x) x.Name)
         End Function
 
         Public ReadOnly Property Count As Integer

@@ -1,4 +1,5 @@
 ' Stand-in for the CAD host: layouts and their plot settings.
+Imports Autodesk.AutoCAD.Host
 Namespace Autodesk.AutoCAD.Interop.Common
 
     Public Class AcadLayout
@@ -58,16 +59,11 @@ Namespace Autodesk.AutoCAD.Interop.Common
         End Sub
 
         Public Function Find(name As String) As AcadLayout
-            Return list.Find(Function(l) String.Equals(l.Name, name, StringComparison.OrdinalIgnoreCase))
+            Return FindIn(list, name, Function(l) l.Name)
         End Function
 
         Public Function Item(index As Object) As AcadLayout
-            If TypeOf index Is String Then
-                Dim found = Find(CStr(index))
-                If found Is Nothing Then Throw New ArgumentException("Key not found: " & CStr(index))
-                Return found
-            End If
-            Return list(CInt(index))
+            Return ItemIn(list, index, Function(x) x.Name)
         End Function
 
         Public ReadOnly Property Count As Integer

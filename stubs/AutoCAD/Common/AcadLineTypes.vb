@@ -1,4 +1,5 @@
 ' Stand-in for the CAD host: linetypes of the in-memory drawing, loaded from .lin files.
+Imports Autodesk.AutoCAD.Host
 Namespace Autodesk.AutoCAD.Interop.Common
 
     Public Class IAcadLineType
@@ -25,16 +26,11 @@ Namespace Autodesk.AutoCAD.Interop.Common
         End Sub
 
         Public Function Find(name As String) As AcadLineType
-            Return list.Find(Function(l) String.Equals(l.Name, name, StringComparison.OrdinalIgnoreCase))
+            Return FindIn(list, name, Function(l) l.Name)
         End Function
 
         Public Function Item(index As Object) As AcadLineType
-            If TypeOf index Is String Then
-                Dim found = Find(CStr(index))
-                If found Is Nothing Then Throw New ArgumentException("Key not found: " & CStr(index))
-                Return found
-            End If
-            Return list(CInt(index))
+            Return ItemIn(list, index, Function(x) x.Name)
         End Function
 
         Public ReadOnly Property Count As Integer

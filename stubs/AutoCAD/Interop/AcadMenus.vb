@@ -1,4 +1,5 @@
 ' Stand-in for the CAD host: menu groups, their popup menus and the menu bar (COM view).
+Imports Autodesk.AutoCAD.Host
 Namespace Autodesk.AutoCAD.Interop
 
     Public Class AcadMenuGroups
@@ -26,12 +27,7 @@ Namespace Autodesk.AutoCAD.Interop
         End Property
 
         Public Function Item(index As Object) As AcadMenuGroup
-            If TypeOf index Is String Then
-                Dim found = list.Find(Function(g) String.Equals(g.Name, CStr(index), StringComparison.OrdinalIgnoreCase))
-                If found Is Nothing Then Throw New ArgumentException("Key not found: " & CStr(index))
-                Return found
-            End If
-            Return list(CInt(index))
+            Return ItemIn(list, index, Function(x) x.Name)
         End Function
 
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
@@ -68,7 +64,7 @@ Namespace Autodesk.AutoCAD.Interop
         End Property
 
         Public Function Find(name As String) As AcadPopupMenu
-            Return list.Find(Function(m) String.Equals(m.Name, name, StringComparison.OrdinalIgnoreCase))
+            Return FindIn(list, name, Function(m) m.Name)
         End Function
 
         ''' <summary>A new, empty popup menu of that name; the host allows several of one name.</summary>
@@ -79,12 +75,7 @@ Namespace Autodesk.AutoCAD.Interop
         End Function
 
         Public Function Item(index As Object) As AcadPopupMenu
-            If TypeOf index Is String Then
-                Dim found = Find(CStr(index))
-                If found Is Nothing Then Throw New ArgumentException("Key not found: " & CStr(index))
-                Return found
-            End If
-            Return list(CInt(index))
+            Return ItemIn(list, index, Function(x) x.Name)
         End Function
 
         Public Sub InsertMenuInMenuBar(menuName As String, index As Object)
@@ -222,12 +213,7 @@ Namespace Autodesk.AutoCAD.Interop
         End Property
 
         Public Function Item(index As Object) As AcadPopupMenu
-            If TypeOf index Is String Then
-                Dim found = list.Find(Function(m) m.Name = CStr(index))
-                If found Is Nothing Then Throw New ArgumentException("Key not found: " & CStr(index))
-                Return found
-            End If
-            Return list(CInt(index))
+            Return ItemIn(list, index, Function(x) x.Name)
         End Function
 
         Friend Function Contains(menu As AcadPopupMenu) As Boolean

@@ -1,4 +1,5 @@
 ' Stand-in for the CAD host: toolbars of a menu group, their buttons and visibility (COM view).
+Imports Autodesk.AutoCAD.Host
 Imports Autodesk.AutoCAD.Interop.Common
 
 Namespace Autodesk.AutoCAD.Interop
@@ -20,7 +21,7 @@ Namespace Autodesk.AutoCAD.Interop
         End Property
 
         Public Function Find(name As String) As AcadToolbar
-            Return list.Find(Function(t) String.Equals(t.Name, name, StringComparison.OrdinalIgnoreCase))
+            Return FindIn(list, name, Function(t) t.Name)
         End Function
 
         ''' <summary>A new visible toolbar; a name already in the group raises, as the host does.</summary>
@@ -32,12 +33,7 @@ Namespace Autodesk.AutoCAD.Interop
         End Function
 
         Public Function Item(index As Object) As AcadToolbar
-            If TypeOf index Is String Then
-                Dim found = Find(CStr(index))
-                If found Is Nothing Then Throw New ArgumentException("Key not found: " & CStr(index))
-                Return found
-            End If
-            Return list(CInt(index))
+            Return ItemIn(list, index, Function(x) x.Name)
         End Function
 
         Friend Sub Remove(bar As AcadToolbar)

@@ -165,7 +165,6 @@ Namespace Autodesk.AutoCAD.Host
         Public Sub Record(text As String)
             HostLog.Add(text)
             Write(vbLf & "[host] " & text)
-            If String.Equals(text, "_line", StringComparison.OrdinalIgnoreCase) Then LineCommand.Run(AcadApplication.Instance.ActiveDocument)
         End Sub
 
         Public Sub Write(text As String)

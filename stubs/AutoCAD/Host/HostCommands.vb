@@ -1,6 +1,7 @@
 ' Stand-in for the CAD host: the few of its own commands that are done here rather than echoed.
 ' _-boundary makes the closed boundary round a point from the closed outlines already drawn (the
-' region-naming jobs read it back); _pline and _-insert let a user make a drawing to work on.
+' region-naming jobs read it back); _line, which a pen's drawing command starts on the pen's layer;
+' _pline and _-insert let a user make a drawing to work on.
 Imports Autodesk.AutoCAD.Interop
 Imports Autodesk.AutoCAD.Interop.Common
 
@@ -10,7 +11,7 @@ Namespace Autodesk.AutoCAD.Host
 
         Public Function Runs(name As String) As Boolean
             Select Case name.Trim().ToLowerInvariant()
-                Case "_-boundary", "-boundary", "_pline", "pline", "_-insert", "-insert" : Return True
+                Case "_-boundary", "-boundary", "_line", "line", "_pline", "pline", "_-insert", "-insert" : Return True
             End Select
             Return False
         End Function
@@ -20,12 +21,24 @@ Namespace Autodesk.AutoCAD.Host
             Dim doc = AcadApplication.Instance.ActiveDocument
             Select Case name.Trim().ToLowerInvariant().TrimStart("_"c)
                 Case "-boundary" : Boundary(doc)
+                Case "line" : Line(doc)
                 Case "pline" : Pline(doc)
                 Case "-insert"
                     Dim block = CommandLine.Ask("Enter block name:")
                     Dim p = CommandLine.ParsePoint(CommandLine.Ask("Specify insertion point:"))
                     If Not String.IsNullOrWhiteSpace(block) AndAlso p IsNot Nothing Then doc.ModelSpace.InsertBlock(p, block, 1, 1, 1, 0)
             End Select
+        End Sub
+
+        ''' <summary>Points until Enter; each two points make a line.</summary>
+        Private Sub Line(doc As AcadDocument)
+            Dim last = CommandLine.ParsePoint(CommandLine.Ask("Specify first point:"))
+            Do While last IsNot Nothing
+                Dim p = CommandLine.ParsePoint(CommandLine.Ask("Specify next point:"))
+                If p Is Nothing Then Exit Do
+                doc.ModelSpace.AddLine(last, p)
+                last = p
+            Loop
         End Sub
 
         ''' <summary>Points until Enter; C closes the outline.</summary>

@@ -68,6 +68,11 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             End Get
         End Property
 
+        ''' <summary>The managed ids of a table's or a block's objects, in order.</summary>
+        Protected Shared Function IdsOf(objects As IEnumerable) As IEnumerator(Of ObjectId)
+            Return objects.Cast(Of AcadObject)().Select(Function(o) o.ManagedId).ToList().GetEnumerator()
+        End Function
+
         Public Sub UpgradeOpen()
         End Sub
 

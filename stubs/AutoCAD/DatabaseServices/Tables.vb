@@ -48,11 +48,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         End Function
 
         Public Function GetEnumerator() As IEnumerator(Of ObjectId) Implements IEnumerable(Of ObjectId).GetEnumerator
-            Dim l As New List(Of ObjectId)
-            For Each e As AcadEntity In Block
-                l.Add(e.ManagedId)
-            Next
-            Return l.GetEnumerator()
+            Return IdsOf(Block)
         End Function
 
         Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
@@ -87,11 +83,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         End Function
 
         Public Function GetEnumerator() As IEnumerator(Of ObjectId) Implements IEnumerable(Of ObjectId).GetEnumerator
-            Dim l As New List(Of ObjectId)
-            For Each b As AcadBlock In Blocks
-                l.Add(b.ManagedId)
-            Next
-            Return l.GetEnumerator()
+            Return IdsOf(Blocks)
         End Function
 
         Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
@@ -160,11 +152,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             Return Layers.Find(name) IsNot Nothing
         End Function
         Public Function GetEnumerator() As IEnumerator(Of ObjectId) Implements IEnumerable(Of ObjectId).GetEnumerator
-            Dim l As New List(Of ObjectId)
-            For Each x As AcadLayer In Layers
-                l.Add(x.ManagedId)
-            Next
-            Return l.GetEnumerator()
+            Return IdsOf(Layers)
         End Function
         Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
             Return GetEnumerator()

@@ -1,4 +1,5 @@
-' Stand-in for the CAD host: how its collections find an item by name or by index.
+' Stand-in for the CAD host: how its collections find an item by name or by index, and where an
+' item added at a position goes.
 Namespace Autodesk.AutoCAD.Host
 
     Public Module Named
@@ -15,6 +16,13 @@ Namespace Autodesk.AutoCAD.Host
                 Return found
             End If
             Return items(CInt(index))
+        End Function
+
+        ''' <summary>Where an item added at that position goes, as the host takes it: a number is
+        ''' kept within the list, so one past the end appends; anything else appends.</summary>
+        Public Function PositionIn(count As Integer, index As Object) As Integer
+            If index IsNot Nothing AndAlso IsNumeric(index) Then Return Math.Max(0, Math.Min(CInt(index), count))
+            Return count
         End Function
     End Module
 

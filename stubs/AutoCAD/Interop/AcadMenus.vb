@@ -134,13 +134,7 @@ Namespace Autodesk.AutoCAD.Interop
 
         ''' <summary>Position as the host takes it: a number past the end appends.</summary>
         Private Function Insert(index As Object, item As AcadPopupMenuItem) As AcadPopupMenuItem
-            Dim i As Integer
-            If TypeOf index Is String AndAlso Not IsNumeric(index) Then
-                i = items.Count
-            Else
-                i = Math.Max(0, Math.Min(CInt(index), items.Count))
-            End If
-            items.Insert(i, item)
+            items.Insert(PositionIn(items.Count, index), item)
             Return item
         End Function
 
@@ -224,9 +218,7 @@ Namespace Autodesk.AutoCAD.Interop
         ''' empty one, appends.</summary>
         Friend Sub Insert(menu As AcadPopupMenu, index As Object)
             If list.Contains(menu) Then Return
-            Dim i As Integer = list.Count
-            If index IsNot Nothing AndAlso IsNumeric(index) Then i = Math.Max(0, Math.Min(CInt(index), list.Count))
-            list.Insert(i, menu)
+            list.Insert(PositionIn(list.Count, index), menu)
         End Sub
 
         Friend Sub Remove(menu As AcadPopupMenu)

@@ -74,9 +74,7 @@ Namespace Autodesk.AutoCAD.Interop
         End Function
 
         Private Function Insert(index As Object, item As AcadToolbarItem) As AcadToolbarItem
-            Dim i = items.Count
-            If IsNumeric(index) Then i = Math.Max(0, Math.Min(CInt(index), items.Count))
-            items.Insert(i, item)
+            items.Insert(PositionIn(items.Count, index), item)
             Return item
         End Function
 

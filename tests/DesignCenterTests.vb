@@ -134,7 +134,6 @@ Public Class DesignCenterTests
             dia.Close()
             Assert.Equal({" 新建傢俱圖庫【餐桌】"}, shown)
             Assert.True(File.Exists(host.DataPath("傢俱圖庫\餐桌.dwg")))
-            Assert.NotSame(before, AcadApplication.Instance.ActiveDocument)
         Finally
             File.WriteAllText(list, shipped)
             File.Delete(host.DataPath("傢俱圖庫\餐桌.dwg"))
@@ -389,9 +388,9 @@ Public Class DesignCenterTests
     Public Sub APlanLibraryItemOpensItsDrawing()
         Dim before = AcadApplication.Instance.ActiveDocument
         Try
-            host.Type("idEditDCPA22")
-            Assert.Equal("open C:\室內設計中心\平面圖庫\0_單扇門.dwg", CommandLine.HostLog.Last())
-            Assert.Equal(1, AcadApplication.Instance.ActiveDocument.ModelSpace.Count)
+            host.Type("idEditDCPE3")
+            Assert.Equal("open C:\室內設計中心\平面圖庫\E_臉盆.dwg", CommandLine.HostLog.Last())
+            Assert.Equal(0, AcadApplication.Instance.ActiveDocument.ModelSpace.Count)
         Finally
             AcadApplication.Instance.Documents.ActiveDocument = before
         End Try

@@ -172,6 +172,15 @@ Public Class CalculationTests
             Assert.Contains(label, labels)
         Next
         Assert.Contains("%<\AcObjProp Object(%<\_ObjId " & region.ObjectID & ">%).Layer>%", labels)
+        ' A name already in use is refused; 結束 then leaves that layer and its region as they were.
+        host.TypeAnswering(AddressOf HostFixture.CloseIt, "idZA01")
+        dia = Opened(Of Global.draleLia.idRegionLayerNameDia)()
+        Find(Of ComboBox)(dia, "idRegionComboBox").Text = "廚房"
+        Dim messages = Answering(Press("OK"), Sub() Find(Of Button)(dia, "idRegionNameOK").PerformClick())
+        Assert.StartsWith("區域名稱圖層【Z_結構01-廚房】已經存在！", messages.Single())
+        Find(Of Button)(dia, "idQuit").PerformClick()
+        Assert.NotNull(Layer("Z_結構01-廚房"))
+        Assert.Equal("Z_結構01-廚房", region.Layer)
     End Sub
 
     <Fact>
@@ -258,12 +267,14 @@ Public Class CalculationTests
     <Fact>
     Public Sub RenamingARegionLayer()
         StructureArea()
-        host.Drawing.ActiveLayer = host.Drawing.Layers.Add("Z_結構05-客廳")
+        Dim room = Outline("Z_結構05-客廳", 0, 0, 100, 100)
+        host.Drawing.ActiveLayer = Layer("Z_結構05-客廳")
         host.TypeAnswering(AddressOf HostFixture.CloseIt, "idRegionLayerRename")
         Dim dia = Opened(Of Global.draleLia.idRegionLayerRenameDia)()
         Find(Of ComboBox)(dia, "idRegionComboBox").SelectedItem = "主臥室"
         Find(Of Button)(dia, "idRenameOK").PerformClick()
         Assert.Equal("Z_結構05-主臥室", host.Drawing.ActiveLayer.Name)
+        Assert.Equal("Z_結構05-主臥室", room.Layer)
         dia.Close()
     End Sub
 

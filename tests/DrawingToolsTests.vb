@@ -355,12 +355,14 @@ Public Class DrawingToolsTests
         host.Type("idShapeC", "idShape02")
         Opened(Of Global.draleLia.idShapeLayerNameDia)().Close()
         Drawing.ActiveLayer.Name = "S_固定02-客廳-高櫃"
+        Dim outline = AddLine("S_固定02-客廳-高櫃", 0, 0, 10, 10)
         host.Type("idShapeRename")
         Dim dialog = Opened(Of Global.draleLia.idShapeLayerRenameDia)()
         Try
             Control(Of ComboBox)(dialog, "idRegionComboBox").Text = "餐廳"
             Control(Of Button)(dialog, "idRenameOK").PerformClick()
             Assert.Equal("S_固定02-餐廳-高櫃", Drawing.ActiveLayer.Name)
+            Assert.Equal("S_固定02-餐廳-高櫃", outline.Layer)
         Finally
             dialog.Close()
         End Try

@@ -61,6 +61,7 @@ Public Class LayerToolsTests
         Dim file = host.DataPath("轉換檔案\客戶甲.txt")
         host.Drawing.ActiveLayer = host.Drawing.Layers.Item("0")
         host.Drawing.Layers.Find("0_窗戶")?.Delete()
+        Dim window = Insert("窗", "WINDOW", 0)
         Layer("WINDOW", 3)
         host.Type("idLayersAutoRename")
         Dim dia = Opened(Of idLayersExportExchangeDia)()
@@ -73,11 +74,13 @@ Public Class LayerToolsTests
         Answering(DialogResult.OK, Sub() Click(dia, "idExchange"))
         Assert.Null(host.Drawing.Layers.Find("WINDOW"))
         Assert.False(host.Drawing.Layers.Item("0_窗戶").LayerOn)
+        Assert.Equal("0_窗戶", window.Layer)
         Assert.Contains("_LayerP", CommandLine.HostLog.Last())
 
         Answering(DialogResult.OK, Sub() Click(dia, "idRevert"))
         Assert.Null(host.Drawing.Layers.Find("0_窗戶"))
         Assert.NotNull(host.Drawing.Layers.Find("WINDOW"))
+        Assert.Equal("WINDOW", window.Layer)
         dia.Close()
     End Sub
 

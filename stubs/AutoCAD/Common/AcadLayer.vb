@@ -4,7 +4,8 @@ Namespace Autodesk.AutoCAD.Interop.Common
     Public Class AcadLayer
         Inherits AcadObject
         Private _name As String
-        ''' <summary>Renaming refuses layer 0, an empty name and a name already in use, as the host does.</summary>
+        ''' <summary>Renaming refuses layer 0, an empty name and a name already in use, as the host does;
+        ''' the objects on the layer go with it.</summary>
         Public Property Name As String
             Get
                 Return _name
@@ -12,6 +13,11 @@ Namespace Autodesk.AutoCAD.Interop.Common
             Set(value As String)
                 If Document IsNot Nothing AndAlso _name IsNot Nothing AndAlso Not String.Equals(_name, value, StringComparison.OrdinalIgnoreCase) Then
                     If _name = "0" OrElse String.IsNullOrEmpty(value) OrElse Document.Layers.Find(value) IsNot Nothing Then Throw New ArgumentException("Invalid or duplicate layer name: " & value)
+                End If
+                If Document IsNot Nothing AndAlso _name IsNot Nothing Then
+                    For Each e In Objects()
+                        e.Layer = value
+                    Next
                 End If
                 _name = value
             End Set
@@ -36,10 +42,17 @@ Namespace Autodesk.AutoCAD.Interop.Common
             If Document IsNot Nothing Then
                 If Document.ActiveLayer Is Me Then Throw New InvalidOperationException("Object is referenced: current layer")
                 If String.Equals(Name, "0", StringComparison.OrdinalIgnoreCase) Then Throw New InvalidOperationException("Layer 0 can't be deleted")
+                If Objects().Any() Then Throw New InvalidOperationException("Object is referenced: objects on the layer")
                 Document.Layers.Remove(Me)
             End If
             MyBase.Delete()
         End Sub
+
+        ''' <summary>The objects on this layer, in model space, paper space and block definitions.</summary>
+        Private Function Objects() As List(Of AcadEntity)
+            Return Document.Blocks.Cast(Of AcadBlock)().SelectMany(Function(b) b.Cast(Of AcadEntity)()).
+                Where(Function(e) String.Equals(e.Layer, _name, StringComparison.OrdinalIgnoreCase)).ToList()
+        End Function
     End Class
 
     Public Class AcadAcCmColor

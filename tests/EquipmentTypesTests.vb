@@ -59,12 +59,16 @@ Public Class EquipmentTypesTests
             host.TypeQuietly("idDraw" & t.Key)
             Dim commands = Enumerable.Range(1, t.Items).Select(Function(n) "idDraw" & t.Key & n)
             If t.Key = "R" Then commands = commands.Concat(Enumerable.Range(1, 51).Select(Function(n) "idDraw0R" & n))
+            Dim previous As Common.AcadLayer = Nothing
             For Each c In commands
                 Dim since = CommandLine.HostLog.Count
                 host.TypeQuietly(c)
                 Dim current = host.Drawing.ActiveLayer
                 Assert.True(current.Name.StartsWith(t.Key & "_") AndAlso current.LayerOn, c & " → " & current.Name)
                 Assert.True(LastNavigation(since) IsNot Nothing, c & " opened no library")
+                ' The settings file lists every layer of the type, so what the last item drew on stays on.
+                If previous IsNot Nothing Then Assert.True(previous.LayerOn, c & " turned off " & previous.Name)
+                previous = current
             Next
         Next
         ' The existing fixture's layer is shaded; the new one is red, current, and its library opens.

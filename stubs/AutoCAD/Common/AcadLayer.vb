@@ -11,10 +11,9 @@ Namespace Autodesk.AutoCAD.Interop.Common
                 Return _name
             End Get
             Set(value As String)
-                If Document IsNot Nothing AndAlso _name IsNot Nothing AndAlso Not String.Equals(_name, value, StringComparison.OrdinalIgnoreCase) Then
-                    If _name = "0" OrElse String.IsNullOrEmpty(value) OrElse Document.Layers.Find(value) IsNot Nothing Then Throw New ArgumentException("Invalid or duplicate layer name: " & value)
-                End If
                 If Document IsNot Nothing AndAlso _name IsNot Nothing Then
+                    If Not String.Equals(_name, value, StringComparison.OrdinalIgnoreCase) AndAlso
+                        (_name = "0" OrElse String.IsNullOrEmpty(value) OrElse Document.Layers.Find(value) IsNot Nothing) Then Throw New ArgumentException("Invalid or duplicate layer name: " & value)
                     For Each e In Objects()
                         e.Layer = value
                     Next

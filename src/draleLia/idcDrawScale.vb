@@ -80,7 +80,6 @@ Public Class idcDrawScale
     '--- Dimension Scale  --------------------------------------------------------
     <CommandMethod("idDimScaleAll1_30", CommandFlags.Session)>
     Public Sub idDimScaleAll1_30()
-        On Error Resume Next
         Call idDrawScale.idDimScaleAll1_30()
     End Sub
     '--- Dimension Scale  --------------------------------------------------------

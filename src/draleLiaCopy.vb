@@ -230,8 +230,10 @@ Public Class idDesignCenterDia
         Dim idFileName As String = "C:\室內設計中心\" & idDesignCenterBlocksDirectory & "\" & idDesignCenterBlocksFile & ".txt"
         If My.Computer.FileSystem.FileExists(idFileName) = True Then
             '轉換為索引陣列
+            Err.Clear()
             FileOpen(1, idFileName, OpenMode.Input)
             Do Until EOF(1)
+                If Err.Number <> 0 Then Exit Do
                 ' Input stops at a comma as well as at a line end, so a name containing a comma
                 ' becomes two entries.
                 Input(1, idText)
@@ -268,15 +270,23 @@ Public Class idDesignCenterDia
                     ' text.
                     AddHandler idButton(idButN).Click, AddressOf idButton_Click  '按鈕功能
                 End If
+                Err.Clear()
             Loop
             FileClose(1)
         Else
-            ' A missing list file is created with a single "$我的圖庫" tab, then the personal library
-            ' editor opens and this form closes.
+            ' A missing list file is created with a single tab ("$我的圖庫" for a personal library,
+            ' else the library name), then the editor for this library opens and this form closes.
             FileOpen(1, idFileName, OpenMode.Output)
-            PrintLine(1, "$我的圖庫")
+            If idDesignCenterBlocksDirectory.StartsWith("我的圖庫\") Then
+                PrintLine(1, "$我的圖庫")
+            Else
+                PrintLine(1, "$" & idDesignCenterBlocksFile)
+            End If
             FileClose(1)
-            idDesignCenterEditM()
+            Dim idDesignCenterEdit = New Global.draleLia.idDesignCenterEditDia()
+            idDesignCenterEdit.idDesignCenterBlocksDirectory = idDesignCenterBlocksDirectory    '目錄名稱
+            idDesignCenterEdit.idDesignCenterBlocksFile = idDesignCenterBlocksFile    '檔案名稱
+            idDesignCenterEdit.Show()
             Me.Close()
         End If
 

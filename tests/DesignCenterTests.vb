@@ -82,6 +82,22 @@ Public Class DesignCenterTests
     End Sub
 
     <Fact>
+    Public Sub ABuiltInLibraryWithoutItsListStartsItsOwnListAndEditor()
+        Dim list = host.DataPath("索引圖庫\索引圖庫.txt")
+        Dim shipped = File.ReadAllText(list)
+        File.Delete(list)
+        Try
+            host.Type("idDesignCenterI")
+            Dim editor = Opened(Of Global.draleLia.idDesignCenterEditDia)()
+            editor.Close()
+            Assert.Equal("室內設計中心 - 索引圖庫", editor.Text)
+            Assert.Equal("$索引圖庫", File.ReadAllText(list).Trim())
+        Finally
+            File.WriteAllText(list, shipped)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub MyBlocksBrowsesTheActiveGroup()
         Dim group = host.DataPath("我的圖庫\客廳")
         Directory.CreateDirectory(group)

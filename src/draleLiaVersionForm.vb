@@ -20,7 +20,7 @@ Public Class draleLiaVersionForm
             Application.DoEvents()
             System.Threading.Thread.Sleep(1000)
             My.Computer.FileSystem.DeleteFile("C:\ProgramData\Autodesk\ApplicationPlugins\appVersion.data") '刪除版本資料
-            If (appVersionFile = True) Then
+            If (appVersionFile = True AndAlso Err.Number = 0) Then
                 If (draleLiaVersion = appVersion) Then
                     Return
                 Else
@@ -39,6 +39,8 @@ Public Class draleLiaVersionForm
                         Return
                     End If
                 End If
+            Else
+                MsgBox("檢查版本更新失敗，請稍後再試！", MsgBoxStyle.Critical, "draleLia室內設計師")
             End If
         Else
             MsgBox("檢查版本更新需網際網路連線！", MsgBoxStyle.Critical, "draleLia室內設計師")

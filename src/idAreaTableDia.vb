@@ -81,7 +81,7 @@ Public Class idAreaTableDia
     End Sub
 
     Private Sub idTableRegionArea_Click(sender As Object, e As EventArgs) Handles idTableRegionArea.Click
-        On Error Resume Next
+        On Error GoTo TableErr
 
         ' Hidden rather than closed so the user can pick in the drawing; Show at the end brings it
         ' back on every path.
@@ -177,10 +177,9 @@ Public Class idAreaTableDia
                                 ' contain "@".
                                 CellAreaName = Microsoft.VisualBasic.Left(objName, InStr(objName, "@") - 1)
 
-                                ' Expects "number-name"; without "-" the length goes negative, the
-                                ' error is skipped, this cell stays empty and the whole suffix
-                                ' lands in the name column.
-                                obj.Cells(ARowIndex, 0).TextString = Microsoft.VisualBasic.Left(CellAreaName, InStr(CellAreaName, "-") - 1)
+                                ' Expects "number-name"; without "-" this cell stays empty and the
+                                ' whole suffix lands in the name column.
+                                If InStr(CellAreaName, "-") > 0 Then obj.Cells(ARowIndex, 0).TextString = Microsoft.VisualBasic.Left(CellAreaName, InStr(CellAreaName, "-") - 1)
                                 obj.Cells(ARowIndex, 1).TextString = Mid(CellAreaName, InStr(CellAreaName, "-") + 1)
                                 ' 32400 is 180 x 180 and 10000 is 100 x 100, so areas are read as
                                 ' square centimetres: 3240000 gives 100.00 ping and 324.00 square
@@ -223,6 +222,11 @@ Public Class idAreaTableDia
         Me.Show()
 
         '<結束字串> '
+        Exit Sub
+TableErr:
+        MsgBox(Err.Description, vbExclamation, "draleLia室內設計師")
+        idEditor.WriteMessage("無建立表格。")
+        Me.Show()
     End Sub
 
     Private Sub idQuit_Click(sender As Object, e As EventArgs) Handles idQuit.Click

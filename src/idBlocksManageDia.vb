@@ -44,9 +44,13 @@ Public Class idBlocksManageDia
     Private Sub idBlocksManageDia_Load(sender As Object, e As EventArgs) Handles Me.Load
         On Error Resume Next
 
-        ' The block collection also counts the model space and paper space definitions, so a count
-        ' of 2 is taken to mean the drawing has no user block.
-        If ThisDrawing.Blocks.Count = 2 Then
+        ' Layout and anonymous definitions are not counted, so a count of 0 means the drawing has
+        ' no user block.
+        Dim idUserBlockCount As Integer = 0
+        For Each idBlock As Acad.Common.AcadBlock In ThisDrawing.Blocks
+            If Not idBlock.IsLayout AndAlso Not idBlock.Name.StartsWith("*") Then idUserBlockCount += 1
+        Next
+        If idUserBlockCount = 0 Then
             MsgBox("圖面中沒有任何【圖塊】。", MsgBoxStyle.Information, "draleLia室內設計師")
         End If
 
@@ -174,14 +178,16 @@ Public Class idBlocksManageDia
             For Each idObjectID As ObjectId In idObjectIDs
                 ' This is an exact class-name match, so references of derived classes are not
                 ' counted.
-                If idObjectID.ObjectClass.Name = "AcDbBlockReference" Then
+                If idObjectID.ObjectClass.Name = "AcDbBlockReference" AndAlso Not idObjectID.IsErased Then
                     idBlockReference = idTransaction.GetObject(idObjectID, OpenMode.ForRead)
+                    Dim idBlockName As String = idBlockReference.Name
+                    If idBlockReference.IsDynamicBlock Then idBlockName = CType(idTransaction.GetObject(idBlockReference.DynamicBlockTableRecord, OpenMode.ForRead), BlockTableRecord).Name
                     ReDim Preserve idLayerNameList(idBlocksActualyQut)
                     ' The key joins name and layer, so the same block on two layers gives two
                     ' entries with separate counts.
-                    idLayerNameList(idBlocksActualyQut) = idBlockReference.Name & "@" & idBlockReference.Layer
+                    idLayerNameList(idBlocksActualyQut) = idBlockName & "@" & idBlockReference.Layer
                     ReDim Preserve idLayerNameFullList(idBlocksActualyQut)
-                    idLayerNameFullList(idBlocksActualyQut) = idBlockReference.Name & "@" & idBlockReference.Layer
+                    idLayerNameFullList(idBlocksActualyQut) = idBlockName & "@" & idBlockReference.Layer
                     ReDim Preserve idBlockNameList(idBlocksActualyQut)
                     idBlockNameList(idBlocksActualyQut) = idBlockReference.Layer
                     idBlocksActualyQut += 1
@@ -329,7 +335,7 @@ Public Class idBlocksManageDia
 
         '  插入表格
         If idPromptPointResult.Status = PromptStatus.OK Then
-            Using idTransaction As Transaction = idDatabase.TransactionManager.StartTransaction
+            Using idDocumentLock As DocumentLock = idDocument.LockDocument(), idTransaction As Transaction = idDatabase.TransactionManager.StartTransaction
 
                 Dim idBlockTable As BlockTable = TryCast(idTransaction.GetObject(idDatabase.BlockTableId, OpenMode.ForRead), BlockTable)
                 Dim idBlockTableRecord As BlockTableRecord = TryCast(idTransaction.GetObject(idBlockTable(BlockTableRecord.ModelSpace), OpenMode.ForWrite), BlockTableRecord)
@@ -475,13 +481,20 @@ Public Class idBlocksManageDia
             Exit Sub
         End If
 
-        ' Err is cleared so the check below sees only an error raised by the rename. Any such
-        ' error is reported as a name clash.
+        ' Err is cleared so the check below sees only an error raised by the rename. A clash with
+        ' an existing name is reported as such, and any other error shows its description.
         Err.Clear()
         ' Renaming the definition renames all its references. The rebuilt list therefore shows the
         ' new name.
         ThisDrawing.Blocks.Item(idOldBlockNameLabelShow.Text).Name = idNewBlockNameTextBox.Text
         If Err.Number <> 0 Then
+            Dim idRenameError As String = Err.Description
+            Err.Clear()
+            Dim idExistingBlock As Object = ThisDrawing.Blocks.Item(idNewBlockNameTextBox.Text)
+            If Err.Number <> 0 Then
+                MsgBox("新的圖塊名稱【" & idNewBlockNameTextBox.Text & "】錯誤！" & vbCrLf & " " & vbCrLf & idRenameError, MsgBoxStyle.Critical, "draleLia室內設計師")
+                Exit Sub
+            End If
             MsgBox("圖塊名稱【" & idNewBlockNameTextBox.Text & "】已經存在！" & vbCrLf & " " & vbCrLf & "圖面無法建立相同的【圖塊名稱】。", MsgBoxStyle.Critical, "draleLia室內設計師")
             Exit Sub
         End If

@@ -79,6 +79,11 @@ Namespace Autodesk.AutoCAD.Interop.Common
                 Return False
             End Get
         End Property
+        Public ReadOnly Property IsLayout As Boolean
+            Get
+                Return Layout IsNot Nothing
+            End Get
+        End Property
 
         Public Function AddDimAligned(extLine1Point As Object, extLine2Point As Object, textPosition As Object) As AcadDimAligned
             Return AddEntity(New AcadDimAligned With {.ExtLine1Point = extLine1Point, .ExtLine2Point = extLine2Point, .TextPosition = textPosition})

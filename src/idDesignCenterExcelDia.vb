@@ -28,7 +28,7 @@ Public Class idDesignCenterExcelDia
     End Property
 
     Private Sub idDesignCenterDia_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' From here any failing line is skipped and execution continues; the Err.Number checks
+        ' Until Excel is obtained any failing line is skipped and execution continues; the Err.Number checks
         ' after GetObject and CreateObject depend on this.
         On Error Resume Next
         Dim idExcelWorkbookFullName As String = "C:\室內設計中心\" + idDesignCenterBlocksDirectory + "\" + idDesignCenterBlocksFile + ".xlsx"
@@ -52,6 +52,7 @@ Public Class idDesignCenterExcelDia
                 End If
             End If
 
+            On Error GoTo idExcelError
             idExcel.Application.Visible = False
             Dim idWorkbook = idExcel.Workbooks.Open(idExcelWorkbookFullName)
             Dim idWorksheet = idWorkbook.Worksheets(1)
@@ -104,6 +105,11 @@ Public Class idDesignCenterExcelDia
             Me.Text = "室內設計中心 - " + idExcelWorksheetsName
 
         End If
+        Exit Sub
+idExcelError:
+        idEditor.WriteMessage("【我的圖庫】開啟錯誤！" + Err.Description)
+        MsgBox("【我的圖庫】開啟錯誤！" + vbCrLf + Err.Description, MsgBoxStyle.Critical, "draleLia室內設計師")
+        Close()
     End Sub
 
 

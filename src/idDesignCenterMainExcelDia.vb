@@ -58,6 +58,11 @@ Public Class idDesignCenterMainExcelDia
         idExcel.Application.Visible = False
         Dim idExcelWorkbooks = idExcel.Workbooks.Open(idDCExcelName)
         Dim idExcelWorksheets = idExcelWorkbooks.Worksheets(1)
+        If Err.Number <> 0 Then
+            idExcelWorkbooks.Close(False)
+            MsgBox("【我的圖庫】系統錯誤！" & vbCrLf & "請重新安裝【我的圖庫】系統。", MsgBoxStyle.Critical, "draleLia室內設計師")
+            Exit Sub
+        End If
 
         idExcelWorksheetsName = idExcelWorksheets.Name
         idBlocksExcelEdit.Text = idExcelWorksheetsName
@@ -108,9 +113,9 @@ Public Class idDesignCenterMainExcelDia
         ' the sheet name.
         Dim idFolder As String = "C:\室內設計中心\我的圖庫\" & sender.Text
         Dim idFile As String = "C:\室內設計中心\我的圖庫\" & sender.Text & "\" & sender.Text & ".xlsx"
-        ' The workbook is built only when the folder is new; an existing folder is taken as
+        ' The workbook is built only when its file is missing; an existing file is taken as
         ' already set up.
-        If My.Computer.FileSystem.DirectoryExists(idFolder) = False Then
+        If My.Computer.FileSystem.FileExists(idFile) = False Then
             My.Computer.FileSystem.CreateDirectory(idFolder)
             Err.Clear()
             Dim idBillofMaterialsExcel = GetObject(, "Excel.Application")
@@ -142,7 +147,12 @@ Public Class idDesignCenterMainExcelDia
                 .Columns("A").Font.Size = 12
                 .Range("A1:A1").Font.Bold = True
             End With
-            idBillofMaterialsExcelBook.SaveAs(Filename:=idFile)
+            If Err.Number = 0 Then idBillofMaterialsExcelBook.SaveAs(Filename:=idFile)
+            If Err.Number <> 0 Then
+                idBillofMaterialsExcelBook.Close(False)
+                MsgBox(idExcelWorksheetsName & " 建置【" & sender.Text & "】圖庫失敗！", MsgBoxStyle.Critical, "draleLia室內設計師")
+                Exit Sub
+            End If
             idBillofMaterialsExcelBook.Close
             ' The workbook is saved and closed first, then reopened visibly from its saved path
             ' for editing.

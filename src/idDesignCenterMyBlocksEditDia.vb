@@ -141,7 +141,13 @@ Public Class idDesignCenterMyBlocksEditDia
         Dim idDESTINATION As String = idRenameTextBox.Text & ".txt"
 
         My.Computer.FileSystem.RenameFile(idSOURCE, idDESTINATION)
+        If My.Computer.FileSystem.FileExists(idSOURCE) Then Exit Sub
+        Err.Clear()
         My.Computer.FileSystem.RenameDirectory("C:\室內設計中心\我的圖庫\" & idDCMyBlocksName.Text, idRenameTextBox.Text)
+        If Err.Number <> 0 Then
+            My.Computer.FileSystem.RenameFile("C:\室內設計中心\我的圖庫\" & idDCMyBlocksName.Text & "\" & idDESTINATION, idDCMyBlocksName.Text & ".txt")
+            Exit Sub
+        End If
 
 
         ' The renamed group becomes the active group, whichever group was active before.
@@ -218,7 +224,9 @@ Public Class idDesignCenterMyBlocksEditDia
         If MsgBox("您確定要刪除【" & idDeleteName.Text & "】圖庫組？", MsgBoxStyle.Question + MsgBoxStyle.OkCancel, "draleLia室內設計師") = MsgBoxResult.Cancel Then Exit Sub
 
         ' The folder goes to the Recycle Bin, with the shell's progress and confirmation dialogs.
+        Err.Clear()
         My.Computer.FileSystem.DeleteDirectory("C:\室內設計中心\我的圖庫\" & idDeleteName.Text, FileIO.UIOption.AllDialogs, FileIO.RecycleOption.SendToRecycleBin)
+        If Err.Number <> 0 Then Exit Sub
         ' The active-group file is emptied after any delete, so no group is active until OK or
         ' Edit writes one.
         FileOpen(1, "C:\室內設計中心\我的圖庫\我的圖庫組.txt", Microsoft.VisualBasic.OpenMode.Output)

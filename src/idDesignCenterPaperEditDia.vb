@@ -52,7 +52,7 @@ Public Class idDesignCenterPaperEditDia
         idRenameTextBox.Text = idPaperListBox.Text
         idNewTextBox.Text = ""
         idDeleteName.Text = idPaperListBox.Text
-        idEditPaper.Text = "編輯 " & idMyPaperName
+        idEditPaper.Text = "編輯 " & idPaperListBox.Text
     End Sub
 
     Private Sub idPaperListBox_SelectedIndexChanged(sender As Object, e As EventArgs) Handles idPaperListBox.SelectedIndexChanged
@@ -107,6 +107,10 @@ Public Class idDesignCenterPaperEditDia
         End If
         ' RenameDirectory takes a bare name, not a path, so the text box value is passed as is.
         My.Computer.FileSystem.RenameDirectory("C:\室內設計中心\我的圖紙\" & idDCPaperName.Text, idRenameTextBox.Text)
+        If Not My.Computer.FileSystem.DirectoryExists("C:\室內設計中心\我的圖紙\" & idRenameTextBox.Text) Then
+            MsgBox("更名圖紙組失敗！", vbCritical, "draleLia室內設計師")
+            Return
+        End If
         ' The renamed set stays active, so the saved name follows the new folder name.
         FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Output)
         PrintLine(1, idRenameTextBox.Text)
@@ -141,7 +145,12 @@ Public Class idDesignCenterPaperEditDia
         End If
         ' The new set starts as a full copy of the selected set. The target was checked as absent
         ' above.
+        Err.Clear()
         My.Computer.FileSystem.CopyDirectory("C:\室內設計中心\我的圖紙\" & idDCPaperName.Text, "C:\室內設計中心\我的圖紙\" & idNewTextBox.Text, True)
+        If Err.Number <> 0 Then
+            MsgBox("新建圖紙組失敗！", vbCritical, "draleLia室內設計師")
+            Return
+        End If
         FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Output)
         PrintLine(1, idNewTextBox.Text)
         FileClose(1)
@@ -178,6 +187,9 @@ Public Class idDesignCenterPaperEditDia
         ' The folder goes to the recycle bin with the shell dialogs, so a deleted set can still be
         ' restored.
         My.Computer.FileSystem.DeleteDirectory("C:\室內設計中心\我的圖紙\" & idDeleteName.Text, FileIO.UIOption.AllDialogs, FileIO.RecycleOption.SendToRecycleBin)
+        If My.Computer.FileSystem.DirectoryExists("C:\室內設計中心\我的圖紙\" & idDeleteName.Text) Then
+            Return
+        End If
         FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Output)
         ' After a delete, the active set falls back to the default set, which this dialog never
         ' renames or deletes.

@@ -39,15 +39,16 @@ Module idDrawRef
             Dim idRefCounter As Integer = 0
             ' Each record is four fields read in order: layer name, colour, line type, on/off.
             Do While Not EOF(1) 'Check for end of file.
+                Err.Clear()
                 Input(1, idXLayerName)
                 Input(1, idXColor)
                 Input(1, idXLineType)
                 Input(1, idXOnOff)
                 ' This counts records, not physical lines.
                 idRefCounter += 1
-                ' A colour of 0, or an empty name or line type, stops the whole run; records
-                ' already applied stay applied.
-                If idXLayerName = "" Or idXColor = 0 Or idXLineType = "" Then
+                ' A field that cannot be read, a colour of 0, or an empty name or line type, stops
+                ' the whole run; records already applied stay applied.
+                If Err.Number <> 0 Or idXLayerName = "" Or idXColor = 0 Or idXLineType = "" Then
                     MsgBox(idRefFile & " 檔案不正確。" & vbCrLf & "第 " & idRefCounter & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbCritical, "draleLia室內設計師")
                     ' File number 1 is freed before returning so the next command can open its own
                     ' file.

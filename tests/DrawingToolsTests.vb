@@ -111,6 +111,21 @@ Public Class DrawingToolsTests
     End Sub
 
     <Fact>
+    Public Sub AnOverlayColourThatCannotBeReadStopsInsteadOfTakingThePreviousRecords()
+        Dim file = host.DataPath("我的圖面\繪圖參考圖面\DrawRefR_繪圖參考景觀設施.txt")
+        Dim original = IO.File.ReadAllText(file)
+        Layer("R_花台", 3)
+        Try
+            IO.File.WriteAllText(file, """R_水池"",8,""CONTINUOUS"",#TRUE#" & vbCrLf & """R_花台"",綠,""CONTINUOUS"",#TRUE#")
+            Dim messages = host.TypeAnswering(Answer(DialogResult.OK), "idDrawRefR")
+            Assert.Contains("第 2 行錯誤", messages.Single())
+            Assert.Equal(3, CInt(Drawing.Layers.Item("R_花台").color))
+        Finally
+            IO.File.WriteAllText(file, original)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DrawingAWallAppliesTheWallGroup()
         Layer("0_原隔間牆", 5, False)
         host.Type("idDrawA3")

@@ -40,9 +40,8 @@ Module idDrawScale
     ''' </summary>
     Public Sub idDimScaleCM()
 
-        ' With errors ignored, a failing COM call is skipped and the message box still appears. So
-        ' the message does not prove the setting took effect. This holds for every method in this
-        ' module.
+        ' With errors ignored, a failing COM call is skipped; the error is then shown in place of
+        ' the message box. This holds for every method in this module.
         On Error Resume Next
         ' Model space is made active before any command text is queued, so the settings string
         ' starts from model space.
@@ -55,6 +54,7 @@ Module idDrawScale
         ThisDrawing.SendCommand("_tilemode 1 " &
                               "_dimlfac 1 " &
                               "_-dimstyle _apply _all " & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		' SendCommand queues text for the command line. This message box can appear before the
 		' queued commands have finished running.
 		MsgBox("    標註單位：公分 cm       " & vbCrLf & _
@@ -69,6 +69,7 @@ Module idDrawScale
         ThisDrawing.SendCommand("_tilemode 1 " &
                               "_dimlfac 10 " &
                               "_-dimstyle _apply _all " & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註單位：公釐 mm       " & vbCrLf & _
 			   "    標註範圍：整張圖面     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -88,6 +89,7 @@ Module idDrawScale
         ThisDrawing.SendCommand("_tilemode 1 " &
                               "_dimscale 1/10 " &
                               "_-dimstyle _apply _all " & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 1        " & vbCrLf & _
 			   "    標註範圍：整張圖面     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -100,6 +102,7 @@ Module idDrawScale
         ThisDrawing.SendCommand("_tilemode 1 " &
                               "_dimscale 2/10 " &
                               "_-dimstyle _apply _all " & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 2        " & vbCrLf & _
 			   "    標註範圍：整張圖面     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -112,6 +115,7 @@ Module idDrawScale
         ThisDrawing.SendCommand("_tilemode 1 " &
                               "_dimscale 3/10 " &
                               "_-dimstyle _apply _all " & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 3        " & vbCrLf & _
 			   "    標註範圍：整張圖面     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -124,6 +128,7 @@ Module idDrawScale
         ThisDrawing.SendCommand("_tilemode 1 " &
                               "_dimscale 4/10 " &
                               "_-dimstyle _apply _all " & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 4        " & vbCrLf & _
 			   "    標註範圍：整張圖面     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -136,6 +141,7 @@ Module idDrawScale
         ThisDrawing.SendCommand("_tilemode 1 " &
                               "_dimscale 5/10 " &
                               "_-dimstyle _apply _all " & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 5        " & vbCrLf & _
 			   "    標註範圍：整張圖面     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -148,6 +154,7 @@ Module idDrawScale
         ThisDrawing.SendCommand("_tilemode 1 " &
                               "_dimscale 6/10 " &
                               "_-dimstyle _apply _all " & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 6        " & vbCrLf & _
 			   "    標註範圍：整張圖面     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -160,6 +167,7 @@ Module idDrawScale
         ThisDrawing.SendCommand("_tilemode 1 " &
                               "_dimscale 8/10 " &
                               "_-dimstyle _apply _all " & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 8        " & vbCrLf & _
 			   "    標註範圍：整張圖面     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -176,6 +184,7 @@ Module idDrawScale
         ThisDrawing.SendCommand("_tilemode 1 " &
                               "_dimscale 1 " &
                               "_-dimstyle _apply _all " & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 10       " & vbCrLf & _
 			   "    標註範圍：整張圖面     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -188,6 +197,7 @@ Module idDrawScale
         ThisDrawing.SendCommand("_tilemode 1 " &
                               "_dimscale 2 " &
                               "_-dimstyle _apply _all " & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 20       " & vbCrLf & _
 			   "    標註範圍：整張圖面     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -200,6 +210,7 @@ Module idDrawScale
         ThisDrawing.SendCommand("_tilemode 1 " &
                               "_dimscale 3 " &
                               "_-dimstyle _apply _all " & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 30       " & vbCrLf & _
 			   "    標註範圍：整張圖面     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -212,6 +223,7 @@ Module idDrawScale
         ThisDrawing.SendCommand("_tilemode 1 " &
                               "_dimscale 4 " &
                               "_-dimstyle _apply _all " & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 40       " & vbCrLf & _
 			   "    標註範圍：整張圖面     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -224,6 +236,7 @@ Module idDrawScale
         ThisDrawing.SendCommand("_tilemode 1 " &
                               "_dimscale 5 " &
                               "_-dimstyle _apply _all " & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 50       " & vbCrLf & _
 			   "    標註範圍：整張圖面     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -236,6 +249,7 @@ Module idDrawScale
         ThisDrawing.SendCommand("_tilemode 1 " &
                               "_dimscale 6 " &
                               "_-dimstyle _apply _all " & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 60       " & vbCrLf & _
 			   "    標註範圍：整張圖面     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -248,6 +262,7 @@ Module idDrawScale
         ThisDrawing.SendCommand("_tilemode 1 " &
                               "_dimscale 8 " &
                               "_-dimstyle _apply _all " & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 80       " & vbCrLf & _
 			   "    標註範圍：整張圖面     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -260,6 +275,7 @@ Module idDrawScale
         ThisDrawing.SendCommand("_tilemode 1 " &
                               "_dimscale 10 " &
                               "_-dimstyle _apply _all " & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 100      " & vbCrLf & _
 			   "    標註範圍：整張圖面     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -272,6 +288,7 @@ Module idDrawScale
         ThisDrawing.SendCommand("_tilemode 1 " &
                               "_dimscale 12 " &
                               "_-dimstyle _apply _all " & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 120      " & vbCrLf & _
 			   "    標註範圍：整張圖面     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -284,6 +301,7 @@ Module idDrawScale
         ThisDrawing.SendCommand("_tilemode 1 " &
                               "_dimscale 15 " &
                               "_-dimstyle _apply _all " & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 150      " & vbCrLf & _
 			   "    標註範圍：整張圖面     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -296,6 +314,7 @@ Module idDrawScale
         ThisDrawing.SendCommand("_tilemode 1 " &
                               "_dimscale 18 " &
                               "_-dimstyle _apply _all " & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 180      " & vbCrLf & _
 			   "    標註範圍：整張圖面     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -308,6 +327,7 @@ Module idDrawScale
         ThisDrawing.SendCommand("_tilemode 1 " &
                               "_dimscale 20 " &
                               "_-dimstyle _apply _all " & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 200      " & vbCrLf & _
 			   "    標註範圍：整張圖面     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -320,6 +340,7 @@ Module idDrawScale
         ThisDrawing.SendCommand("_tilemode 1 " &
                               "_dimscale 25 " &
                               "_-dimstyle _apply _all " & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 250      " & vbCrLf & _
 			   "    標註範圍：整張圖面     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -332,6 +353,7 @@ Module idDrawScale
         ThisDrawing.SendCommand("_tilemode 1 " &
                               "_dimscale 30 " &
                               "_-dimstyle _apply _all " & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 300      " & vbCrLf & _
 			   "    標註範圍：整張圖面     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -344,6 +366,7 @@ Module idDrawScale
         ThisDrawing.SendCommand("_tilemode 1 " &
                               "_dimscale 40 " &
                               "_-dimstyle _apply _all " & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 400      " & vbCrLf & _
 			   "    標註範圍：整張圖面     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -356,6 +379,7 @@ Module idDrawScale
         ThisDrawing.SendCommand("_tilemode 1 " &
                               "_dimscale 50 " &
                               "_-dimstyle _apply _all " & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 500      " & vbCrLf & _
 			   "    標註範圍：整張圖面     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -368,6 +392,7 @@ Module idDrawScale
         ThisDrawing.SendCommand("_tilemode 1 " &
                               "_dimscale 60 " &
                               "_-dimstyle _apply _all " & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 600      " & vbCrLf & _
 			   "    標註範圍：整張圖面     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -380,6 +405,7 @@ Module idDrawScale
         ThisDrawing.SendCommand("_tilemode 1 " &
                               "_dimscale 80 " &
                               "_-dimstyle _apply _all " & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 800      " & vbCrLf & _
 			   "    標註範圍：整張圖面     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -392,6 +418,7 @@ Module idDrawScale
         ThisDrawing.SendCommand("_tilemode 1 " &
                               "_dimscale 100 " &
                               "_-dimstyle _apply _all " & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 1000     " & vbCrLf & _
 			   "    標註範圍：整張圖面     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -403,6 +430,7 @@ Module idDrawScale
         ' drawing keep their size, and only dimensions drawn afterwards use the new value. The
         ' space is not switched either, so this acts in whichever space is current.
         ThisDrawing.SendCommand("_dimscale 1/10" & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 1        " & vbCrLf & _
 			   "    標註範圍：單一圖形     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -411,6 +439,7 @@ Module idDrawScale
 
         On Error Resume Next
         ThisDrawing.SendCommand("_dimscale 2/10" & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 2        " & vbCrLf & _
 			   "    標註範圍：單一圖形     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -419,6 +448,7 @@ Module idDrawScale
 
         On Error Resume Next
         ThisDrawing.SendCommand("_dimscale 3/10" & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 3        " & vbCrLf & _
 			   "    標註範圍：單一圖形     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -427,6 +457,7 @@ Module idDrawScale
 
         On Error Resume Next
         ThisDrawing.SendCommand("_dimscale 4/10" & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 4        " & vbCrLf & _
 			   "    標註範圍：單一圖形     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -435,6 +466,7 @@ Module idDrawScale
 
         On Error Resume Next
         ThisDrawing.SendCommand("_dimscale 5/10" & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 5        " & vbCrLf & _
 			   "    標註範圍：單一圖形     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -443,6 +475,7 @@ Module idDrawScale
 
         On Error Resume Next
         ThisDrawing.SendCommand("_dimscale 6/10" & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 6        " & vbCrLf & _
 			   "    標註範圍：單一圖形     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -451,6 +484,7 @@ Module idDrawScale
 
         On Error Resume Next
         ThisDrawing.SendCommand("_dimscale 8/10" & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 8        " & vbCrLf & _
 			   "    標註範圍：單一圖形     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -463,6 +497,7 @@ Module idDrawScale
 
         On Error Resume Next
         ThisDrawing.SendCommand("_dimscale 1" & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 10       " & vbCrLf & _
 			   "    標註範圍：單一圖形     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -471,6 +506,7 @@ Module idDrawScale
 
         On Error Resume Next
         ThisDrawing.SendCommand("_dimscale 2" & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 20       " & vbCrLf & _
 			   "    標註範圍：單一圖形     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -479,6 +515,7 @@ Module idDrawScale
 
         On Error Resume Next
         ThisDrawing.SendCommand("_dimscale 3" & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 30       " & vbCrLf & _
 			   "    標註範圍：單一圖形     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -487,6 +524,7 @@ Module idDrawScale
 
         On Error Resume Next
         ThisDrawing.SendCommand("_dimscale 4" & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 40       " & vbCrLf & _
 			   "    標註範圍：單一圖形     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -495,6 +533,7 @@ Module idDrawScale
 
         On Error Resume Next
         ThisDrawing.SendCommand("_dimscale 5" & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 50       " & vbCrLf & _
 			   "    標註範圍：單一圖形     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -503,6 +542,7 @@ Module idDrawScale
 
         On Error Resume Next
         ThisDrawing.SendCommand("_dimscale 6" & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 60       " & vbCrLf & _
 			   "    標註範圍：單一圖形     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -511,6 +551,7 @@ Module idDrawScale
 
         On Error Resume Next
         ThisDrawing.SendCommand("_dimscale 8" & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 80       " & vbCrLf & _
 			   "    標註範圍：單一圖形     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -519,6 +560,7 @@ Module idDrawScale
 
         On Error Resume Next
         ThisDrawing.SendCommand("_dimscale 10" & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 100      " & vbCrLf & _
 			   "    標註範圍：單一圖形     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -527,6 +569,7 @@ Module idDrawScale
 
         On Error Resume Next
         ThisDrawing.SendCommand("_dimscale 12" & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 120      " & vbCrLf & _
 			   "    標註範圍：單一圖形     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -535,6 +578,7 @@ Module idDrawScale
 
         On Error Resume Next
         ThisDrawing.SendCommand("_dimscale 15" & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 150      " & vbCrLf & _
 			   "    標註範圍：單一圖形     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -543,6 +587,7 @@ Module idDrawScale
 
         On Error Resume Next
         ThisDrawing.SendCommand("_dimscale 18" & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 180      " & vbCrLf & _
 			   "    標註範圍：單一圖形     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -551,6 +596,7 @@ Module idDrawScale
 
         On Error Resume Next
         ThisDrawing.SendCommand("_dimscale 20" & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 200      " & vbCrLf & _
 			   "    標註範圍：單一圖形     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -559,6 +605,7 @@ Module idDrawScale
 
         On Error Resume Next
         ThisDrawing.SendCommand("_dimscale 25" & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 250      " & vbCrLf & _
 			   "    標註範圍：單一圖形     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -567,6 +614,7 @@ Module idDrawScale
 
         On Error Resume Next
         ThisDrawing.SendCommand("_dimscale 30" & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 300      " & vbCrLf & _
 			   "    標註範圍：單一圖形     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -575,6 +623,7 @@ Module idDrawScale
 
         On Error Resume Next
         ThisDrawing.SendCommand("_dimscale 40" & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 400      " & vbCrLf & _
 			   "    標註範圍：單一圖形     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -583,6 +632,7 @@ Module idDrawScale
 
         On Error Resume Next
         ThisDrawing.SendCommand("_dimscale 50" & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 500      " & vbCrLf & _
 			   "    標註範圍：單一圖形     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -591,6 +641,7 @@ Module idDrawScale
 
         On Error Resume Next
         ThisDrawing.SendCommand("_dimscale 60" & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 600      " & vbCrLf & _
 			   "    標註範圍：單一圖形     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -599,6 +650,7 @@ Module idDrawScale
 
         On Error Resume Next
         ThisDrawing.SendCommand("_dimscale 80" & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 800      " & vbCrLf & _
 			   "    標註範圍：單一圖形     ", vbOKOnly, "draleLia室內設計師")
 	End Sub
@@ -607,6 +659,7 @@ Module idDrawScale
 
         On Error Resume Next
         ThisDrawing.SendCommand("_dimscale 100" & vbCr)
+		If Err.Number <> 0 Then MsgBox(Err.Description, vbOKOnly, "draleLia室內設計師") : Exit Sub
 		MsgBox("    標註比例：1 / 1000      " & vbCrLf & _
 			   "    標註範圍：單一圖形     ", vbOKOnly, "draleLia室內設計師")
 	End Sub

@@ -146,9 +146,9 @@ Module idDrawToolBars
 
         MyToolbarButton = MyToolbar.AddSeparator(MyToolbar.Count + 1)
 
-        ' DIESEL expression: it reads XCLIPFRAME and sends the command that sets the other value,
-        ' so one button toggles between 0 and 1.
-        MyToolbarButton = MyToolbar.AddToolbarButton(MyToolbar.Count + 1, "開關平面圖顯示框", "開關平面圖顯示框", "$M=$(if,$(eq,$(getvar,xclipframe),1)," & Chr(3) & Chr(3) & "_xclipframe 0," & Chr(3) & Chr(3) & "_xclipframe 1) ")
+        ' DIESEL expression: it reads XCLIPFRAME and sends the command that sets the other value:
+        ' 0 gives 1, and any other value, such as 1 or 2, gives 0.
+        MyToolbarButton = MyToolbar.AddToolbarButton(MyToolbar.Count + 1, "開關平面圖顯示框", "開關平面圖顯示框", "$M=$(if,$(eq,$(getvar,xclipframe),0)," & Chr(3) & Chr(3) & "_xclipframe 1," & Chr(3) & Chr(3) & "_xclipframe 0) ")
         MyToolbarButton.SetBitmaps(".\idIcons\idPlanViewOnOff.bmp", ".\idIcons\idPlanViewOnOff.bmp")
 
         MyToolbarButton = MyToolbar.AddToolbarButton(MyToolbar.Count + 1, "顯示天花配置圖", "顯示天花配置圖", "idDrawViewB" & vbCr)
@@ -378,7 +378,7 @@ Module idDrawToolBars
 
         ' HPBOUND 1 makes BOUNDARY create a polyline instead of a region; the hyphen form runs at
         ' the command line without the dialog.
-        ThisDrawing.SetVariable("HPBOUND", 1)
+        ThisDrawing.SetVariable("HPBOUND", CShort(1))
         ThisDrawing.SendCommand("_-boundary" & vbCr)
 
     End Sub
@@ -395,6 +395,7 @@ Module idDrawToolBars
         ' A view button may have switched this layer off; it is turned on before it becomes
         ' current.
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
         ' The carriage return acts as Enter, starting the command as if typed.
         ThisDrawing.SendCommand("_line" & vbCr)
@@ -409,6 +410,7 @@ Module idDrawToolBars
         MyLayer.color = 2
         MyLayer.Linetype = "CONTINUOUS"
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
         ThisDrawing.SendCommand("_line" & vbCr)
 
@@ -422,6 +424,7 @@ Module idDrawToolBars
         MyLayer.color = 3
         MyLayer.Linetype = "CONTINUOUS"
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
         ThisDrawing.SendCommand("_line" & vbCr)
 
@@ -435,6 +438,7 @@ Module idDrawToolBars
         MyLayer.color = 4
         MyLayer.Linetype = "CONTINUOUS"
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
         ThisDrawing.SendCommand("_line" & vbCr)
 
@@ -448,6 +452,7 @@ Module idDrawToolBars
         MyLayer.color = 5
         MyLayer.Linetype = "CONTINUOUS"
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
         ThisDrawing.SendCommand("_line" & vbCr)
 
@@ -461,6 +466,7 @@ Module idDrawToolBars
         MyLayer.color = 6
         MyLayer.Linetype = "CONTINUOUS"
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
         ThisDrawing.SendCommand("_line" & vbCr)
 
@@ -474,6 +480,7 @@ Module idDrawToolBars
         MyLayer.color = 7
         MyLayer.Linetype = "CONTINUOUS"
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
         ThisDrawing.SendCommand("_line" & vbCr)
 
@@ -487,6 +494,7 @@ Module idDrawToolBars
         MyLayer.color = 8
         MyLayer.Linetype = "CONTINUOUS"
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
         ThisDrawing.SendCommand("_line" & vbCr)
 
@@ -500,6 +508,7 @@ Module idDrawToolBars
         MyLayer.color = 9
         MyLayer.Linetype = "CONTINUOUS"
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
         ThisDrawing.SendCommand("_line" & vbCr)
 
@@ -513,6 +522,7 @@ Module idDrawToolBars
         MyLayer.color = 12
         MyLayer.Linetype = "CONTINUOUS"
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
         ThisDrawing.SendCommand("_line" & vbCr)
 
@@ -542,6 +552,7 @@ Module idDrawToolBars
         ' that.
         MyLayer.Linetype = "HIDDEN"
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
         ThisDrawing.SendCommand("_line" & vbCr)
 
@@ -567,6 +578,7 @@ Module idDrawToolBars
         MyLayer.color = 9
         MyLayer.Linetype = "CENTER"
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
         ThisDrawing.SendCommand("_line" & vbCr)
 
@@ -580,6 +592,7 @@ Module idDrawToolBars
         MyLayer.color = 9
         MyLayer.Linetype = "CONTINUOUS"
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
         ' Unlike the other pens this starts no drawing command. It shows the named toolbar, so
         ' dimensions drawn from it land on the current layer T13.
@@ -607,6 +620,7 @@ Module idDrawToolBars
         MyLayer.color = 8
         MyLayer.Linetype = "HIDDEN"
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
         ThisDrawing.SendCommand("_line" & vbCr)
 
@@ -632,6 +646,7 @@ Module idDrawToolBars
         MyLayer.color = 1
         MyLayer.Linetype = "DIVIDE2"
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
         ThisDrawing.SendCommand("_rectang" & vbCr)
 
@@ -645,6 +660,7 @@ Module idDrawToolBars
         MyLayer.color = 8
         MyLayer.Linetype = "CONTINUOUS"
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
         ThisDrawing.SendCommand("_mtext" & vbCr)
 
@@ -658,6 +674,7 @@ Module idDrawToolBars
         MyLayer.color = 8
         MyLayer.Linetype = "CONTINUOUS"
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
         ThisDrawing.SendCommand("_dtext" & vbCr)
 
@@ -671,6 +688,7 @@ Module idDrawToolBars
         MyLayer.color = 7
         MyLayer.Linetype = "CONTINUOUS"
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
         ' Opens DesignCenter at the hatch pattern file so a pattern can be dragged in; the hatch
         ' is created on the current layer.
@@ -689,6 +707,7 @@ Module idDrawToolBars
         MyLayer.color = 250
         MyLayer.Linetype = "CONTINUOUS"
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
         ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
 
@@ -703,6 +722,7 @@ Module idDrawToolBars
         MyLayer.color = 251
         MyLayer.Linetype = "CONTINUOUS"
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
         ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
 
@@ -717,6 +737,7 @@ Module idDrawToolBars
         MyLayer.color = 252
         MyLayer.Linetype = "CONTINUOUS"
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
         ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
 
@@ -731,6 +752,7 @@ Module idDrawToolBars
         MyLayer.color = 253
         MyLayer.Linetype = "CONTINUOUS"
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
         ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
 
@@ -745,6 +767,7 @@ Module idDrawToolBars
         MyLayer.color = 254
         MyLayer.Linetype = "CONTINUOUS"
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
         ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
 
@@ -759,6 +782,7 @@ Module idDrawToolBars
         MyLayer.color = 255
         MyLayer.Linetype = "CONTINUOUS"
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
         ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
 
@@ -781,6 +805,7 @@ Module idDrawToolBars
         MyLayer.color = 7
         MyLayer.Linetype = "CONTINUOUS"
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
 
         Dim MyName As String = ""
@@ -794,13 +819,14 @@ Module idDrawToolBars
             FileOpen(1, txtFile, Microsoft.VisualBasic.OpenMode.Input)
             Dim i As Integer = 0
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, MyName)
                 Input(1, MyColor)
                 Input(1, MyLineType)
                 Input(1, Mybool)
                 i = i + 1
                 ' Colour 0 is rejected together with an empty name or linetype.
-                If (MyName = "" Or MyColor = 0 Or MyLineType = "") Then
+                If (Err.Number <> 0 Or MyName = "" Or MyColor = 0 Or MyLineType = "") Then
                     MsgBox(txtFile & " 檔案不正確。" & Chr(13) & Chr(10) & "第 " & CStr(i) & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbCritical, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", txtFile)
@@ -828,12 +854,13 @@ Module idDrawToolBars
             FileOpen(1, txtFile, Microsoft.VisualBasic.OpenMode.Input)
             Dim i As Integer = 0
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, MyName)
                 Input(1, MyColor)
                 Input(1, MyLineType)
                 Input(1, Mybool)
                 i = i + 1
-                If (MyName = "" Or MyColor = 0 Or MyLineType = "") Then
+                If (Err.Number <> 0 Or MyName = "" Or MyColor = 0 Or MyLineType = "") Then
                     MsgBox(txtFile & " 檔案不正確。" & Chr(13) & Chr(10) & "第 " & CStr(i) & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbCritical, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", txtFile)
@@ -877,6 +904,7 @@ Module idDrawToolBars
         MyLayer.color = 7
         MyLayer.Linetype = "CONTINUOUS"
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
 
         Dim MyName As String = ""
@@ -892,6 +920,7 @@ Module idDrawToolBars
             FileOpen(1, txtFile, Microsoft.VisualBasic.OpenMode.Input)
             Dim i As Integer = 0
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, MyName)
                 Input(1, MyColor)
                 Input(1, MyLineType)
@@ -901,7 +930,7 @@ Module idDrawToolBars
                 ' linetype and on/off flag. i counts records, not text lines. One bad record stops
                 ' the whole view: the file is closed, opened in Notepad and the sub returns. That
                 ' skips the second file and the Regen, and the layers switched off above stay off.
-                If (MyName = "" Or MyColor = 0 Or MyLineType = "") Then
+                If (Err.Number <> 0 Or MyName = "" Or MyColor = 0 Or MyLineType = "") Then
                     MsgBox(txtFile & " 檔案不正確。" & Chr(13) & Chr(10) & "第 " & CStr(i) & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbCritical, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", txtFile)
@@ -934,12 +963,13 @@ Module idDrawToolBars
             FileOpen(1, txtFile, Microsoft.VisualBasic.OpenMode.Input)
             Dim i As Integer = 0
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, MyName)
                 Input(1, MyColor)
                 Input(1, MyLineType)
                 Input(1, Mybool)
                 i = i + 1
-                If (MyName = "" Or MyColor = 0 Or MyLineType = "") Then
+                If (Err.Number <> 0 Or MyName = "" Or MyColor = 0 Or MyLineType = "") Then
                     MsgBox(txtFile & " 檔案不正確。" & Chr(13) & Chr(10) & "第 " & CStr(i) & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbCritical, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", txtFile)
@@ -977,6 +1007,7 @@ Module idDrawToolBars
         MyLayer.color = 7
         MyLayer.Linetype = "CONTINUOUS"
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
 
         Dim MyName As String = ""
@@ -990,12 +1021,13 @@ Module idDrawToolBars
             FileOpen(1, txtFile, Microsoft.VisualBasic.OpenMode.Input)
             Dim i As Integer = 0
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, MyName)
                 Input(1, MyColor)
                 Input(1, MyLineType)
                 Input(1, Mybool)
                 i = i + 1
-                If (MyName = "" Or MyColor = 0 Or MyLineType = "") Then
+                If (Err.Number <> 0 Or MyName = "" Or MyColor = 0 Or MyLineType = "") Then
                     MsgBox(txtFile & " 檔案不正確。" & Chr(13) & Chr(10) & "第 " & CStr(i) & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbCritical, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", txtFile)
@@ -1023,12 +1055,13 @@ Module idDrawToolBars
             FileOpen(1, txtFile, Microsoft.VisualBasic.OpenMode.Input)
             Dim i As Integer = 0
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, MyName)
                 Input(1, MyColor)
                 Input(1, MyLineType)
                 Input(1, Mybool)
                 i = i + 1
-                If (MyName = "" Or MyColor = 0 Or MyLineType = "") Then
+                If (Err.Number <> 0 Or MyName = "" Or MyColor = 0 Or MyLineType = "") Then
                     MsgBox(txtFile & " 檔案不正確。" & Chr(13) & Chr(10) & "第 " & CStr(i) & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbCritical, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", txtFile)
@@ -1081,6 +1114,7 @@ Module idDrawToolBars
         MyLayer.color = 7
         MyLayer.Linetype = "CONTINUOUS"
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
 
         Dim MyName As String = ""
@@ -1096,12 +1130,13 @@ Module idDrawToolBars
             FileOpen(1, txtFile, Microsoft.VisualBasic.OpenMode.Input)
             Dim i As Integer = 0
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, MyName)
                 Input(1, MyColor)
                 Input(1, MyLineType)
                 Input(1, Mybool)
                 i = i + 1
-                If (MyName = "" Or MyColor = 0 Or MyLineType = "") Then
+                If (Err.Number <> 0 Or MyName = "" Or MyColor = 0 Or MyLineType = "") Then
                     MsgBox(txtFile & " 檔案不正確。" & Chr(13) & Chr(10) & "第 " & CStr(i) & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbCritical, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", txtFile)
@@ -1128,12 +1163,13 @@ Module idDrawToolBars
             FileOpen(1, txtFile, Microsoft.VisualBasic.OpenMode.Input)
             Dim i As Integer = 0
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, MyName)
                 Input(1, MyColor)
                 Input(1, MyLineType)
                 Input(1, Mybool)
                 i = i + 1
-                If (MyName = "" Or MyColor = 0 Or MyLineType = "") Then
+                If (Err.Number <> 0 Or MyName = "" Or MyColor = 0 Or MyLineType = "") Then
                     MsgBox(txtFile & " 檔案不正確。" & Chr(13) & Chr(10) & "第 " & CStr(i) & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbCritical, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", txtFile)
@@ -1174,6 +1210,7 @@ Module idDrawToolBars
         MyLayer.color = 7
         MyLayer.Linetype = "CONTINUOUS"
         MyLayer.LayerOn = True
+        MyLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyLayer
 
         Dim MyName As String = ""
@@ -1187,12 +1224,13 @@ Module idDrawToolBars
             FileOpen(1, txtFile, Microsoft.VisualBasic.OpenMode.Input)
             Dim i As Integer = 0
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, MyName)
                 Input(1, MyColor)
                 Input(1, MyLineType)
                 Input(1, Mybool)
                 i = i + 1
-                If (MyName = "" Or MyColor = 0 Or MyLineType = "") Then
+                If (Err.Number <> 0 Or MyName = "" Or MyColor = 0 Or MyLineType = "") Then
                     MsgBox(txtFile & " 檔案不正確。" & Chr(13) & Chr(10) & "第 " & CStr(i) & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbCritical, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", txtFile)

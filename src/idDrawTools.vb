@@ -12,12 +12,23 @@ Imports System.Text
 Module idDrawTools
 
     ''' <summary>
-    ''' These three are captured once, when the module is first used. ThisDrawing, by contrast,
-    ''' re-reads the active document on every access.
+    ''' These three re-read the active document on every access, as ThisDrawing does.
     ''' </summary>
-    Private idDocument As Document = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument
-    Private idEditor As Editor = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Editor
-    Private idDatabase As Database = Autodesk.AutoCAD.DatabaseServices.HostApplicationServices.WorkingDatabase
+    Private ReadOnly Property idDocument As Document
+        Get
+            Return Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument
+        End Get
+    End Property
+    Private ReadOnly Property idEditor As Editor
+        Get
+            Return Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Editor
+        End Get
+    End Property
+    Private ReadOnly Property idDatabase As Database
+        Get
+            Return Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Database
+        End Get
+    End Property
 
     Public ReadOnly Property ThisDrawing() As AcadDocument
         Get
@@ -66,6 +77,7 @@ Module idDrawTools
                 ' With spaces not allowed, the space bar ends input. An empty string therefore
                 ' means no fixed length.
                 varLength = ThisDrawing.Utility.GetString(0, vbCrLf & "請輸入投影線長度（不設投影線長度請輸入空白鍵）：")
+                If varLength <> "" AndAlso Not IsNumeric(varLength) Then MsgBox("投影線長度必須是數字！", vbCritical, "draleLia室內設計師") : Exit Sub
                 Exit Do
             Else
                 If MsgBox("請選擇正確的投影【基準線】！", vbCritical + vbYesNo + vbOKCancel, "draleLia室內設計師") = vbCancel Then Exit Sub
@@ -146,6 +158,7 @@ Module idDrawTools
                 acadOb2 = acadOb1
                 dblAngle = acadOb2.Angle + Math.PI / 2
                 varLength = ThisDrawing.Utility.GetString(0, vbCrLf & "請輸入投影線長度（不設投影線長度請輸入空白鍵）：")
+                If varLength <> "" AndAlso Not IsNumeric(varLength) Then MsgBox("投影線長度必須是數字！", vbCritical, "draleLia室內設計師") : Exit Sub
                 Exit Do
             Else
                 If MsgBox("請選擇正確的投影【基準線】！", vbCritical + vbYesNo + vbOKCancel, "draleLia室內設計師") = vbCancel Then Exit Sub
@@ -385,11 +398,14 @@ Module idDrawTools
                     For Each objId As ObjectId In aobjIds
                         If objId.ObjectClass.Name = "AcDbEllipse" Then
                             Dim anEllipse As Ellipse = p2Trans.GetObject(objId, OpenMode.ForRead)
-                            Dim center As Object = anEllipse.Center, r1 = anEllipse.MajorRadius, r2 = anEllipse.MinorRadius
+                            Dim center As Object = anEllipse.Center
 
-                            ' Uses the same construction as the circle, with MajorRadius as the
-                            ' offset along the base line direction.
-                            point0(0) = center(0) + (r1 * Math.Sin(dblAngle)) : point0(1) = center(1) - (r1 * Math.Cos(dblAngle))
+                            ' The two extremes of the ellipse along the base line direction, taken
+                            ' from its major and minor axis vectors.
+                            Dim mjAxis As Vector3d = anEllipse.MajorAxis, mnAxis As Vector3d = anEllipse.MinorAxis
+                            Dim tExt As Double = Math.Atan2(mnAxis.X * Math.Sin(dblAngle) - mnAxis.Y * Math.Cos(dblAngle), mjAxis.X * Math.Sin(dblAngle) - mjAxis.Y * Math.Cos(dblAngle))
+                            Dim offX As Double = mjAxis.X * Math.Cos(tExt) + mnAxis.X * Math.Sin(tExt), offY As Double = mjAxis.Y * Math.Cos(tExt) + mnAxis.Y * Math.Sin(tExt)
+                            point0(0) = center(0) + offX : point0(1) = center(1) + offY
                             varInter = ThisDrawing.Utility.PolarPoint(point0, dblAngle, 10)
                             Point1(0) = varInter(0) : Point1(1) = varInter(1)
                             Dim pLine = ThisDrawing.ModelSpace.AddLine(point0, Point1)
@@ -407,7 +423,7 @@ Module idDrawTools
                                 pLine.Update()
                             End If
 
-                            point0(0) = center(0) - (r1 * Math.Sin(dblAngle)) : point0(1) = center(1) + (r1 * Math.Cos(dblAngle))
+                            point0(0) = center(0) - offX : point0(1) = center(1) - offY
                             varInter = ThisDrawing.Utility.PolarPoint(point0, dblAngle, 10)
                             Point1(0) = varInter(0) : Point1(1) = varInter(1)
                             pLine = ThisDrawing.ModelSpace.AddLine(point0, Point1)
@@ -502,18 +518,20 @@ Module idDrawTools
                 Dim aobjIds As ObjectId() = sset.GetObjectIds()
 
                 Using p2Trans As Transaction = idDatabase.TransactionManager.StartTransaction()
-                    '（2.A）將選取的【圖塊】名稱加上「@」加所在圖層組成字串存入陣列
+                    '（2.A）將選取的【圖塊】名稱加上「<」加所在圖層組成字串存入陣列
                     For Each objId As ObjectId In aobjIds
                         ' The class must be exactly AcDbBlockReference, so classes derived from it
                         ' are not counted even though they pass the INSERT filter.
                         If objId.ObjectClass.Name = "AcDbBlockReference" Then
                             Dim acadOb As BlockReference = p2Trans.GetObject(objId, OpenMode.ForRead)
+                            Dim blkName As String = acadOb.Name
+                            If acadOb.IsDynamicBlock Then blkName = CType(p2Trans.GetObject(acadOb.DynamicBlockTableRecord, OpenMode.ForRead), BlockTableRecord).Name
                             ReDim Preserve Tempstr(Ti)
                             ' The key combines block name and layer, so the same block on two
                             ' layers is counted as two separate rows.
-                            Tempstr(Ti) = acadOb.Name & "@" & acadOb.Layer
+                            Tempstr(Ti) = blkName & "<" & acadOb.Layer
                             ReDim Preserve BL_CompoNote(Ti)
-                            BL_CompoNote(Ti) = acadOb.Name & "@" & acadOb.Layer
+                            BL_CompoNote(Ti) = blkName & "<" & acadOb.Layer
                             ReDim Preserve BL_Layer(Ti)
                             BL_Layer(Ti) = acadOb.Layer
                             Ti = Ti + 1
@@ -537,7 +555,7 @@ Module idDrawTools
                                 BL_CompoBlock(Tj) = TjcountPtr
                                 TiConfirm(Tj) = TiConfirm(Tj) + 1
                                 ' A counted entry is overwritten with 0 so it cannot match again.
-                                ' Real keys always contain "@", so this value never equals a key.
+                                ' Real keys always contain "<", so this value never equals a key.
                                 BL_CompoNote(Tk) = 0
                             End If
                         Next
@@ -552,7 +570,7 @@ Module idDrawTools
                     Dim Ti1 As Integer = 1, Ti2 As Integer = -1, Ti3 As Integer = 0
                     For Ti = LBound(BL_CompoBlock) To UBound(BL_CompoBlock)
                         Ti2 = Ti2 + 1
-                        ' Only filled slots become labels, e.g. "Chair@Furniture〔3〕". Slots left
+                        ' Only filled slots become labels, e.g. "Chair<Furniture〔3〕". Slots left
                         ' empty by repeated keys are skipped here, and so is the trailing slot
                         ' added after the last key.
                         If BL_CompoBlock(Ti2) <> "" Then
@@ -607,11 +625,11 @@ Module idDrawTools
                                 For Ti = LBound(BLstyle) To UBound(BLstyle)
                                     ' (3.B) 依序將各不同名稱及數量的圖塊填入表格內
                                     aTable.Cells(Ti1, 0).TextString = Ti1 - 1
-                                    ' The block name is everything before the first "@" in the
+                                    ' The block name is everything before the first "<" in the
                                     ' label. It is looked up in the block table so the cell shows
                                     ' that block's icon.
-                                    aTable.Cells(Ti1, 1).BlockTableRecordId = bt2.Item(Left(BLstyle(Ti), InStr(BLstyle(Ti), "@") - 1))
-                                    aTable.Cells(Ti1, 2).TextString = Left(BLstyle(Ti), InStr(BLstyle(Ti), "@") - 1)
+                                    aTable.Cells(Ti1, 1).BlockTableRecordId = bt2.Item(Left(BLstyle(Ti), InStr(BLstyle(Ti), "<") - 1))
+                                    aTable.Cells(Ti1, 2).TextString = Left(BLstyle(Ti), InStr(BLstyle(Ti), "<") - 1)
                                     ' Takes the text from "〔" onward and trims both brackets, e.g.
                                     ' "〔3〕" becomes "3".
                                     aTable.Cells(Ti1, 3).TextString = Mid(BLstyle(Ti), InStr(BLstyle(Ti), "〔")).Trim("〔", "〕")

@@ -218,6 +218,16 @@ Public Class DrawingToolsTests
         Assert.Equal({5.0, 7.0, 9.0, 11.0, 20.0, 30.0, 40.0, 60.0, 80.0, 85.0, 87.0, 93.0}, feet)
     End Sub
 
+    <Fact>
+    Public Sub ProjectionOfAnEllipseAcrossItsMajorAxisStartsAtItsMinorExtremes()
+        Dim baseLine = AddLine("0", 0, 0, 0, 100)
+        Dim oval = Drawing.ModelSpace.AddEntity(New AcadEllipse With {.Center = New Double() {40, 50, 0}, .MajorRadius = 30, .MinorRadius = 10})
+        Dim before = Drawing.ModelSpace.Count
+        host.Type("idDrawProjectionSelection", baseLine.Handle, "", oval.Handle, "")
+        Dim feet = Added(Of AcadLine)(before).Select(Function(l) Math.Round(CType(l.EndPoint, Double())(1), 6)).OrderBy(Function(y) y).ToList()
+        Assert.Equal({40.0, 60.0}, feet)
+    End Sub
+
     ' ---- 5. tables ----
 
     <Fact>

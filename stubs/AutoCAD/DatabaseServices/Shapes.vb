@@ -98,6 +98,17 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 Return CType(AcadObject, AcadEllipse).RadiusRatio
             End Get
         End Property
+        ''' <summary>The stand-in's ellipses lie with their major axis along X.</summary>
+        Public ReadOnly Property MajorAxis As Vector3d
+            Get
+                Return New Vector3d(MajorRadius, 0, 0)
+            End Get
+        End Property
+        Public ReadOnly Property MinorAxis As Vector3d
+            Get
+                Return New Vector3d(0, MinorRadius, 0)
+            End Get
+        End Property
         Public ReadOnly Property Area As Double
             Get
                 Return CType(AcadObject, AcadEllipse).Area

@@ -249,6 +249,7 @@ Public Class idEditHMviewDia
                                                     Else
                                                         ' OpenMode.Output replaces the whole file. All 24
                                                         ' fields are rewritten in the order Load reads them.
+                                                        Err.Clear()
                                                         FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idHMview.txt", OpenMode.Output)
                                                         ' Write quotes each value and separates them with
                                                         ' commas, so Input gets back the same text.
@@ -281,8 +282,10 @@ Public Class idEditHMviewDia
                                                         ' idMviewOK and is added to the form first, so it
                                                         ' covers the save button as a "saved" notice. The
                                                         ' next edit in any box hides it again.
-                                                        Me.idMviewCompleteButton.Visible = True
-                                                        Me.idMviewOK.Enabled = False
+                                                        If Err.Number = 0 Then
+                                                            Me.idMviewCompleteButton.Visible = True
+                                                            Me.idMviewOK.Enabled = False
+                                                        End If
                                                     End If
 
                                                 End If

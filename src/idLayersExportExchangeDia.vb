@@ -191,8 +191,13 @@ Public Class idLayersExportExchangeDia
         Me.Hide()
 
         '檔案是否存在？
+        If My.Computer.FileSystem.FileExists("C:\室內設計中心\轉換檔案\" & idExchangeNameTextBox.Text & ".txt") = False Then
+            MsgBox("C:\室內設計中心\轉換檔案\" & idExchangeNameTextBox.Text & ".txt 轉換圖層檔案不存在！", MsgBoxStyle.Critical, "draleLia室內設計師")
+            Me.Show()
+            Exit Sub
+        End If
 
-        My.Computer.FileSystem.DeleteFile("C:\室內設計中心\轉換檔案\" & idExchangeFileNameListBox.Text & ".txt", FileIO.UIOption.AllDialogs, FileIO.RecycleOption.SendToRecycleBin)
+        My.Computer.FileSystem.DeleteFile("C:\室內設計中心\轉換檔案\" & idExchangeNameTextBox.Text & ".txt", FileIO.UIOption.AllDialogs, FileIO.RecycleOption.SendToRecycleBin)
 
         '檢查 ok
         '----------------------------------------------------------------------------------------------
@@ -240,6 +245,7 @@ Public Class idLayersExportExchangeDia
         objADLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acWhite
         objADLayer.Linetype = "CONTINUOUS"
         objADLayer.LayerOn = True
+        objADLayer.Freeze = False
         '成為目前層
         ThisDrawing.ActiveLayer = objADLayer
         '----------------------------------------------------------------------------------------------
@@ -250,6 +256,7 @@ Public Class idLayersExportExchangeDia
         ' The file name comes from the text box, not the list. The selection handler fills the
         ' box, but the user can type a different name after selecting.
         Dim idFileName As String = "C:\室內設計中心\轉換檔案\" & idExchangeNameTextBox.Text & ".txt"
+        Dim idRenameError As String = ""
 
         If My.Computer.FileSystem.FileExists(idFileName) = True Then
             FileOpen(1, idFileName, Microsoft.VisualBasic.OpenMode.Input)
@@ -272,10 +279,16 @@ Public Class idLayersExportExchangeDia
                 '----------------------------------------------------------------------------------------------
                 For Each objADLayer In ThisDrawing.Layers
                     If objADLayer.Name = idOldLayer Then
+                        Err.Clear()
                         objADLayer.Name = idNewLayer
-                        ' Renamed layers are turned off. The LayerP command sent at the end then
-                        ' restores the previous layer state.
-                        objADLayer.LayerOn = False
+                        If Err.Number <> 0 Then
+                            idRenameError = idRenameError & vbCrLf & idOldLayer & " -> " & idNewLayer
+                            Err.Clear()
+                        Else
+                            ' Renamed layers are turned off. The LayerP command sent at the end then
+                            ' restores the previous layer state.
+                            objADLayer.LayerOn = False
+                        End If
                     End If
 
                 Next
@@ -284,7 +297,11 @@ Public Class idLayersExportExchangeDia
             Loop
             FileClose(1)
 
-            MsgBox("轉成 draleLia 標準圖層 完成。", MsgBoxStyle.OkOnly, "draleLia室內設計師")
+            If idRenameError = "" Then
+                MsgBox("轉成 draleLia 標準圖層 完成。", MsgBoxStyle.OkOnly, "draleLia室內設計師")
+            Else
+                MsgBox("轉成 draleLia 標準圖層 未完成。" & vbCrLf & "下列圖層無法更名：" & idRenameError, MsgBoxStyle.Critical, "draleLia室內設計師")
+            End If
         Else
             MsgBox(idFileName & " 檔案不存在。", MsgBoxStyle.Critical, "draleLia室內設計師")
         End If
@@ -316,6 +333,7 @@ Public Class idLayersExportExchangeDia
         objADLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acWhite
         objADLayer.Linetype = "CONTINUOUS"
         objADLayer.LayerOn = True
+        objADLayer.Freeze = False
         '成為目前層
         ThisDrawing.ActiveLayer = objADLayer
         '----------------------------------------------------------------------------------------------
@@ -324,6 +342,7 @@ Public Class idLayersExportExchangeDia
         Dim idOldLayer As String = ""
 
         Dim idFileName As String = "C:\室內設計中心\轉換檔案\" & idExchangeNameTextBox.Text & ".txt"
+        Dim idRenameError As String = ""
 
         If My.Computer.FileSystem.FileExists(idFileName) = True Then
             FileOpen(1, idFileName, Microsoft.VisualBasic.OpenMode.Input)
@@ -344,8 +363,14 @@ Public Class idLayersExportExchangeDia
                 '----------------------------------------------------------------------------------------------
                 For Each objADLayer In ThisDrawing.Layers
                     If objADLayer.Name = idNewLayer Then
+                        Err.Clear()
                         objADLayer.Name = idOldLayer
-                        objADLayer.LayerOn = False
+                        If Err.Number <> 0 Then
+                            idRenameError = idRenameError & vbCrLf & idNewLayer & " -> " & idOldLayer
+                            Err.Clear()
+                        Else
+                            objADLayer.LayerOn = False
+                        End If
                     End If
 
                 Next
@@ -354,7 +379,11 @@ Public Class idLayersExportExchangeDia
             Loop
             FileClose(1)
 
-            MsgBox("轉成 " & idExchangeNameTextBox.Text & " 圖層 完成。", MsgBoxStyle.OkOnly, "draleLia室內設計師")
+            If idRenameError = "" Then
+                MsgBox("轉成 " & idExchangeNameTextBox.Text & " 圖層 完成。", MsgBoxStyle.OkOnly, "draleLia室內設計師")
+            Else
+                MsgBox("轉成 " & idExchangeNameTextBox.Text & " 圖層 未完成。" & vbCrLf & "下列圖層無法更名：" & idRenameError, MsgBoxStyle.Critical, "draleLia室內設計師")
+            End If
         Else
             MsgBox(idFileName & " 檔案不存在。", MsgBoxStyle.Critical, "draleLia室內設計師")
         End If
@@ -426,6 +455,7 @@ Public Class idLayersExportExchangeDia
         objADLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acWhite
         objADLayer.Linetype = "CONTINUOUS"
         objADLayer.LayerOn = True
+        objADLayer.Freeze = False
         '成為目前層
         ThisDrawing.ActiveLayer = objADLayer
         '----------------------------------------------------------------------------------------------
@@ -534,8 +564,13 @@ Public Class idLayersExportExchangeDia
         '----------------------------------------------------------------------------------------------
 
         '檔案是否存在？
+        If My.Computer.FileSystem.FileExists("C:\室內設計中心\匯出檔案\" & idExportNameTextBox.Text & ".txt") = False Then
+            MsgBox("C:\室內設計中心\匯出檔案\" & idExportNameTextBox.Text & ".txt 匯出圖層檔案不存在！", MsgBoxStyle.Critical, "draleLia室內設計師")
+            Me.Show()
+            Exit Sub
+        End If
 
-        My.Computer.FileSystem.DeleteFile("C:\室內設計中心\匯出檔案\" & idExportFileNameListBox.Text & ".txt", FileIO.UIOption.AllDialogs, FileIO.RecycleOption.SendToRecycleBin)
+        My.Computer.FileSystem.DeleteFile("C:\室內設計中心\匯出檔案\" & idExportNameTextBox.Text & ".txt", FileIO.UIOption.AllDialogs, FileIO.RecycleOption.SendToRecycleBin)
 
         '檢查 ok
         '----------------------------------------------------------------------------------------------
@@ -598,6 +633,7 @@ Public Class idLayersExportExchangeDia
         objADLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acWhite
         objADLayer.Linetype = "CONTINUOUS"
         objADLayer.LayerOn = True
+        objADLayer.Freeze = False
         '成為目前層
         ThisDrawing.ActiveLayer = objADLayer
         '----------------------------------------------------------------------------------------------
@@ -616,6 +652,7 @@ Public Class idLayersExportExchangeDia
 
                 ' Each record is four comma-delimited fields in the order the export writes them:
                 ' name, color index, linetype, on flag. For example: "A-WALL, 7, CONTINUOUS, 1".
+                Err.Clear()
                 Input(1, idLayer)
                 Input(1, idColor)
                 Input(1, idLinetype)
@@ -625,7 +662,7 @@ Public Class idLayersExportExchangeDia
                 i = i + 1
 
                 '檢查輸入資料
-                If idLayer = "" Or idColor = 0 Or idLinetype = "" Then
+                If Err.Number <> 0 Or idLayer = "" Or idColor = 0 Or idLinetype = "" Then
                     MsgBox(idFileName & " 檔案不正確。" & vbCrLf & "第 " & i & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     '打開檔案
@@ -635,14 +672,12 @@ Public Class idLayersExportExchangeDia
                 '檢查 ok
                 '----------------------------------------------------------------------------------------------
 
-                idLayer = "*" & idLayer
-
                 For Each objADLayer In ThisDrawing.Layers
-                    ' The entry had "*" added in front, so Like matches every layer whose name
-                    ' ends with it. For example, "WALL" becomes "*WALL" and matches both "WALL"
-                    ' and "A-WALL". Like also treats ?, # and [ ] in the name as pattern
-                    ' characters. When several entries match one layer, the last one read wins.
-                    If objADLayer.Name Like idLayer Then
+                    ' Like with "*" in front matches every layer whose name ends with the entry, as
+                    ' in the other layer files: "WALL" matches both "WALL" and "A-WALL". The plain
+                    ' comparison keeps a name holding ?, # or [ ] matching its own layer. When
+                    ' several entries match one layer, the last one read wins.
+                    If objADLayer.Name = idLayer Or objADLayer.Name Like "*" & idLayer Then
                         objADLayer.color = idColor
                         objADLayer.Linetype = idLinetype
                         ' Color, linetype and on state all come from the record, so a record whose
@@ -680,6 +715,7 @@ Public Class idLayersExportExchangeDia
         objADLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acWhite
         objADLayer.Linetype = "CONTINUOUS"
         objADLayer.LayerOn = True
+        objADLayer.Freeze = False
         '成為目前層
         ThisDrawing.ActiveLayer = objADLayer
         '----------------------------------------------------------------------------------------------

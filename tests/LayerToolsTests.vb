@@ -85,6 +85,21 @@ Public Class LayerToolsTests
     End Sub
 
     <Fact>
+    Public Sub ConvertingToATakenNameIsReportedUnfinished()
+        Directory.CreateDirectory(host.DataPath("轉換檔案"))
+        IO.File.WriteAllText(host.DataPath("轉換檔案\撞名.txt"), "已有層, 客戶層")
+        Layer("客戶層")
+        Layer("已有層")
+        host.Type("idLayersAutoRename")
+        Dim dia = Opened(Of idLayersExportExchangeDia)()
+        Pick(dia, "idExchangeFileNameListBox", "撞名")
+        Dim shown = Answering(DialogResult.OK, Sub() Click(dia, "idExchange"))
+        Assert.Contains(shown, Function(m) m.Contains("未完成") AndAlso m.Contains("客戶層 -> 已有層"))
+        Assert.NotNull(host.Drawing.Layers.Find("客戶層"))
+        dia.Close()
+    End Sub
+
+    <Fact>
     Public Sub MappingFilesAreRenamedAndDeleted()
         Dim folder = host.DataPath("轉換檔案")
         Directory.CreateDirectory(folder)
@@ -105,6 +120,22 @@ Public Class LayerToolsTests
         Answering(DialogResult.OK, Sub() Click(dia, "idExchangeDelete"))
         Assert.False(IO.File.Exists(Path.Combine(folder, "新名.txt")))
         Assert.DoesNotContain("新名", CType(dia.Controls.Find("idExchangeFileNameListBox", True)(0), ListBox).Items.Cast(Of String)())
+        dia.Close()
+    End Sub
+
+    <Fact>
+    Public Sub DeleteRemovesTheTypedFileNotTheSelectedOne()
+        Dim folder = host.DataPath("轉換檔案")
+        Directory.CreateDirectory(folder)
+        IO.File.WriteAllText(Path.Combine(folder, "留下.txt"), "0_窗戶, WINDOW")
+        IO.File.WriteAllText(Path.Combine(folder, "刪掉.txt"), "0_窗戶, WINDOW")
+        host.Type("idLayersAutoRename")
+        Dim dia = Opened(Of idLayersExportExchangeDia)()
+        Pick(dia, "idExchangeFileNameListBox", "留下")
+        SetText(dia, "idExchangeNameTextBox", "刪掉")
+        Answering(DialogResult.OK, Sub() Click(dia, "idExchangeDelete"))
+        Assert.True(IO.File.Exists(Path.Combine(folder, "留下.txt")))
+        Assert.False(IO.File.Exists(Path.Combine(folder, "刪掉.txt")))
         dia.Close()
     End Sub
 

@@ -6,7 +6,7 @@ Imports Autodesk.AutoCAD.Geometry
 Public Class idLayersExportRenameDia
 
     Private Sub OK_Button_Click(sender As Object, e As EventArgs) Handles OK_Button.Click
-        ' A failed rename raises no message, and the export dialog still reopens.
+        ' A failed rename shows its error message, and this dialog stays open.
         On Error Resume Next
         If idExportNewNameTextBox.Text = "" Then
             MsgBox("新檔案名稱不能空白！", MsgBoxStyle.Critical, "draleLia室內設計師")
@@ -16,7 +16,12 @@ Public Class idLayersExportRenameDia
             Else
                 ' RenameFile takes only a file name, so the file stays in the export folder;
                 ' ".txt" is added, so names are typed without extension.
+                Err.Clear()
                 My.Computer.FileSystem.RenameFile("C:\室內設計中心\匯出檔案\" & idExportNameTextBox.Text & ".txt", idExportNewNameTextBox.Text & ".txt")
+                If Err.Number <> 0 Then
+                    MsgBox(Err.Description, MsgBoxStyle.Critical, "draleLia室內設計師")
+                    Exit Sub
+                End If
                 Dim idLayersExport As New idLayersExportExchangeDia
                 idLayersExport.Show()
                 Me.Close()

@@ -544,9 +544,13 @@ Partial Module idMain
         End If
 
         xyz = ""
-        ' This runs after every block whatever happened in them, because errors are resumed. It is
-        ' shown whether or not each load worked.
-        MsgBox("全部線型已載入完成。", MsgBoxStyle.Information, "draleLia室內設計師")
+        ' This runs after every block whatever happened in them, because errors are resumed. Err
+        ' keeps the last skipped error, so the completion message is shown only when none occurred.
+        If Err.Number <> 0 Then
+            MsgBox("部分線型載入失敗，請檢查 acadiso.lin。", MsgBoxStyle.Exclamation, "draleLia室內設計師")
+        Else
+            MsgBox("全部線型已載入完成。", MsgBoxStyle.Information, "draleLia室內設計師")
+        End If
 
     End Sub
 

@@ -50,11 +50,12 @@ Partial Module idMain0A
         ' does not stop the panel, zoom or regen.
         On Error Resume Next
 
-        ' The menus are built only on the first call; later calls reuse them and only insert them
-        ' into the menu bar again.
+        ' The menus are built until one call builds them without error; later calls reuse them and
+        ' only insert them into the menu bar again.
         If idMain0AMenuOK <> True Then
+            Err.Clear()
             idMain0AMenu()
-            idMain0AMenuOK = True
+            idMain0AMenuOK = (Err.Number = 0)
         End If
 
         idMenuGroup.Menus.InsertMenuInMenuBar("原有平面圖", "")

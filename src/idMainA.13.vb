@@ -11,9 +11,9 @@ Partial Module idMainA
         idDrawAShow()
 
         ' Under On Error Resume Next, a missing layer makes Item fail and skips the assignment.
-        ' acadObj then still holds the previous layer, and the next colour line recolours that
-        ' layer again. On the first lookup acadObj is still Nothing, so its colour line fails
-        ' silently.
+        ' acadObj then still holds the previous layer, and the next colour line gives that layer
+        ' the same colour again. acadObj is Nothing before the first lookup of each colour, so
+        ' there its colour line fails silently.
         Dim acadObj As AcadLayer
 
         acadObj = ThisDrawing.Layers.Item("0_原結構牆柱")
@@ -40,6 +40,7 @@ Partial Module idMainA
         acadObj = ThisDrawing.Layers.Item("0_原木板隔間牆")
         acadObj.color = CType(14, AcColor)
 
+        acadObj = Nothing
         acadObj = ThisDrawing.Layers.Item("0_結構牆柱")
         acadObj.color = AcColor.acRed
 
@@ -94,6 +95,7 @@ Partial Module idMainA
         acadObj = ThisDrawing.Layers.Item("0_原木板隔間牆")
         acadObj.color = CType(14, AcColor)
 
+        acadObj = Nothing
         acadObj = ThisDrawing.Layers.Item("0_結構牆柱")
         acadObj.color = AcColor.acRed
 
@@ -120,6 +122,7 @@ Partial Module idMainA
         acadObj.color = AcColor.acRed
         acadObj.Linetype = "CONTINUOUS"
         acadObj.LayerOn = True
+        acadObj.Freeze = False
         ' Making the new layer current is the last layer step. Anything drawn after this routine
         ' returns, including hatches picked from the design centre, lands on this layer.
         ThisDrawing.ActiveLayer = acadObj
@@ -164,6 +167,7 @@ Partial Module idMainA
         acadObj = ThisDrawing.Layers.Item("0_原木板隔間牆")
         acadObj.color = CType(14, AcColor)
 
+        acadObj = Nothing
         acadObj = ThisDrawing.Layers.Item("0_結構牆柱")
         acadObj.color = AcColor.acRed
 
@@ -190,6 +194,7 @@ Partial Module idMainA
         acadObj.color = AcColor.acRed
         acadObj.Linetype = "CONTINUOUS"
         acadObj.LayerOn = True
+        acadObj.Freeze = False
         ThisDrawing.ActiveLayer = acadObj
 
         If idDrawADC = True Then
@@ -228,6 +233,7 @@ Partial Module idMainA
         acadObj = ThisDrawing.Layers.Item("0_原木板隔間牆")
         acadObj.color = CType(14, AcColor)
 
+        acadObj = Nothing
         acadObj = ThisDrawing.Layers.Item("0_結構牆柱")
         acadObj.color = AcColor.acRed
 
@@ -254,6 +260,7 @@ Partial Module idMainA
         acadObj.color = AcColor.acRed
         acadObj.Linetype = "CONTINUOUS"
         acadObj.LayerOn = True
+        acadObj.Freeze = False
         ThisDrawing.ActiveLayer = acadObj
 
         If idDrawADC = True Then
@@ -292,6 +299,7 @@ Partial Module idMainA
         acadObj = ThisDrawing.Layers.Item("0_原木板隔間牆")
         acadObj.color = CType(14, AcColor)
 
+        acadObj = Nothing
         acadObj = ThisDrawing.Layers.Item("0_結構牆柱")
         acadObj.color = AcColor.acRed
 
@@ -318,6 +326,7 @@ Partial Module idMainA
         acadObj.color = AcColor.acRed
         acadObj.Linetype = "CONTINUOUS"
         acadObj.LayerOn = True
+        acadObj.Freeze = False
         ThisDrawing.ActiveLayer = acadObj
 
         If idDrawADC = True Then

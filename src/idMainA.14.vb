@@ -28,6 +28,7 @@ Partial Module idMainA
         layer = ThisDrawing.Layers.Item("0_原木板隔間牆")
         layer.color = 14
 
+        layer = Nothing
         layer = ThisDrawing.Layers.Item("0_結構牆柱")
         layer.color = 1
         layer = ThisDrawing.Layers.Item("0_隔間牆")
@@ -48,6 +49,7 @@ Partial Module idMainA
         layer.color = 1
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
 
         If idDrawADC Then
@@ -81,6 +83,7 @@ Partial Module idMainA
         layer = ThisDrawing.Layers.Item("0_原木板隔間牆")
         layer.color = 14
 
+        layer = Nothing
         layer = ThisDrawing.Layers.Item("0_結構牆柱")
         layer.color = 1
         layer = ThisDrawing.Layers.Item("0_隔間牆")
@@ -101,6 +104,7 @@ Partial Module idMainA
         layer.color = 1
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
 
         If idDrawADC Then
@@ -132,6 +136,7 @@ Partial Module idMainA
         layer = ThisDrawing.Layers.Item("0_原木板隔間牆")
         layer.color = 14
 
+        layer = Nothing
         layer = ThisDrawing.Layers.Item("0_結構牆柱")
         layer.color = 1
         layer = ThisDrawing.Layers.Item("0_隔間牆")
@@ -152,6 +157,7 @@ Partial Module idMainA
         layer.color = 1
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
 
         If idDrawADC Then
@@ -175,6 +181,7 @@ Partial Module idMainA
         layer.color = 1
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
 
         If idDrawADC Then
@@ -211,6 +218,7 @@ Partial Module idMainA
         ' DIVIDE2 has to be loaded above before it can be assigned here.
         layer.Linetype = "DIVIDE2"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
 
         If idDrawADC Then

@@ -26,6 +26,7 @@ Partial Module idMainA
         ' Making a layer current does not turn it on, so LayerOn is set to keep newly drawn
         ' objects visible.
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ' The layer becomes current, so objects drawn next land on it.
         ThisDrawing.ActiveLayer = objLayer
 
@@ -54,6 +55,7 @@ Partial Module idMainA
         objLayer.color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         If idDrawADC = True Then
@@ -75,6 +77,7 @@ Partial Module idMainA
         objLayer.color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         If idDrawADC = True Then
@@ -97,6 +100,7 @@ Partial Module idMainA
         objLayer.color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         If idDrawADC = True Then
@@ -117,6 +121,7 @@ Partial Module idMainA
         objLayer.color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         If idDrawADC = True Then
@@ -139,6 +144,7 @@ Partial Module idMainA
         objLayer.color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         If idDrawADC = True Then
@@ -162,6 +168,7 @@ Partial Module idMainA
         objLayer.color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         If idDrawADC = True Then
@@ -213,6 +220,7 @@ Partial Module idMainA
         objLayer.color = CType(14, AcColor)
         ' Besides its own layer, this command also sets 0_拱柱 to red, the same colour idDrawA41
         ' gives it.
+        objLayer = Nothing
         objLayer = ThisDrawing.Layers.Item("0_拱柱")
         objLayer.color = AcColor.acRed
         objLayer = ThisDrawing.Layers.Add("0_拱樑")
@@ -221,6 +229,7 @@ Partial Module idMainA
         ' and the layer keeps its current linetype.
         objLayer.Linetype = "HIDDEN"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         If idDrawADC = True Then
@@ -255,6 +264,7 @@ Partial Module idMainA
         objLayer.color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         If idDrawADC = True Then
@@ -283,6 +293,7 @@ Partial Module idMainA
         objLayer.color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         If idDrawADC = True Then
@@ -312,6 +323,7 @@ Partial Module idMainA
         objLayer.color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         If idDrawADC = True Then
@@ -340,6 +352,7 @@ Partial Module idMainA
         objLayer.color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         If idDrawADC = True Then
@@ -368,6 +381,7 @@ Partial Module idMainA
         objLayer.color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         If idDrawADC = True Then
@@ -396,6 +410,7 @@ Partial Module idMainA
         objLayer.color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         If idDrawADC = True Then
@@ -424,6 +439,7 @@ Partial Module idMainA
         objLayer.color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         If idDrawADC = True Then
@@ -453,6 +469,7 @@ Partial Module idMainA
         objLayer.color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         If idDrawADC = True Then
@@ -482,6 +499,7 @@ Partial Module idMainA
         objLayer.color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         If idDrawADC = True Then
@@ -525,6 +543,7 @@ Partial Module idMainA
         objLayer.color = AcColor.acRed
         objLayer.Linetype = "HIDDEN"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         If idDrawADC = True Then
@@ -567,6 +586,7 @@ Partial Module idMainA
         objLayer.color = AcColor.acRed
         objLayer.Linetype = "HIDDEN"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         If idDrawADC = True Then
@@ -598,6 +618,7 @@ Partial Module idMainA
         objLayer.color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         If idDrawADC = True Then

@@ -22,6 +22,7 @@ Partial Module idMainA
         nlayer.color = AcColor.acRed
         nlayer.Linetype = "CONTINUOUS"
         nlayer.LayerOn = True
+        nlayer.Freeze = False
         ThisDrawing.ActiveLayer = nlayer
         ' vbCr acts as Enter after each command and after the path. The underscore prefix keeps
         ' the English command names working in localized AutoCAD. The path ends at the 圖塊 node
@@ -37,6 +38,7 @@ Partial Module idMainA
         nlayer.color = AcColor.acRed
         nlayer.Linetype = "CONTINUOUS"
         nlayer.LayerOn = True
+        nlayer.Freeze = False
         ThisDrawing.ActiveLayer = nlayer
         If idDrawADC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\Q_字畫.dwg\圖塊" & vbCr)
     End Sub
@@ -49,6 +51,7 @@ Partial Module idMainA
         nlayer.color = AcColor.acRed
         nlayer.Linetype = "CONTINUOUS"
         nlayer.LayerOn = True
+        nlayer.Freeze = False
         ThisDrawing.ActiveLayer = nlayer
         If idDrawADC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\Q_器材.dwg\圖塊" & vbCr)
     End Sub
@@ -61,6 +64,7 @@ Partial Module idMainA
         nlayer.color = AcColor.acRed
         nlayer.Linetype = "CONTINUOUS"
         nlayer.LayerOn = True
+        nlayer.Freeze = False
         ThisDrawing.ActiveLayer = nlayer
         If idDrawADC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\Q_電器.dwg\圖塊" & vbCr)
     End Sub
@@ -73,6 +77,7 @@ Partial Module idMainA
         nlayer.color = AcColor.acRed
         nlayer.Linetype = "CONTINUOUS"
         nlayer.LayerOn = True
+        nlayer.Freeze = False
         ThisDrawing.ActiveLayer = nlayer
         If idDrawADC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\Q_雜項.dwg\圖塊" & vbCr)
     End Sub
@@ -85,6 +90,7 @@ Partial Module idMainA
         nlayer.color = AcColor.acRed
         nlayer.Linetype = "CONTINUOUS"
         nlayer.LayerOn = True
+        nlayer.Freeze = False
         ThisDrawing.ActiveLayer = nlayer
         If idDrawADC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\A_花卉.dwg\圖塊" & vbCr)
     End Sub
@@ -97,6 +103,7 @@ Partial Module idMainA
         nlayer.color = AcColor.acRed
         nlayer.Linetype = "CONTINUOUS"
         nlayer.LayerOn = True
+        nlayer.Freeze = False
         ThisDrawing.ActiveLayer = nlayer
         If idDrawADC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\A_樹木.dwg\圖塊" & vbCr)
     End Sub
@@ -109,6 +116,7 @@ Partial Module idMainA
         nlayer.color = AcColor.acRed
         nlayer.Linetype = "CONTINUOUS"
         nlayer.LayerOn = True
+        nlayer.Freeze = False
         ThisDrawing.ActiveLayer = nlayer
         If idDrawADC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\A_人物.dwg\圖塊" & vbCr)
     End Sub
@@ -121,6 +129,7 @@ Partial Module idMainA
         nlayer.color = AcColor.acRed
         nlayer.Linetype = "CONTINUOUS"
         nlayer.LayerOn = True
+        nlayer.Freeze = False
         ThisDrawing.ActiveLayer = nlayer
         If idDrawADC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\A_動物.dwg\圖塊" & vbCr)
     End Sub
@@ -133,6 +142,7 @@ Partial Module idMainA
         nlayer.color = AcColor.acRed
         nlayer.Linetype = "CONTINUOUS"
         nlayer.LayerOn = True
+        nlayer.Freeze = False
         ThisDrawing.ActiveLayer = nlayer
         If idDrawADC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\A_汽車.dwg\圖塊" & vbCr)
     End Sub
@@ -145,6 +155,7 @@ Partial Module idMainA
         nlayer.color = AcColor.acRed
         nlayer.Linetype = "CONTINUOUS"
         nlayer.LayerOn = True
+        nlayer.Freeze = False
         ThisDrawing.ActiveLayer = nlayer
         If idDrawADC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\A_標誌.dwg\圖塊" & vbCr)
     End Sub
@@ -157,6 +168,7 @@ Partial Module idMainA
         nlayer.color = AcColor.acRed
         nlayer.Linetype = "CONTINUOUS"
         nlayer.LayerOn = True
+        nlayer.Freeze = False
         ThisDrawing.ActiveLayer = nlayer
         If idDrawADC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\A_圖案.dwg\圖塊" & vbCr)
     End Sub
@@ -175,6 +187,7 @@ Partial Module idMainA
         nlayer.color = AcColor.acRed
         nlayer.Linetype = "CONTINUOUS"
         nlayer.LayerOn = True
+        nlayer.Freeze = False
         ThisDrawing.ActiveLayer = nlayer
         If idDrawADC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_門檻.dwg\圖塊" & vbCr)
     End Sub
@@ -188,6 +201,7 @@ Partial Module idMainA
         nlayer.color = AcColor.acRed
         nlayer.Linetype = "CONTINUOUS"
         nlayer.LayerOn = True
+        nlayer.Freeze = False
         ThisDrawing.ActiveLayer = nlayer
         If idDrawADC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_平台.dwg\圖塊" & vbCr)
     End Sub
@@ -201,6 +215,7 @@ Partial Module idMainA
         nlayer.color = AcColor.acRed
         nlayer.Linetype = "CONTINUOUS"
         nlayer.LayerOn = True
+        nlayer.Freeze = False
         ThisDrawing.ActiveLayer = nlayer
         If idDrawADC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_台階.dwg\圖塊" & vbCr)
     End Sub
@@ -214,6 +229,7 @@ Partial Module idMainA
         nlayer.color = AcColor.acRed
         nlayer.Linetype = "CONTINUOUS"
         nlayer.LayerOn = True
+        nlayer.Freeze = False
         ThisDrawing.ActiveLayer = nlayer
         If idDrawADC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_屋頂.dwg\圖塊" & vbCr)
     End Sub
@@ -227,6 +243,7 @@ Partial Module idMainA
         nlayer.color = AcColor.acRed
         nlayer.Linetype = "CONTINUOUS"
         nlayer.LayerOn = True
+        nlayer.Freeze = False
         ThisDrawing.ActiveLayer = nlayer
         If idDrawADC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\C1_地坪高差標示.dwg\圖塊" & vbCr)
     End Sub
@@ -240,6 +257,7 @@ Partial Module idMainA
         nlayer.color = AcColor.acRed
         nlayer.Linetype = "CONTINUOUS"
         nlayer.LayerOn = True
+        nlayer.Freeze = False
         ThisDrawing.ActiveLayer = nlayer
         ' The library file uses the D3_ prefix rather than the layer's A_ prefix, so renaming the
         ' layer does not change this path.
@@ -255,12 +273,14 @@ Partial Module idMainA
         nlayer.color = 14
         ' This uses Item, not Add, so the outer-frame layer is turned red only if it already
         ' exists. Only the detail layer below is created when missing.
+        nlayer = Nothing
         nlayer = ThisDrawing.Layers.Item("A_地材外框圖案")
         nlayer.color = AcColor.acRed
         nlayer = ThisDrawing.Layers.Add("A_地材細部圖案")
         nlayer.color = AcColor.acRed
         nlayer.Linetype = "CONTINUOUS"
         nlayer.LayerOn = True
+        nlayer.Freeze = False
         ThisDrawing.ActiveLayer = nlayer
         If idDrawADC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\D3_地材細部圖案.dwg\圖塊" & vbCr)
     End Sub
@@ -274,12 +294,14 @@ Partial Module idMainA
         ' working layers turn red.
         nlayer = ThisDrawing.Layers.Item("A_原地材材料塗示黑色")
         nlayer.color = 14
+        nlayer = Nothing
         nlayer = ThisDrawing.Layers.Item("A_地材外框圖案")
         nlayer.color = AcColor.acRed
         nlayer = ThisDrawing.Layers.Add("A_地材材料塗示黑色")
         nlayer.color = AcColor.acRed
         nlayer.Linetype = "CONTINUOUS"
         nlayer.LayerOn = True
+        nlayer.Freeze = False
         ThisDrawing.ActiveLayer = nlayer
         ' The fill commands open the hatch pattern file instead of a block library, so
         ' DesignCenter lists hatch patterns for these layers.
@@ -293,12 +315,14 @@ Partial Module idMainA
         nlayer.color = 14
         nlayer = ThisDrawing.Layers.Item("A_原地材材料塗示暗灰")
         nlayer.color = 14
+        nlayer = Nothing
         nlayer = ThisDrawing.Layers.Item("A_地材外框圖案")
         nlayer.color = AcColor.acRed
         nlayer = ThisDrawing.Layers.Add("A_地材材料塗示暗灰")
         nlayer.color = AcColor.acRed
         nlayer.Linetype = "CONTINUOUS"
         nlayer.LayerOn = True
+        nlayer.Freeze = False
         ThisDrawing.ActiveLayer = nlayer
         If idDrawADC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
     End Sub
@@ -310,12 +334,14 @@ Partial Module idMainA
         nlayer.color = 14
         nlayer = ThisDrawing.Layers.Item("A_原地材材料塗示深灰")
         nlayer.color = 14
+        nlayer = Nothing
         nlayer = ThisDrawing.Layers.Item("A_地材外框圖案")
         nlayer.color = AcColor.acRed
         nlayer = ThisDrawing.Layers.Add("A_地材材料塗示深灰")
         nlayer.color = AcColor.acRed
         nlayer.Linetype = "CONTINUOUS"
         nlayer.LayerOn = True
+        nlayer.Freeze = False
         ThisDrawing.ActiveLayer = nlayer
         If idDrawADC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
     End Sub

@@ -9,7 +9,7 @@ Partial Module idMainA
     Public Sub idDrawA107()
         ' Under On Error Resume Next a missing layer or file does not stop the command, and the
         ' remaining steps still run. If an Item lookup fails, idLayerI keeps the layer it held
-        ' before.
+        ' before, so it is cleared before the red frame layer is looked up.
         On Error Resume Next
         idDrawAShow()
         With ThisDrawing.Layers
@@ -22,6 +22,7 @@ Partial Module idMainA
             idLayerI = .Item("A_原地材材料塗示中灰")
             idLayerI.color = CType(14, AcColor)
             ''-- 設定指定用圖層
+            idLayerI = Nothing
             idLayerI = .Item("A_地材外框圖案")
             idLayerI.color = AcColor.acRed
             ' Add returns the existing layer when the name is already present, so running the
@@ -31,6 +32,7 @@ Partial Module idMainA
             idLayerI.color = AcColor.acRed
             idLayerI.Linetype = "CONTINUOUS"
             idLayerI.LayerOn = True
+            idLayerI.Freeze = False
             ' The layer is made current last, after its colour, linetype and visibility are set,
             ' so new objects land on it ready to use.
             ThisDrawing.ActiveLayer = idLayerI
@@ -55,12 +57,14 @@ Partial Module idMainA
             idLayerI = .Item("A_原地材材料塗示淺灰")
             idLayerI.color = CType(14, AcColor)
             ''-- 設定指定用圖層
+            idLayerI = Nothing
             idLayerI = .Item("A_地材外框圖案")
             idLayerI.color = AcColor.acRed
             idLayerI = .Add("A_地材材料塗示淺灰")
             idLayerI.color = AcColor.acRed
             idLayerI.Linetype = "CONTINUOUS"
             idLayerI.LayerOn = True
+            idLayerI.Freeze = False
             ThisDrawing.ActiveLayer = idLayerI
         End With
         If idDrawADC = True Then
@@ -81,12 +85,14 @@ Partial Module idMainA
             idLayerI = .Item("A_原地材材料塗示淡灰")
             idLayerI.color = CType(14, AcColor)
             ''-- 設定指定用圖層
+            idLayerI = Nothing
             idLayerI = .Item("A_地材外框圖案")
             idLayerI.color = AcColor.acRed
             idLayerI = .Add("A_地材材料塗示淡灰")
             idLayerI.color = AcColor.acRed
             idLayerI.Linetype = "CONTINUOUS"
             idLayerI.LayerOn = True
+            idLayerI.Freeze = False
             ThisDrawing.ActiveLayer = idLayerI
         End With
         If idDrawADC = True Then
@@ -107,12 +113,14 @@ Partial Module idMainA
             idLayerI = .Item("A_原地材材料塗示白色")
             idLayerI.color = CType(14, AcColor)
             ''-- 設定指定用圖層
+            idLayerI = Nothing
             idLayerI = .Item("A_地材外框圖案")
             idLayerI.color = AcColor.acRed
             idLayerI = .Add("A_地材材料塗示白色")
             idLayerI.color = AcColor.acRed
             idLayerI.Linetype = "CONTINUOUS"
             idLayerI.LayerOn = True
+            idLayerI.Freeze = False
             ThisDrawing.ActiveLayer = idLayerI
         End With
         If idDrawADC = True Then
@@ -136,6 +144,7 @@ Partial Module idMainA
             idLayerI.color = AcColor.acRed
             idLayerI.Linetype = "CONTINUOUS"
             idLayerI.LayerOn = True
+            idLayerI.Freeze = False
             ThisDrawing.ActiveLayer = idLayerI
         End With
         If idDrawADC = True Then
@@ -154,6 +163,7 @@ Partial Module idMainA
             idLayerI.color = AcColor.acRed
             idLayerI.Linetype = "CONTINUOUS"
             idLayerI.LayerOn = True
+            idLayerI.Freeze = False
             ThisDrawing.ActiveLayer = idLayerI
         End With
         If idDrawADC = True Then
@@ -170,6 +180,7 @@ Partial Module idMainA
             idLayerI.color = AcColor.acRed
             idLayerI.Linetype = "CONTINUOUS"
             idLayerI.LayerOn = True
+            idLayerI.Freeze = False
             ThisDrawing.ActiveLayer = idLayerI
         End With
         If idDrawADC = True Then
@@ -186,6 +197,7 @@ Partial Module idMainA
             idLayerI.color = AcColor.acRed
             idLayerI.Linetype = "CONTINUOUS"
             idLayerI.LayerOn = True
+            idLayerI.Freeze = False
             ThisDrawing.ActiveLayer = idLayerI
         End With
         If idDrawADC = True Then
@@ -202,6 +214,7 @@ Partial Module idMainA
             idLayerI.color = AcColor.acRed
             idLayerI.Linetype = "CONTINUOUS"
             idLayerI.LayerOn = True
+            idLayerI.Freeze = False
             ThisDrawing.ActiveLayer = idLayerI
         End With
         If idDrawADC = True Then
@@ -218,6 +231,7 @@ Partial Module idMainA
             idLayerI.color = AcColor.acRed
             idLayerI.Linetype = "CONTINUOUS"
             idLayerI.LayerOn = True
+            idLayerI.Freeze = False
             ThisDrawing.ActiveLayer = idLayerI
         End With
         If idDrawADC = True Then
@@ -252,6 +266,7 @@ Partial Module idMainA
             ' the error is skipped, and the layer keeps its previous linetype.
             idLayerI.Linetype = "HIDDEN"
             idLayerI.LayerOn = True
+            idLayerI.Freeze = False
             ThisDrawing.ActiveLayer = idLayerI
         End With
         If idDrawADC = True Then
@@ -280,6 +295,7 @@ Partial Module idMainA
             idLayerI.color = AcColor.acRed
             idLayerI.Linetype = "HIDDEN"
             idLayerI.LayerOn = True
+            idLayerI.Freeze = False
             ThisDrawing.ActiveLayer = idLayerI
         End With
         If idDrawADC = True Then
@@ -296,6 +312,7 @@ Partial Module idMainA
             idLayerI.color = AcColor.acRed
             idLayerI.Linetype = "CONTINUOUS"
             idLayerI.LayerOn = True
+            idLayerI.Freeze = False
             ThisDrawing.ActiveLayer = idLayerI
         End With
         If idDrawADC = True Then
@@ -312,6 +329,7 @@ Partial Module idMainA
             idLayerI.color = AcColor.acRed
             idLayerI.Linetype = "CONTINUOUS"
             idLayerI.LayerOn = True
+            idLayerI.Freeze = False
             ThisDrawing.ActiveLayer = idLayerI
         End With
         If idDrawADC = True Then
@@ -340,6 +358,7 @@ Partial Module idMainA
             idLayerI.color = AcColor.acRed
             idLayerI.Linetype = "HIDDEN"
             idLayerI.LayerOn = True
+            idLayerI.Freeze = False
             ThisDrawing.ActiveLayer = idLayerI
         End With
         If idDrawADC = True Then
@@ -356,6 +375,7 @@ Partial Module idMainA
             idLayerI.color = AcColor.acRed
             idLayerI.Linetype = "CONTINUOUS"
             idLayerI.LayerOn = True
+            idLayerI.Freeze = False
             ThisDrawing.ActiveLayer = idLayerI
         End With
         If idDrawADC = True Then
@@ -372,6 +392,7 @@ Partial Module idMainA
             idLayerI.color = AcColor.acRed
             idLayerI.Linetype = "CONTINUOUS"
             idLayerI.LayerOn = True
+            idLayerI.Freeze = False
             ThisDrawing.ActiveLayer = idLayerI
         End With
         If idDrawADC = True Then
@@ -388,6 +409,7 @@ Partial Module idMainA
             idLayerI.color = AcColor.acRed
             idLayerI.Linetype = "CONTINUOUS"
             idLayerI.LayerOn = True
+            idLayerI.Freeze = False
             ThisDrawing.ActiveLayer = idLayerI
         End With
         If idDrawADC = True Then
@@ -408,6 +430,7 @@ Partial Module idMainA
             idLayerI.color = AcColor.acRed
             idLayerI.Linetype = "CONTINUOUS"
             idLayerI.LayerOn = True
+            idLayerI.Freeze = False
             ThisDrawing.ActiveLayer = idLayerI
         End With
         If idDrawADC = True Then

@@ -140,6 +140,15 @@ Public Class PlanTypesTests
             Assert.Equal(14, CInt(host.Drawing.Layers.Item("0_原隔間牆").color))
             Assert.Equal(1, CInt(host.Drawing.Layers.Item("0_隔間牆").color))
         Next
+        ' The floor fills, in a drawing without the frame layer: the existing fill layer stays shaded.
+        host.Drawing.Layers.Find("A_地材外框圖案")?.Delete()
+        For n = 0 To 6
+            Dim existing = Layer("A_原地材材料塗示" & greys(n))
+            existing.color = 3
+            host.TypeQuietly("idDrawA" & (104 + n))
+            Assert.Equal("A_地材材料塗示" & greys(n), host.Drawing.ActiveLayer.Name)
+            Assert.Equal(14, CInt(existing.color))
+        Next
     End Sub
 
     ' ---- 4. Legend and area helpers ----

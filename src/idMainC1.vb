@@ -278,6 +278,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acWhite
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         ' A missing file only shows a message, and the second file is still read.
@@ -291,6 +292,7 @@ Module idMainC1
             idXStr = 0
             Do While Not EOF(1)
                 '從圖面設定檔案中, 讀取新增圖層名稱/顏色/線型
+                Err.Clear()
                 Input(1, idC1LayerName)
                 Input(1, idC1LayerC)
                 Input(1, idC1LayerL)
@@ -303,7 +305,7 @@ Module idMainC1
                 ' file is closed and opened in Notepad, and Return leaves the sub. The remaining
                 ' records and the whole second settings file are then not applied, while records
                 ' already read stay applied.
-                If idC1LayerName = "" Or idC1LayerC = 0 Or idC1LayerL = "" Then
+                If Err.Number <> 0 Or idC1LayerName = "" Or idC1LayerC = 0 Or idC1LayerL = "" Then
                     MsgBox(idC1LayerStr & " 檔案不正確。" & vbCrLf & "第 " & idXStr & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "draleLia室內設計師")
                     FileClose(1)
                     System.Diagnostics.Process.Start("notepad.exe", idC1LayerStr)
@@ -341,12 +343,13 @@ Module idMainC1
             idXStr = 0
             Do While Not EOF(1)
                 '從圖面設定檔案中, 讀取新增圖層名稱/顏色/線型
+                Err.Clear()
                 Input(1, idC1LayerName)
                 Input(1, idC1LayerC)
                 Input(1, idC1LayerL)
                 Input(1, idC1LayerOn)
                 idXStr = idXStr + 1
-                If idC1LayerName = "" Or idC1LayerC = 0 Or idC1LayerL = "" Then
+                If Err.Number <> 0 Or idC1LayerName = "" Or idC1LayerC = 0 Or idC1LayerL = "" Then
                     MsgBox(idC1LayerStr & " 檔案不正確。" & vbCrLf & "第 " & idXStr & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "draleLia室內設計師")
                     FileClose(1)
                     System.Diagnostics.Process.Start("notepad.exe", idC1LayerStr)
@@ -382,6 +385,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -403,6 +407,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -421,6 +426,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -439,6 +445,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -457,6 +464,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -475,6 +483,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -493,6 +502,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -512,6 +522,7 @@ Module idMainC1
         idLayer = ThisDrawing.Layers.Item("0_原隔間牆")
         idLayer.color = 14
 
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("0_結構牆柱")
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
 
@@ -522,6 +533,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -536,6 +548,7 @@ Module idMainC1
         idLayer.color = 14
         idLayer = ThisDrawing.Layers.Item("0_原隔間牆")
         idLayer.color = 14
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("0_結構牆柱")
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer = ThisDrawing.Layers.Item("0_隔間牆")
@@ -544,6 +557,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -558,6 +572,7 @@ Module idMainC1
         idLayer.color = 14
         idLayer = ThisDrawing.Layers.Item("0_原隔間牆")
         idLayer.color = 14
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("0_結構牆柱")
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer = ThisDrawing.Layers.Item("0_隔間牆")
@@ -566,6 +581,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -580,6 +596,7 @@ Module idMainC1
         idLayer.color = 14
         idLayer = ThisDrawing.Layers.Item("0_原隔間牆")
         idLayer.color = 14
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("0_結構牆柱")
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer = ThisDrawing.Layers.Item("0_隔間牆")
@@ -588,6 +605,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -602,6 +620,7 @@ Module idMainC1
         idLayer.color = 14
         idLayer = ThisDrawing.Layers.Item("0_原隔間牆")
         idLayer.color = 14
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("0_結構牆柱")
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer = ThisDrawing.Layers.Item("0_隔間牆")
@@ -610,6 +629,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -624,6 +644,7 @@ Module idMainC1
         idLayer.color = 14
         idLayer = ThisDrawing.Layers.Item("0_原隔間牆")
         idLayer.color = 14
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("0_結構牆柱")
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer = ThisDrawing.Layers.Item("0_隔間牆")
@@ -632,6 +653,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -646,6 +668,7 @@ Module idMainC1
         idLayer.color = 14
         idLayer = ThisDrawing.Layers.Item("0_原隔間牆")
         idLayer.color = 14
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("0_結構牆柱")
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer = ThisDrawing.Layers.Item("0_隔間牆")
@@ -654,6 +677,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -668,6 +692,7 @@ Module idMainC1
         idLayer.color = 14
         idLayer = ThisDrawing.Layers.Item("0_原隔間牆")
         idLayer.color = 14
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("0_結構牆柱")
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer = ThisDrawing.Layers.Item("0_隔間牆")
@@ -676,6 +701,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -692,6 +718,7 @@ Module idMainC1
         idLayer = ThisDrawing.Layers.Item("0_原隔間牆")
         idLayer.color = 14
 
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("0_結構牆柱")
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
 
@@ -702,6 +729,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -716,6 +744,7 @@ Module idMainC1
         idLayer.color = 14
         idLayer = ThisDrawing.Layers.Item("0_原隔間牆")
         idLayer.color = 14
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("0_結構牆柱")
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer = ThisDrawing.Layers.Item("0_隔間牆")
@@ -724,6 +753,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -738,6 +768,7 @@ Module idMainC1
         idLayer.color = 14
         idLayer = ThisDrawing.Layers.Item("0_原隔間牆")
         idLayer.color = 14
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("0_結構牆柱")
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer = ThisDrawing.Layers.Item("0_隔間牆")
@@ -746,6 +777,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -760,6 +792,7 @@ Module idMainC1
         idLayer.color = 14
         idLayer = ThisDrawing.Layers.Item("0_原隔間牆")
         idLayer.color = 14
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("0_結構牆柱")
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer = ThisDrawing.Layers.Item("0_隔間牆")
@@ -768,6 +801,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -782,6 +816,7 @@ Module idMainC1
         idLayer.color = 14
         idLayer = ThisDrawing.Layers.Item("0_原隔間牆")
         idLayer.color = 14
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("0_結構牆柱")
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer = ThisDrawing.Layers.Item("0_隔間牆")
@@ -790,6 +825,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -804,6 +840,7 @@ Module idMainC1
         idLayer.color = 14
         idLayer = ThisDrawing.Layers.Item("0_原隔間牆")
         idLayer.color = 14
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("0_結構牆柱")
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer = ThisDrawing.Layers.Item("0_隔間牆")
@@ -812,6 +849,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -829,6 +867,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -844,6 +883,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -859,6 +899,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -874,6 +915,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -889,6 +931,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -904,6 +947,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -919,6 +963,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -933,6 +978,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -949,6 +995,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -963,6 +1010,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -977,6 +1025,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -995,6 +1044,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -1022,6 +1072,7 @@ Module idMainC1
         ' it.
         idLayer2.Linetype = "CENTER"
         idLayer2.LayerOn = True
+        idLayer2.Freeze = False
         ThisDrawing.ActiveLayer = idLayer2
 
         If idDrawC1DC = True Then
@@ -1036,6 +1087,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         ' The dash form of the toolbar command takes its options on the command line, and _s shows
@@ -1054,6 +1106,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -1078,6 +1131,7 @@ Module idMainC1
         idLayer2.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer2.Linetype = "DIVIDE2"
         idLayer2.LayerOn = True
+        idLayer2.Freeze = False
         ThisDrawing.ActiveLayer = idLayer2
 
         If idDrawC1DC = True Then
@@ -1092,6 +1146,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawC1DC = True Then
@@ -1111,6 +1166,7 @@ Module idMainC1
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         ThisDrawing.SendCommand("_adcclose" & vbCr)
         Application.AcadApplication.ZoomExtents()                                    'ZOOM E

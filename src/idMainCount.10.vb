@@ -5,8 +5,8 @@ Imports Autodesk.AutoCAD.Geometry
 Partial Module idMainCount
 
     Public Sub idCalcAreaRegion()
-        ' Errors are skipped rather than thrown, so the Err.Number checks below are the only way
-        ' failures are detected.
+        ' Until Excel is obtained, errors are skipped rather than thrown, so the Err.Number checks
+        ' below are the only way failures are detected.
         On Error Resume Next
         '選取圖元
         Dim objDocument As Document = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
@@ -34,13 +34,14 @@ Partial Module idMainCount
 
         Dim h As Single
         Err.Clear()
-        ' If the settings file cannot be opened, the wall height falls back to 2.8 m. Only its
+        ' If the settings file cannot be opened or read, the wall height falls back to 2.8 m. Only its
         ' first value is read.
         FileOpen(1, "C:\室內設計中心\估算名稱\空間牆高.txt", Microsoft.VisualBasic.OpenMode.Input)
         If Err.Number <> 0 Then
             h = 2.8
         Else
             Input(1, h)
+            If Err.Number <> 0 Then h = 2.8
         End If
         FileClose(1)
 
@@ -56,6 +57,7 @@ Partial Module idMainCount
                 Exit Sub
             End If
         End If
+        On Error GoTo ExportFailed
         objExcel.Application.Visible = True
         objExcel.SheetsInNewWorkbook = 1
         Dim objWorkBook As Object
@@ -125,6 +127,9 @@ Partial Module idMainCount
         objWorkSheet = Nothing
         objExcel = Nothing
         GC.Collect()
+        Exit Sub
+ExportFailed:
+        MsgBox("輸出至【Microsoft Excel】試算表時發生錯誤：" & Err.Description, MsgBoxStyle.Critical, "draleLia室內設計師")
     End Sub
 
 End Module

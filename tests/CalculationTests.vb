@@ -92,6 +92,20 @@ Public Class CalculationTests
     End Sub
 
     <Fact>
+    Public Sub RegionAreaFallsBackToTheDefaultWallHeightWhenItsFileIsEmpty()
+        Dim file = host.DataPath("估算名稱\空間牆高.txt")
+        Dim kept = IO.File.ReadAllText(file)
+        Dim region = host.Drawing.ModelSpace.AddEntity(New AcadRegion With {.Area = 90000, .Perimeter = 1200})
+        IO.File.WriteAllText(file, "")
+        Try
+            host.TypeAnswering(Press("OK"), "idCalcAreaRegion", region.Handle, "")
+            Assert.Equal(2.8, CDbl(LastSheet().Cells(2, 9).Value), 4)
+        Finally
+            IO.File.WriteAllText(file, kept)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub BlocksAreCountedByNameAndLayer()
         Dim ms = host.Drawing.ModelSpace
         Dim blocks = {ms.InsertBlock(New Double() {0, 0, 0}, "椅子", 1, 1, 1, 0), ms.InsertBlock(New Double() {50, 0, 0}, "椅子", 1, 1, 1, 0),

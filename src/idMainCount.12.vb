@@ -4,9 +4,8 @@ Imports Autodesk.AutoCAD.DatabaseServices
 Imports System.Math
 Partial Module idMainCount
     Public Sub idCalcEntity()
-        ' Every error is swallowed and execution continues with the next statement, so a failed
-        ' cell write or sheet rename is silently skipped. The Err.Number checks around GetObject
-        ' and CreateObject depend on this.
+        ' Until Excel is obtained, every error is swallowed and execution continues with the next
+        ' statement. The Err.Number checks around GetObject and CreateObject depend on this.
         On Error Resume Next
         Dim adoc As Document = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
         Dim ed As Editor = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Editor
@@ -46,6 +45,7 @@ Partial Module idMainCount
                     Exit Sub
                 End If
             End If
+            On Error GoTo ExportFailed
             ' A newly created instance starts hidden. The workbook is left open and visible for
             ' the user rather than being saved or closed.
             xlApp.Application.Visible = True
@@ -285,5 +285,8 @@ Partial Module idMainCount
         Else
             Call MsgBox("沒有選取到任何可計算的【聚合線、線、弧、圓、橢圓的長度與面積】。", MsgBoxStyle.Information, "draleLia室內設計師")
         End If
+        Exit Sub
+ExportFailed:
+        Call MsgBox("輸出至【Microsoft Excel】試算表時發生錯誤：" & Err.Description, MsgBoxStyle.Critical, "draleLia室內設計師")
     End Sub
 End Module

@@ -15,7 +15,7 @@ Partial Module idMainCount
     '選取圖面上的聚合線、線、弧、圓、橢圓、點計算其座標
     Public Sub idCalcEntityCoordinates()
 
-        ' Errors never stop this routine; the Excel checks below read Err.Number, which only
+        ' Errors do not stop this routine until Excel is obtained; the Excel checks below read Err.Number, which only
         ' reports failures while this handler is active.
         On Error Resume Next
 
@@ -66,6 +66,9 @@ Partial Module idMainCount
                     Exit Sub
                 End If
             End If
+
+            ' From here on any error stops the export and is reported.
+            On Error GoTo ExportFailed
 
             With xlApp
                 ' Excel is made visible so it stays open for the user after the references are
@@ -391,6 +394,10 @@ Partial Module idMainCount
             ' Shown both when the user cancels and when nothing matching the filter was selected.
             MsgBox("沒有選取到任何可計算座標的【聚合線、線、弧、圓、橢圓、點】。", vbInformation, "draleLia室內設計師")
         End If
+        Exit Sub
+
+ExportFailed:
+        MsgBox("輸出至【Microsoft Excel】時發生錯誤：" & Err.Description, vbCritical, "draleLia室內設計師")
 
     End Sub
 

@@ -12,8 +12,8 @@ Imports Db = Autodesk.AutoCAD.DatabaseServices
 
 Partial Module idMainCount
     Public Sub idCalcLDimCM()
-        ' Errors don't stop the routine; the Err.Number checks after GetObject and CreateObject
-        ' depend on this.
+        ' Until Excel is obtained, errors don't stop the routine; the Err.Number checks after
+        ' GetObject and CreateObject depend on this.
         On Error Resume Next
         Dim mDoc = Core.Application.DocumentManager.MdiActiveDocument
         Dim mEd = Core.Application.DocumentManager.MdiActiveDocument.Editor
@@ -50,6 +50,7 @@ Partial Module idMainCount
                     Exit Sub
                 End If
             End If
+            On Error GoTo ExportFailed
             oExcel.Application.Visible = True
             ' Set before Workbooks.Add so the new book holds only the one sheet used below.
             oExcel.SheetsInNewWorkbook = 1
@@ -111,5 +112,8 @@ Partial Module idMainCount
         Else
             MsgBox("沒有選取到任何可計算的【標註長度-公分 cm】。", vbInformation, "draleLia室內設計師")
         End If
+        Exit Sub
+ExportFailed:
+        MsgBox("輸出至【Microsoft Excel】試算表時發生錯誤：" & Err.Description, vbCritical, "draleLia室內設計師")
     End Sub
 End Module

@@ -129,6 +129,9 @@ Partial Module idMainCount
                 End Using
 
             End With
+            If Err.Number <> 0 Then
+                MsgBox("寫入【Microsoft Excel】試算表時發生錯誤，資料可能不完整。", vbExclamation, "draleLia室內設計師")
+            End If
             objSheet = Nothing
             '釋放物件
             objExcel = Nothing

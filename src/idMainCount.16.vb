@@ -55,6 +55,7 @@ Partial Module idMainCount
                     End If
                 End If
 
+                On Error GoTo ExportFailed
                 With app.Application
                     .Visible = True                 'excel可見
                 End With
@@ -102,12 +103,13 @@ Partial Module idMainCount
                         If blkID.ObjectClass.Name = "AcDbBlockReference" Then
                             Dim thisBlkref As BlockReference = tr.GetObject(blkID, OpenMode.ForRead)
 
+                            Dim blkName As String = CType(tr.GetObject(thisBlkref.DynamicBlockTableRecord, OpenMode.ForRead), BlockTableRecord).Name
                             ReDim Preserve cmp(ie)
                             ' The key is split at its first "@" when it is written out, so the
                             ' block name must not contain "@".
-                            cmp(ie) = thisBlkref.Name & "@" & thisBlkref.Layer
+                            cmp(ie) = blkName & "@" & thisBlkref.Layer
                             ReDim Preserve cmp2(ie)
-                            cmp2(ie) = thisBlkref.Name & "@" & thisBlkref.Layer
+                            cmp2(ie) = blkName & "@" & thisBlkref.Layer
                             ReDim Preserve cmp3(ie)
                             cmp3(ie) = thisBlkref.Layer
                             ie = ie + 1
@@ -192,6 +194,9 @@ Partial Module idMainCount
                 GC.Collect()
             End If
         End If
+        Exit Sub
+ExportFailed:
+        MsgBox("輸出至【Microsoft Excel】試算表時發生錯誤：" & Err.Description, vbCritical, "draleLia室內設計師")
 
     End Sub
 

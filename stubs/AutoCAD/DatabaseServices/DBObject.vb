@@ -316,6 +316,17 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 Return b.Document.Blocks.Item(b.Name).ManagedId
             End Get
         End Property
+        ''' <summary>The stand-in has no dynamic blocks: a reference's dynamic definition is its own.</summary>
+        Public ReadOnly Property IsDynamicBlock As Boolean
+            Get
+                Return False
+            End Get
+        End Property
+        Public ReadOnly Property DynamicBlockTableRecord As ObjectId
+            Get
+                Return BlockTableRecord
+            End Get
+        End Property
     End Class
 
 End Namespace

@@ -10,7 +10,8 @@ Imports Autodesk.AutoCAD.Colors
 
 Partial Module idMainCount
     Public Sub idCalcBlocksAll()
-        ' Every later error is swallowed, and the Err.Number checks below depend on this.
+        ' Until Excel is obtained, every error is swallowed, and the Err.Number checks below
+        ' depend on this.
         On Error Resume Next
 
         Dim oblockR As BlockReference
@@ -62,6 +63,7 @@ Partial Module idMainCount
                 End If
             End If
 
+            On Error GoTo ExportFailed
             'First, activate the application and make it visible.
             xlApp.Application.Visible = True
 
@@ -118,11 +120,16 @@ Partial Module idMainCount
 
                         ' The three arrays grow together, so index Idx refers to the same
                         ' reference in each.
+                        strBlockName = oblockR.Name
+                        If oblockR.IsDynamicBlock Then
+                            strBlockName = CType(trans.GetObject(oblockR.DynamicBlockTableRecord, OpenMode.ForRead), BlockTableRecord).Name
+                        End If
+
                         ReDim Preserve o_idBSC(Idx)
-                        o_idBSC(Idx) = oblockR.Name + "@" + oblockR.Layer
+                        o_idBSC(Idx) = strBlockName + "@" + oblockR.Layer
 
                         ReDim Preserve o_idBSKR(Idx)
-                        o_idBSKR(Idx) = oblockR.Name + "@" + oblockR.Layer
+                        o_idBSKR(Idx) = strBlockName + "@" + oblockR.Layer
 
                         ReDim Preserve o_idBSCL(Idx)
                         o_idBSCL(Idx) = oblockR.Layer
@@ -229,6 +236,9 @@ Partial Module idMainCount
         Else
             MsgBox("沒有選取到任何【圖塊】。", vbInformation, "draleLia室內設計師")
         End If
+        Exit Sub
+ExportFailed:
+        MsgBox("輸出至【Microsoft Excel】試算表時發生錯誤：" & Err.Description, vbCritical, "draleLia室內設計師")
     End Sub
 
 End Module

@@ -29,6 +29,8 @@ Partial Module idMainCount
         ' Switched on after idCountLayerOff() has run, so this layer ends up on whatever that call
         ' did to it.
         oCountA06LayeriA.LayerOn = True
+        ' A frozen layer cannot be made current, so thaw it first.
+        oCountA06LayeriA.Freeze = False
         ' If the layer object is Nothing here, this assignment fails and the previously current
         ' layer stays current.
         ThisDrawing.ActiveLayer = oCountA06LayeriA
@@ -63,6 +65,7 @@ Partial Module idMainCount
         oCountA07LayeriB.color = CType(8, Autodesk.AutoCAD.Interop.Common.AcColor)
         oCountA07LayeriB.Linetype = "CONTINUOUS"
         oCountA07LayeriB.LayerOn = True
+        oCountA07LayeriB.Freeze = False
         ThisDrawing.ActiveLayer = oCountA07LayeriB
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name
         idAreaCountS()
@@ -91,6 +94,7 @@ Partial Module idMainCount
         oCountA08LayeriC.color = CType(8, Autodesk.AutoCAD.Interop.Common.AcColor)
         oCountA08LayeriC.Linetype = "CONTINUOUS"
         oCountA08LayeriC.LayerOn = True
+        oCountA08LayeriC.Freeze = False
         ThisDrawing.ActiveLayer = oCountA08LayeriC
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name
         idAreaCountS()
@@ -117,6 +121,7 @@ Partial Module idMainCount
         oCountA09LayeriD.color = CType(8, Autodesk.AutoCAD.Interop.Common.AcColor)
         oCountA09LayeriD.Linetype = "CONTINUOUS"
         oCountA09LayeriD.LayerOn = True
+        oCountA09LayeriD.Freeze = False
         ThisDrawing.ActiveLayer = oCountA09LayeriD
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name
         idAreaCountS()
@@ -143,6 +148,7 @@ Partial Module idMainCount
         oCountA10LayeriE.color = CType(8, Autodesk.AutoCAD.Interop.Common.AcColor)
         oCountA10LayeriE.Linetype = "CONTINUOUS"
         oCountA10LayeriE.LayerOn = True
+        oCountA10LayeriE.Freeze = False
         ThisDrawing.ActiveLayer = oCountA10LayeriE
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name
         idAreaCountS()
@@ -166,6 +172,7 @@ Partial Module idMainCount
         oCountA11LayeriE.color = CType(8, Autodesk.AutoCAD.Interop.Common.AcColor)
         oCountA11LayeriE.Linetype = "CONTINUOUS"
         oCountA11LayeriE.LayerOn = True
+        oCountA11LayeriE.Freeze = False
         ThisDrawing.ActiveLayer = oCountA11LayeriE
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name
         idAreaCountS()
@@ -189,6 +196,7 @@ Partial Module idMainCount
         oCountA12LayeriF.color = CType(8, Autodesk.AutoCAD.Interop.Common.AcColor)
         oCountA12LayeriF.Linetype = "CONTINUOUS"
         oCountA12LayeriF.LayerOn = True
+        oCountA12LayeriF.Freeze = False
         ThisDrawing.ActiveLayer = oCountA12LayeriF
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name
         idAreaCountS()
@@ -212,6 +220,7 @@ Partial Module idMainCount
         oCountA13LayeriG.color = CType(8, Autodesk.AutoCAD.Interop.Common.AcColor)
         oCountA13LayeriG.Linetype = "CONTINUOUS"
         oCountA13LayeriG.LayerOn = True
+        oCountA13LayeriG.Freeze = False
         ThisDrawing.ActiveLayer = oCountA13LayeriG
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name
         idAreaCountS()
@@ -235,6 +244,7 @@ Partial Module idMainCount
         oCountA14LayeriH.color = CType(8, Autodesk.AutoCAD.Interop.Common.AcColor)
         oCountA14LayeriH.Linetype = "CONTINUOUS"
         oCountA14LayeriH.LayerOn = True
+        oCountA14LayeriH.Freeze = False
         ThisDrawing.ActiveLayer = oCountA14LayeriH
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name
         idAreaCountS()
@@ -258,6 +268,7 @@ Partial Module idMainCount
         oCountA15LayeriH.color = CType(8, Autodesk.AutoCAD.Interop.Common.AcColor)
         oCountA15LayeriH.Linetype = "CONTINUOUS"
         oCountA15LayeriH.LayerOn = True
+        oCountA15LayeriH.Freeze = False
         ThisDrawing.ActiveLayer = oCountA15LayeriH
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name
         idAreaCountS()
@@ -281,6 +292,7 @@ Partial Module idMainCount
         oCountA16LayeriI.color = CType(8, Autodesk.AutoCAD.Interop.Common.AcColor)
         oCountA16LayeriI.Linetype = "CONTINUOUS"
         oCountA16LayeriI.LayerOn = True
+        oCountA16LayeriI.Freeze = False
         ThisDrawing.ActiveLayer = oCountA16LayeriI
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name
         idAreaCountS()
@@ -307,6 +319,7 @@ Partial Module idMainCount
         oCountBLayerA.color = CType(8, Autodesk.AutoCAD.Interop.Common.AcColor)
         oCountBLayerA.Linetype = "CONTINUOUS"
         oCountBLayerA.LayerOn = True
+        oCountBLayerA.Freeze = False
         ThisDrawing.ActiveLayer = oCountBLayerA
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name
         idAreaCountCW()
@@ -333,6 +346,7 @@ Partial Module idMainCount
         oCountELayerA.color = CType(8, Autodesk.AutoCAD.Interop.Common.AcColor)
         oCountELayerA.Linetype = "CONTINUOUS"
         oCountELayerA.LayerOn = True
+        oCountELayerA.Freeze = False
         ThisDrawing.ActiveLayer = oCountELayerA
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name
         idAreaCountS()
@@ -359,6 +373,7 @@ Partial Module idMainCount
         oCountFLayerA.color = CType(8, Autodesk.AutoCAD.Interop.Common.AcColor)
         oCountFLayerA.Linetype = "CONTINUOUS"
         oCountFLayerA.LayerOn = True
+        oCountFLayerA.Freeze = False
         ThisDrawing.ActiveLayer = oCountFLayerA
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name
         idAreaCountS()
@@ -385,6 +400,7 @@ Partial Module idMainCount
         oCountGLayerA.color = CType(8, Autodesk.AutoCAD.Interop.Common.AcColor)
         oCountGLayerA.Linetype = "CONTINUOUS"
         oCountGLayerA.LayerOn = True
+        oCountGLayerA.Freeze = False
         ThisDrawing.ActiveLayer = oCountGLayerA
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name
         idAreaCountCW()
@@ -408,6 +424,7 @@ Partial Module idMainCount
         oCountHLayerA.color = CType(8, Autodesk.AutoCAD.Interop.Common.AcColor)
         oCountHLayerA.Linetype = "CONTINUOUS"
         oCountHLayerA.LayerOn = True
+        oCountHLayerA.Freeze = False
         ThisDrawing.ActiveLayer = oCountHLayerA
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name
         idAreaCountS()
@@ -431,6 +448,7 @@ Partial Module idMainCount
         oCountILayerA.color = CType(8, Autodesk.AutoCAD.Interop.Common.AcColor)
         oCountILayerA.Linetype = "CONTINUOUS"
         oCountILayerA.LayerOn = True
+        oCountILayerA.Freeze = False
         ThisDrawing.ActiveLayer = oCountILayerA
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name
         idAreaCountS()
@@ -457,6 +475,7 @@ Partial Module idMainCount
         oCountJLayerA.color = CType(8, Autodesk.AutoCAD.Interop.Common.AcColor)
         oCountJLayerA.Linetype = "CONTINUOUS"
         oCountJLayerA.LayerOn = True
+        oCountJLayerA.Freeze = False
         ThisDrawing.ActiveLayer = oCountJLayerA
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name
         idAreaCountCW()
@@ -483,6 +502,7 @@ Partial Module idMainCount
         oCountKLayerA.color = CType(8, Autodesk.AutoCAD.Interop.Common.AcColor) '增加變更顏色指令
         oCountKLayerA.Linetype = "CONTINUOUS" '增加設定線種類指令,設定為Continuous實線,避免與歷史所設定的Hidden(虛線)衝突
         oCountKLayerA.LayerOn = True
+        oCountKLayerA.Freeze = False
         ThisDrawing.ActiveLayer = oCountKLayerA
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name
         idAreaCountCW()
@@ -506,6 +526,7 @@ Partial Module idMainCount
         oCountLLayerA.color = CType(8, Autodesk.AutoCAD.Interop.Common.AcColor)
         oCountLLayerA.Linetype = "CONTINUOUS"
         oCountLLayerA.LayerOn = True
+        oCountLLayerA.Freeze = False
         ThisDrawing.ActiveLayer = oCountLLayerA
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name
         idAreaCountS()
@@ -529,6 +550,7 @@ Partial Module idMainCount
         oCountMLayerA.color = CType(8, Autodesk.AutoCAD.Interop.Common.AcColor)
         oCountMLayerA.Linetype = "CONTINUOUS"
         oCountMLayerA.LayerOn = True
+        oCountMLayerA.Freeze = False
         ThisDrawing.ActiveLayer = oCountMLayerA
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name
         idAreaCountS()
@@ -552,6 +574,7 @@ Partial Module idMainCount
         oCountNLayerA.color = CType(8, Autodesk.AutoCAD.Interop.Common.AcColor)
         oCountNLayerA.Linetype = "CONTINUOUS"
         oCountNLayerA.LayerOn = True
+        oCountNLayerA.Freeze = False
         ThisDrawing.ActiveLayer = oCountNLayerA
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name
         idAreaCountS()
@@ -575,6 +598,7 @@ Partial Module idMainCount
         oCountOLayerA.color = CType(8, Autodesk.AutoCAD.Interop.Common.AcColor)
         oCountOLayerA.Linetype = "CONTINUOUS"
         oCountOLayerA.LayerOn = True
+        oCountOLayerA.Freeze = False
         ThisDrawing.ActiveLayer = oCountOLayerA
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name
         idAreaCountS()
@@ -598,6 +622,7 @@ Partial Module idMainCount
         oCountPLayerA.color = CType(8, Autodesk.AutoCAD.Interop.Common.AcColor)
         oCountPLayerA.Linetype = "CONTINUOUS"
         oCountPLayerA.LayerOn = True
+        oCountPLayerA.Freeze = False
         ThisDrawing.ActiveLayer = oCountPLayerA
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name
         idAreaCountS()
@@ -621,6 +646,7 @@ Partial Module idMainCount
         oCountRLayerA.color = CType(8, Autodesk.AutoCAD.Interop.Common.AcColor)
         oCountRLayerA.Linetype = "CONTINUOUS"
         oCountRLayerA.LayerOn = True
+        oCountRLayerA.Freeze = False
         ThisDrawing.ActiveLayer = oCountRLayerA
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name
         idAreaCountS()
@@ -648,6 +674,7 @@ Partial Module idMainCount
         oCountYZLayerA.color = CType(8, Autodesk.AutoCAD.Interop.Common.AcColor) '增加變更顏色指令
         oCountYZLayerA.Linetype = "CONTINUOUS" '增加設定線種類指令,設定為Continuous實線,避免與歷史所設定的Hidden(虛線)衝突
         oCountYZLayerA.LayerOn = True
+        oCountYZLayerA.Freeze = False
         ThisDrawing.ActiveLayer = oCountYZLayerA
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name
         ' Drawing runs before measuring, and both run on Z_細部 when the switch above succeeded. If

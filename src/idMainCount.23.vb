@@ -19,6 +19,7 @@ Partial Module idMainCount
         NewLayer.color = 8
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         ' Read back from the drawing rather than from NewLayer. If the add or the activation
         ' failed, this keeps whichever layer is really current.
@@ -44,6 +45,7 @@ Partial Module idMainCount
         NewLayer.color = 8
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name
         Dim obL As AcadLayer
@@ -64,6 +66,7 @@ Partial Module idMainCount
         NewLayer.color = 8
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name
         Dim obL As AcadLayer
@@ -103,6 +106,7 @@ Partial Module idMainCount
         NewLayer.color = 8
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         Dim obL As AcadLayer
         For Each obL In ThisDrawing.Layers
@@ -110,7 +114,7 @@ Partial Module idMainCount
         Next
         Application.AcadApplication.ZoomExtents()
         ' After zooming to extents, shrinking by 0.9 leaves a small margin round the drawing.
-        Application.AcadApplication.ZoomScaled(0.9, AcZoomScaleType.acZoomScaledRelativePSpace)
+        Application.AcadApplication.ZoomScaled(0.9, AcZoomScaleType.acZoomScaledRelative)
         ThisDrawing.Regen(AcRegenType.acActiveViewport)
         MsgBox("顯示圖面所有【估算資料】。", MsgBoxStyle.Information, "draleLia室內設計師")
     End Sub
@@ -132,6 +136,7 @@ Partial Module idMainCount
         NewLayer.color = 10
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
 
         Dim LayerNameDia As New idRegionLayerNameDia
@@ -148,6 +153,7 @@ Partial Module idMainCount
         NewLayer.color = 20
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         Dim LayerNameDia As New idRegionLayerNameDia
         LayerNameDia.Show()
@@ -161,6 +167,7 @@ Partial Module idMainCount
         NewLayer.color = 30
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         Dim LayerNameDia As New idRegionLayerNameDia
         LayerNameDia.Show()
@@ -174,6 +181,7 @@ Partial Module idMainCount
         NewLayer.color = 40
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         Dim LayerNameDia As New idRegionLayerNameDia
         LayerNameDia.Show()
@@ -187,6 +195,7 @@ Partial Module idMainCount
         NewLayer.color = 50
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         Dim LayerNameDia As New idRegionLayerNameDia
         LayerNameDia.Show()
@@ -200,6 +209,7 @@ Partial Module idMainCount
         NewLayer.color = 60
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         Dim LayerNameDia As New idRegionLayerNameDia
         LayerNameDia.Show()
@@ -213,6 +223,7 @@ Partial Module idMainCount
         NewLayer.color = 70
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         Dim LayerNameDia As New idRegionLayerNameDia
         LayerNameDia.Show()
@@ -226,6 +237,7 @@ Partial Module idMainCount
         NewLayer.color = 90
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         Dim LayerNameDia As New idRegionLayerNameDia
         LayerNameDia.Show()
@@ -239,6 +251,7 @@ Partial Module idMainCount
         NewLayer.color = 66
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         Dim LayerNameDia As New idRegionLayerNameDia
         LayerNameDia.Show()
@@ -252,6 +265,7 @@ Partial Module idMainCount
         NewLayer.color = 86
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         Dim LayerNameDia As New idRegionLayerNameDia
         LayerNameDia.Show()
@@ -265,6 +279,7 @@ Partial Module idMainCount
         NewLayer.color = 110
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         Dim LayerNameDia As New idRegionLayerNameDia
         LayerNameDia.Show()
@@ -278,6 +293,7 @@ Partial Module idMainCount
         NewLayer.color = 120
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         Dim LayerNameDia As New idRegionLayerNameDia
         LayerNameDia.Show()
@@ -291,6 +307,7 @@ Partial Module idMainCount
         NewLayer.color = 130
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         Dim LayerNameDia As New idRegionLayerNameDia
         LayerNameDia.Show()
@@ -304,6 +321,7 @@ Partial Module idMainCount
         NewLayer.color = 140
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         Dim LayerNameDia As New idRegionLayerNameDia
         LayerNameDia.Show()
@@ -317,6 +335,7 @@ Partial Module idMainCount
         NewLayer.color = 150
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         Dim LayerNameDia As New idRegionLayerNameDia
         LayerNameDia.Show()
@@ -330,6 +349,7 @@ Partial Module idMainCount
         NewLayer.color = 160
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         Dim LayerNameDia As New idRegionLayerNameDia
         LayerNameDia.Show()
@@ -343,6 +363,7 @@ Partial Module idMainCount
         NewLayer.color = 170
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         Dim LayerNameDia As New idRegionLayerNameDia
         LayerNameDia.Show()
@@ -356,6 +377,7 @@ Partial Module idMainCount
         NewLayer.color = 180
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         Dim LayerNameDia As New idRegionLayerNameDia
         LayerNameDia.Show()
@@ -369,6 +391,7 @@ Partial Module idMainCount
         NewLayer.color = 190
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         Dim LayerNameDia As New idRegionLayerNameDia
         LayerNameDia.Show()
@@ -382,6 +405,7 @@ Partial Module idMainCount
         NewLayer.color = 200
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         Dim LayerNameDia As New idRegionLayerNameDia
         LayerNameDia.Show()
@@ -395,6 +419,7 @@ Partial Module idMainCount
         NewLayer.color = 210
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         Dim LayerNameDia As New idRegionLayerNameDia
         LayerNameDia.Show()
@@ -408,6 +433,7 @@ Partial Module idMainCount
         NewLayer.color = 220
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         Dim LayerNameDia As New idRegionLayerNameDia
         LayerNameDia.Show()
@@ -421,6 +447,7 @@ Partial Module idMainCount
         NewLayer.color = 230
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         Dim LayerNameDia As New idRegionLayerNameDia
         LayerNameDia.Show()

@@ -38,6 +38,7 @@ Partial Module idMainCount
         ' CONTINUOUS is built into every drawing, so this linetype needs no loading first.
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ' The layer becomes current only after it is set up and turned on, so objects drawn from
         ' here get the colour and linetype just assigned.
         ThisDrawing.ActiveLayer = idActveLayerCreate
@@ -58,6 +59,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 40
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -72,6 +74,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 50
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -86,6 +89,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 60
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -100,6 +104,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 70
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -121,6 +126,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 90
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -139,6 +145,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 66
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -156,6 +163,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 86
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -170,6 +178,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 110
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -184,6 +193,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 120
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -198,6 +208,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 130
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -212,6 +223,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 140
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -226,6 +238,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 150
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -240,6 +253,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 160
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -254,6 +268,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 170
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -268,6 +283,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 180
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -282,6 +298,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 190
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -296,6 +313,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 200
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -310,6 +328,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 210
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -324,6 +343,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 220
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -338,6 +358,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 230
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -352,6 +373,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 240
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -370,6 +392,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 14
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -384,6 +407,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 34
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -398,6 +422,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 54
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -412,6 +437,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 74
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -426,6 +452,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 194
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -440,6 +467,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 214
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -457,6 +485,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 10
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -471,6 +500,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 20
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -490,6 +520,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 30
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -504,6 +535,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 40
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia
@@ -518,6 +550,7 @@ Partial Module idMainCount
         idActveLayerCreate.color = 50
         idActveLayerCreate.Linetype = "CONTINUOUS"
         idActveLayerCreate.LayerOn = True
+        idActveLayerCreate.Freeze = False
         ThisDrawing.ActiveLayer = idActveLayerCreate
 
         Dim idLayersV2 As New idObjectLayerNameDia

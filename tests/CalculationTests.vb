@@ -246,6 +246,18 @@ Public Class CalculationTests
     End Sub
 
     <Fact>
+    Public Sub FrozenCategoryAndObjectLayersAreThawedAndMadeCurrent()
+        host.Drawing.ActiveLayer = host.Drawing.Layers.Item("0")
+        host.Drawing.Layers.Add("Z_門扇").Freeze = True
+        host.Drawing.Layers.Add("Z_門扇07").Freeze = True
+        host.TypeAnswering(Press("OK"), "idCountA06")
+        Assert.Equal("Z_門扇", host.Drawing.ActiveLayer.Name)
+        host.TypeAnswering(AddressOf HostFixture.CloseIt, "idZC07")
+        Assert.Equal("Z_門扇07", host.Drawing.ActiveLayer.Name)
+        Opened(Of Global.draleLia.idObjectLayerNameDia)().Close()
+    End Sub
+
+    <Fact>
     Public Sub EavesCategoryOpensItsObjectList()
         host.TypeAnswering(Press("OK"), "idCountA05")
         host.TypeAnswering(AddressOf HostFixture.CloseIt, "idZC08")

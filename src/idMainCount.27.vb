@@ -22,6 +22,8 @@ Partial Module idMainCount
         ' Layers.Add hands back the existing layer when the name is already present. Running a
         ' zone command twice therefore reuses one layer instead of failing.
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "36")
+        ' A frozen layer cannot be made current, so thaw it first.
+        Lyr.Freeze = False
         ' AutoCAD Color Index value. Colour and linetype are reapplied on every call, so manual
         ' changes made to an existing zone layer are overwritten.
         Lyr.color = 60
@@ -50,6 +52,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "37")
+        Lyr.Freeze = False
         Lyr.color = 70
         Lyr.Linetype = "CONTINUOUS"
         Lyr.LayerOn = True
@@ -66,6 +69,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "38")
+        Lyr.Freeze = False
         Lyr.color = 90
         Lyr.Linetype = "CONTINUOUS"
         Lyr.LayerOn = True
@@ -82,6 +86,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "39")
+        Lyr.Freeze = False
         Lyr.color = 66
         Lyr.Linetype = "CONTINUOUS"
         Lyr.LayerOn = True
@@ -98,6 +103,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "40")
+        Lyr.Freeze = False
         Lyr.color = 86
         Lyr.Linetype = "CONTINUOUS"
         Lyr.LayerOn = True
@@ -114,6 +120,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "41")
+        Lyr.Freeze = False
         ' From zone 41 to zone 54 the index rises by 10 per zone, from 110 up to 240.
         Lyr.color = 110
         Lyr.Linetype = "CONTINUOUS"
@@ -131,6 +138,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "42")
+        Lyr.Freeze = False
         Lyr.color = 120
         Lyr.Linetype = "CONTINUOUS"
         Lyr.LayerOn = True
@@ -147,6 +155,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "43")
+        Lyr.Freeze = False
         Lyr.color = 130
         Lyr.Linetype = "CONTINUOUS"
         Lyr.LayerOn = True
@@ -163,6 +172,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "44")
+        Lyr.Freeze = False
         Lyr.color = 140
         Lyr.Linetype = "CONTINUOUS"
         Lyr.LayerOn = True
@@ -179,6 +189,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "45")
+        Lyr.Freeze = False
         Lyr.color = 150
         Lyr.Linetype = "CONTINUOUS"
         Lyr.LayerOn = True
@@ -195,6 +206,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "46")
+        Lyr.Freeze = False
         Lyr.color = 160
         Lyr.Linetype = "CONTINUOUS"
         Lyr.LayerOn = True
@@ -211,6 +223,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "47")
+        Lyr.Freeze = False
         Lyr.color = 170
         Lyr.Linetype = "CONTINUOUS"
         Lyr.LayerOn = True
@@ -227,6 +240,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "48")
+        Lyr.Freeze = False
         Lyr.color = 180
         Lyr.Linetype = "CONTINUOUS"
         Lyr.LayerOn = True
@@ -243,6 +257,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "49")
+        Lyr.Freeze = False
         Lyr.color = 190
         Lyr.Linetype = "CONTINUOUS"
         Lyr.LayerOn = True
@@ -259,6 +274,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "50")
+        Lyr.Freeze = False
         Lyr.color = 200
         Lyr.Linetype = "CONTINUOUS"
         Lyr.LayerOn = True
@@ -275,6 +291,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "51")
+        Lyr.Freeze = False
         Lyr.color = 210
         Lyr.Linetype = "CONTINUOUS"
         Lyr.LayerOn = True
@@ -291,6 +308,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "52")
+        Lyr.Freeze = False
         Lyr.color = 220
         Lyr.Linetype = "CONTINUOUS"
         Lyr.LayerOn = True
@@ -307,6 +325,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "53")
+        Lyr.Freeze = False
         Lyr.color = 230
         Lyr.Linetype = "CONTINUOUS"
         Lyr.LayerOn = True
@@ -323,6 +342,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "54")
+        Lyr.Freeze = False
         Lyr.color = 240
         Lyr.Linetype = "CONTINUOUS"
         Lyr.LayerOn = True
@@ -339,6 +359,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "55")
+        Lyr.Freeze = False
         ' Zones 55 to 58 step by 20 from 14 (14, 34, 54, 74). Zones 59 and 60 add 180 and 160 to
         ' that pattern's next values, giving 194 and 214.
         Lyr.color = 14
@@ -357,6 +378,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "56")
+        Lyr.Freeze = False
         Lyr.color = 34
         Lyr.Linetype = "CONTINUOUS"
         Lyr.LayerOn = True
@@ -373,6 +395,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "57")
+        Lyr.Freeze = False
         Lyr.color = 54
         Lyr.Linetype = "CONTINUOUS"
         Lyr.LayerOn = True
@@ -389,6 +412,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "58")
+        Lyr.Freeze = False
         Lyr.color = 74
         Lyr.Linetype = "CONTINUOUS"
         Lyr.LayerOn = True
@@ -405,6 +429,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "59")
+        Lyr.Freeze = False
         Lyr.color = 194
         Lyr.Linetype = "CONTINUOUS"
         Lyr.LayerOn = True
@@ -421,6 +446,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "60")
+        Lyr.Freeze = False
         Lyr.color = 214
         Lyr.Linetype = "CONTINUOUS"
         Lyr.LayerOn = True
@@ -437,6 +463,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "61")
+        Lyr.Freeze = False
         ' Zones 61 to 68 restart at 10 and rise by 10 where the sequence runs unbroken.
         Lyr.color = 10
         Lyr.Linetype = "CONTINUOUS"
@@ -454,6 +481,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "62")
+        Lyr.Freeze = False
         Lyr.color = 20
         Lyr.Linetype = "CONTINUOUS"
         Lyr.LayerOn = True
@@ -470,6 +498,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "63")
+        Lyr.Freeze = False
         Lyr.color = 30
         Lyr.Linetype = "CONTINUOUS"
         Lyr.LayerOn = True
@@ -486,6 +515,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "64")
+        Lyr.Freeze = False
         Lyr.color = 40
         Lyr.Linetype = "CONTINUOUS"
         Lyr.LayerOn = True
@@ -502,6 +532,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "65")
+        Lyr.Freeze = False
         Lyr.color = 50
         Lyr.Linetype = "CONTINUOUS"
         Lyr.LayerOn = True
@@ -518,6 +549,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "66")
+        Lyr.Freeze = False
         ' Same index as zone 36, so layers 36 and 66 cannot be told apart by colour.
         Lyr.color = 60
         Lyr.Linetype = "CONTINUOUS"
@@ -535,6 +567,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "67")
+        Lyr.Freeze = False
         ' Same index as zone 37, so layers 37 and 67 cannot be told apart by colour.
         Lyr.color = 70
         Lyr.Linetype = "CONTINUOUS"
@@ -552,6 +585,7 @@ Partial Module idMainCount
 
         Dim Lyr As AcadLayer
         Lyr = ThisDrawing.Layers.Add(idCountActiveLayer & "68")
+        Lyr.Freeze = False
         ' Same index as zone 38, so layers 38 and 68 cannot be told apart by colour.
         Lyr.color = 90
         Lyr.Linetype = "CONTINUOUS"

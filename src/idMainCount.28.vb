@@ -45,6 +45,7 @@ Partial Module idMainCount
         ' on a line type having been loaded first.
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ' The layer is made current last, so it is already coloured, typed and switched on when
         ' new objects start landing on it.
         idMainCount.ThisDrawing.ActiveLayer = idLayer
@@ -65,6 +66,7 @@ Partial Module idMainCount
         idLayer.color = CType(86, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -80,6 +82,7 @@ Partial Module idMainCount
         idLayer.color = CType(110, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -95,6 +98,7 @@ Partial Module idMainCount
         idLayer.color = CType(120, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -110,6 +114,7 @@ Partial Module idMainCount
         idLayer.color = CType(130, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -125,6 +130,7 @@ Partial Module idMainCount
         idLayer.color = CType(140, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -140,6 +146,7 @@ Partial Module idMainCount
         idLayer.color = CType(150, AcColor)   ' Give Color To Layer
         idLayer.Linetype = "CONTINUOUS"  ' Define Line Type For Layer
         idLayer.LayerOn = True           ' Make Layer Visiable On Screen
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer ' Make New Layer The Active Layer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -156,6 +163,7 @@ Partial Module idMainCount
         idLayer.color = CType(160, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -171,6 +179,7 @@ Partial Module idMainCount
         idLayer.color = CType(170, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -186,6 +195,7 @@ Partial Module idMainCount
         idLayer.color = CType(180, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -201,6 +211,7 @@ Partial Module idMainCount
         idLayer.color = CType(190, AcColor)   ' Give Color To Layer
         idLayer.Linetype = "CONTINUOUS"  ' Define Line Type For Layer
         idLayer.LayerOn = True           ' Make Layer Visiable On Screen
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer ' Make New Layer The Active Layer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -217,6 +228,7 @@ Partial Module idMainCount
         idLayer.color = CType(200, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -232,6 +244,7 @@ Partial Module idMainCount
         idLayer.color = CType(210, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -247,6 +260,7 @@ Partial Module idMainCount
         idLayer.color = CType(220, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -262,6 +276,7 @@ Partial Module idMainCount
         idLayer.color = CType(230, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -277,6 +292,7 @@ Partial Module idMainCount
         idLayer.color = CType(240, AcColor)   ' Give Color To Layer
         idLayer.Linetype = "CONTINUOUS"  ' Define Line Type For Layer
         idLayer.LayerOn = True           ' Make Layer Visiable On Screen
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer ' Make New Layer The Active Layer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -294,6 +310,7 @@ Partial Module idMainCount
         idLayer.color = CType(14, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -309,6 +326,7 @@ Partial Module idMainCount
         idLayer.color = CType(34, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -324,6 +342,7 @@ Partial Module idMainCount
         idLayer.color = CType(54, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -339,6 +358,7 @@ Partial Module idMainCount
         idLayer.color = CType(74, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -354,6 +374,7 @@ Partial Module idMainCount
         idLayer.color = CType(194, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -369,6 +390,7 @@ Partial Module idMainCount
         idLayer.color = CType(214, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -384,6 +406,7 @@ Partial Module idMainCount
         idLayer.color = CType(10, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -399,6 +422,7 @@ Partial Module idMainCount
         idLayer.color = CType(20, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -414,6 +438,7 @@ Partial Module idMainCount
         idLayer.color = CType(30, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -429,6 +454,7 @@ Partial Module idMainCount
         idLayer.color = CType(40, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -444,6 +470,7 @@ Partial Module idMainCount
         idLayer.color = CType(50, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -459,6 +486,7 @@ Partial Module idMainCount
         idLayer.color = CType(60, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -474,6 +502,7 @@ Partial Module idMainCount
         idLayer.color = CType(70, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -489,6 +518,7 @@ Partial Module idMainCount
         idLayer.color = CType(90, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -507,6 +537,7 @@ Partial Module idMainCount
         idLayer.color = CType(66, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -524,6 +555,7 @@ Partial Module idMainCount
         idLayer.color = CType(86, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia
@@ -539,6 +571,7 @@ Partial Module idMainCount
         idLayer.color = CType(110, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idMainCount.ThisDrawing.ActiveLayer = idLayer
 
         Dim idNewDia As New idObjectLayerNameDia

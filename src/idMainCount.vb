@@ -50,6 +50,7 @@ Partial Module idMainCount
         idLayer.color = AcColor.acGreen
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         ' The trailing vbCr acts as Enter so the DesignCenter close command runs without waiting
         ' for input.
@@ -76,6 +77,7 @@ Partial Module idMainCount
             FileOpen(idFn, idCountTxtL, Microsoft.VisualBasic.OpenMode.Input)
             Dim idCountLn As Integer = 0
             Do Until EOF(idFn)
+                Err.Clear()
                 Input(idFn, idCountTxt) ' 利用變數在 txt 檔上 讀取一行值
                 Input(idFn, idCountC)
                 Input(idFn, idCountTxtA)
@@ -84,7 +86,7 @@ Partial Module idMainCount
                 ' An empty name, colour 0 or an empty linetype stops the whole run. Layers changed
                 ' by earlier records keep their changes, and the second file and idCountShow are
                 ' skipped.
-                If idCountTxt = "" Or _
+                If Err.Number <> 0 Or idCountTxt = "" Or _
                     idCountC = 0 Or idCountTxtA = "" Then
                     MsgBox(idCountTxtL & " 檔案不正確。" & vbCr & "第 " & idCountLn & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbCritical, "draleLia室內設計師")
                     FileClose(idFn)
@@ -96,9 +98,14 @@ Partial Module idMainCount
                         ' layers. Letter case follows Option Compare.
                         If idObject.Name Like idCountTxt Then
                             idObject.color = idCountC
-                            ' If this assignment fails, the error is swallowed and LayerOn is
+                            ' If this assignment fails, the error is reported and LayerOn is
                             ' still applied.
+                            Err.Clear()
                             idObject.Linetype = idCountTxtA
+                            If Err.Number <> 0 Then
+                                MsgBox(idCountTxtL & vbCr & "第 " & idCountLn & " 行，線型 " & idCountTxtA & " 無法指定給圖層 " & idObject.Name & "。", vbExclamation, "draleLia室內設計師")
+                                Err.Clear()
+                            End If
                             idObject.LayerOn = idCountStrLt
                         End If
                     Next
@@ -116,12 +123,13 @@ Partial Module idMainCount
             FileOpen(idFn, idCountTxtL, Microsoft.VisualBasic.OpenMode.Input)
             Dim idCountLn As Integer = 0
             Do Until EOF(idFn)
+                Err.Clear()
                 Input(idFn, idCountTxt) ' 利用變數在 txt 檔上 讀取一行值
                 Input(idFn, idCountC)
                 Input(idFn, idCountTxtA)
                 Input(idFn, idCountStrLt)
                 idCountLn += 1
-                If idCountTxt = "" Or _
+                If Err.Number <> 0 Or idCountTxt = "" Or _
                     idCountC = 0 Or idCountTxtA = "" Then
                     MsgBox(idCountTxtL & " 檔案不正確。" & vbCr & "第 " & idCountLn & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbCritical, "draleLia室內設計師")
                     FileClose(idFn)
@@ -131,7 +139,12 @@ Partial Module idMainCount
                     For Each idObject As Object In ThisDrawing.Layers
                         If idObject.Name Like idCountTxt Then
                             idObject.color = idCountC
+                            Err.Clear()
                             idObject.Linetype = idCountTxtA
+                            If Err.Number <> 0 Then
+                                MsgBox(idCountTxtL & vbCr & "第 " & idCountLn & " 行，線型 " & idCountTxtA & " 無法指定給圖層 " & idObject.Name & "。", vbExclamation, "draleLia室內設計師")
+                                Err.Clear()
+                            End If
                             idObject.LayerOn = idCountStrLt
                         End If
                     Next

@@ -35,8 +35,8 @@ Module idMainCountRef
     ''' </summary>
     Private Sub idCountRef()
 
-        ' Any runtime error skips to the next statement, so a failed read or a failed layer
-        ' assignment does not stop the loop.
+        ' Any runtime error skips to the next statement, so a failed layer assignment does not
+        ' stop the loop; a record that cannot be read is rejected below.
         On Error Resume Next
 
         Dim idLayer As Autodesk.AutoCAD.Interop.Common.AcadLayer
@@ -58,6 +58,7 @@ Module idMainCountRef
             Dim LineNumber As Integer = 0
 
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, idTempLayerName)
                 Input(1, idTempColor)
                 Input(1, idTempLineType)
@@ -69,7 +70,7 @@ Module idMainCountRef
 
                 ' A colour of 0 is rejected, as are an empty name or linetype. Layers already
                 ' changed by earlier records keep their changes.
-                If idTempLayerName = "" Or idTempColor = 0 Or idTempLineType = "" Then
+                If Err.Number <> 0 Or idTempLayerName = "" Or idTempColor = 0 Or idTempLineType = "" Then
                     MsgBox(idFilePath & " 檔案不正確。" & vbCrLf & "第 " & LineNumber & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     ' File number 1 is closed before Exit Sub and before Notepad opens the file,
                     ' so the next call can reopen it.

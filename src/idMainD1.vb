@@ -168,6 +168,7 @@ Module idMainD1
         idLayer.color = AcColor.acWhite
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idTempLayer As String, idTempColor As Integer, idTempLinetype As String, idTempLayerOn As Boolean
@@ -181,11 +182,11 @@ Module idMainD1
             Do Until EOF(1) '如果不是檔案結束
                 ' Each record holds four comma- or line-separated fields in this order: layer
                 ' name, colour number, linetype, on flag.
-                Input(1, idTempLayer) : Input(1, idTempColor) : Input(1, idTempLinetype) : Input(1, idTempLayerOn)
+                Err.Clear() : Input(1, idTempLayer) : Input(1, idTempColor) : Input(1, idTempLinetype) : Input(1, idTempLayerOn)
                 idLineCurrentRow += 1 '目前列數
                 ' For an Integer, Nothing means 0, so a colour of 0 is rejected as if it were
                 ' blank.
-                If idTempLayer = "" Or idTempColor = Nothing Or idTempLinetype = "" Then
+                If Err.Number <> 0 Or idTempLayer = "" Or idTempColor = Nothing Or idTempLinetype = "" Then
                     MsgBox(idFileName & " 檔案不正確。" & vbCrLf & "第 " & idLineCurrentRow & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     ' A bad row stops the whole sub. The file is opened in Notepad and the second
                     ' settings file is not read.
@@ -215,9 +216,9 @@ Module idMainD1
             FileOpen(1, idFileName, Microsoft.VisualBasic.OpenMode.Input) '檔案為讀取 開啟檔案
             Dim idLineCurrentRow As Integer = 0
             Do Until EOF(1) '如果不是檔案結束
-                Input(1, idTempLayer) : Input(1, idTempColor) : Input(1, idTempLinetype) : Input(1, idTempLayerOn)
+                Err.Clear() : Input(1, idTempLayer) : Input(1, idTempColor) : Input(1, idTempLinetype) : Input(1, idTempLayerOn)
                 idLineCurrentRow += 1 '目前列數
-                If idTempLayer = "" Or idTempColor = Nothing Or idTempLinetype = "" Then
+                If Err.Number <> 0 Or idTempLayer = "" Or idTempColor = Nothing Or idTempLinetype = "" Then
                     MsgBox(idFileName & " 檔案不正確。" & vbCrLf & "第 " & idLineCurrentRow & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1) : Process.Start("notepad.exe", idFileName) : Exit Sub '關閉檔案
                 End If
@@ -247,6 +248,7 @@ Module idMainD1
         idLayer1.color = AcColor.acRed
         idLayer1.Linetype = "CONTINUOUS"
         idLayer1.LayerOn = True
+        idLayer1.Freeze = False
         ThisDrawing.ActiveLayer = idLayer1
 
         '顯示圖庫
@@ -274,6 +276,7 @@ Module idMainD1
         ' without notice.
         idLayer1.Linetype = "CENTER"
         idLayer1.LayerOn = True
+        idLayer1.Freeze = False
         ThisDrawing.ActiveLayer = idLayer1
         '顯示圖庫
         If idDrawD1DC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\中心線.dwg\圖塊" & vbCr)
@@ -287,6 +290,7 @@ Module idMainD1
         idLayer1.color = AcColor.acRed
         idLayer1.Linetype = "CONTINUOUS"
         idLayer1.LayerOn = True
+        idLayer1.Freeze = False
         ThisDrawing.ActiveLayer = idLayer1
         '顯示標註工具列
         ThisDrawing.SendCommand("_-toolbar 標註 _s" & vbCr)
@@ -302,6 +306,7 @@ Module idMainD1
         idLayer1.color = AcColor.acRed
         idLayer1.Linetype = "CONTINUOUS"
         idLayer1.LayerOn = True
+        idLayer1.Freeze = False
         ThisDrawing.ActiveLayer = idLayer1
         '顯示圖庫
         If idDrawD1DC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\文字說明.dwg\圖塊" & vbCr)
@@ -324,6 +329,7 @@ Module idMainD1
         idLayer1.color = AcColor.acRed
         idLayer1.Linetype = "DIVIDE2"
         idLayer1.LayerOn = True
+        idLayer1.Freeze = False
         ThisDrawing.ActiveLayer = idLayer1
         '顯示圖庫
         If idDrawD1DC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\詳大樣框.dwg\圖塊" & vbCr)
@@ -337,6 +343,7 @@ Module idMainD1
         idLayer1.color = AcColor.acRed
         idLayer1.Linetype = "CONTINUOUS"
         idLayer1.LayerOn = True
+        idLayer1.Freeze = False
         ThisDrawing.ActiveLayer = idLayer1
         '顯示圖庫
         If idDrawD1DC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\D1_圖例說明.dwg\圖塊" & vbCr)
@@ -352,6 +359,7 @@ Module idMainD1
         idLayer1.color = AcColor.acRed
         idLayer1.Linetype = "CONTINUOUS"
         idLayer1.LayerOn = True
+        idLayer1.Freeze = False
         ThisDrawing.ActiveLayer = idLayer1
         '排列圖塊
         ThisDrawing.SendCommand("_adcclose" & vbCr)

@@ -229,6 +229,7 @@ Module idMainD3
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acWhite
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         idTextBox = ""
@@ -241,16 +242,17 @@ Module idMainD3
             ' the next four fields wherever they fall. intRowCount matches the file's line number
             ' only while every line holds exactly name, colour, linetype and on flag.
             While EOF(1) <> True
+                Err.Clear()
                 Input(1, idTextBox)
                 Input(1, idLayerColor)
                 Input(1, idLayerLinetype)
                 Input(1, idLayerOn)
                 intRowCount = intRowCount + 1
                 ' For an Integer, Nothing is 0, so a colour of 0 is rejected just like a missing
-                ' one. The on flag is never checked. On a bad row the file is closed and opened in
-                ' Notepad. Exit Sub then leaves the whole method, so the YZ file is skipped for
+                ' one. A colour or on flag that cannot be read is rejected too. On a bad row the
+                ' file is closed and opened in Notepad. Exit Sub then leaves the whole method, so the YZ file is skipped for
                 ' this call, and layers not yet matched stay off.
-                If idTextBox = "" Or idLayerColor = Nothing Or idLayerLinetype = "" Then
+                If idTextBox = "" Or idLayerColor = Nothing Or idLayerLinetype = "" Or Err.Number <> 0 Then
                     MsgBox(idPathFile & " 檔案不正確。" & vbCrLf &
                                 "第 " & intRowCount & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。",
                                 vbCritical, "draleLia室內設計師")
@@ -286,12 +288,13 @@ Module idMainD3
             FileOpen(1, idPathFile, OpenMode.Input)
             intRowCount = 0
             While EOF(1) <> True
+                Err.Clear()
                 Input(1, idTextBox)
                 Input(1, idLayerColor)
                 Input(1, idLayerLinetype)
                 Input(1, idLayerOn)
                 intRowCount = intRowCount + 1
-                If idTextBox = "" Or idLayerColor = Nothing Or idLayerLinetype = "" Then
+                If idTextBox = "" Or idLayerColor = Nothing Or idLayerLinetype = "" Or Err.Number <> 0 Then
                     MsgBox(idPathFile & " 檔案不正確。" & vbCrLf &
                                 "第 " & intRowCount & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。",
                                 vbCritical, "draleLia室內設計師")
@@ -330,6 +333,7 @@ Module idMainD3
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawD3DC = True Then
@@ -357,6 +361,7 @@ Module idMainD3
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawD3DC = True Then
@@ -379,6 +384,7 @@ Module idMainD3
         idLayer = ThisDrawing.Layers.Item("A_原地材外框圖案")
         idLayer.color = 14
 
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("A_地材外框圖案")
         idLayer.color = 11
 
@@ -386,6 +392,7 @@ Module idMainD3
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawD3DC = True Then
@@ -408,6 +415,7 @@ Module idMainD3
         idLayer = ThisDrawing.Layers.Item("A_原地材細部圖案")
         idLayer.color = 14
 
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("A_地材外框圖案")
         idLayer.color = 11
 
@@ -416,6 +424,7 @@ Module idMainD3
 
         ' Item, not Add, is used here, so the outline layer is recoloured only if the outline task
         ' has already created it.
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("D3_地材外框圖案")
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
 
@@ -423,6 +432,7 @@ Module idMainD3
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawD3DC = True Then
@@ -445,12 +455,14 @@ Module idMainD3
         idLayer = ThisDrawing.Layers.Item("A_原地材材料塗示黑色")
         idLayer.color = 14
 
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("A_地材外框圖案")
         idLayer.color = 11
 
         idLayer = ThisDrawing.Layers.Item("A_地材材料塗示黑色")
         idLayer.color = 11
 
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("D3_地材外框圖案")
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
 
@@ -459,6 +471,7 @@ Module idMainD3
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawD3DC = True Then
@@ -482,12 +495,14 @@ Module idMainD3
         idLayer = ThisDrawing.Layers.Item("A_原地材材料塗示暗灰")
         idLayer.color = 14
 
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("A_地材外框圖案")
         idLayer.color = 11
 
         idLayer = ThisDrawing.Layers.Item("A_地材材料塗示暗灰")
         idLayer.color = 11
 
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("D3_地材外框圖案")
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
 
@@ -496,6 +511,7 @@ Module idMainD3
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawD3DC = True Then
@@ -517,12 +533,14 @@ Module idMainD3
         idLayer = ThisDrawing.Layers.Item("A_原地材材料塗示深灰")
         idLayer.color = 14
 
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("A_地材外框圖案")
         idLayer.color = 11
 
         idLayer = ThisDrawing.Layers.Item("A_地材材料塗示深灰")
         idLayer.color = 11
 
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("D3_地材外框圖案")
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
 
@@ -530,6 +548,7 @@ Module idMainD3
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawD3DC = True Then
@@ -551,12 +570,14 @@ Module idMainD3
         idLayer = ThisDrawing.Layers.Item("A_原地材材料塗示中灰")
         idLayer.color = 14
 
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("A_地材外框圖案")
         idLayer.color = 11
 
         idLayer = ThisDrawing.Layers.Item("A_地材材料塗示中灰")
         idLayer.color = 11
 
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("D3_地材外框圖案")
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
 
@@ -564,6 +585,7 @@ Module idMainD3
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawD3DC = True Then
@@ -585,12 +607,14 @@ Module idMainD3
         idLayer = ThisDrawing.Layers.Item("A_原地材材料塗示淺灰")
         idLayer.color = 14
 
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("A_地材外框圖案")
         idLayer.color = 11
 
         idLayer = ThisDrawing.Layers.Item("A_地材材料塗示淺灰")
         idLayer.color = 11
 
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("D3_地材外框圖案")
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
 
@@ -598,6 +622,7 @@ Module idMainD3
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawD3DC = True Then
@@ -619,12 +644,14 @@ Module idMainD3
         idLayer = ThisDrawing.Layers.Item("A_原地材材料塗示淡灰")
         idLayer.color = 14
 
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("A_地材外框圖案")
         idLayer.color = 11
 
         idLayer = ThisDrawing.Layers.Item("A_地材材料塗示淡灰")
         idLayer.color = 11
 
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("D3_地材外框圖案")
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
 
@@ -632,6 +659,7 @@ Module idMainD3
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawD3DC = True Then
@@ -652,12 +680,14 @@ Module idMainD3
         idLayer = ThisDrawing.Layers.Item("A_原地材材料塗示白色")
         idLayer.color = 14
 
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("A_地材外框圖案")
         idLayer.color = 11
 
         idLayer = ThisDrawing.Layers.Item("A_地材材料塗示白色")
         idLayer.color = 11
 
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("D3_地材外框圖案")
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
 
@@ -666,6 +696,7 @@ Module idMainD3
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawD3DC = True Then
@@ -703,6 +734,7 @@ Module idMainD3
         ' linetype.
         idLayer.Linetype = "CENTER"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawD3DC = True Then
@@ -723,6 +755,7 @@ Module idMainD3
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         ' The toolbar is shown on every call, whatever the value of idDrawD3DC.
@@ -746,6 +779,7 @@ Module idMainD3
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawD3DC = True Then
@@ -779,6 +813,7 @@ Module idMainD3
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "DIVIDE2"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawD3DC = True Then
@@ -799,6 +834,7 @@ Module idMainD3
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawD3DC = True Then
@@ -820,6 +856,7 @@ Module idMainD3
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         ' DesignCenter is closed and the view zoomed with the same 0.95 margin as idMainD3 before

@@ -232,6 +232,7 @@ Module idMainE
             .color = AutoCAD.Interop.Common.AcColor.acWhite
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         '切換至該圖層。
         ThisDrawing.ActiveLayer = li
@@ -249,6 +250,7 @@ Module idMainE
             ' ii counts records, not physical lines. Four Input calls consume one record, so an
             ' error in the third record is reported as 3.
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, idTargetE)
                 Input(1, idTargetC)
                 Input(1, idTargetL)
@@ -258,7 +260,7 @@ Module idMainE
                 ' colour of 0 is rejected like a blank one. For example, the row
                 ' 馬桶,0,CONTINUOUS,True stops the run. Rows before the bad one have already been
                 ' applied, and Exit Sub also skips the YZ list and the reference layers.
-                If idTargetE = "" Or idTargetC = Nothing Or idTargetL = "" Then
+                If Err.Number <> 0 Or idTargetE = "" Or idTargetC = Nothing Or idTargetL = "" Then
                     MsgBox(idFileE & " 檔案不正確。" & vbCrLf & "第 " & ii & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbCritical, "draleLia室內設計師")
                     FileClose(1)
                     ' The faulty list is opened in Notepad so the user can correct it. The next
@@ -293,12 +295,13 @@ Module idMainE
             Dim ii As Integer
             ii = 0
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, idTargetE)
                 Input(1, idTargetC)
                 Input(1, idTargetL)
                 Input(1, idTargetO)
                 ii = ii + 1
-                If idTargetE = "" Or idTargetC = Nothing Or idTargetL = "" Then
+                If Err.Number <> 0 Or idTargetE = "" Or idTargetC = Nothing Or idTargetL = "" Then
                     MsgBox(idFileYZ & " 檔案不正確。" & vbCrLf & "第 " & ii & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbCritical, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", idFileYZ)
@@ -356,6 +359,7 @@ Module idMainE
             .color = AutoCAD.Interop.Common.AcColor.acRed
             .Linetype = "HIDDEN"
             .LayerOn = True
+            .Freeze = False
         End With
         ' 切換至該圖層。
         ThisDrawing.ActiveLayer = li
@@ -375,6 +379,7 @@ Module idMainE
             .color = AutoCAD.Interop.Common.AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = li
         '
@@ -392,6 +397,7 @@ Module idMainE
             .color = AutoCAD.Interop.Common.AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = li
         '
@@ -409,6 +415,7 @@ Module idMainE
             .color = AutoCAD.Interop.Common.AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = li
         '
@@ -426,6 +433,7 @@ Module idMainE
             .color = AutoCAD.Interop.Common.AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = li
         '
@@ -443,6 +451,7 @@ Module idMainE
             .color = AutoCAD.Interop.Common.AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = li
         '
@@ -460,6 +469,7 @@ Module idMainE
             .color = AutoCAD.Interop.Common.AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = li
         '
@@ -487,6 +497,7 @@ Module idMainE
             .color = AutoCAD.Interop.Common.AcColor.acRed
             .Linetype = "HIDDEN"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = li
         '
@@ -511,6 +522,7 @@ Module idMainE
             .color = AutoCAD.Interop.Common.AcColor.acRed
             .Linetype = "HIDDEN"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = li
         '
@@ -528,6 +540,7 @@ Module idMainE
             .color = AutoCAD.Interop.Common.AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = li
         '
@@ -545,6 +558,7 @@ Module idMainE
             .color = AutoCAD.Interop.Common.AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = li
         '
@@ -569,6 +583,7 @@ Module idMainE
             .color = AutoCAD.Interop.Common.AcColor.acRed
             .Linetype = "HIDDEN"
             .LayerOn = True
+            .Freeze = False
         End With
         ' 切換至該圖層。
         ThisDrawing.ActiveLayer = li
@@ -591,6 +606,7 @@ Module idMainE
             .color = AutoCAD.Interop.Common.AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = li
         '
@@ -610,6 +626,7 @@ Module idMainE
             .color = AutoCAD.Interop.Common.AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = li
         '
@@ -629,6 +646,7 @@ Module idMainE
             .color = AutoCAD.Interop.Common.AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = li
         '
@@ -652,6 +670,7 @@ Module idMainE
             .color = AutoCAD.Interop.Common.AcColor.acRed
             .Linetype = "衛浴排氣管"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = li
         '
@@ -673,6 +692,7 @@ Module idMainE
             .color = AutoCAD.Interop.Common.AcColor.acRed
             .Linetype = "其它管線"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = li
         '
@@ -694,6 +714,7 @@ Module idMainE
             .color = AutoCAD.Interop.Common.AcColor.acRed
             .Linetype = "HIDDEN"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = li
         If idDrawEDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\樑柱穿孔.dwg\圖塊" & vbCr)
@@ -709,6 +730,7 @@ Module idMainE
             .color = AutoCAD.Interop.Common.AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ' 切換至該圖層。
         ThisDrawing.ActiveLayer = li
@@ -732,6 +754,7 @@ Module idMainE
             .color = AutoCAD.Interop.Common.AcColor.acRed
             .Linetype = "CENTER"
             .LayerOn = True
+            .Freeze = False
         End With
         ' 切換至該圖層。
         ThisDrawing.ActiveLayer = li
@@ -748,6 +771,7 @@ Module idMainE
             .color = AutoCAD.Interop.Common.AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ' 切換至該圖層。
         ThisDrawing.ActiveLayer = li
@@ -767,6 +791,7 @@ Module idMainE
             .color = AutoCAD.Interop.Common.AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = li
         '
@@ -788,6 +813,7 @@ Module idMainE
             .color = AutoCAD.Interop.Common.AcColor.acRed
             .Linetype = "DIVIDE2"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = li
         '
@@ -803,6 +829,7 @@ Module idMainE
             .color = AutoCAD.Interop.Common.AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = li
         '
@@ -821,6 +848,7 @@ Module idMainE
             .color = AutoCAD.Interop.Common.AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = li
         ThisDrawing.SendCommand("_adcclose" & vbCr)

@@ -66,37 +66,37 @@ Module idMainEditDC
             Case "繪製立面圖庫"
                 If idEditDCEMenuOK = False Then
                     idEditDCDrawMenu()
-                    idEditDCEMenuOK = True
+                    idEditDCEMenuOK = (idMenu IsNot Nothing)
                 End If
             Case "繪製大樣圖庫"
                 If idEditDCDMenuOK = False Then
                     idEditDCDrawMenu()
-                    idEditDCDMenuOK = True
+                    idEditDCDMenuOK = (idMenu IsNot Nothing)
                 End If
             Case "繪製傢俱圖庫"
                 If idEditDCFMenuOK = False Then
                     idEditDCDrawMenu()
-                    idEditDCFMenuOK = True
+                    idEditDCFMenuOK = (idMenu IsNot Nothing)
                 End If
             Case "繪製索引圖庫"
                 If idEditDCIMenuOK = False Then
                     idEditDCDrawMenu()
-                    idEditDCIMenuOK = True
+                    idEditDCIMenuOK = (idMenu IsNot Nothing)
                 End If
             Case "繪製封面圖庫"
                 If idEditDCTMenuOK = False Then
                     idEditDCDrawMenu()
-                    idEditDCTMenuOK = True
+                    idEditDCTMenuOK = (idMenu IsNot Nothing)
                 End If
             Case "繪製我的圖庫"
                 If idEditDCMMenuOK = False Then
                     idEditDCDrawMenu()
-                    idEditDCMMenuOK = True
+                    idEditDCMMenuOK = (idMenu IsNot Nothing)
                 End If
             Case Else
                 If idEditDCMMenuOK = False Then
                     idEditDCDrawMenu()
-                    idEditDCMMenuOK = True
+                    idEditDCMMenuOK = (idMenu IsNot Nothing)
                 End If
         End Select
 
@@ -122,6 +122,7 @@ Module idMainEditDC
         EditDCRLayer.color = AcColor.acWhite
         EditDCRLayer.Linetype = "CONTINUOUS"
         EditDCRLayer.LayerOn = True
+        EditDCRLayer.Freeze = False
         ThisDrawing.ActiveLayer = EditDCRLayer
 
     End Sub
@@ -136,6 +137,7 @@ Module idMainEditDC
 
         'install toolbar menu system
         idMenuGroup = ThisDrawing.Application.MenuGroups.Item(0)
+        idMenu = Nothing
         idMenu = idMenuGroup.Menus.Add(idActiveEditDC)
         ' The two Chr(3) cancel any running command first. The macro then turns on all layers,
         ' makes layer 0 current with colour 1 and CONTINUOUS, sets the entity colour and linetype,

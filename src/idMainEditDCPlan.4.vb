@@ -7,11 +7,13 @@ Partial Module idMainEditDCPlan
     ''' drafting tools.
     ''' </summary>
     Private Sub idEditDCPlanMenuC3()
-        ' Errors are skipped, not raised. If Menus.Add fails, idMenu keeps the menu from the sub
-        ' that ran before, and the items below are appended to that menu instead.
+        ' Errors are skipped, not raised. If Menus.Add fails, idMenu stays empty and the sub
+        ' returns without adding any items.
         On Error Resume Next
         ''''' 3 : 天設放樣圖庫
+        idMenu = Nothing
         idMenu = idMenuGroup.Menus.Add("天設放樣圖庫")
+        If idMenu Is Nothing Then Exit Sub
         ' Count + 1 appends at the end, and Count includes separators, so call order is menu
         ' order. For example, after one item and one separator Count is 2 and the next index is 3.
         ' The trailing vbCr ends the macro like pressing Enter, so the command runs at once.
@@ -47,7 +49,9 @@ Partial Module idMainEditDCPlan
         ' ******************************************
         On Error Resume Next
         ''''' D1 : 天花材料
+        idMenu = Nothing
         idMenu = idMenuGroup.Menus.Add("天花材料圖庫")
+        If idMenu Is Nothing Then Exit Sub
         idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "天花材料標示", "idEditDCPD11" & vbCr)
         idMenuItem.HelpString = idLicenseOrganization
         idMenuItem = idMenu.AddSeparator(idMenu.Count + 1)
@@ -76,7 +80,9 @@ Partial Module idMainEditDCPlan
         ' ******************************************
         On Error Resume Next
         ''''' D2 : 牆面材料
+        idMenu = Nothing
         idMenu = idMenuGroup.Menus.Add("牆面材料圖庫")
+        If idMenu Is Nothing Then Exit Sub
         idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "牆面材料標示", "idEditDCPD21" & vbCr)
         idMenuItem.HelpString = idLicenseOrganization
         idMenuItem = idMenu.AddSeparator(idMenu.Count + 1)
@@ -104,7 +110,9 @@ Partial Module idMainEditDCPlan
         ' ******************************************
         On Error Resume Next
         ''''' D3 : 地坪材料
+        idMenu = Nothing
         idMenu = idMenuGroup.Menus.Add("地坪材料圖庫")
+        If idMenu Is Nothing Then Exit Sub
         idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "地坪材料標示", "idEditDCPD31" & vbCr)
         idMenuItem.HelpString = idLicenseOrganization
         idMenuItem = idMenu.AddSeparator(idMenu.Count + 1)
@@ -144,7 +152,9 @@ Partial Module idMainEditDCPlan
         ' ******************************************
         On Error Resume Next
         ''''' E : 衛浴設備平面
+        idMenu = Nothing
         idMenu = idMenuGroup.Menus.Add("衛浴設備圖庫")
+        If idMenu Is Nothing Then Exit Sub
         idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "天花衛浴設備", "idEditDCPE1" & vbCr)
         idMenuItem.HelpString = idLicenseOrganization
         ' Separators only group entries visually; moving one does not change which command an

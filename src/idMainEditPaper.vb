@@ -11,11 +11,16 @@ Imports Autodesk.AutoCAD.EditorInput
 Module idMainEditPaper
 
     ''' <summary>
-    ''' These three fields are read once, when the module is first used, and are not updated when
-    ''' the user switches drawings. ThisDrawing, by contrast, is looked up again on every access.
+    ''' idDocument and idDatabase are read once, when the module is first used, and are not updated
+    ''' when the user switches drawings. idEditor and ThisDrawing, by contrast, are looked up again
+    ''' on every access.
     ''' </summary>
     Private idDocument As Document = Application.DocumentManager.MdiActiveDocument
-    Private idEditor As Editor = Application.DocumentManager.MdiActiveDocument.Editor
+    Private ReadOnly Property idEditor As Editor
+        Get
+            Return Application.DocumentManager.MdiActiveDocument.Editor
+        End Get
+    End Property
     Private idDatabase As Database = HostApplicationServices.WorkingDatabase
 
     ''' <summary>
@@ -83,7 +88,7 @@ Module idMainEditPaper
         idToolbarItem.SetBitmaps(".\idIcons\idT05.bmp", ".\idIcons\idT05.bmp")
         idToolbarItem = idToolbar.AddToolbarButton(idToolbar.Count + 1, "圖框_0.25 實線（紫紅）", "圖框_0.25 實線（紫紅）", Chr(3) & Chr(3) & "_tilemode 1 _-layer _m 0 _c 7 * _c 8 W_* _c 7 W_圖說 _c 9 W_視埠 _on * _m W_圖框 _c 7  _l CONTINUOUS   _-color 6 _-linetype _s _bylayer  _line" & vbCr, Missing.Value)
         idToolbarItem.SetBitmaps(".\idIcons\idT06.bmp", ".\idIcons\idT06.bmp")
-        idToolbarItem = idToolbar.AddToolbarButton(idToolbar.Count + 1, "圖框_0.18 實線（白色）", "圖框_0.18 實線（白色）", Chr(3) & Chr(3) & "_tilemode 1 _-layer _m 0 _c 7 * _c 8 W_* _c 7 W_圖說 _c 9 W_視埠  _on * _m W_圖框 _c 7  _l CONTINUOUS   _-color 7 _-linetype _s _bylayer  _line" & vbCr, Missing.Value)
+        idToolbarItem = idToolbar.AddToolbarButton(idToolbar.Count + 1, "圖框_0.18 實線（白色）", "圖框_0.18 實線（白色）", Chr(3) & Chr(3) & "_tilemode 1 _-layer _m 0 _c 7 * _c 8 W_* _c 7 W_圖說 _c 9 W_視埠 _on * _m W_圖框 _c 7  _l CONTINUOUS   _-color 7 _-linetype _s _bylayer  _line" & vbCr, Missing.Value)
         idToolbarItem.SetBitmaps(".\idIcons\idT07.bmp", ".\idIcons\idT07.bmp")
         idToolbarItem = idToolbar.AddToolbarButton(idToolbar.Count + 1, "圖框_0.10 實線（深灰）", "圖框_0.10 實線（深灰）", Chr(3) & Chr(3) & "_tilemode 1 _-layer _m 0 _c 7 * _c 8 W_* _c 7 W_圖說 _c 9 W_視埠 _on * _m W_圖框 _c 7  _l CONTINUOUS   _-color 8 _-linetype _s _bylayer  _line" & vbCr, Missing.Value)
         idToolbarItem.SetBitmaps(".\idIcons\idT08.bmp", ".\idIcons\idT08.bmp")
@@ -187,6 +192,7 @@ Module idMainEditPaper
         idLayer.color = 7
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
     End Sub
@@ -464,6 +470,7 @@ Module idMainEditPaper
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idLayer.Plottable = False
         ThisDrawing.ActiveLayer = idLayer
 
@@ -528,6 +535,7 @@ Module idMainEditPaper
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idLayer.Plottable = False
         ThisDrawing.ActiveLayer = idLayer
 
@@ -579,6 +587,7 @@ Module idMainEditPaper
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idLayer.Plottable = False
         ThisDrawing.ActiveLayer = idLayer
 
@@ -630,6 +639,7 @@ Module idMainEditPaper
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idLayer.Plottable = False
         ThisDrawing.ActiveLayer = idLayer
 
@@ -681,6 +691,7 @@ Module idMainEditPaper
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idLayer.Plottable = False
         ThisDrawing.ActiveLayer = idLayer
 
@@ -732,6 +743,7 @@ Module idMainEditPaper
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idLayer.Plottable = False
         ThisDrawing.ActiveLayer = idLayer
 
@@ -816,8 +828,11 @@ Module idMainEditPaper
             FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
             ' Input reads only the first comma-delimited field of the file, so the group name ends
             ' at the first comma. If the file does not exist, the group keeps its initial value.
-            Input(1, idMyPaperGroup)
-            FileClose(1)
+            Try
+                Input(1, idMyPaperGroup)
+            Finally
+                FileClose(1)
+            End Try
         End If
 
         ' For example, group G1 gives C:\室內設計中心\我的圖紙\G1\A0_直框圖紙.dwg. The folder name comes
@@ -828,8 +843,7 @@ Module idMainEditPaper
             ' Open adds a new document. The current drawing stays open and is not changed.
             ThisDrawing.Application.Documents.Open(idMyPaperPath)
         Else
-            ' The message goes to the editor captured when the module loaded, which may not be the
-            ' current drawing's command line.
+            ' The message goes to the editor of the drawing active at that moment.
             idEditor.WriteMessage(idMyPaperGroup & " 無【A0_直框圖紙】圖檔！")
             MsgBox(idMyPaperGroup & " 無【A0_直框圖紙】圖檔！", MsgBoxStyle.Critical, "draleLia室內設計師")
         End If
@@ -844,8 +858,11 @@ Module idMainEditPaper
 
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") = True Then
             FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
-            Input(1, idMyPaperGroup)
-            FileClose(1)
+            Try
+                Input(1, idMyPaperGroup)
+            Finally
+                FileClose(1)
+            End Try
         End If
 
         Dim idMyPaperPath As String = "C:\室內設計中心\我的圖紙\" & idMyPaperGroup & "\" & "A1_直框圖紙" & ".dwg"
@@ -867,8 +884,11 @@ Module idMainEditPaper
 
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") = True Then
             FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
-            Input(1, idMyPaperGroup)
-            FileClose(1)
+            Try
+                Input(1, idMyPaperGroup)
+            Finally
+                FileClose(1)
+            End Try
         End If
 
         Dim idMyPaperPath As String = "C:\室內設計中心\我的圖紙\" & idMyPaperGroup & "\" & "A2_直框圖紙" & ".dwg"
@@ -890,8 +910,11 @@ Module idMainEditPaper
 
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") = True Then
             FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
-            Input(1, idMyPaperGroup)
-            FileClose(1)
+            Try
+                Input(1, idMyPaperGroup)
+            Finally
+                FileClose(1)
+            End Try
         End If
 
         Dim idMyPaperPath As String = "C:\室內設計中心\我的圖紙\" & idMyPaperGroup & "\" & "A3_直框圖紙" & ".dwg"
@@ -913,8 +936,11 @@ Module idMainEditPaper
 
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") = True Then
             FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
-            Input(1, idMyPaperGroup)
-            FileClose(1)
+            Try
+                Input(1, idMyPaperGroup)
+            Finally
+                FileClose(1)
+            End Try
         End If
 
         Dim idMyPaperPath As String = "C:\室內設計中心\我的圖紙\" & idMyPaperGroup & "\" & "A4_直框圖紙" & ".dwg"
@@ -936,8 +962,11 @@ Module idMainEditPaper
 
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") = True Then
             FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
-            Input(1, idMyPaperGroup)
-            FileClose(1)
+            Try
+                Input(1, idMyPaperGroup)
+            Finally
+                FileClose(1)
+            End Try
         End If
 
         ' The file name here is A4_直框圖紙直式 without brackets, while the message shows （直式） with
@@ -961,8 +990,11 @@ Module idMainEditPaper
 
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") = True Then
             FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
-            Input(1, idMyPaperGroup)
-            FileClose(1)
+            Try
+                Input(1, idMyPaperGroup)
+            Finally
+                FileClose(1)
+            End Try
         End If
 
         Dim idMyPaperPath As String = "C:\室內設計中心\我的圖紙\" & idMyPaperGroup & "\" & "A0_橫框圖紙" & ".dwg"
@@ -984,8 +1016,11 @@ Module idMainEditPaper
 
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") = True Then
             FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
-            Input(1, idMyPaperGroup)
-            FileClose(1)
+            Try
+                Input(1, idMyPaperGroup)
+            Finally
+                FileClose(1)
+            End Try
         End If
 
         Dim idMyPaperPath As String = "C:\室內設計中心\我的圖紙\" & idMyPaperGroup & "\" & "A1_橫框圖紙" & ".dwg"
@@ -1007,8 +1042,11 @@ Module idMainEditPaper
 
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") = True Then
             FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
-            Input(1, idMyPaperGroup)
-            FileClose(1)
+            Try
+                Input(1, idMyPaperGroup)
+            Finally
+                FileClose(1)
+            End Try
         End If
 
         Dim idMyPaperPath As String = "C:\室內設計中心\我的圖紙\" & idMyPaperGroup & "\" & "A2_橫框圖紙" & ".dwg"
@@ -1031,8 +1069,11 @@ Module idMainEditPaper
 
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") = True Then
             FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
-            Input(1, idMyPaperGroup)
-            FileClose(1)
+            Try
+                Input(1, idMyPaperGroup)
+            Finally
+                FileClose(1)
+            End Try
         End If
 
         Dim idMyPaperPath As String = "C:\室內設計中心\我的圖紙\" & idMyPaperGroup & "\" & "A3_橫框圖紙" & ".dwg"
@@ -1054,8 +1095,11 @@ Module idMainEditPaper
 
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") = True Then
             FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
-            Input(1, idMyPaperGroup)
-            FileClose(1)
+            Try
+                Input(1, idMyPaperGroup)
+            Finally
+                FileClose(1)
+            End Try
         End If
 
         Dim idMyPaperPath As String = "C:\室內設計中心\我的圖紙\" & idMyPaperGroup & "\" & "A4_橫框圖紙" & ".dwg"
@@ -1077,8 +1121,11 @@ Module idMainEditPaper
 
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\我的圖紙組.txt") = True Then
             FileOpen(1, "C:\室內設計中心\我的圖紙\我的圖紙組.txt", Microsoft.VisualBasic.OpenMode.Input)
-            Input(1, idMyPaperGroup)
-            FileClose(1)
+            Try
+                Input(1, idMyPaperGroup)
+            Finally
+                FileClose(1)
+            End Try
         End If
 
         ' As with the portrait vertical template, the file name has no brackets but the message

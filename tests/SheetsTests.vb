@@ -307,6 +307,24 @@ Public Class SheetsTests
     End Sub
 
     <Fact>
+    Public Sub AnEmptySetFileLeavesLaterTemplatesWorking()
+        Dim setFile = host.DataPath("我的圖紙\我的圖紙組.txt")
+        File.WriteAllText(setFile, "")
+        Try
+            Typing(DialogResult.OK, "idEditPaperHA1")
+        Finally
+            File.WriteAllText(setFile, "我的圖紙")
+        End Try
+        Dim drawing = host.Drawing
+        Try
+            host.Type("idEditPaperHA1")
+            Assert.Equal("A1_橫框圖紙.dwg", AcadApplication.Instance.ActiveDocument.Name)
+        Finally
+            AcadApplication.Instance.Documents.ActiveDocument = drawing
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub APaperSizeDrawsItsFrameAndSetsTheLimits()
         Dim before = host.Drawing.ModelSpace.Count
         Dim messages = Typing(DialogResult.OK, "idPaperA2")

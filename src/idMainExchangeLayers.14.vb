@@ -50,6 +50,7 @@ Partial Module idMainExchangeLayers
         ' The layer is switched on before it becomes current, so objects drawn on it are
         ' visible.
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ' Making the layer current comes last, after its properties are set.
         ThisDrawing.ActiveLayer = objLayer
     End Sub
@@ -66,6 +67,7 @@ Partial Module idMainExchangeLayers
         ' step.
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
     End Sub
@@ -80,6 +82,7 @@ Partial Module idMainExchangeLayers
         objLayer.Color = CType(12, AcColor)
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
     End Sub
@@ -106,6 +109,7 @@ Partial Module idMainExchangeLayers
         objLayer.Color = CType(12, AcColor)
         objLayer.Linetype = "DIVIDE2"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
     End Sub
@@ -120,6 +124,7 @@ Partial Module idMainExchangeLayers
         objLayer.Color = CType(12, AcColor)
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
     End Sub
@@ -150,6 +155,7 @@ Partial Module idMainExchangeLayers
         objLayer.Color = AcColor.acRed
         objLayer.Linetype = "建築地界"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
     End Sub
@@ -164,6 +170,7 @@ Partial Module idMainExchangeLayers
         objLayer.Color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
     End Sub
@@ -178,6 +185,7 @@ Partial Module idMainExchangeLayers
         objLayer.Color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
     End Sub
@@ -192,6 +200,7 @@ Partial Module idMainExchangeLayers
         objLayer.Color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
     End Sub
@@ -206,6 +215,7 @@ Partial Module idMainExchangeLayers
         objLayer.Color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
     End Sub
@@ -220,6 +230,7 @@ Partial Module idMainExchangeLayers
         objLayer.Color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
     End Sub
@@ -234,6 +245,7 @@ Partial Module idMainExchangeLayers
         objLayer.Color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
     End Sub
@@ -248,6 +260,7 @@ Partial Module idMainExchangeLayers
         objLayer.Color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
     End Sub
@@ -262,6 +275,7 @@ Partial Module idMainExchangeLayers
         objLayer.Color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
     End Sub
@@ -276,6 +290,7 @@ Partial Module idMainExchangeLayers
         objLayer.Color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
     End Sub
@@ -290,6 +305,7 @@ Partial Module idMainExchangeLayers
         objLayer.Color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
     End Sub
@@ -304,6 +320,7 @@ Partial Module idMainExchangeLayers
         objLayer.Color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
     End Sub
@@ -318,6 +335,7 @@ Partial Module idMainExchangeLayers
         objLayer.Color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
     End Sub
@@ -332,6 +350,7 @@ Partial Module idMainExchangeLayers
         objLayer.Color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
     End Sub
@@ -346,6 +365,7 @@ Partial Module idMainExchangeLayers
         objLayer.Color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
     End Sub
@@ -360,6 +380,7 @@ Partial Module idMainExchangeLayers
         objLayer.Color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
     End Sub
@@ -374,6 +395,7 @@ Partial Module idMainExchangeLayers
         objLayer.Color = AcColor.acRed
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
     End Sub
@@ -402,6 +424,7 @@ Partial Module idMainExchangeLayers
         objLayer.Color = AcColor.acRed
         objLayer.Linetype = "HIDDEN"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
     End Sub
@@ -428,6 +451,7 @@ Partial Module idMainExchangeLayers
         objLayer.Color = AcColor.acRed
         objLayer.Linetype = "HIDDEN"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
     End Sub

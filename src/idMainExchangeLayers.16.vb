@@ -18,6 +18,7 @@ Partial Module idMainExchangeLayers
         AcadLayer.color = acRed
         AcadLayer.Linetype = "CONTINUOUS"
         AcadLayer.LayerOn = True
+        AcadLayer.Freeze = False
         ' The active layer is set last, after the layer is turned on, so new drawing goes to a
         ' visible layer that already has its settings.
         ThisDrawing.ActiveLayer = AcadLayer
@@ -30,6 +31,7 @@ Partial Module idMainExchangeLayers
         AcadLayer.color = acRed
         AcadLayer.Linetype = "CONTINUOUS"
         AcadLayer.LayerOn = True
+        AcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = AcadLayer
     End Sub
     Public Sub idXLayerA176()
@@ -40,6 +42,7 @@ Partial Module idMainExchangeLayers
         AcadLayer.color = acRed
         AcadLayer.Linetype = "CONTINUOUS"
         AcadLayer.LayerOn = True
+        AcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = AcadLayer
     End Sub
 
@@ -51,6 +54,7 @@ Partial Module idMainExchangeLayers
         AcadLayer.color = acRed
         AcadLayer.Linetype = "CONTINUOUS"
         AcadLayer.LayerOn = True
+        AcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = AcadLayer
     End Sub
     Public Sub idXLayerA44()
@@ -61,6 +65,7 @@ Partial Module idMainExchangeLayers
         AcadLayer.color = acRed
         AcadLayer.Linetype = "CONTINUOUS"
         AcadLayer.LayerOn = True
+        AcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = AcadLayer
     End Sub
     Public Sub idXLayerA45()
@@ -71,6 +76,7 @@ Partial Module idMainExchangeLayers
         AcadLayer.color = acRed
         AcadLayer.Linetype = "CONTINUOUS"
         AcadLayer.LayerOn = True
+        AcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = AcadLayer
     End Sub
     Public Sub idXLayerA46()
@@ -96,6 +102,7 @@ Partial Module idMainExchangeLayers
         ' layer then keeps whatever linetype it had.
         AcadLayer.Linetype = "HIDDEN"
         AcadLayer.LayerOn = True
+        AcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = AcadLayer
     End Sub
     Public Sub idXLayerA47()
@@ -114,6 +121,7 @@ Partial Module idMainExchangeLayers
         AcadLayer.color = acRed
         AcadLayer.Linetype = "HIDDEN"
         AcadLayer.LayerOn = True
+        AcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = AcadLayer
     End Sub
     Public Sub idXLayerA48()
@@ -124,6 +132,7 @@ Partial Module idMainExchangeLayers
         AcadLayer.color = acRed
         AcadLayer.Linetype = "CONTINUOUS"
         AcadLayer.LayerOn = True
+        AcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = AcadLayer
     End Sub
 
@@ -135,6 +144,7 @@ Partial Module idMainExchangeLayers
         AcadLayer.color = acRed
         AcadLayer.Linetype = "CONTINUOUS"
         AcadLayer.LayerOn = True
+        AcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = AcadLayer
     End Sub
     Public Sub idXLayerA50()
@@ -145,6 +155,7 @@ Partial Module idMainExchangeLayers
         AcadLayer.color = acRed
         AcadLayer.Linetype = "CONTINUOUS"
         AcadLayer.LayerOn = True
+        AcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = AcadLayer
     End Sub
     Public Sub idXLayerA51()
@@ -155,16 +166,25 @@ Partial Module idMainExchangeLayers
         AcadLayer.color = acRed
         AcadLayer.Linetype = "CONTINUOUS"
         AcadLayer.LayerOn = True
+        AcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = AcadLayer
     End Sub
     Public Sub idXLayerA52()
         On Error Resume Next
         ThisDrawing.ActiveSpace = 1
+        Dim i As Integer
+        Dim LTName As String
+        LTName = ""
+        For i = 0 To ThisDrawing.Linetypes.Count - 1
+            If ThisDrawing.Linetypes.Item(i).Name = "CENTER" Then LTName = ThisDrawing.Linetypes.Item(i).Name
+        Next i
+        If LTName = "" Then ThisDrawing.Linetypes.Load("CENTER", "C:\室內設計中心\圖面型式\acadiso.lin")
         Dim AcadLayer As AcadLayer
         AcadLayer = ThisDrawing.Layers.Add("0_高櫃")
         AcadLayer.color = acRed
         AcadLayer.Linetype = "CENTER"
         AcadLayer.LayerOn = True
+        AcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = AcadLayer
     End Sub
 
@@ -195,6 +215,7 @@ Partial Module idMainExchangeLayers
         AcadLayer.color = 8
         AcadLayer.Linetype = "CENTER"
         AcadLayer.LayerOn = True
+        AcadLayer.Freeze = False
         ' At this point AcadLayer refers to 0_高櫃示意, so 0_高櫃 is created or updated but is not made
         ' current.
         ThisDrawing.ActiveLayer = AcadLayer
@@ -215,6 +236,7 @@ Partial Module idMainExchangeLayers
         AcadLayer.color = acRed
         AcadLayer.Linetype = "HIDDEN"
         AcadLayer.LayerOn = True
+        AcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = AcadLayer
     End Sub
     Public Sub idXLayerA54()
@@ -234,6 +256,7 @@ Partial Module idMainExchangeLayers
         ACadLayer.color = acRed
         ACadLayer.Linetype = "HIDDEN"
         ACadLayer.LayerOn = True
+        ACadLayer.Freeze = False
         ThisDrawing.ActiveLayer = ACadLayer
     End Sub
     Public Sub idXLayerA55()
@@ -244,6 +267,7 @@ Partial Module idMainExchangeLayers
         AcadLayer.color = acRed
         AcadLayer.Linetype = "CONTINUOUS"
         AcadLayer.LayerOn = True
+        AcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = AcadLayer
     End Sub
     Public Sub idXLayerA56()
@@ -254,6 +278,7 @@ Partial Module idMainExchangeLayers
         AcadLayer.color = acRed
         AcadLayer.Linetype = "CONTINUOUS"
         AcadLayer.LayerOn = True
+        AcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = AcadLayer
     End Sub
     Public Sub idXLayerA57()
@@ -276,6 +301,7 @@ Partial Module idMainExchangeLayers
         ACadLayer.color = acRed
         ACadLayer.Linetype = "HIDDEN"
         ACadLayer.LayerOn = True
+        ACadLayer.Freeze = False
         ThisDrawing.ActiveLayer = ACadLayer
     End Sub
     Public Sub idXLayerA58()
@@ -296,6 +322,7 @@ Partial Module idMainExchangeLayers
         ACadLayer.color = acRed
         ACadLayer.Linetype = "HIDDEN"
         ACadLayer.LayerOn = True
+        ACadLayer.Freeze = False
         ThisDrawing.ActiveLayer = ACadLayer
     End Sub
     Public Sub idXLayerA59()
@@ -306,6 +333,7 @@ Partial Module idMainExchangeLayers
         AcadLayer.color = acRed
         AcadLayer.Linetype = "CONTINUOUS"
         AcadLayer.LayerOn = True
+        AcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = AcadLayer
     End Sub
 

@@ -21,6 +21,7 @@ Partial Module idMainExchangeLayers
         ' The layer is turned on before it becomes current so that new objects drawn on it are
         ' visible.
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ' The layer is made current only after its colour, line style and on-state are set, so the
         ' next objects drawn pick up all of them.
         ThisDrawing.ActiveLayer = oLayer
@@ -33,6 +34,7 @@ Partial Module idMainExchangeLayers
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
     End Sub
     Sub idXLayerA85()
@@ -43,6 +45,7 @@ Partial Module idMainExchangeLayers
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
     End Sub
     Sub idXLayerA86()
@@ -53,6 +56,7 @@ Partial Module idMainExchangeLayers
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
     End Sub
     Sub idXLayerA87()
@@ -63,6 +67,7 @@ Partial Module idMainExchangeLayers
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
     End Sub
     Sub idXLayerA88()
@@ -73,6 +78,7 @@ Partial Module idMainExchangeLayers
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
     End Sub
     Sub idXLayerA89()
@@ -83,6 +89,7 @@ Partial Module idMainExchangeLayers
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
     End Sub
     Sub idXLayerA90()
@@ -93,6 +100,7 @@ Partial Module idMainExchangeLayers
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
     End Sub
     Sub idXLayerA91()
@@ -103,6 +111,7 @@ Partial Module idMainExchangeLayers
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
     End Sub
     Sub idXLayerA92()
@@ -113,6 +122,7 @@ Partial Module idMainExchangeLayers
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
     End Sub
     '-----------------------------------------------------------------------------------------------------
@@ -127,6 +137,7 @@ Partial Module idMainExchangeLayers
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
     End Sub
     Sub idXLayerA94()
@@ -137,6 +148,7 @@ Partial Module idMainExchangeLayers
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
     End Sub
     Sub idXLayerA95()
@@ -147,6 +159,7 @@ Partial Module idMainExchangeLayers
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
     End Sub
     Sub idXLayerA96()
@@ -157,6 +170,7 @@ Partial Module idMainExchangeLayers
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
     End Sub
     Sub idXLayerA97()
@@ -167,6 +181,7 @@ Partial Module idMainExchangeLayers
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
     End Sub
     Sub idXLayerA98()
@@ -177,6 +192,7 @@ Partial Module idMainExchangeLayers
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
     End Sub
     Sub idXLayerA99()
@@ -187,6 +203,7 @@ Partial Module idMainExchangeLayers
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
     End Sub
     Sub idXLayerA100()
@@ -199,6 +216,7 @@ Partial Module idMainExchangeLayers
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
     End Sub
     Sub idXLayerA101()
@@ -209,6 +227,7 @@ Partial Module idMainExchangeLayers
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
     End Sub
     Sub idXLayerA102()
@@ -219,6 +238,7 @@ Partial Module idMainExchangeLayers
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
     End Sub
     Sub idXLayerA103()
@@ -229,6 +249,7 @@ Partial Module idMainExchangeLayers
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
     End Sub
     Sub idXLayerA104()
@@ -239,6 +260,7 @@ Partial Module idMainExchangeLayers
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
     End Sub
     Sub idXLayerA105()
@@ -249,6 +271,7 @@ Partial Module idMainExchangeLayers
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
     End Sub
     Sub idXLayerA106()
@@ -278,6 +301,7 @@ Partial Module idMainExchangeLayers
         ' come first; assigning a line style the drawing does not have fails.
         oLayer.Linetype = "HIDDEN"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
     End Sub
     Sub idXLayerA107()
@@ -300,6 +324,7 @@ Partial Module idMainExchangeLayers
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "HIDDEN"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
     End Sub
     Sub idXLayerA108()
@@ -312,6 +337,7 @@ Partial Module idMainExchangeLayers
         ' line style check or load.
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
     End Sub
     Sub idXLayerA109()
@@ -322,6 +348,7 @@ Partial Module idMainExchangeLayers
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
     End Sub
 End Module

@@ -57,6 +57,14 @@ Public Class LayerToolsTests
     End Sub
 
     <Fact>
+    Public Sub AFrozenStandardLayerIsThawedAndMadeCurrent()
+        host.Drawing.ActiveLayer = host.Drawing.Layers.Item("0")
+        host.Drawing.Layers.Add("Q_辦公設備").Freeze = True
+        host.Type("idXLayerA83")
+        Assert.Equal("Q_辦公設備", host.Drawing.ActiveLayer.Name)
+    End Sub
+
+    <Fact>
     Public Sub MappingFileConvertsLayersToTheStandardNamesAndBack()
         Dim file = host.DataPath("轉換檔案\客戶甲.txt")
         host.Drawing.ActiveLayer = host.Drawing.Layers.Item("0")

@@ -38,6 +38,7 @@ Partial Module idMainExchangeLayers
         newLayers.Linetype = "HIDDEN"
         ' An existing layer that was switched off is turned back on before it becomes current.
         newLayers.LayerOn = True
+        newLayers.Freeze = False
         ThisDrawing.ActiveLayer = newLayers
     End Sub
     ''' <summary>
@@ -52,6 +53,7 @@ Partial Module idMainExchangeLayers
         newLayers.Color = 1
         newLayers.Linetype = "CONTINUOUS"
         newLayers.LayerOn = True
+        newLayers.Freeze = False
         ThisDrawing.ActiveLayer = newLayers
     End Sub
     ''' <summary>
@@ -65,6 +67,7 @@ Partial Module idMainExchangeLayers
         newLayers.Color = 1
         newLayers.Linetype = "CONTINUOUS"
         newLayers.LayerOn = True
+        newLayers.Freeze = False
         ThisDrawing.ActiveLayer = newLayers
     End Sub
     ''' <summary>
@@ -78,6 +81,7 @@ Partial Module idMainExchangeLayers
         newLayers.Color = 1
         newLayers.Linetype = "CONTINUOUS"
         newLayers.LayerOn = True
+        newLayers.Freeze = False
         ThisDrawing.ActiveLayer = newLayers
     End Sub
     ''' <summary>
@@ -91,6 +95,7 @@ Partial Module idMainExchangeLayers
         newLayers.Color = 1
         newLayers.Linetype = "CONTINUOUS"
         newLayers.LayerOn = True
+        newLayers.Freeze = False
         ThisDrawing.ActiveLayer = newLayers
     End Sub
     ''' <summary>
@@ -115,6 +120,7 @@ Partial Module idMainExchangeLayers
         newLayers.Color = 1
         newLayers.Linetype = "HIDDEN"
         newLayers.LayerOn = True
+        newLayers.Freeze = False
         ThisDrawing.ActiveLayer = newLayers
     End Sub
     ''' <summary>
@@ -138,6 +144,7 @@ Partial Module idMainExchangeLayers
         newLayers.Color = 1
         newLayers.Linetype = "HIDDEN"
         newLayers.LayerOn = True
+        newLayers.Freeze = False
         ThisDrawing.ActiveLayer = newLayers
     End Sub
     ''' <summary>
@@ -151,6 +158,7 @@ Partial Module idMainExchangeLayers
         newLayers.Color = 1
         newLayers.Linetype = "CONTINUOUS"
         newLayers.LayerOn = True
+        newLayers.Freeze = False
         ThisDrawing.ActiveLayer = newLayers
     End Sub
     ''' <summary>
@@ -164,6 +172,7 @@ Partial Module idMainExchangeLayers
         newLayers.Color = 1
         newLayers.Linetype = "CONTINUOUS"
         newLayers.LayerOn = True
+        newLayers.Freeze = False
         ThisDrawing.ActiveLayer = newLayers
     End Sub
     ''' <summary>
@@ -187,6 +196,7 @@ Partial Module idMainExchangeLayers
         newLayers.Color = 1
         newLayers.Linetype = "HIDDEN"
         newLayers.LayerOn = True
+        newLayers.Freeze = False
         ThisDrawing.ActiveLayer = newLayers
     End Sub
     ''' <summary>
@@ -200,6 +210,7 @@ Partial Module idMainExchangeLayers
         newLayers.Color = 1
         newLayers.Linetype = "CONTINUOUS"
         newLayers.LayerOn = True
+        newLayers.Freeze = False
         ThisDrawing.ActiveLayer = newLayers
     End Sub
     ''' <summary>
@@ -213,6 +224,7 @@ Partial Module idMainExchangeLayers
         newLayers.Color = 1
         newLayers.Linetype = "CONTINUOUS"
         newLayers.LayerOn = True
+        newLayers.Freeze = False
         ThisDrawing.ActiveLayer = newLayers
     End Sub
     ''' <summary>
@@ -226,6 +238,7 @@ Partial Module idMainExchangeLayers
         newLayers.Color = 1
         newLayers.Linetype = "CONTINUOUS"
         newLayers.LayerOn = True
+        newLayers.Freeze = False
         ThisDrawing.ActiveLayer = newLayers
     End Sub
     ''' <summary>
@@ -239,6 +252,7 @@ Partial Module idMainExchangeLayers
         newLayers.Color = 1
         newLayers.Linetype = "CONTINUOUS"
         newLayers.LayerOn = True
+        newLayers.Freeze = False
         ThisDrawing.ActiveLayer = newLayers
     End Sub
     ''' <summary>
@@ -252,6 +266,7 @@ Partial Module idMainExchangeLayers
         newLayers.Color = 1
         newLayers.Linetype = "CONTINUOUS"
         newLayers.LayerOn = True
+        newLayers.Freeze = False
         ThisDrawing.ActiveLayer = newLayers
     End Sub
     ''' <summary>
@@ -265,6 +280,7 @@ Partial Module idMainExchangeLayers
         newLayers.Color = 1
         newLayers.Linetype = "CONTINUOUS"
         newLayers.LayerOn = True
+        newLayers.Freeze = False
         ThisDrawing.ActiveLayer = newLayers
     End Sub
     ''' <summary>
@@ -278,6 +294,7 @@ Partial Module idMainExchangeLayers
         newLayers.Color = 1
         newLayers.Linetype = "CONTINUOUS"
         newLayers.LayerOn = True
+        newLayers.Freeze = False
         ThisDrawing.ActiveLayer = newLayers
     End Sub
     ''' <summary>
@@ -291,6 +308,7 @@ Partial Module idMainExchangeLayers
         newLayers.Color = 1
         newLayers.Linetype = "CONTINUOUS"
         newLayers.LayerOn = True
+        newLayers.Freeze = False
         ThisDrawing.ActiveLayer = newLayers
     End Sub
     ''' <summary>
@@ -314,6 +332,7 @@ Partial Module idMainExchangeLayers
         newLayers.Color = 1
         newLayers.Linetype = "HIDDEN"
         newLayers.LayerOn = True
+        newLayers.Freeze = False
         ThisDrawing.ActiveLayer = newLayers
     End Sub
     ''' <summary>
@@ -337,6 +356,7 @@ Partial Module idMainExchangeLayers
         newLayers.Color = 1
         newLayers.Linetype = "HIDDEN"
         newLayers.LayerOn = True
+        newLayers.Freeze = False
         ThisDrawing.ActiveLayer = newLayers
     End Sub
     ''' <summary>
@@ -360,6 +380,7 @@ Partial Module idMainExchangeLayers
         newLayers.Color = 1
         newLayers.Linetype = "HIDDEN"
         newLayers.LayerOn = True
+        newLayers.Freeze = False
         ThisDrawing.ActiveLayer = newLayers
     End Sub
     ''' <summary>
@@ -373,6 +394,7 @@ Partial Module idMainExchangeLayers
         newLayers.Color = 1
         newLayers.Linetype = "CONTINUOUS"
         newLayers.LayerOn = True
+        newLayers.Freeze = False
         ThisDrawing.ActiveLayer = newLayers
     End Sub
 End Module

@@ -25,10 +25,10 @@ Partial Module idMainExchangeLayers
             ' CONTINUOUS is present in every drawing, so unlike idXLayerA152 and idXLayerA156 this
             ' needs no load step.
             .Linetype = "CONTINUOUS"
-            ' This only turns the layer on. A frozen layer is not thawed, and AutoCAD will not
-            ' make a frozen layer current, so the ActiveLayer assignment below would then fail
-            ' silently.
+            ' This turns the layer on and thaws it, because AutoCAD will not make a frozen layer
+            ' current and the ActiveLayer assignment below would then fail silently.
             .LayerOn = True
+            .Freeze = False
         End With
         ' The layer is made current only after its properties are set, so objects drawn ByLayer
         ' right after the command show colour 1 and this layer's linetype.
@@ -47,6 +47,7 @@ Partial Module idMainExchangeLayers
             .color = 1
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = objLayer
     End Sub
@@ -63,6 +64,7 @@ Partial Module idMainExchangeLayers
             .color = 1
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = objLayer
     End Sub
@@ -79,6 +81,7 @@ Partial Module idMainExchangeLayers
             .color = 1
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = objLayer
     End Sub
@@ -95,6 +98,7 @@ Partial Module idMainExchangeLayers
             .color = 1
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = objLayer
     End Sub
@@ -111,6 +115,7 @@ Partial Module idMainExchangeLayers
             .color = 1
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = objLayer
     End Sub
@@ -127,6 +132,7 @@ Partial Module idMainExchangeLayers
             .color = 1
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = objLayer
     End Sub
@@ -143,6 +149,7 @@ Partial Module idMainExchangeLayers
             .color = 1
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = objLayer
     End Sub
@@ -159,6 +166,7 @@ Partial Module idMainExchangeLayers
             .color = 1
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = objLayer
     End Sub
@@ -175,6 +183,7 @@ Partial Module idMainExchangeLayers
             .color = 1
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = objLayer
     End Sub
@@ -192,6 +201,7 @@ Partial Module idMainExchangeLayers
             .color = 1
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = objLayer
     End Sub
@@ -209,6 +219,7 @@ Partial Module idMainExchangeLayers
             .color = 1
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = objLayer
     End Sub
@@ -225,6 +236,7 @@ Partial Module idMainExchangeLayers
             .color = 1
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = objLayer
     End Sub
@@ -241,6 +253,7 @@ Partial Module idMainExchangeLayers
             .color = 1
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = objLayer
     End Sub
@@ -258,6 +271,7 @@ Partial Module idMainExchangeLayers
             .color = 1
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = objLayer
     End Sub
@@ -274,6 +288,7 @@ Partial Module idMainExchangeLayers
             .color = 1
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = objLayer
     End Sub
@@ -291,6 +306,7 @@ Partial Module idMainExchangeLayers
             .color = 1
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = objLayer
     End Sub
@@ -307,6 +323,7 @@ Partial Module idMainExchangeLayers
             .color = 1
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = objLayer
     End Sub
@@ -323,6 +340,7 @@ Partial Module idMainExchangeLayers
             .color = 1
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = objLayer
     End Sub
@@ -339,6 +357,7 @@ Partial Module idMainExchangeLayers
             .color = 1
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = objLayer
     End Sub
@@ -355,6 +374,7 @@ Partial Module idMainExchangeLayers
             .color = 1
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = objLayer
     End Sub
@@ -371,6 +391,7 @@ Partial Module idMainExchangeLayers
             .color = 1
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = objLayer
     End Sub
@@ -387,6 +408,7 @@ Partial Module idMainExchangeLayers
             .color = 1
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = objLayer
     End Sub
@@ -424,6 +446,7 @@ Partial Module idMainExchangeLayers
             ' keeps its previous linetype, or CONTINUOUS when it was just created.
             .Linetype = "DIVIDE2"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = objLayer
     End Sub
@@ -443,6 +466,7 @@ Partial Module idMainExchangeLayers
             .color = 1
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = objLayer
     End Sub
@@ -461,6 +485,7 @@ Partial Module idMainExchangeLayers
             .color = 1
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = objLayer
     End Sub
@@ -480,6 +505,7 @@ Partial Module idMainExchangeLayers
             .color = 1
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = objLayer
     End Sub
@@ -512,6 +538,7 @@ Partial Module idMainExchangeLayers
             ' its earlier linetype.
             .Linetype = "CENTER"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = objLayer
     End Sub

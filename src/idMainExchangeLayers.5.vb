@@ -193,18 +193,18 @@ Partial Module idMainExchangeLayers
                                 Chr(3) & Chr(3) & "_laymch" & vbCr, Missing.Value)
         toolbarbutton.SetBitmaps(".\idIcons\idLaymch.bmp", ".\idIcons\idLaymch.bmp")
 
-        ' This macro has no leading Chr(3), so it is typed into whatever command is active at the
-        ' time.
+        ' This macro also starts with Chr(3) twice, so any active command is cancelled before it
+        ' runs.
         toolbarbutton = aToolBar.AddToolbarButton(aToolBar.Count + 1, "關閉圖面中所有 draleLia 的圖層",
                        "關閉圖面中所有 draleLia 的圖層",
-                       "idLayersOffAll" & vbCr, Missing.Value)
+                       Chr(3) & Chr(3) & "idLayersOffAll" & vbCr, Missing.Value)
         toolbarbutton.SetBitmaps(".\idIcons\idLayersOffAll.bmp", ".\idIcons\idLayersOffAll.bmp")
         toolbarbutton = aToolBar.AddSeparator(aToolBar.Count + 1)
 
 
         toolbarbutton = aToolBar.AddToolbarButton(aToolBar.Count + 1, "打開圖面中所有 draleLia 的圖層",
                        "打開圖面中所有 draleLia 的圖層",
-                       "idLayersOnAll" & vbCr, Missing.Value)
+                       Chr(3) & Chr(3) & "idLayersOnAll" & vbCr, Missing.Value)
         toolbarbutton.SetBitmaps(".\idIcons\idLayersOnAll.bmp", ".\idIcons\idLayersOnAll.bmp")
 
         toolbarbutton = aToolBar.AddToolbarButton(aToolBar.Count + 1, "打開圖面中的所有圖層",
@@ -260,6 +260,7 @@ Partial Module idMainExchangeLayers
         ' The layer is turned on before it becomes current, so new objects drawn on it are
         ' visible.
         myLayer.LayerOn = True
+        myLayer.Freeze = False
         ThisDrawing.ActiveLayer = myLayer
 
     End Sub
@@ -275,6 +276,7 @@ Partial Module idMainExchangeLayers
         myLayer.color = 12                      '紅色
         myLayer.Linetype = "CONTINUOUS"
         myLayer.LayerOn = True
+        myLayer.Freeze = False
         ThisDrawing.ActiveLayer = myLayer
 
     End Sub
@@ -289,6 +291,7 @@ Partial Module idMainExchangeLayers
         myLayer.color = 12                      '紅色
         myLayer.Linetype = "CONTINUOUS"
         myLayer.LayerOn = True
+        myLayer.Freeze = False
         ThisDrawing.ActiveLayer = myLayer
 
     End Sub
@@ -306,6 +309,7 @@ Partial Module idMainExchangeLayers
         myLayer.color = 12                      '紅色
         myLayer.Linetype = "CONTINUOUS"
         myLayer.LayerOn = True
+        myLayer.Freeze = False
         ThisDrawing.ActiveLayer = myLayer
 
     End Sub

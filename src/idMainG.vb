@@ -283,6 +283,7 @@ Module idMainG
         idLayer.color = AcColor.acWhite
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -311,6 +312,7 @@ Module idMainG
 
             Do While Not EOF(1)
 
+                Err.Clear()
                 Input(1, idLayerName)
                 Input(1, idLayerColor)
                 Input(1, idLayerLinetype)
@@ -324,7 +326,7 @@ Module idMainG
                 ' A blank name, a colour of zero or a blank linetype stops the whole routine. The
                 ' file opens in Notepad and the sub exits, so the second file and the reference
                 ' blocks are skipped. Records read before the bad one have already been applied.
-                If idLayerName = "" Or idLayerColor = 0 Or idLayerLinetype = "" Then
+                If Err.Number <> 0 Or idLayerName = "" Or idLayerColor = 0 Or idLayerLinetype = "" Then
 
                     MsgBox(idINI & " 檔案不正確。" & vbCrLf & "第 " & idLineCounter & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbCritical + vbOKOnly, "draleLia室內設計師")
 
@@ -373,6 +375,7 @@ Module idMainG
 
             Do While Not EOF(1)
 
+                Err.Clear()
                 Input(1, idLayerName)
                 Input(1, idLayerColor)
                 Input(1, idLayerLinetype)
@@ -381,7 +384,7 @@ Module idMainG
                 idLineCounter = idLineCounter + 1
 
 
-                If idLayerName = "" Or idLayerColor = 0 Or idLayerLinetype = "" Then
+                If Err.Number <> 0 Or idLayerName = "" Or idLayerColor = 0 Or idLayerLinetype = "" Then
 
                     MsgBox(idINI & " 檔案不正確。" & vbCrLf & "第 " & idLineCounter & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbCritical + vbOKOnly, "draleLia室內設計師")
 
@@ -444,6 +447,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -473,6 +477,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -500,6 +505,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -527,6 +533,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -554,6 +561,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -581,6 +589,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -627,6 +636,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "HIDDEN"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -654,6 +664,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -694,6 +705,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "HIDDEN"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -731,6 +743,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "HIDDEN"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -768,6 +781,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "HIDDEN"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -805,6 +819,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "HIDDEN"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -842,6 +857,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "HIDDEN"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -879,6 +895,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "HIDDEN"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -916,6 +933,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "HIDDEN"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -953,6 +971,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "HIDDEN"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -990,6 +1009,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "HIDDEN"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -1014,6 +1034,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -1051,6 +1072,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "單切控制線"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -1084,6 +1106,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "雙切控制線"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -1117,6 +1140,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "三切控制線"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -1150,6 +1174,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "四切控制線"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -1186,6 +1211,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "其它管線"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -1224,6 +1250,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "HIDDEN"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -1248,6 +1275,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -1284,6 +1312,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CENTER"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -1308,6 +1337,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
         ' Spaces act as Enter at the command line, so this answers the toolbar name 標註 and then
@@ -1335,6 +1365,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -1370,6 +1401,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "DIVIDE2"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -1393,6 +1425,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 
@@ -1417,6 +1450,7 @@ Module idMainG
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
 

@@ -199,6 +199,7 @@ Module idMainI
         AcadLayerItem.color = 7
         AcadLayerItem.Linetype = "CONTINUOUS"
         AcadLayerItem.LayerOn = True
+        AcadLayerItem.Freeze = False
         ThisDrawing.ActiveLayer = AcadLayerItem
 
 
@@ -223,6 +224,7 @@ Module idMainI
 
             idLayer1 = 0
             Do Until EOF(1)
+                Err.Clear()
                 Input(1, idLayerName)
                 Input(1, idLayerColor)
                 Input(1, idLayerLinetype)
@@ -233,7 +235,7 @@ Module idMainI
                 ' Each record is four fields: name, colour, linetype and on/off flag. Colour 0
                 ' counts as missing. One bad record stops the whole refresh, including the second
                 ' file and the idDrawRef calls, and opens the file in Notepad for editing.
-                If idLayerName = "" Or idLayerColor = 0 Or idLayerLinetype = "" Then
+                If Err.Number <> 0 Or idLayerName = "" Or idLayerColor = 0 Or idLayerLinetype = "" Then
                     Call MsgBox(strName & " 檔案不正確。" & vbCrLf _
                       & "第 " & idLayer1 & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
@@ -270,12 +272,13 @@ Module idMainI
 
             idLayerCS = 0
             Do Until EOF(1)
+                Err.Clear()
                 Input(1, idLayerName)
                 Input(1, idLayerColor)
                 Input(1, idLayerLinetype)
                 Input(1, idLayerOnOff)
                 idLayerCS = idLayerCS + 1
-                If idLayerName = "" Or idLayerColor = 0 Or idLayerLinetype = "" Then
+                If Err.Number <> 0 Or idLayerName = "" Or idLayerColor = 0 Or idLayerLinetype = "" Then
                     Call MsgBox(strName & " 檔案不正確。" & vbCrLf _
                       & "第 " & idLayerCS & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
@@ -338,6 +341,7 @@ Module idMainI
         idLayerItem = ThisDrawing.Layers.Item("B_原天花給水設備")
         idLayerItem.color = 14
 
+        idLayerItem = Nothing
         idLayerItem = ThisDrawing.Layers.Item("B_天花給水設備")
         idLayerItem.color = 11
 
@@ -347,6 +351,7 @@ Module idMainI
         idLayerItem.color = 1
         idLayerItem.Linetype = "HIDDEN"
         idLayerItem.LayerOn = True
+        idLayerItem.Freeze = False
         ' New entities are drawn on this layer.
         ThisDrawing.ActiveLayer = idLayerItem
 
@@ -365,12 +370,14 @@ Module idMainI
 
         idLayerItem = ThisDrawing.Layers.Item("A_原平面給水設備")
         idLayerItem.color = 14
+        idLayerItem = Nothing
         idLayerItem = ThisDrawing.Layers.Item("A_平面給水設備")
         idLayerItem.color = 11
         idLayerItem = ThisDrawing.Layers.Add("I_平面給水設備")
         idLayerItem.color = 1
         idLayerItem.Linetype = "CONTINUOUS"
         idLayerItem.LayerOn = True
+        idLayerItem.Freeze = False
         ThisDrawing.ActiveLayer = idLayerItem
 
         If idDrawIDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\I_平面給水設備.dwg\圖塊" & vbCr)
@@ -388,6 +395,7 @@ Module idMainI
         idLayerItem.color = 1
         idLayerItem.Linetype = "CONTINUOUS"
         idLayerItem.LayerOn = True
+        idLayerItem.Freeze = False
         ThisDrawing.ActiveLayer = idLayerItem
 
         If idDrawIDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\I_給水排水口.dwg\圖塊" & vbCr)
@@ -417,6 +425,7 @@ Module idMainI
         idLayerItem.color = 1
         idLayerItem.Linetype = "冷水管"
         idLayerItem.LayerOn = True
+        idLayerItem.Freeze = False
         ThisDrawing.ActiveLayer = idLayerItem
 
         If idDrawIDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\I_冷水管.dwg\圖塊" & vbCr)
@@ -446,6 +455,7 @@ Module idMainI
         idLayerItem.color = 1
         idLayerItem.Linetype = "熱水管"
         idLayerItem.LayerOn = True
+        idLayerItem.Freeze = False
         ThisDrawing.ActiveLayer = idLayerItem
 
         If idDrawIDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\I_熱水管.dwg\圖塊" & vbCr)
@@ -475,6 +485,7 @@ Module idMainI
         idLayerItem.color = 1
         idLayerItem.Linetype = "排水管"
         idLayerItem.LayerOn = True
+        idLayerItem.Freeze = False
         ThisDrawing.ActiveLayer = idLayerItem
 
         If idDrawIDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\I_排水管.dwg\圖塊" & vbCr)
@@ -504,6 +515,7 @@ Module idMainI
         idLayerItem.color = 1
         idLayerItem.Linetype = "污水管"
         idLayerItem.LayerOn = True
+        idLayerItem.Freeze = False
         ThisDrawing.ActiveLayer = idLayerItem
         If idDrawIDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\I_污水管.dwg\圖塊" & vbCr)
 
@@ -532,6 +544,7 @@ Module idMainI
         idLayerItem.color = 1
         idLayerItem.Linetype = "通氣管"
         idLayerItem.LayerOn = True
+        idLayerItem.Freeze = False
         ThisDrawing.ActiveLayer = idLayerItem
 
         If idDrawIDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\I_通氣管.dwg\圖塊" & vbCr)
@@ -561,6 +574,7 @@ Module idMainI
         idLayerItem.color = 1
         idLayerItem.Linetype = "瓦斯管"
         idLayerItem.LayerOn = True
+        idLayerItem.Freeze = False
         ThisDrawing.ActiveLayer = idLayerItem
         If idDrawIDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\I_瓦斯管.dwg\圖塊" & vbCr)
 
@@ -591,6 +605,7 @@ Module idMainI
         idLayerItem.color = 1
         idLayerItem.Linetype = "其它管線"
         idLayerItem.LayerOn = True
+        idLayerItem.Freeze = False
         ThisDrawing.ActiveLayer = idLayerItem
 
         If idDrawIDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\I_其它給水管線.dwg\圖塊" & vbCr)
@@ -620,6 +635,7 @@ Module idMainI
         idLayerItem.color = 1
         idLayerItem.Linetype = "HIDDEN"
         idLayerItem.LayerOn = True
+        idLayerItem.Freeze = False
         ThisDrawing.ActiveLayer = idLayerItem
         If idDrawIDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\樑柱穿孔.dwg\圖塊" & vbCr)
 
@@ -635,6 +651,7 @@ Module idMainI
         idLayerItem.color = 1
         idLayerItem.Linetype = "CONTINUOUS"
         idLayerItem.LayerOn = True
+        idLayerItem.Freeze = False
         ThisDrawing.ActiveLayer = idLayerItem
 
         If idDrawIDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\設備索引.dwg\圖塊" & vbCr)
@@ -664,6 +681,7 @@ Module idMainI
         idLayerItem.color = 1
         idLayerItem.Linetype = "CENTER"
         idLayerItem.LayerOn = True
+        idLayerItem.Freeze = False
         ThisDrawing.ActiveLayer = idLayerItem
 
         If idDrawIDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\中心線.dwg\圖塊" & vbCr)
@@ -681,6 +699,7 @@ Module idMainI
         idLayerItem.color = 1
         idLayerItem.Linetype = "CONTINUOUS"
         idLayerItem.LayerOn = True
+        idLayerItem.Freeze = False
         ThisDrawing.ActiveLayer = idLayerItem
 
         ' The toolbar name must match one in the loaded menus. A missing name is skipped silently.
@@ -700,6 +719,7 @@ Module idMainI
         idLayerItem.color = 1
         idLayerItem.Linetype = "CONTINUOUS"
         idLayerItem.LayerOn = True
+        idLayerItem.Freeze = False
         ThisDrawing.ActiveLayer = idLayerItem
 
         If idDrawIDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\文字說明.dwg\圖塊" & vbCr)
@@ -729,6 +749,7 @@ Module idMainI
         idLayerItem.color = 1
         idLayerItem.Linetype = "DIVIDE2"
         idLayerItem.LayerOn = True
+        idLayerItem.Freeze = False
         ThisDrawing.ActiveLayer = idLayerItem
 
         If idDrawIDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\詳大樣框.dwg\圖塊" & vbCr)
@@ -745,6 +766,7 @@ Module idMainI
         idLayerItem.color = 1
         idLayerItem.Linetype = "CONTINUOUS"
         idLayerItem.LayerOn = True
+        idLayerItem.Freeze = False
         ThisDrawing.ActiveLayer = idLayerItem
 
         If idDrawIDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\I_圖例說明.dwg\圖塊" & vbCr)
@@ -762,6 +784,7 @@ Module idMainI
         idLayerItem.color = 1
         idLayerItem.Linetype = "CONTINUOUS"
         idLayerItem.LayerOn = True
+        idLayerItem.Freeze = False
         ThisDrawing.ActiveLayer = idLayerItem
 
         ' DesignCenter is closed and the view zoomed whatever idDrawIDC holds, before

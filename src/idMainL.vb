@@ -134,7 +134,7 @@ Module idMainL
         ' Every layer is switched off first, so only the layers the files turn on stay visible.
         For Each ilayerObj In ThisDrawing.Layers : ilayerObj.LayerOn = False : Next
         ' Layer 0 always exists, so it is reset and made current before any task layer is chosen.
-        ilayerObj = ThisDrawing.Layers.Item("0") : ilayerObj.color = Autodesk.AutoCAD.Interop.Common.AcColor.acWhite : ilayerObj.Linetype = "CONTINUOUS" : ilayerObj.LayerOn = True : ThisDrawing.ActiveLayer = ilayerObj
+        ilayerObj = ThisDrawing.Layers.Item("0") : ilayerObj.color = Autodesk.AutoCAD.Interop.Common.AcColor.acWhite : ilayerObj.Linetype = "CONTINUOUS" : ilayerObj.LayerOn = True : ilayerObj.Freeze = False : ThisDrawing.ActiveLayer = ilayerObj
         Dim ilayerName As String = "" : Dim ilayerColor As Integer, ilayerLinetype As String = "", ilayerOnOff As Boolean, ilayerFileName As String
         ilayerFileName = "C:\室內設計中心\我的圖面\繪圖圖面\L_資訊設備配置圖.txt"
         If My.Computer.FileSystem.FileExists(ilayerFileName) Then
@@ -146,11 +146,11 @@ Module idMainL
                 ' index, a linetype and an on flag, for example WALL,7,CONTINUOUS,True. The
                 ' counter counts records, so it matches the line number only when each line holds
                 ' one record.
-                Input(1, ilayerName) : Input(1, ilayerColor) : Input(1, ilayerLinetype) : Input(1, ilayerOnOff)
+                Err.Clear() : Input(1, ilayerName) : Input(1, ilayerColor) : Input(1, ilayerLinetype) : Input(1, ilayerOnOff)
                 ilayerCount = ilayerCount + 1
                 ' A colour index of 0 is rejected along with an empty name or linetype. The
                 ' message treats blank lines as part of this check.
-                If ilayerName = "" Or ilayerColor = 0 Or ilayerLinetype = "" Then
+                If Err.Number <> 0 Or ilayerName = "" Or ilayerColor = 0 Or ilayerLinetype = "" Then
                     MsgBox(ilayerFileName & " 檔案不正確。" & vbCrLf &
                         "第 " & ilayerCount & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbCritical, "draleLia室內設計師")
                     ' The file is closed before Notepad opens it. Exit Sub also skips the second
@@ -177,9 +177,9 @@ Module idMainL
         If My.Computer.FileSystem.FileExists(ilayerFileName) Then
             FileOpen(1, ilayerFileName, Microsoft.VisualBasic.OpenMode.Input) : Dim ilayerCount As Integer = 0
             Do Until EOF(1)
-                Input(1, ilayerName) : Input(1, ilayerColor) : Input(1, ilayerLinetype) : Input(1, ilayerOnOff)
+                Err.Clear() : Input(1, ilayerName) : Input(1, ilayerColor) : Input(1, ilayerLinetype) : Input(1, ilayerOnOff)
                 ilayerCount = ilayerCount + 1
-                If ilayerName = "" Or ilayerColor = 0 Or ilayerLinetype = "" Then
+                If Err.Number <> 0 Or ilayerName = "" Or ilayerColor = 0 Or ilayerLinetype = "" Then
                     MsgBox(ilayerFileName & " 檔案不正確。" & vbCrLf &
                     "第 " & ilayerCount & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbCritical, "draleLia室內設計師")
                     FileClose(1) : Process.Start("notepad.exe", ilayerFileName) : Exit Sub
@@ -217,11 +217,11 @@ Module idMainL
         ' Item raises an error when the layer is absent. Colour indices 14 and 11 set these two B_
         ' layers apart from the task layer, which uses 1.
         iLayerObj = ThisDrawing.Layers.Item("B_原天花資訊設備") : iLayerObj.color = 14
-        iLayerObj = ThisDrawing.Layers.Item("B_天花資訊設備") : iLayerObj.color = 11
+        iLayerObj = Nothing : iLayerObj = ThisDrawing.Layers.Item("B_天花資訊設備") : iLayerObj.color = 11
         ' Layers.Add returns the existing layer when the name is already present. Repeating the
         ' command therefore only reapplies colour, linetype and visibility before making the layer
         ' current.
-        iLayerObj = ThisDrawing.Layers.Add("L_天花資訊設備") : iLayerObj.color = 1 : iLayerObj.Linetype = "HIDDEN" : iLayerObj.LayerOn = True : ThisDrawing.ActiveLayer = iLayerObj
+        iLayerObj = ThisDrawing.Layers.Add("L_天花資訊設備") : iLayerObj.color = 1 : iLayerObj.Linetype = "HIDDEN" : iLayerObj.LayerOn = True : iLayerObj.Freeze = False : ThisDrawing.ActiveLayer = iLayerObj
         ' This opens DesignCenter at the block collection of the matching library drawing, but
         ' only while idDrawLDC is set.
         If idDrawLDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\L_天花資訊設備.dwg\圖塊" & vbCr)
@@ -236,8 +236,8 @@ Module idMainL
         idDrawLShow()
         Dim iLayerObj As Autodesk.AutoCAD.Interop.Common.AcadLayer
         iLayerObj = ThisDrawing.Layers.Item("A_原平面資訊設備") : iLayerObj.color = 14
-        iLayerObj = ThisDrawing.Layers.Item("A_平面資訊設備") : iLayerObj.color = 11
-        iLayerObj = ThisDrawing.Layers.Add("L_平面資訊設備") : iLayerObj.color = 1 : iLayerObj.Linetype = "CONTINUOUS" : iLayerObj.LayerOn = True : ThisDrawing.ActiveLayer = iLayerObj
+        iLayerObj = Nothing : iLayerObj = ThisDrawing.Layers.Item("A_平面資訊設備") : iLayerObj.color = 11
+        iLayerObj = ThisDrawing.Layers.Add("L_平面資訊設備") : iLayerObj.color = 1 : iLayerObj.Linetype = "CONTINUOUS" : iLayerObj.LayerOn = True : iLayerObj.Freeze = False : ThisDrawing.ActiveLayer = iLayerObj
         If idDrawLDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\L_平面資訊設備.dwg\圖塊" & vbCr)
     End Sub
 
@@ -246,7 +246,7 @@ Module idMainL
         On Error Resume Next
         idDrawLShow()
         Dim iLayerObj As Autodesk.AutoCAD.Interop.Common.AcadLayer
-        iLayerObj = ThisDrawing.Layers.Add("L_資訊插座面板") : iLayerObj.color = 1 : iLayerObj.Linetype = "CONTINUOUS" : iLayerObj.LayerOn = True : ThisDrawing.ActiveLayer = iLayerObj
+        iLayerObj = ThisDrawing.Layers.Add("L_資訊插座面板") : iLayerObj.color = 1 : iLayerObj.Linetype = "CONTINUOUS" : iLayerObj.LayerOn = True : iLayerObj.Freeze = False : ThisDrawing.ActiveLayer = iLayerObj
         If idDrawLDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\L_資訊插座面板.dwg\圖塊" & vbCr)
     End Sub
 
@@ -255,7 +255,7 @@ Module idMainL
         On Error Resume Next
         idDrawLShow()
         Dim iLayerObj As Autodesk.AutoCAD.Interop.Common.AcadLayer
-        iLayerObj = ThisDrawing.Layers.Add("L_資訊設備箱") : iLayerObj.color = 1 : iLayerObj.Linetype = "CONTINUOUS" : iLayerObj.LayerOn = True : ThisDrawing.ActiveLayer = iLayerObj
+        iLayerObj = ThisDrawing.Layers.Add("L_資訊設備箱") : iLayerObj.color = 1 : iLayerObj.Linetype = "CONTINUOUS" : iLayerObj.LayerOn = True : iLayerObj.Freeze = False : ThisDrawing.ActiveLayer = iLayerObj
         If idDrawLDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\L_資訊設備箱.dwg\圖塊" & vbCr)
     End Sub
 
@@ -268,7 +268,7 @@ Module idMainL
             If ThisDrawing.Linetypes.Item(iCount).Name = "資訊線管" Then ilineTypeName = ThisDrawing.Linetypes.Item(iCount).Name
         Next iCount
         If ilineTypeName = "" Then ThisDrawing.Linetypes.Load("資訊線管", "C:\室內設計中心\圖面型式\acadiso.lin")
-        iLayerObj = ThisDrawing.Layers.Add("L_資訊線管") : iLayerObj.color = 1 : iLayerObj.Linetype = "資訊線管" : iLayerObj.LayerOn = True : ThisDrawing.ActiveLayer = iLayerObj
+        iLayerObj = ThisDrawing.Layers.Add("L_資訊線管") : iLayerObj.color = 1 : iLayerObj.Linetype = "資訊線管" : iLayerObj.LayerOn = True : iLayerObj.Freeze = False : ThisDrawing.ActiveLayer = iLayerObj
         If idDrawLDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\L_資訊線管.dwg\圖塊" & vbCr)
     End Sub
 
@@ -281,7 +281,7 @@ Module idMainL
             If ThisDrawing.Linetypes.Item(iCount).Name = "其它管線" Then ilineTypeName = ThisDrawing.Linetypes.Item(iCount).Name
         Next iCount
         If ilineTypeName = "" Then ThisDrawing.Linetypes.Load("其它管線", "C:\室內設計中心\圖面型式\acadiso.lin")
-        iLayerObj = ThisDrawing.Layers.Add("L_其它資訊管線") : iLayerObj.color = 1 : iLayerObj.Linetype = "其它管線" : iLayerObj.LayerOn = True : ThisDrawing.ActiveLayer = iLayerObj
+        iLayerObj = ThisDrawing.Layers.Add("L_其它資訊管線") : iLayerObj.color = 1 : iLayerObj.Linetype = "其它管線" : iLayerObj.LayerOn = True : iLayerObj.Freeze = False : ThisDrawing.ActiveLayer = iLayerObj
         If idDrawLDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\L_其它資訊管線.dwg\圖塊" & vbCr)
     End Sub
 
@@ -294,7 +294,7 @@ Module idMainL
             If ThisDrawing.Linetypes.Item(iCount).Name = "HIDDEN" Then ilineTypeName = ThisDrawing.Linetypes.Item(iCount).Name
         Next iCount
         If ilineTypeName = "" Then ThisDrawing.Linetypes.Load("HIDDEN", "C:\室內設計中心\圖面型式\acadiso.lin")
-        iLayerObj = ThisDrawing.Layers.Add("L_樑柱穿孔") : iLayerObj.color = 1 : iLayerObj.Linetype = "HIDDEN" : iLayerObj.LayerOn = True : ThisDrawing.ActiveLayer = iLayerObj
+        iLayerObj = ThisDrawing.Layers.Add("L_樑柱穿孔") : iLayerObj.color = 1 : iLayerObj.Linetype = "HIDDEN" : iLayerObj.LayerOn = True : iLayerObj.Freeze = False : ThisDrawing.ActiveLayer = iLayerObj
         If idDrawLDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\樑柱穿孔.dwg\圖塊" & vbCr)
     End Sub
 
@@ -303,7 +303,7 @@ Module idMainL
         On Error Resume Next
         idDrawLShow()
         Dim iLayerObj As Autodesk.AutoCAD.Interop.Common.AcadLayer
-        iLayerObj = ThisDrawing.Layers.Add("L_設備索引") : iLayerObj.color = 1 : iLayerObj.Linetype = "CONTINUOUS" : iLayerObj.LayerOn = True : ThisDrawing.ActiveLayer = iLayerObj
+        iLayerObj = ThisDrawing.Layers.Add("L_設備索引") : iLayerObj.color = 1 : iLayerObj.Linetype = "CONTINUOUS" : iLayerObj.LayerOn = True : iLayerObj.Freeze = False : ThisDrawing.ActiveLayer = iLayerObj
         If idDrawLDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\設備索引.dwg\圖塊" & vbCr)
     End Sub
 
@@ -316,7 +316,7 @@ Module idMainL
             If ThisDrawing.Linetypes.Item(iCount).Name = "CENTER" Then ilineTypeName = ThisDrawing.Linetypes.Item(iCount).Name
         Next iCount
         If ilineTypeName = "" Then ThisDrawing.Linetypes.Load("CENTER", "C:\室內設計中心\圖面型式\acadiso.lin")
-        iLayerObj = ThisDrawing.Layers.Add("L_中心線") : iLayerObj.color = 1 : iLayerObj.Linetype = "CENTER" : iLayerObj.LayerOn = True : ThisDrawing.ActiveLayer = iLayerObj
+        iLayerObj = ThisDrawing.Layers.Add("L_中心線") : iLayerObj.color = 1 : iLayerObj.Linetype = "CENTER" : iLayerObj.LayerOn = True : iLayerObj.Freeze = False : ThisDrawing.ActiveLayer = iLayerObj
         If idDrawLDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\中心線.dwg\圖塊" & vbCr)
     End Sub
 
@@ -325,7 +325,7 @@ Module idMainL
         On Error Resume Next
         idDrawLShow()
         Dim iLayerObj As Autodesk.AutoCAD.Interop.Common.AcadLayer
-        iLayerObj = ThisDrawing.Layers.Add("L_標註尺寸") : iLayerObj.color = 1 : iLayerObj.Linetype = "CONTINUOUS" : iLayerObj.LayerOn = True : ThisDrawing.ActiveLayer = iLayerObj
+        iLayerObj = ThisDrawing.Layers.Add("L_標註尺寸") : iLayerObj.color = 1 : iLayerObj.Linetype = "CONTINUOUS" : iLayerObj.LayerOn = True : iLayerObj.Freeze = False : ThisDrawing.ActiveLayer = iLayerObj
         ' -TOOLBAR with _s shows the toolbar named 標註 without opening a dialog.
         ThisDrawing.SendCommand("_-toolbar 標註 _s" & vbCr)
         If idDrawLDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\標註尺寸.dwg\圖塊" & vbCr)
@@ -336,7 +336,7 @@ Module idMainL
         On Error Resume Next
         idDrawLShow()
         Dim iLayerObj As Autodesk.AutoCAD.Interop.Common.AcadLayer
-        iLayerObj = ThisDrawing.Layers.Add("L_文字說明") : iLayerObj.color = 1 : iLayerObj.Linetype = "CONTINUOUS" : iLayerObj.LayerOn = True : ThisDrawing.ActiveLayer = iLayerObj
+        iLayerObj = ThisDrawing.Layers.Add("L_文字說明") : iLayerObj.color = 1 : iLayerObj.Linetype = "CONTINUOUS" : iLayerObj.LayerOn = True : iLayerObj.Freeze = False : ThisDrawing.ActiveLayer = iLayerObj
         If idDrawLDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\文字說明.dwg\圖塊" & vbCr)
     End Sub
 
@@ -349,7 +349,7 @@ Module idMainL
             If ThisDrawing.Linetypes.Item(iCount).Name = "DIVIDE2" Then ilineTypeName = ThisDrawing.Linetypes.Item(iCount).Name
         Next iCount
         If ilineTypeName = "" Then ThisDrawing.Linetypes.Load("DIVIDE2", "C:\室內設計中心\圖面型式\acadiso.lin")
-        iLayerObj = ThisDrawing.Layers.Add("L_詳大樣框") : iLayerObj.color = 1 : iLayerObj.Linetype = "DIVIDE2" : iLayerObj.LayerOn = True : ThisDrawing.ActiveLayer = iLayerObj
+        iLayerObj = ThisDrawing.Layers.Add("L_詳大樣框") : iLayerObj.color = 1 : iLayerObj.Linetype = "DIVIDE2" : iLayerObj.LayerOn = True : iLayerObj.Freeze = False : ThisDrawing.ActiveLayer = iLayerObj
         If idDrawLDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\詳大樣框.dwg\圖塊" & vbCr)
     End Sub
 
@@ -358,7 +358,7 @@ Module idMainL
         On Error Resume Next
         idDrawLShow()
         Dim iLayerObj As Autodesk.AutoCAD.Interop.Common.AcadLayer
-        iLayerObj = ThisDrawing.Layers.Add("L_圖例說明") : iLayerObj.color = 1 : iLayerObj.Linetype = "CONTINUOUS" : iLayerObj.LayerOn = True : ThisDrawing.ActiveLayer = iLayerObj
+        iLayerObj = ThisDrawing.Layers.Add("L_圖例說明") : iLayerObj.color = 1 : iLayerObj.Linetype = "CONTINUOUS" : iLayerObj.LayerOn = True : iLayerObj.Freeze = False : ThisDrawing.ActiveLayer = iLayerObj
         If idDrawLDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\L_圖例說明.dwg\圖塊" & vbCr)
     End Sub
 
@@ -370,7 +370,7 @@ Module idMainL
         On Error Resume Next
         idDrawLShow()
         Dim iLayerObj As Autodesk.AutoCAD.Interop.Common.AcadLayer
-        iLayerObj = ThisDrawing.Layers.Add("L_圖例說明") : iLayerObj.color = 1 : iLayerObj.Linetype = "CONTINUOUS" : iLayerObj.LayerOn = True : ThisDrawing.ActiveLayer = iLayerObj
+        iLayerObj = ThisDrawing.Layers.Add("L_圖例說明") : iLayerObj.color = 1 : iLayerObj.Linetype = "CONTINUOUS" : iLayerObj.LayerOn = True : iLayerObj.Freeze = False : ThisDrawing.ActiveLayer = iLayerObj
         ThisDrawing.SendCommand("_adcclose" & vbCr)
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomExtents()
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.95, Autodesk.AutoCAD.Interop.Common.AcZoomScaleType.acZoomScaledRelative)

@@ -231,6 +231,7 @@ Module idMainN
         idLayer.color = 7 '預設「0」圖層顏色為7（白色/黑色）
         idLayer.Linetype = "CONTINUOUS" '預設「0」圖層線型為實線
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         idLayerName = ""
@@ -246,6 +247,7 @@ Module idMainN
             FileOpen(1, NewFile, Microsoft.VisualBasic.OpenMode.Input)            ' 開啟圖層資料檔
             idCount = 0
             Do While Not EOF(1)                         ' 讀取資料
+                Err.Clear()
                 Input(1, idLayerName)                       '圖層名稱
                 Input(1, idLayerColor)                      '圖層顏色
                 Input(1, idLayerLineType)                   '圖層線型
@@ -255,7 +257,7 @@ Module idMainN
                 ' before this one stay applied, the second file and the reference layers are
                 ' skipped, and the file opens in Notepad. The count is of records read, which
                 ' equals the line number only when each record sits on one line.
-                If idLayerName = "" Or idLayerColor = 0 Or idLayerLineType = "" Then
+                If Err.Number <> 0 Or idLayerName = "" Or idLayerColor = 0 Or idLayerLineType = "" Then
                     MsgBox(NewFile & " 檔案不正確。" & Chr(13) & Chr(10) & "第 " & idCount & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbCritical, "draleLia室內設計師")
                     FileClose(1)                                '關閉檔案
                     Process.Start("notepad.exe", NewFile)                 ' 開啟記事本編輯
@@ -288,12 +290,13 @@ Module idMainN
             FileOpen(1, NewFile, Microsoft.VisualBasic.OpenMode.Input)            ' 開啟圖層資料檔
             idCount = 0
             Do While Not EOF(1)                         ' 讀取資料
+                Err.Clear()
                 Input(1, idLayerName)                       '圖層名稱
                 Input(1, idLayerColor)                      '圖層顏色
                 Input(1, idLayerLineType)                   '圖層線型
                 Input(1, idLayerOn)                         '圖層控制
                 idCount += 1
-                If idLayerName = "" Or idLayerColor = 0 Or idLayerLineType = "" Then
+                If Err.Number <> 0 Or idLayerName = "" Or idLayerColor = 0 Or idLayerLineType = "" Then
                     MsgBox(NewFile & " 檔案不正確。" & Chr(13) & Chr(10) & "第 " & idCount & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbCritical, "draleLia室內設計師")
                     FileClose(1)                                '關閉檔案
                     Process.Start("notepad.exe", NewFile)                 ' 開啟記事本編輯
@@ -359,6 +362,7 @@ Module idMainN
         idLayer = ThisDrawing.Layers.Item("B_原天花視聽設備")
         idLayer.color = 14
 
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("B_天花視聽設備")
         idLayer.color = 11
 
@@ -368,6 +372,7 @@ Module idMainN
         idLayer.color = 1 '紅色
         idLayer.Linetype = "HIDDEN"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawNDC = True Then
@@ -389,6 +394,7 @@ Module idMainN
         idLayer = ThisDrawing.Layers.Item("A_原平面視聽設備")
         idLayer.color = 14
 
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("A_平面視聽設備")
         idLayer.color = 11
 
@@ -396,6 +402,7 @@ Module idMainN
         idLayer.color = 1 '紅色
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawNDC = True Then
@@ -416,6 +423,7 @@ Module idMainN
         idLayer.color = 1 '紅色
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawNDC = True Then
@@ -435,6 +443,7 @@ Module idMainN
         idLayer.color = 1 '紅色
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawNDC = True Then
@@ -465,6 +474,7 @@ Module idMainN
         idLayer.color = 1 '紅色
         idLayer.Linetype = "視聽線管"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawNDC = True Then
@@ -495,6 +505,7 @@ Module idMainN
         idLayer.color = 1 '紅色
         idLayer.Linetype = "其它管線"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawNDC = True Then
@@ -525,6 +536,7 @@ Module idMainN
         idLayer.color = 1 '紅色
         idLayer.Linetype = "HIDDEN"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawNDC = True Then
@@ -544,6 +556,7 @@ Module idMainN
         idLayer.color = 1 '紅色
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawNDC = True Then
@@ -574,6 +587,7 @@ Module idMainN
         idLayer.color = 1 '紅色
         idLayer.Linetype = "CENTER"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawNDC = True Then
@@ -594,6 +608,7 @@ Module idMainN
         idLayer.color = 1 '紅色
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         ' Shows the toolbar named 標註 for dimensioning on the new layer.
@@ -617,6 +632,7 @@ Module idMainN
         idLayer.color = 1 '紅色
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawNDC = True Then
@@ -647,6 +663,7 @@ Module idMainN
         idLayer.color = 1
         idLayer.Linetype = "DIVIDE2"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawNDC = True Then
@@ -666,6 +683,7 @@ Module idMainN
         idLayer.color = 1 '紅色
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawNDC = True Then
@@ -687,6 +705,7 @@ Module idMainN
         idLayer.color = 1 '紅色
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         ThisDrawing.SendCommand("_adcclose" & Chr(13))

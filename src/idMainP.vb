@@ -264,6 +264,7 @@ Module idMainP
         idLayer.color = Acad.Common.AcColor.acWhite
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idUpLayerName As String
@@ -279,6 +280,7 @@ Module idMainP
             FileOpen(1, idTmpArray, Microsoft.VisualBasic.OpenMode.Input)
             Dim idErr As Integer = 0
             Do Until EOF(1)
+                Err.Clear()
                 Input(1, idUpLayerName)
                 Input(1, idUpColor)
                 Input(1, idUpLinetype)
@@ -289,7 +291,7 @@ Module idMainP
                 ' A blank name or linetype, or colour 0, stops the whole method. The second file
                 ' and the reference loading are skipped, and Notepad opens the bad file for
                 ' correction.
-                If idUpLayerName = "" Or idUpColor = 0 Or idUpLinetype = "" Then
+                If Err.Number <> 0 Or idUpLayerName = "" Or idUpColor = 0 Or idUpLinetype = "" Then
                     MsgBox(idTmpArray & " 檔案不正確。" & vbCrLf & "第 " & idErr & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", idTmpArray)
@@ -322,12 +324,13 @@ Module idMainP
             FileOpen(1, idTmpArray, Microsoft.VisualBasic.OpenMode.Input)
             Dim idErr As Integer = 0
             Do Until EOF(1)
+                Err.Clear()
                 Input(1, idUpLayerName)
                 Input(1, idUpColor)
                 Input(1, idUpLinetype)
                 Input(1, idUpValue)
                 idErr = idErr + 1
-                If idUpLayerName = "" Or idUpColor = 0 Or idUpLinetype = "" Then
+                If Err.Number <> 0 Or idUpLayerName = "" Or idUpColor = 0 Or idUpLinetype = "" Then
                     MsgBox(idTmpArray & " 檔案不正確。" & vbCrLf & "第 " & idErr & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", idTmpArray)
@@ -386,6 +389,7 @@ Module idMainP
         ' The two B_ layers are recoloured, 14 for the 原 copy and 11 for the other, so they stay
         ' distinct from the new work layer in colour 1.
         idLayer.color = 14
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("B_天花招牌設備")
         idLayer.color = 11
 
@@ -395,6 +399,7 @@ Module idMainP
         idLayer.color = 1
         idLayer.Linetype = "HIDDEN"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         ' The path ends in the drawing's 圖塊 folder, which opens DesignCenter on the blocks of that
@@ -413,12 +418,14 @@ Module idMainP
 
         idLayer = ThisDrawing.Layers.Item("A_原平面招牌設備")
         idLayer.color = 14
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("A_平面招牌設備")
         idLayer.color = 11
         idLayer = ThisDrawing.Layers.Add("P_平面招牌設備")
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawPDC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -434,6 +441,7 @@ Module idMainP
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawPDC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -450,6 +458,7 @@ Module idMainP
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawPDC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -481,6 +490,7 @@ Module idMainP
         idLayer.color = 1
         idLayer.Linetype = "招牌線管"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawPDC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -507,6 +517,7 @@ Module idMainP
         idLayer.color = 1
         idLayer.Linetype = "其它管線"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawPDC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -534,6 +545,7 @@ Module idMainP
         idLayer.color = 1
         idLayer.Linetype = "HIDDEN"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawPDC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -550,6 +562,7 @@ Module idMainP
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawPDC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -577,6 +590,7 @@ Module idMainP
         idLayer.color = 1
         idLayer.Linetype = "CENTER"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawPDC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -594,6 +608,7 @@ Module idMainP
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         ' Shows the toolbar named 標註.
@@ -614,6 +629,7 @@ Module idMainP
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawPDC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -641,6 +657,7 @@ Module idMainP
         idLayer.color = 1
         idLayer.Linetype = "DIVIDE2"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawPDC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -657,6 +674,7 @@ Module idMainP
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawPDC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -677,6 +695,7 @@ Module idMainP
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         '關閉圖庫

@@ -79,6 +79,15 @@ Public Class EquipmentTypesTests
         Assert.Equal(1, CInt(host.Drawing.ActiveLayer.color))
         Assert.Equal(14, CInt(host.Drawing.Layers.Item("E_原馬桶").color))
         Assert.Equal("_adcenter | _adcnavigate | C:\室內設計中心\平面圖庫\E_馬桶.dwg\圖塊", LastNavigation(before))
+        ' The ceiling equipment, in a drawing without the current ceiling layer: the existing one stays shaded.
+        For Each e In {"I給水", "L資訊", "N視聽", "P招牌"}
+            host.TypeQuietly("idDraw" & e(0))
+            host.Drawing.Layers.Find("B_天花" & e.Substring(1) & "設備")?.Delete()
+            Dim existing = Layer("B_原天花" & e.Substring(1) & "設備")
+            existing.color = 3
+            host.TypeQuietly("idDraw" & e(0) & "1")
+            Assert.Equal(14, CInt(existing.color))
+        Next
     End Sub
 
     <Fact>

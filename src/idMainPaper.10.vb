@@ -68,7 +68,7 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayout = LayA3H
 
         ' Starts at 1 so the first paper-space entity is kept.
-        For Obj = 1 To ThisDrawing.PaperSpace.Count - 1
+        For Obj = ThisDrawing.PaperSpace.Count - 1 To 1 Step -1
             ThisDrawing.PaperSpace.Item(Obj).Delete()
         Next
 
@@ -203,10 +203,11 @@ Partial Module idMainPaper
         Application.AcadApplication.ZoomScaled(0.2, AcZoomScaleType.acZoomScaledRelativePSpace)
 
         ThisDrawing.MSpace = False
-        LyVP = ThisDrawing.Layers.Item("W_圖說")
+        LyVP = ThisDrawing.Layers.Add("W_圖說")
         LyVP.color = AcColor.acWhite
         LyVP.Linetype = "CONTINUOUS"
         LyVP.LayerOn = True
+        LyVP.Freeze = False
         ThisDrawing.ActiveLayer = LyVP
         ' Zoom 0.95 leaves a small border around the sheet.
         Application.AcadApplication.ZoomAll()

@@ -67,7 +67,7 @@ Partial Module idMainPaper
             LayPara = ThisDrawing.Layouts.Add("A4_橫框圖紙")
             ThisDrawing.ActiveLayout = LayPara
             ''=====================================
-            For i As Integer = 1 To ThisDrawing.PaperSpace.Count - 1 Step 1
+            For i As Integer = ThisDrawing.PaperSpace.Count - 1 To 1 Step -1
                 ThisDrawing.PaperSpace.Item(i).Delete()
             Next
             ''檢查原點的點O的位置
@@ -164,10 +164,11 @@ Partial Module idMainPaper
             ThisDrawing.MSpace = False
 
 
-            LayViewPort = ThisDrawing.Layers.Item("W_圖說")
+            LayViewPort = ThisDrawing.Layers.Add("W_圖說")
             LayViewPort.color = AcColor.acWhite
             LayViewPort.Linetype = "CONTINUOUS"
             LayViewPort.LayerOn = True
+            LayViewPort.Freeze = False
             ThisDrawing.ActiveLayer = LayViewPort
             acadApp.AcadApplication.ZoomAll()
             acadApp.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative)

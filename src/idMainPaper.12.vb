@@ -81,7 +81,7 @@ Partial Module idMainPaper
         '
         Dim j As Integer
         ' The loop starts at 1, so the first paper-space entity is kept.
-        For j = 1 To ThisDrawing.PaperSpace.Count - 1
+        For j = ThisDrawing.PaperSpace.Count - 1 To 1 Step -1
             ThisDrawing.PaperSpace.Item(j).Delete()
         Next j
         ''''
@@ -218,10 +218,11 @@ Partial Module idMainPaper
         ' Fit the whole model, then shrink it to 0.2 of that view inside the viewport.
         Application.AcadApplication.ZoomScaled(0.2, AcZoomScaleType.acZoomScaledRelativePSpace)
         ThisDrawing.MSpace = False
-        idLayers = ThisDrawing.Layers.Item("W_圖說")
+        idLayers = ThisDrawing.Layers.Add("W_圖說")
         idLayers.color = 7
         idLayers.Linetype = "CONTINUOUS"
         idLayers.LayerOn = True
+        idLayers.Freeze = False
         ThisDrawing.ActiveLayer = idLayers
         Application.AcadApplication.ZoomAll()
         Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative)

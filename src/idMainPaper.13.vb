@@ -91,7 +91,7 @@ Partial Module idMainPaper
         idLayout = ThisDrawing.Layouts.Add("A0_無框圖紙")
         ThisDrawing.ActiveLayout = idLayout
 
-        For idLoop2 = 1 To ThisDrawing.PaperSpace.Count - 1
+        For idLoop2 = ThisDrawing.PaperSpace.Count - 1 To 1 Step -1
 
             ThisDrawing.PaperSpace.Item(idLoop2).Delete()
 
@@ -215,10 +215,11 @@ Partial Module idMainPaper
         acadApp.AcadApplication.ZoomScaled(0.2, AcZoomScaleType.acZoomScaledRelativePSpace)
         ThisDrawing.MSpace = False
 
-        idLayer = ThisDrawing.Layers.Item("W_圖說")
+        idLayer = ThisDrawing.Layers.Add("W_圖說")
         idLayer.color = AcColor.acWhite
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
         acadApp.AcadApplication.ZoomAll()

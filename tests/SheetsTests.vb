@@ -104,6 +104,19 @@ Public Class SheetsTests
     End Sub
 
     <Fact>
+    Public Sub ASheetInADrawingWithoutTheNotesLayerMakesItCurrentAndLeavesTheViewportLayerOff()
+        Dim drawing = host.Drawing
+        Try
+            AcadApplication.Instance.Documents.Add()
+            Sheet("idDrawPaperNA0")
+            Assert.Equal("W_圖說", host.Drawing.ActiveLayer.Name)
+            Assert.False(host.Drawing.Layers.Item("W_視埠").LayerOn)
+        Finally
+            AcadApplication.Instance.Documents.ActiveDocument = drawing
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AMissingMarginFileIsWrittenWithZerosAndTheViewportFillsTheSheet()
         Dim margins = SheetFile("idXMview.txt")
         Dim shipped = File.ReadAllText(margins)

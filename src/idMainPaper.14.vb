@@ -57,7 +57,7 @@ Partial Module idMainPaper
             idPaperSpace = ThisDrawing.Layouts.Add("A1_無框圖紙")        '建立新圖紙("idPaperSpace" 變數)
             ThisDrawing.ActiveLayout = idPaperSpace         '設定使用中配置
             ' Item 0 is left in place.
-            For idBB = 1 To ThisDrawing.PaperSpace.Count - 1
+            For idBB = ThisDrawing.PaperSpace.Count - 1 To 1 Step -1
                 ThisDrawing.PaperSpace.Item(idBB).Delete()
             Next
             idPref = ThisDrawing.Application.Preferences.Files
@@ -167,11 +167,11 @@ Partial Module idMainPaper
             Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomExtents()                          '縮放視埠至最適大小
             Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.2, AcZoomScaleType.acZoomScaledRelativePSpace)  '圖形縮放(20％)
             ThisDrawing.MSpace = False              '跳出視埠
-            ' Item does not create the layer, so W_圖說 must already exist.
-            idLayer = ThisDrawing.Layers.Item("W_圖說")
+            idLayer = ThisDrawing.Layers.Add("W_圖說")
             idLayer.color = AcColor.acWhite       '設定預設圖層值
             idLayer.Linetype = "CONTINUOUS"
             idLayer.LayerOn = True
+            idLayer.Freeze = False
             ThisDrawing.ActiveLayer = idLayer  '設定使用中圖層
             Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomAll()                          '縮放視埠至最適大小
             Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative)   '圖形縮放(95％)

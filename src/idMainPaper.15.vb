@@ -83,7 +83,7 @@ Partial Module idMainPaper
             '--- Activate m_Layout
             ThisDrawing.ActiveLayout = idLayout
 
-            For i As Integer = 1 To (ThisDrawing.PaperSpace.Count - 1)
+            For i As Integer = (ThisDrawing.PaperSpace.Count - 1) To 1 Step -1
                 ThisDrawing.PaperSpace.Item(i).Delete()
             Next
 
@@ -207,12 +207,12 @@ Partial Module idMainPaper
             acApp.AcadApplication.ZoomScaled(0.2, Interop.Common.AcZoomScaleType.acZoomScaledRelativePSpace)
             ThisDrawing.MSpace = False
 
-            ' This layer is only looked up here, not created, so it must already exist.
-            idLayer = ThisDrawing.Layers.Item("W_圖說")
+            idLayer = ThisDrawing.Layers.Add("W_圖說")
             With idLayer
                 .color = 7
                 .Linetype = "CONTINUOUS"
                 .LayerOn = True
+                .Freeze = False
             End With
             ThisDrawing.ActiveLayer = idLayer
 

@@ -58,7 +58,7 @@ Partial Friend Module idMainPaper
         '載入新開的 A3_無框圖紙
         ThisDrawing.ActiveLayout = LayoutsA3d
         '刪除預設圖框
-        For i As Integer = 1 To ThisDrawing.PaperSpace.Count - 1
+        For i As Integer = ThisDrawing.PaperSpace.Count - 1 To 1 Step -1
             ThisDrawing.PaperSpace.Item(i).Delete()
         Next
         '紙張型式
@@ -162,10 +162,11 @@ Partial Friend Module idMainPaper
         acadApp.AcadApplication.ZoomScaled(0.2, AcZoomScaleType.acZoomScaledRelativePSpace)
         ' Return to paper space so the final zooms act on the layout itself.
         ThisDrawing.MSpace = False
-        LoadLayer = ThisDrawing.Layers.Item("W_圖說")
+        LoadLayer = ThisDrawing.Layers.Add("W_圖說")
         LoadLayer.color = AcColor.acWhite '黑色
         LoadLayer.Linetype = "CONTINUOUS"
         LoadLayer.LayerOn = True
+        LoadLayer.Freeze = False
         ThisDrawing.ActiveLayer = LoadLayer
         acadApp.AcadApplication.ZoomAll()
         acadApp.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative)

@@ -80,7 +80,7 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayout = idLayOut
 
         ' Starts at 1 so item 0 is kept and every other paper-space object is deleted.
-        For idSpaceCount = 1 To ThisDrawing.PaperSpace.Count - 1
+        For idSpaceCount = ThisDrawing.PaperSpace.Count - 1 To 1 Step -1
             ThisDrawing.PaperSpace.Item(idSpaceCount).Delete
         Next
         idPagColor = ThisDrawing.Application.Preferences.Files
@@ -188,10 +188,11 @@ Partial Module idMainPaper
         AcadApplication.AcadApplication.ZoomScaled(0.2, AcZoomScaleType.acZoomScaledRelativePSpace)
         ThisDrawing.MSpace = False
 
-        idpViewLayer = ThisDrawing.Layers.Item("W_圖說")
+        idpViewLayer = ThisDrawing.Layers.Add("W_圖說")
         idpViewLayer.color = AcColor.acWhite
         idpViewLayer.Linetype = "CONTINUOUS"
         idpViewLayer.LayerOn = True
+        idpViewLayer.Freeze = False
         ThisDrawing.ActiveLayer = idpViewLayer
 
         AcadApplication.AcadApplication.ZoomAll()

@@ -80,7 +80,7 @@ Partial Module idMainPaper
         idDrawNewPaper = idAcadDoc.Layouts.Add("A4_無框圖紙（直式）")
         idAcadDoc.ActiveLayout = idDrawNewPaper
 
-        For i = 1 To idAcadDoc.PaperSpace.Count - 1
+        For i = idAcadDoc.PaperSpace.Count - 1 To 1 Step -1
             idAcadDoc.PaperSpace.Item(i).Delete()
         Next i
 
@@ -197,12 +197,13 @@ Partial Module idMainPaper
         idAcadDoc.MSpace = False   ' 變換到布局空間中， 操作對象是圖紙空間
         '==== 布局空間出現第一個視埠
         ' 恢復圖層 W_圖說 為當前層
-        idGetNewLayerV1 = idAcadDoc.Layers.Item("W_圖說")
+        idGetNewLayerV1 = idAcadDoc.Layers.Add("W_圖說")
         '' get the layer
         idGetNewLayerV1.Color = 7
         '' set our object properties...
         idGetNewLayerV1.Linetype = "CONTINUOUS"
         idGetNewLayerV1.LayerOn = True
+        idGetNewLayerV1.Freeze = False
         '' and make this layer current
         idAcadDoc.ActiveLayer = idGetNewLayerV1
         ' Zooms the paper space view to the whole sheet, then to 95% so the sheet edges stay
@@ -237,10 +238,12 @@ Partial Module idMainPaper
         idAcadApp.ZoomExtents()   ' 在布局空間中， 全部圖屬縮放顯示
         idAcadApp.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative)
         idAcadDoc.MSpace = False    ''變換到布局空間中， 操作對象是圖紙空間
+        idGetNewLayerV2 = Nothing
         idGetNewLayerV2 = idAcadDoc.Layers.Item("W_圖說")
         idGetNewLayerV2.Color = 7
         idGetNewLayerV2.Linetype = "CONTINUOUS"
         idGetNewLayerV2.LayerOn = True
+        idGetNewLayerV2.Freeze = False
         idAcadDoc.ActiveLayer = idGetNewLayerV2
         idAcadApp.ZoomAll()   ' 在圖紙空間下，看到整張視埠的圖像
         idAcadApp.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative)
@@ -272,12 +275,14 @@ Partial Module idMainPaper
         idAcadDoc.ActiveLayout.StyleSheet = "acad1.ctb"
         idAcadDoc.MSpace = False    '' 變換到布局空間中， 操作對象是圖紙空間
         '' === 恢復圖層 W_圖說 為當前層
+        idGetNewLayerV1 = Nothing
         idGetNewLayerV1 = idAcadDoc.Layers.Item("W_圖說")
         '' get the layer
         idGetNewLayerV1.Color = 7
         '' set our object properties...
         idGetNewLayerV1.Linetype = "CONTINUOUS"
         idGetNewLayerV1.LayerOn = True
+        idGetNewLayerV1.Freeze = False
         ''make this layer  current
         idAcadDoc.ActiveLayer = idGetNewLayerV1
         '' ===在圖紙空間下， 看到整張視埠的圖像
@@ -309,12 +314,14 @@ Partial Module idMainPaper
         idAcadDoc.ActiveLayout.StyleSheet = "acad2.ctb"
         idAcadDoc.MSpace = False    '' 變換到布局空間中， 操作對象是圖紙空間
         '' === 恢復圖層 W_圖說 為當前層
+        idGetNewLayerV1 = Nothing
         idGetNewLayerV1 = idAcadDoc.Layers.Item("W_圖說")
         '' get the layer
         idGetNewLayerV1.Color = 7
         '' set our object properties...
         idGetNewLayerV1.Linetype = "CONTINUOUS"
         idGetNewLayerV1.LayerOn = True
+        idGetNewLayerV1.Freeze = False
         ''make this layer current
         idAcadDoc.ActiveLayer = idGetNewLayerV1
         '' === 在圖紙空間下， 看到整張視埠的圖像

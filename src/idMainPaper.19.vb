@@ -34,10 +34,12 @@ Partial Module idMainPaper
         ' Back to paper space so the following zooms act on the sheet, not inside the viewport.
         ThisDrawing.MSpace = False
         '打開文字層
+        mylay = Nothing
         mylay = ThisDrawing.Layers.Item("W_圖說")
         mylay.color = 7
         mylay.Linetype = "CONTINUOUS"
         mylay.LayerOn = True
+        mylay.Freeze = False
         ' New text is drawn on the annotation layer from here on.
         ThisDrawing.ActiveLayer = mylay
         Application.AcadApplication.ZoomAll
@@ -61,10 +63,12 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayout.StyleSheet = "acad4.ctb"
         ThisDrawing.MSpace = False
         '打開文字層
+        mylay = Nothing
         mylay = ThisDrawing.Layers.Item("W_圖說")
         mylay.color = 7
         mylay.Linetype = "CONTINUOUS"
         mylay.LayerOn = True
+        mylay.Freeze = False
         ThisDrawing.ActiveLayer = mylay
         Application.AcadApplication.ZoomAll
         Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative)
@@ -86,10 +90,12 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayout.StyleSheet = "acad5.ctb"
         ThisDrawing.MSpace = False
         '打開文字層
+        mylay = Nothing
         mylay = ThisDrawing.Layers.Item("W_圖說")
         mylay.color = 7
         mylay.Linetype = "CONTINUOUS"
         mylay.LayerOn = True
+        mylay.Freeze = False
         ThisDrawing.ActiveLayer = mylay
         Application.AcadApplication.ZoomAll
         Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative)
@@ -111,10 +117,12 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayout.StyleSheet = "acad6.ctb"
         ThisDrawing.MSpace = False
         '打開文字層
+        mylay = Nothing
         mylay = ThisDrawing.Layers.Item("W_圖說")
         mylay.color = 7
         mylay.Linetype = "CONTINUOUS"
         mylay.LayerOn = True
+        mylay.Freeze = False
         ThisDrawing.ActiveLayer = mylay
         Application.AcadApplication.ZoomAll
         Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative)
@@ -136,10 +144,12 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayout.StyleSheet = "acad8.ctb"
         ThisDrawing.MSpace = False
         '打開文字層
+        mylay = Nothing
         mylay = ThisDrawing.Layers.Item("W_圖說")
         mylay.color = 7
         mylay.Linetype = "CONTINUOUS"
         mylay.LayerOn = True
+        mylay.Freeze = False
         ThisDrawing.ActiveLayer = mylay
         Application.AcadApplication.ZoomAll
         Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative)
@@ -161,10 +171,12 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayout.StyleSheet = "acad10.ctb"
         ThisDrawing.MSpace = False
         '打開文字層
+        mylay = Nothing
         mylay = ThisDrawing.Layers.Item("W_圖說")
         mylay.color = 7
         mylay.Linetype = "CONTINUOUS"
         mylay.LayerOn = True
+        mylay.Freeze = False
         ThisDrawing.ActiveLayer = mylay
         Application.AcadApplication.ZoomAll
         Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative)
@@ -186,10 +198,12 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayout.StyleSheet = "acad20.ctb"
         ThisDrawing.MSpace = False
         '打開文字層
+        mylay = Nothing
         mylay = ThisDrawing.Layers.Item("W_圖說")
         mylay.color = 7
         mylay.Linetype = "CONTINUOUS"
         mylay.LayerOn = True
+        mylay.Freeze = False
         ThisDrawing.ActiveLayer = mylay
         Application.AcadApplication.ZoomAll
         Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative)
@@ -211,10 +225,12 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayout.StyleSheet = "acad30.ctb"
         ThisDrawing.MSpace = False
         '打開文字層
+        mylay = Nothing
         mylay = ThisDrawing.Layers.Item("W_圖說")
         mylay.color = 7
         mylay.Linetype = "CONTINUOUS"
         mylay.LayerOn = True
+        mylay.Freeze = False
         ThisDrawing.ActiveLayer = mylay
         Application.AcadApplication.ZoomAll
         Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative)

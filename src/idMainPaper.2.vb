@@ -94,7 +94,7 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayout = idLayoutsOBJ
 
         ' Item 0 is kept.
-        For Lx As Integer = 1 To ThisDrawing.PaperSpace.Count - 1
+        For Lx As Integer = ThisDrawing.PaperSpace.Count - 1 To 1 Step -1
 
             ThisDrawing.PaperSpace.Item(Lx).Delete()
 
@@ -231,11 +231,11 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.2, AcZoomScaleType.acZoomScaledRelativePSpace)
         ThisDrawing.MSpace = False
 
-        ' Item does not create the layer, unlike Add above.
-        idLayerOBJ = ThisDrawing.Layers.Item("W_圖說")
+        idLayerOBJ = ThisDrawing.Layers.Add("W_圖說")
         idLayerOBJ.color = AcColor.acWhite '設定圖層顏色
         idLayerOBJ.Linetype = "CONTINUOUS" '設定圖層線型
         idLayerOBJ.LayerOn = True '圖層設成開啟
+        idLayerOBJ.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayerOBJ '設定工作中圖層
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomAll()

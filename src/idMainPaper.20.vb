@@ -39,10 +39,12 @@ Partial Module idMainPaper
         ' Leaves the viewport so the notes layer and the sheet zoom apply to paper space rather
         ' than the viewport.
         ThisDrawing.MSpace = False
+        lyr = Nothing
         lyr = ThisDrawing.Layers.Item("W_圖說")
         lyr.color = AcColor.acWhite
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
 
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomAll()
@@ -70,10 +72,12 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayout.StyleSheet = "acad50.ctb"
 
         ThisDrawing.MSpace = False
+        lyr = Nothing
         lyr = ThisDrawing.Layers.Item("W_圖說")
         lyr.color = AcColor.acWhite
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
 
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomAll()
@@ -102,10 +106,12 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayout.StyleSheet = "acad60.ctb"
 
         ThisDrawing.MSpace = False
+        lyr = Nothing
         lyr = ThisDrawing.Layers.Item("W_圖說")
         lyr.color = AcColor.acWhite
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
 
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomAll()
@@ -132,10 +138,12 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayout.StyleSheet = "acad80.ctb"
 
         ThisDrawing.MSpace = False
+        lyr = Nothing
         lyr = ThisDrawing.Layers.Item("W_圖說")
         lyr.color = AcColor.acWhite
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
 
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomAll()
@@ -162,10 +170,12 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayout.StyleSheet = "acad100.ctb"
 
         ThisDrawing.MSpace = False
+        lyr = Nothing
         lyr = ThisDrawing.Layers.Item("W_圖說")
         lyr.color = AcColor.acWhite
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
 
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomAll()
@@ -192,10 +202,12 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayout.StyleSheet = "acad120.ctb"
 
         ThisDrawing.MSpace = False
+        lyr = Nothing
         lyr = ThisDrawing.Layers.Item("W_圖說")
         lyr.color = AcColor.acWhite
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
 
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomAll()
@@ -222,10 +234,12 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayout.StyleSheet = "acad150.ctb"
 
         ThisDrawing.MSpace = False
+        lyr = Nothing
         lyr = ThisDrawing.Layers.Item("W_圖說")
         lyr.color = AcColor.acWhite
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
 
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomAll()
@@ -252,10 +266,12 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayout.StyleSheet = "acad180.ctb"
 
         ThisDrawing.MSpace = False
+        lyr = Nothing
         lyr = ThisDrawing.Layers.Item("W_圖說")
         lyr.color = AcColor.acWhite
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
 
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomAll()

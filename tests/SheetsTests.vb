@@ -169,6 +169,20 @@ Public Class SheetsTests
     End Sub
 
     <Fact>
+    Public Sub AScaleWithoutTheNotesLayerLeavesTheViewportLayerOffAndNotCurrent()
+        Dim drawing = host.Drawing
+        Try
+            AcadApplication.Instance.Documents.Add()
+            Dim vports = Layer("W_視埠")
+            Typing(DialogResult.OK, "idDrawScale1_100")
+            Assert.False(vports.LayerOn)
+            Assert.Equal("0", host.Drawing.ActiveLayer.Name)
+        Finally
+            AcadApplication.Instance.Documents.ActiveDocument = drawing
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AViewportScaleAsksForTheCentreFirst()
         Dim l = Sheet("idDrawPaperNA1")
         Layer("W_圖說")

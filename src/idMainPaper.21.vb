@@ -21,8 +21,8 @@ Partial Module idMainPaper
 	Public Sub idDrawScale1_200()
 		' Every step below runs under On Error Resume Next, so any failure is skipped silently and
 		' the message box at the end still appears. If layer "W_視埠" is absent, oLayer stays
-		' Nothing and its property sets do nothing. If "W_圖說" is absent, oLayer still points at
-		' "W_視埠", which then gets turned on, set to white and made current.
+		' Nothing and its property sets do nothing. If "W_圖說" is absent, oLayer is Nothing, so no
+		' layer is turned on or made current.
 		On Error Resume Next
 
         ' Paper space must be active before MSpace is set to True, so that the later zooms act
@@ -49,10 +49,12 @@ Partial Module idMainPaper
         ' Returning to paper space makes the next zooms act on the sheet, not on the viewport
         ' scale just set.
         ThisDrawing.MSpace = False
+        oLayer = Nothing
         oLayer = ThisDrawing.Layers.Item("W_圖說")
         oLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acWhite
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ' Objects drawn after this command go on "W_圖說".
         ThisDrawing.ActiveLayer = oLayer
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomAll()
@@ -79,10 +81,12 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.04, Autodesk.AutoCAD.Interop.Common.AcZoomScaleType.acZoomScaledRelativePSpace)
         ThisDrawing.ActiveLayout.StyleSheet = "acad250.ctb"
         ThisDrawing.MSpace = False
+        oLayer = Nothing
         oLayer = ThisDrawing.Layers.Item("W_圖說")
         oLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acWhite
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomAll()
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.95, Autodesk.AutoCAD.Interop.Common.AcZoomScaleType.acZoomScaledRelative)
@@ -106,10 +110,12 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.033333333333333332, Autodesk.AutoCAD.Interop.Common.AcZoomScaleType.acZoomScaledRelativePSpace)
         ThisDrawing.ActiveLayout.StyleSheet = "acad300.ctb"
         ThisDrawing.MSpace = False
+        oLayer = Nothing
         oLayer = ThisDrawing.Layers.Item("W_圖說")
         oLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acWhite
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomAll()
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.95, Autodesk.AutoCAD.Interop.Common.AcZoomScaleType.acZoomScaledRelative)
@@ -133,10 +139,12 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.025, Autodesk.AutoCAD.Interop.Common.AcZoomScaleType.acZoomScaledRelativePSpace)
         ThisDrawing.ActiveLayout.StyleSheet = "acad400.ctb"
         ThisDrawing.MSpace = False
+        oLayer = Nothing
         oLayer = ThisDrawing.Layers.Item("W_圖說")
         oLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acWhite
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomAll()
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.95, Autodesk.AutoCAD.Interop.Common.AcZoomScaleType.acZoomScaledRelative)
@@ -160,10 +168,12 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.02, Autodesk.AutoCAD.Interop.Common.AcZoomScaleType.acZoomScaledRelativePSpace)
         ThisDrawing.ActiveLayout.StyleSheet = "acad500.ctb"
         ThisDrawing.MSpace = False
+        oLayer = Nothing
         oLayer = ThisDrawing.Layers.Item("W_圖說")
         oLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acWhite
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomAll()
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.95, Autodesk.AutoCAD.Interop.Common.AcZoomScaleType.acZoomScaledRelative)
@@ -187,10 +197,12 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.016666666666666666, Autodesk.AutoCAD.Interop.Common.AcZoomScaleType.acZoomScaledRelativePSpace)
         ThisDrawing.ActiveLayout.StyleSheet = "acad600.ctb"
         ThisDrawing.MSpace = False
+        oLayer = Nothing
         oLayer = ThisDrawing.Layers.Item("W_圖說")
         oLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acWhite
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomAll()
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.95, Autodesk.AutoCAD.Interop.Common.AcZoomScaleType.acZoomScaledRelative)
@@ -214,10 +226,12 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.0125, Autodesk.AutoCAD.Interop.Common.AcZoomScaleType.acZoomScaledRelativePSpace)
         ThisDrawing.ActiveLayout.StyleSheet = "acad800.ctb"
         ThisDrawing.MSpace = False
+        oLayer = Nothing
         oLayer = ThisDrawing.Layers.Item("W_圖說")
         oLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acWhite
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomAll()
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.95, Autodesk.AutoCAD.Interop.Common.AcZoomScaleType.acZoomScaledRelative)
@@ -241,10 +255,12 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.01, Autodesk.AutoCAD.Interop.Common.AcZoomScaleType.acZoomScaledRelativePSpace)
         ThisDrawing.ActiveLayout.StyleSheet = "acad1000.ctb"
         ThisDrawing.MSpace = False
+        oLayer = Nothing
         oLayer = ThisDrawing.Layers.Item("W_圖說")
         oLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acWhite
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomAll()
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.95, Autodesk.AutoCAD.Interop.Common.AcZoomScaleType.acZoomScaledRelative)

@@ -12,8 +12,8 @@ Partial Module idMainPaper
     ''' differ only in the zoom factor, the plot style table and the confirmation text.
     ''' </summary>
     Public Sub idDrawScaleVP1_1()
-        ' Any failure, such as a missing layer or a cancelled pick, is skipped silently, and the
-        ' remaining steps still run.
+        ' Any failure, such as a missing layer, is skipped silently, and the remaining steps still
+        ' run. A cancelled pick ends the command.
         On Error Resume Next
         '-------------------------------------------------------
         Dim oLayer As AcadLayer
@@ -38,8 +38,7 @@ Partial Module idMainPaper
         ' in it.
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomExtents()
         aPt = ThisDrawing.Utility.GetPoint(Type.Missing, "請選擇【圖形中心點】： ")
-        ' If the pick is cancelled, these reads fail and IPr keeps its default zeros, so the view
-        ' centers on the origin.
+        If aPt Is Nothing Then Exit Sub
         IPr(0) = aPt(0)
         IPr(1) = aPt(1)
         ' Z is dropped so the center lies on the XY plane.
@@ -54,10 +53,12 @@ Partial Module idMainPaper
         '設定國家圖說表格
         ThisDrawing.ActiveLayout.StyleSheet = "acad1.ctb"
         ' W_圖說 becomes the current layer so that later annotation lands on it.
+        oLayer = Nothing
         oLayer = ThisDrawing.Layers.Item("W_圖說")
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         MsgBox("    出圖比例：1 / 1      ", , "draleLia室內設計師")
     End Sub
@@ -82,6 +83,7 @@ Partial Module idMainPaper
         ThisDrawing.MSpace = True
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomExtents()
         aPt = ThisDrawing.Utility.GetPoint(Type.Missing, "請選擇【圖形中心點】： ")
+        If aPt Is Nothing Then Exit Sub
         IPr(0) = aPt(0)
         IPr(1) = aPt(1)
         IPr(2) = 0.0
@@ -92,10 +94,12 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(5.0, AcZoomScaleType.acZoomScaledRelativePSpace)
         '設定國家圖說表格
         ThisDrawing.ActiveLayout.StyleSheet = "acad2.ctb"
+        oLayer = Nothing
         oLayer = ThisDrawing.Layers.Item("W_圖說")
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         MsgBox("    出圖比例：1 / 2      ", , "draleLia室內設計師")
     End Sub
@@ -120,6 +124,7 @@ Partial Module idMainPaper
         ThisDrawing.MSpace = True
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomExtents()
         aPt = ThisDrawing.Utility.GetPoint(Type.Missing, "請選擇【圖形中心點】： ")
+        If aPt Is Nothing Then Exit Sub
         IPr(0) = aPt(0)
         IPr(1) = aPt(1)
         IPr(2) = 0.0
@@ -130,10 +135,12 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(3.3333333333333335, AcZoomScaleType.acZoomScaledRelativePSpace)
         '設定國家圖說表格
         ThisDrawing.ActiveLayout.StyleSheet = "acad3.ctb"
+        oLayer = Nothing
         oLayer = ThisDrawing.Layers.Item("W_圖說")
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         MsgBox("    出圖比例：1 / 3      ", , "draleLia室內設計師")
     End Sub
@@ -158,6 +165,7 @@ Partial Module idMainPaper
         ThisDrawing.MSpace = True
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomExtents()
         aPt = ThisDrawing.Utility.GetPoint(Type.Missing, "請選擇【圖形中心點】： ")
+        If aPt Is Nothing Then Exit Sub
         IPr(0) = aPt(0)
         IPr(1) = aPt(1)
         IPr(2) = 0.0
@@ -168,10 +176,12 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(2.5, AcZoomScaleType.acZoomScaledRelativePSpace)
         '設定國家圖說表格
         ThisDrawing.ActiveLayout.StyleSheet = "acad4.ctb"
+        oLayer = Nothing
         oLayer = ThisDrawing.Layers.Item("W_圖說")
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         MsgBox("    出圖比例：1 / 4      ", , "draleLia室內設計師")
     End Sub
@@ -196,6 +206,7 @@ Partial Module idMainPaper
         ThisDrawing.MSpace = True
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomExtents()
         aPt = ThisDrawing.Utility.GetPoint(Type.Missing, "請選擇【圖形中心點】： ")
+        If aPt Is Nothing Then Exit Sub
         IPr(0) = aPt(0)
         IPr(1) = aPt(1)
         IPr(2) = 0.0
@@ -206,10 +217,12 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(2.0, AcZoomScaleType.acZoomScaledRelativePSpace)
         '設定國家圖說表格
         ThisDrawing.ActiveLayout.StyleSheet = "acad5.ctb"
+        oLayer = Nothing
         oLayer = ThisDrawing.Layers.Item("W_圖說")
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         MsgBox("    出圖比例：1 / 5      ", , "draleLia室內設計師")
     End Sub
@@ -234,6 +247,7 @@ Partial Module idMainPaper
         ThisDrawing.MSpace = True
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomExtents()
         aPt = ThisDrawing.Utility.GetPoint(Type.Missing, "請選擇【圖形中心點】： ")
+        If aPt Is Nothing Then Exit Sub
         IPr(0) = aPt(0)
         IPr(1) = aPt(1)
         IPr(2) = 0.0
@@ -244,10 +258,12 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(1.6666666666666667, AcZoomScaleType.acZoomScaledRelativePSpace)
         '設定國家圖說表格
         ThisDrawing.ActiveLayout.StyleSheet = "acad6.ctb"
+        oLayer = Nothing
         oLayer = ThisDrawing.Layers.Item("W_圖說")
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         MsgBox("    出圖比例：1 / 6      ", , "draleLia室內設計師")
     End Sub
@@ -272,6 +288,7 @@ Partial Module idMainPaper
         ThisDrawing.MSpace = True
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomExtents()
         aPt = ThisDrawing.Utility.GetPoint(Type.Missing, "請選擇【圖形中心點】： ")
+        If aPt Is Nothing Then Exit Sub
         IPr(0) = aPt(0)
         IPr(1) = aPt(1)
         IPr(2) = 0.0
@@ -282,10 +299,12 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(1.25, AcZoomScaleType.acZoomScaledRelativePSpace)
         '設定國家圖說表格
         ThisDrawing.ActiveLayout.StyleSheet = "acad8.ctb"
+        oLayer = Nothing
         oLayer = ThisDrawing.Layers.Item("W_圖說")
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         MsgBox("    出圖比例：1 / 8      ", , "draleLia室內設計師")
     End Sub

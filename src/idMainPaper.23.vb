@@ -9,8 +9,8 @@ Partial Module idMainPaper
     ''' </summary>
     Public Sub idDrawScaleVP1_10()
         ' Any failure is skipped silently and the next step still runs. This covers a missing
-        ' layer, a missing style file, or a cancelled point pick. The user still gets the scale
-        ' message even if a step failed.
+        ' layer or a missing style file. The user still gets the scale message even if a step
+        ' failed. A cancelled point pick ends the command.
         On Error Resume Next
         Dim ly As AcadLayer
         Dim mypnt As Object
@@ -31,8 +31,8 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomExtents()
 
         mypnt = ThisDrawing.Utility.GetPoint(, "請選擇【圖形中心點】： ")
-        ' If the pick is cancelled, mypnt cannot be indexed. Those two assignments are skipped,
-        ' and ss1 keeps its zero X and Y. Z is always forced to 0.
+        If mypnt Is Nothing Then Exit Sub
+        ' Z is always forced to 0.
         ss1(0) = mypnt(0) : ss1(1) = mypnt(1) : ss1(2) = 0
         ' This only re-centers the view on the picked point. The scale itself is set by the next
         ' zoom.
@@ -44,10 +44,12 @@ Partial Module idMainPaper
 
         ' Each scale uses its own plot style table, named after the scale denominator.
         ThisDrawing.ActiveLayout.StyleSheet = "acad10.ctb"
+        ly = Nothing
         ly = ThisDrawing.Layers.Item("W_圖說")
         ly.color = AcColor.acRed
         ly.Linetype = "CONTINUOUS"
         ly.LayerOn = True
+        ly.Freeze = False
         ' New annotation is drawn on this layer after the command ends.
         ThisDrawing.ActiveLayer = ly
 
@@ -76,6 +78,7 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomExtents()
 
         mypnt = ThisDrawing.Utility.GetPoint(, "請選擇【圖形中心點】： ")
+        If mypnt Is Nothing Then Exit Sub
         ss1(0) = mypnt(0) : ss1(1) = mypnt(1) : ss1(2) = 0
         ThisDrawing.Application.ZoomCenter(ss1, 1.0)
 
@@ -83,10 +86,12 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.5, AcZoomScaleType.acZoomScaledRelativePSpace)
 
         ThisDrawing.ActiveLayout.StyleSheet = "acad20.ctb"
+        ly = Nothing
         ly = ThisDrawing.Layers.Item("W_圖說")
         ly.color = AcColor.acRed
         ly.Linetype = "CONTINUOUS"
         ly.LayerOn = True
+        ly.Freeze = False
         ThisDrawing.ActiveLayer = ly
 
         MsgBox("    出圖比例：1 / 20     ", MsgBoxStyle.OkOnly, "draleLia室內設計師")
@@ -112,6 +117,7 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomExtents()
 
         mypnt = ThisDrawing.Utility.GetPoint(, "請選擇【圖形中心點】： ")
+        If mypnt Is Nothing Then Exit Sub
         ss1(0) = mypnt(0) : ss1(1) = mypnt(1) : ss1(2) = 0
         ThisDrawing.Application.ZoomCenter(ss1, 1.0)
 
@@ -119,10 +125,12 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(1 / 3, AcZoomScaleType.acZoomScaledRelativePSpace)
 
         ThisDrawing.ActiveLayout.StyleSheet = "acad30.ctb"
+        ly = Nothing
         ly = ThisDrawing.Layers.Item("W_圖說")
         ly.color = AcColor.acRed
         ly.Linetype = "CONTINUOUS"
         ly.LayerOn = True
+        ly.Freeze = False
         ThisDrawing.ActiveLayer = ly
 
         MsgBox("    出圖比例：1 / 30     ", MsgBoxStyle.OkOnly, "draleLia室內設計師")
@@ -148,6 +156,7 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomExtents()
 
         mypnt = ThisDrawing.Utility.GetPoint(, "請選擇【圖形中心點】： ")
+        If mypnt Is Nothing Then Exit Sub
         ss1(0) = mypnt(0) : ss1(1) = mypnt(1) : ss1(2) = 0
         ThisDrawing.Application.ZoomCenter(ss1, 1.0)
 
@@ -155,10 +164,12 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(1 / 4, AcZoomScaleType.acZoomScaledRelativePSpace)
 
         ThisDrawing.ActiveLayout.StyleSheet = "acad40.ctb"
+        ly = Nothing
         ly = ThisDrawing.Layers.Item("W_圖說")
         ly.color = AcColor.acRed
         ly.Linetype = "CONTINUOUS"
         ly.LayerOn = True
+        ly.Freeze = False
         ThisDrawing.ActiveLayer = ly
 
         MsgBox("    出圖比例：1 / 40     ", MsgBoxStyle.OkOnly, "draleLia室內設計師")
@@ -184,6 +195,7 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomExtents()
 
         mypnt = ThisDrawing.Utility.GetPoint(, "請選擇【圖形中心點】： ")
+        If mypnt Is Nothing Then Exit Sub
         ss1(0) = mypnt(0) : ss1(1) = mypnt(1) : ss1(2) = 0
         ThisDrawing.Application.ZoomCenter(ss1, 1.0)
 
@@ -191,10 +203,12 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(1 / 5, AcZoomScaleType.acZoomScaledRelativePSpace)
 
         ThisDrawing.ActiveLayout.StyleSheet = "acad50.ctb"
+        ly = Nothing
         ly = ThisDrawing.Layers.Item("W_圖說")
         ly.color = AcColor.acRed
         ly.Linetype = "CONTINUOUS"
         ly.LayerOn = True
+        ly.Freeze = False
         ThisDrawing.ActiveLayer = ly
 
         MsgBox("    出圖比例：1 / 50     ", MsgBoxStyle.OkOnly, "draleLia室內設計師")
@@ -220,6 +234,7 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomExtents()
 
         mypnt = ThisDrawing.Utility.GetPoint(, "請選擇【圖形中心點】： ")
+        If mypnt Is Nothing Then Exit Sub
         ss1(0) = mypnt(0) : ss1(1) = mypnt(1) : ss1(2) = 0
         ThisDrawing.Application.ZoomCenter(ss1, 1.0)
 
@@ -227,10 +242,12 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(1 / 6, AcZoomScaleType.acZoomScaledRelativePSpace)
 
         ThisDrawing.ActiveLayout.StyleSheet = "acad60.ctb"
+        ly = Nothing
         ly = ThisDrawing.Layers.Item("W_圖說")
         ly.color = AcColor.acRed
         ly.Linetype = "CONTINUOUS"
         ly.LayerOn = True
+        ly.Freeze = False
         ThisDrawing.ActiveLayer = ly
 
         MsgBox("    出圖比例：1 / 60     ", MsgBoxStyle.OkOnly, "draleLia室內設計師")
@@ -256,6 +273,7 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomExtents()
 
         mypnt = ThisDrawing.Utility.GetPoint(, "請選擇【圖形中心點】： ")
+        If mypnt Is Nothing Then Exit Sub
         ss1(0) = mypnt(0) : ss1(1) = mypnt(1) : ss1(2) = 0
         ThisDrawing.Application.ZoomCenter(ss1, 1.0)
 
@@ -263,10 +281,12 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(1 / 8, AcZoomScaleType.acZoomScaledRelativePSpace)
 
         ThisDrawing.ActiveLayout.StyleSheet = "acad80.ctb"
+        ly = Nothing
         ly = ThisDrawing.Layers.Item("W_圖說")
         ly.color = AcColor.acRed
         ly.Linetype = "CONTINUOUS"
         ly.LayerOn = True
+        ly.Freeze = False
         ThisDrawing.ActiveLayer = ly
 
         MsgBox("    出圖比例：1 / 80     ", MsgBoxStyle.OkOnly, "draleLia室內設計師")

@@ -193,6 +193,15 @@ Public Class SheetsTests
         Assert.Equal("W_圖說", host.Drawing.ActiveLayer.Name)
     End Sub
 
+    <Fact>
+    Public Sub ACancelledCentrePickLeavesTheViewportScaleAsItWas()
+        Dim l = Sheet("idDrawPaperNA1")
+        Dim scale = Viewports(l).Single().CustomScale
+        Assert.Empty(Typing(DialogResult.OK, "idDrawScaleVP1_20", ""))
+        Assert.Equal(scale, Viewports(l).Single().CustomScale)
+        Assert.Equal("acad.ctb", l.StyleSheet)
+    End Sub
+
     ' ---- 4. plot style and dimension mode ----
 
     <Fact>

@@ -64,7 +64,7 @@ Draw_A4layout:
         newLayout = ThisDrawing.Layouts.Add("A4_直框圖紙（直式）")
         ThisDrawing.ActiveLayout = newLayout
         ' Item 0 is never deleted.
-        For i = 1 To ThisDrawing.PaperSpace.Count - 1
+        For i = ThisDrawing.PaperSpace.Count - 1 To 1 Step -1
             ThisDrawing.PaperSpace.Item(i).Delete()
         Next i
         px = ThisDrawing.Application.Preferences.Files
@@ -178,10 +178,11 @@ Draw_A4layout:
         ' Sets the view to 0.2 times paper space units.
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.2, AcZoomScaleType.acZoomScaledRelativePSpace)
         ThisDrawing.MSpace = False
-        newLayer = ThisDrawing.Layers.Item("W_圖說")
+        newLayer = ThisDrawing.Layers.Add("W_圖說")
         newLayer.color = AcColor.acWhite
         newLayer.Linetype = "CONTINUOUS"
         newLayer.LayerOn = True
+        newLayer.Freeze = False
         ThisDrawing.ActiveLayer = newLayer
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomAll()
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative)

@@ -70,7 +70,7 @@ Partial Module idMainPaper
 
         layouT = ThisDrawing.Layouts.Add("A2_橫框圖紙")
         ThisDrawing.ActiveLayout = layouT
-        For i = 1 To (ThisDrawing.PaperSpace.Count - 1)
+        For i = (ThisDrawing.PaperSpace.Count - 1) To 1 Step -1
             ThisDrawing.PaperSpace.Item(i).Delete()
         Next i
         Dim ifp As Autodesk.AutoCAD.Interop.AcadPreferencesFiles
@@ -182,10 +182,11 @@ Partial Module idMainPaper
         Application.AcadApplication.ZoomScaled(0.2, Autodesk.AutoCAD.Interop.Common.AcZoomScaleType.acZoomScaledRelativePSpace)
         ThisDrawing.MSpace = False
 
-        idlayer = ThisDrawing.Layers.Item("W_圖說")
+        idlayer = ThisDrawing.Layers.Add("W_圖說")
         idlayer.color = 7
         idlayer.Linetype = "CONTINUOUS"
         idlayer.LayerOn = True
+        idlayer.Freeze = False
         ThisDrawing.ActiveLayer = idlayer
 
         Application.AcadApplication.ZoomAll()

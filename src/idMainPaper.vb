@@ -13,7 +13,11 @@ Imports Autodesk.AutoCAD.GraphicsInterface
 
 Partial Module idMainPaper
     Dim idDocument As Document = Core.Application.DocumentManager.MdiActiveDocument
-    Dim idEditor As Editor = Core.Application.DocumentManager.MdiActiveDocument.Editor
+    Private ReadOnly Property idEditor As Editor
+        Get
+            Return Core.Application.DocumentManager.MdiActiveDocument.Editor
+        End Get
+    End Property
     Dim idDatabase As Database = HostApplicationServices.WorkingDatabase
     ''' <summary>
     ''' Read on every access so it follows the active drawing, unlike the fields above, which are
@@ -46,10 +50,12 @@ Partial Module idMainPaper
         ThisDrawing.Layers.Item("W_視埠").Lock = True
         ThisDrawing.MSpace = False
         '--設定比例
+        idLayerObject = Nothing
         idLayerObject = ThisDrawing.Layers.Item("W_圖說")
         idLayerObject.color = AcColor.acWhite
         idLayerObject.Linetype = "CONTINUOUS"
         idLayerObject.LayerOn = True
+        idLayerObject.Freeze = False
         ThisDrawing.ActiveLayer = idLayerObject
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomAll()
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative)
@@ -83,10 +89,12 @@ Partial Module idMainPaper
         '--------------
         ThisDrawing.MSpace = False
         '--設定比例
+        idLayerObject = Nothing
         idLayerObject = ThisDrawing.Layers.Item("W_圖說")
         idLayerObject.color = AcColor.acWhite
         idLayerObject.Linetype = "CONTINUOUS"
         idLayerObject.LayerOn = True
+        idLayerObject.Freeze = False
         ThisDrawing.ActiveLayer = idLayerObject
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomAll()
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative)
@@ -163,7 +171,7 @@ Partial Module idMainPaper
         idPaperLayout = ThisDrawing.Layouts.Add("A0_直框圖紙")
         ThisDrawing.ActiveLayout = idPaperLayout
         '----刪除名稱
-        For myCount = CInt(1) To ThisDrawing.PaperSpace.Count - 1
+        For myCount = ThisDrawing.PaperSpace.Count - 1 To CInt(1) Step -1
             ThisDrawing.PaperSpace.Item(myCount).Delete()
         Next
 
@@ -293,10 +301,11 @@ Partial Module idMainPaper
         '--設定工作模式
         ThisDrawing.MSpace = False
         '設定比例--------
-        idLayerObject = ThisDrawing.Layers.Item("W_圖說")
+        idLayerObject = ThisDrawing.Layers.Add("W_圖說")
         idLayerObject.color = AcColor.acWhite
         idLayerObject.Linetype = "CONTINUOUS"
         idLayerObject.LayerOn = True
+        idLayerObject.Freeze = False
         ThisDrawing.ActiveLayer = idLayerObject
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomAll()
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative)

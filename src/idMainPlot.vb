@@ -49,6 +49,7 @@ Module idMainPlot
         idLayer.color = 7
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idScale As String = ""
@@ -69,6 +70,7 @@ Module idMainPlot
                 ' Each record is four fields read in this order: name pattern, colour index,
                 ' linetype name, on flag. Input takes them in sequence, so a record with a missing
                 ' field shifts every record after it.
+                Err.Clear()
                 Input(1, idScale)
                 Input(1, idLayerColor)
                 Input(1, idLayerlinetype)
@@ -80,7 +82,7 @@ Module idMainPlot
                 ' be set from a file. Processing stops at the first bad record. Layers changed by
                 ' earlier records stay changed, the file opens in Notepad, and the PlotYZ file is
                 ' not applied.
-                If idScale = "" Or idLayerColor = 0 Or idLayerlinetype = "" Then
+                If Err.Number <> 0 Or idScale = "" Or idLayerColor = 0 Or idLayerlinetype = "" Then
                     MsgBox(idOpenFileName & " 檔案不正確。" & vbCrLf & "第 " & CStr(idCountLine) & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", 16, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", idOpenFileName)
@@ -117,12 +119,13 @@ Module idMainPlot
 
             Dim idCountLine As Integer = 0
             Do Until EOF(1)
+                Err.Clear()
                 Input(1, idScale)
                 Input(1, idLayerColor)
                 Input(1, idLayerlinetype)
                 Input(1, idLayerOn)
                 idCountLine = idCountLine + 1
-                If idScale = "" Or idLayerColor = 0 Or idLayerlinetype = "" Then
+                If Err.Number <> 0 Or idScale = "" Or idLayerColor = 0 Or idLayerlinetype = "" Then
                     MsgBox(idOpenFileName & " 檔案不正確。" & vbCrLf & "第 " & CStr(idCountLine) & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", 16, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", idOpenFileName)
@@ -169,6 +172,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -196,6 +200,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -217,6 +222,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -238,6 +244,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -259,6 +266,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -280,6 +288,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -301,6 +310,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -322,6 +332,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -343,6 +354,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -364,6 +376,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -385,6 +398,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -406,6 +420,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -427,6 +442,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -448,6 +464,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -469,6 +486,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -490,6 +508,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -511,6 +530,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -532,6 +552,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -553,6 +574,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -574,6 +596,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -595,6 +618,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -616,6 +640,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -639,6 +664,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -660,6 +686,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -684,6 +711,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -705,6 +733,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -730,6 +759,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -754,6 +784,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -778,6 +809,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -801,6 +833,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -825,6 +858,7 @@ Module idMainPlot
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()
@@ -850,6 +884,7 @@ Module idMainPlot
             End If
         Next idLayer
         '打開圖框圖說標註尺寸
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("W_圖框")
         idLayer.LayerOn = True
         idLayer = ThisDrawing.Layers.Item("W_圖說")
@@ -857,10 +892,12 @@ Module idMainPlot
         idLayer = ThisDrawing.Layers.Item("W_標註尺寸")
         idLayer.LayerOn = True
         '打開新圖層
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("W_S")
         idLayer.color = 8
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomExtents()

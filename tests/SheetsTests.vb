@@ -423,6 +423,17 @@ Public Class SheetsTests
         Assert.Equal("_preview", Since(log).Last())
     End Sub
 
+    <Fact>
+    Public Sub ACustomPlanPlotWithoutItsOwnLayerLeavesTheDimensionLayerAsItWas()
+        Dim dimensions = Layer("W_標註尺寸", 3, False)
+        host.Drawing.ActiveLayer = host.Drawing.Layers.Item("0")
+        host.Drawing.Layers.Find("W_S")?.Delete()
+        host.Type("idPlotS")
+        Assert.True(dimensions.LayerOn)
+        Assert.Equal(3, CInt(dimensions.color))
+        Assert.Equal("0", host.Drawing.ActiveLayer.Name)
+    End Sub
+
     ' ---- 9. reference overlays ----
 
     <Fact>

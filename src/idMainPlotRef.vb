@@ -30,8 +30,8 @@ Module idMainPlotRef
     ''' </summary>
     Sub idPlotRef()
 
-        ' Any runtime error skips to the next statement, so a failed read or assignment leaves the
-        ' loop running.
+        ' Any runtime error skips to the next statement, so the loop goes on; a record that cannot
+        ' be read is rejected below, and a linetype that cannot be set is reported.
         On Error Resume Next
 
         Dim idLayer As Autodesk.AutoCAD.Interop.Common.AcadLayer
@@ -53,6 +53,7 @@ Module idMainPlotRef
             Dim LineNumber As Integer = 0
 
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, idTempLayerName)
                 Input(1, idTempColor)
                 Input(1, idTempLineType)
@@ -64,7 +65,7 @@ Module idMainPlotRef
 
                 ' Validation runs before the "*" prefix is added, so an empty name is still caught
                 ' here.
-                If idTempLayerName = "" Or idTempColor = 0 Or idTempLineType = "" Then
+                If Err.Number <> 0 Or idTempLayerName = "" Or idTempColor = 0 Or idTempLineType = "" Then
                     MsgBox(idFilePath & " 檔案不正確。" & vbCrLf & "第 " & LineNumber & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", idFilePath)
@@ -80,7 +81,12 @@ Module idMainPlotRef
                 For Each idLayer In ThisDrawing.Layers
                     If idLayer.Name Like idTempLayerName Then
                         idLayer.color = idTempColor
+                        Err.Clear()
                         idLayer.Linetype = idTempLineType
+                        If Err.Number <> 0 Then
+                            MsgBox(idFilePath & vbCr & "第 " & LineNumber & " 行，線型 " & idTempLineType & " 無法指定給圖層 " & idLayer.Name & "。", vbExclamation, "draleLia室內設計師")
+                            Err.Clear()
+                        End If
                         idLayer.LayerOn = idTempLayerOn
                     End If
                 Next

@@ -171,6 +171,7 @@ Module idMainXB
         tLayerObj.color = AcColor.acWhite
         tLayerObj.Linetype = "CONTINUOUS"
         tLayerObj.LayerOn = True
+        tLayerObj.Freeze = False
         ThisDrawing.ActiveLayer = tLayerObj
 
         Dim tLayerName As String = "", tColor As Integer, tLineType As String = "", tLayerOn As Boolean
@@ -183,6 +184,7 @@ Module idMainXB
             ' Each record is four comma-separated fields read in this order: layer name, colour
             ' number, line type name, on flag.
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, tLayerName)
                 Input(1, tColor)
                 Input(1, tLineType)
@@ -191,7 +193,7 @@ Module idMainXB
                 ' An Integer colour of 0 equals Nothing, so 0 is rejected like a blank field; the
                 ' number in the message counts records read, which matches file lines only when
                 ' each record is on its own line.
-                If tLayerName = "" Or tColor = Nothing Or tLineType = "" Then
+                If Err.Number <> 0 Or tLayerName = "" Or tColor = Nothing Or tLineType = "" Then
                     MsgBox(tFileName & " 檔案不正確。" & vbCrLf & "第 " & i & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "draleLia室內設計師")
                     ' Handle 1 is reused by every file block, so it must be closed before leaving
                     ' here or the next FileOpen(1, ...) fails.
@@ -227,12 +229,13 @@ Module idMainXB
             FileOpen(1, tFileName, OpenMode.Input)
             i = 0
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, tLayerName)
                 Input(1, tColor)
                 Input(1, tLineType)
                 Input(1, tLayerOn)
                 i = i + 1
-                If tLayerName = "" Or tColor = Nothing Or tLineType = "" Then
+                If Err.Number <> 0 Or tLayerName = "" Or tColor = Nothing Or tLineType = "" Then
                     MsgBox(tFileName & " 檔案不正確。" & vbCrLf & "第 " & i & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", tFileName)
@@ -264,6 +267,7 @@ Module idMainXB
         tLayerObj.color = AcColor.acWhite
         tLayerObj.Linetype = "CONTINUOUS"
         tLayerObj.LayerOn = True
+        tLayerObj.Freeze = False
         ThisDrawing.ActiveLayer = tLayerObj
 
         Dim tLayerName As String = "", tColor As Integer, tLineType As String = "", tLayerOn As Boolean
@@ -276,12 +280,13 @@ Module idMainXB
             FileOpen(1, tFileName, OpenMode.Input)
             i = 0
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, tLayerName)
                 Input(1, tColor)
                 Input(1, tLineType)
                 Input(1, tLayerOn)
                 i = i + 1
-                If tLayerName = "" Or tColor = Nothing Or tLineType = "" Then
+                If Err.Number <> 0 Or tLayerName = "" Or tColor = Nothing Or tLineType = "" Then
                     MsgBox(tFileName & " 檔案不正確。" & vbCrLf & "第 " & i & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", tFileName)
@@ -311,12 +316,13 @@ Module idMainXB
             FileOpen(1, tFileName, OpenMode.Input)
             i = 0
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, tLayerName)
                 Input(1, tColor)
                 Input(1, tLineType)
                 Input(1, tLayerOn)
                 i = i + 1
-                If tLayerName = "" Or tColor = Nothing Or tLineType = "" Then
+                If Err.Number <> 0 Or tLayerName = "" Or tColor = Nothing Or tLineType = "" Then
                     MsgBox(tFileName & " 檔案不正確。" & vbCrLf & "第 " & i & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", tFileName)
@@ -341,12 +347,13 @@ Module idMainXB
             FileOpen(1, tFileName, OpenMode.Input)
             i = 0
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, tLayerName)
                 Input(1, tColor)
                 Input(1, tLineType)
                 Input(1, tLayerOn)
                 i = i + 1
-                If tLayerName = "" Or tColor = Nothing Or tLineType = "" Then
+                If Err.Number <> 0 Or tLayerName = "" Or tColor = Nothing Or tLineType = "" Then
                     MsgBox(tFileName & " 檔案不正確。" & vbCrLf & "第 " & i & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", tFileName)
@@ -393,6 +400,7 @@ Module idMainXB
         tLayerObj.color = AcColor.acRed
         tLayerObj.Linetype = "DIVIDE2"
         tLayerObj.LayerOn = True
+        tLayerObj.Freeze = False
         ThisDrawing.ActiveLayer = tLayerObj
         ' Opens DesignCenter at the blocks of the outline library only while idDrawXBDC is set.
         If idDrawXBDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\X_拆除區域框示.dwg\圖塊" & vbCr)
@@ -412,6 +420,7 @@ Module idMainXB
         tLayerObj.color = AcColor.acRed
         tLayerObj.Linetype = "CONTINUOUS"
         tLayerObj.LayerOn = True
+        tLayerObj.Freeze = False
         ThisDrawing.ActiveLayer = tLayerObj
         ' Opens DesignCenter at the hatch pattern file rather than a block library.
         If idDrawXBDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
@@ -427,6 +436,7 @@ Module idMainXB
         tLayerObj.color = AcColor.acRed
         tLayerObj.Linetype = "CONTINUOUS"
         tLayerObj.LayerOn = True
+        tLayerObj.Freeze = False
         ThisDrawing.ActiveLayer = tLayerObj
         If idDrawXBDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
     End Sub
@@ -441,6 +451,7 @@ Module idMainXB
         tLayerObj.color = AcColor.acRed
         tLayerObj.Linetype = "CONTINUOUS"
         tLayerObj.LayerOn = True
+        tLayerObj.Freeze = False
         ThisDrawing.ActiveLayer = tLayerObj
         If idDrawXBDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
     End Sub
@@ -455,6 +466,7 @@ Module idMainXB
         tLayerObj.color = AcColor.acRed
         tLayerObj.Linetype = "CONTINUOUS"
         tLayerObj.LayerOn = True
+        tLayerObj.Freeze = False
         ThisDrawing.ActiveLayer = tLayerObj
         If idDrawXBDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
     End Sub
@@ -469,6 +481,7 @@ Module idMainXB
         tLayerObj.color = AcColor.acRed
         tLayerObj.Linetype = "CONTINUOUS"
         tLayerObj.LayerOn = True
+        tLayerObj.Freeze = False
         ThisDrawing.ActiveLayer = tLayerObj
         If idDrawXBDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
     End Sub
@@ -483,6 +496,7 @@ Module idMainXB
         tLayerObj.color = AcColor.acRed
         tLayerObj.Linetype = "CONTINUOUS"
         tLayerObj.LayerOn = True
+        tLayerObj.Freeze = False
         ThisDrawing.ActiveLayer = tLayerObj
         If idDrawXBDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
     End Sub
@@ -497,6 +511,7 @@ Module idMainXB
         tLayerObj.color = AcColor.acRed
         tLayerObj.Linetype = "CONTINUOUS"
         tLayerObj.LayerOn = True
+        tLayerObj.Freeze = False
         ThisDrawing.ActiveLayer = tLayerObj
         If idDrawXBDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
     End Sub
@@ -517,6 +532,7 @@ Module idMainXB
         tLayerObj.color = AcColor.acRed
         tLayerObj.Linetype = "CENTER"
         tLayerObj.LayerOn = True
+        tLayerObj.Freeze = False
         ThisDrawing.ActiveLayer = tLayerObj
         If idDrawXBDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\中心線.dwg\圖塊" & vbCr)
     End Sub
@@ -529,6 +545,7 @@ Module idMainXB
         tLayerObj.color = AcColor.acRed
         tLayerObj.Linetype = "CONTINUOUS"
         tLayerObj.LayerOn = True
+        tLayerObj.Freeze = False
         ThisDrawing.ActiveLayer = tLayerObj
         ' Shows the dimension toolbar by name; this runs whether or not idDrawXBDC is set.
         ThisDrawing.SendCommand("_-toolbar 標註 _s" & vbCr)
@@ -543,6 +560,7 @@ Module idMainXB
         tLayerObj.color = AcColor.acRed
         tLayerObj.Linetype = "CONTINUOUS"
         tLayerObj.LayerOn = True
+        tLayerObj.Freeze = False
         ThisDrawing.ActiveLayer = tLayerObj
         If idDrawXBDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\文字說明.dwg\圖塊" & vbCr)
     End Sub
@@ -563,6 +581,7 @@ Module idMainXB
         tLayerObj.color = AcColor.acRed
         tLayerObj.Linetype = "DIVIDE2"
         tLayerObj.LayerOn = True
+        tLayerObj.Freeze = False
         ThisDrawing.ActiveLayer = tLayerObj
         If idDrawXBDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\詳大樣框.dwg\圖塊" & vbCr)
     End Sub
@@ -575,6 +594,7 @@ Module idMainXB
         tLayerObj.color = AcColor.acRed
         tLayerObj.Linetype = "CONTINUOUS"
         tLayerObj.LayerOn = True
+        tLayerObj.Freeze = False
         ThisDrawing.ActiveLayer = tLayerObj
         If idDrawXBDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\XB_圖例說明.dwg\圖塊" & vbCr)
     End Sub
@@ -588,6 +608,7 @@ Module idMainXB
         tLayerObj.color = AcColor.acRed
         tLayerObj.Linetype = "CONTINUOUS"
         tLayerObj.LayerOn = True
+        tLayerObj.Freeze = False
         ThisDrawing.ActiveLayer = tLayerObj
 
         ' DesignCenter is closed here whatever idDrawXBDC holds.

@@ -209,10 +209,10 @@ Private Sub idMainYMenu()
     ' waits for the user's own choices.
     idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "繪製平面圖顯示區", Chr(3) & Chr(3) & "_xclip ")
     idMenuItem.HelpString = idLicenseOrganization
-    ' DIESEL toggle: $M= evaluates the expression when the item is picked. If XCLIPFRAME is 1 the
-    ' macro sends "_xclipframe 0"; for any other value, such as 0 or 2, it sends "_xclipframe 1".
+    ' DIESEL toggle: $M= evaluates the expression when the item is picked. If XCLIPFRAME is 0 the
+    ' macro sends "_xclipframe 1"; for any other value, such as 1 or 2, it sends "_xclipframe 0".
     ' The trailing space acts as Enter for the value.
-    idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "開關平面圖顯示框", "$M=$(if,$(eq,$(getvar,xclipframe),1)," & Chr(3) & Chr(3) & "_xclipframe 0," & Chr(3) & Chr(3) & "_xclipframe 1) ")
+    idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "開關平面圖顯示框", "$M=$(if,$(eq,$(getvar,xclipframe),0)," & Chr(3) & Chr(3) & "_xclipframe 1," & Chr(3) & Chr(3) & "_xclipframe 0) ")
     idMenuItem.HelpString = idLicenseOrganization
     idMenuItem = idMenu.AddSeparator(idMenu.Count + 1)
     idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "顯示天花配置圖", "idDrawViewB" & vbCr)

@@ -39,7 +39,8 @@ Public Class idObjectLayerRenameDia
         idActiveLayerGroupName = Strings.Left(idActiveLayerFullName, 4)
         ' The current layer name is split as group-name-region-object: "Z_門扇01-客廳-木門" gives group
         ' "Z_門扇", name "Z_門扇01", region "客廳", object "木門". With no "-", Left gets length -1 and
-        ' throws, so under Resume Next the assignment is skipped.
+        ' throws, so under Resume Next the assignment is skipped and the full name set first is kept.
+        idActiveLayerName = idActiveLayerFullName
         idActiveLayerName = Strings.Left(idActiveLayerFullName, InStr(idActiveLayerFullName, "-") - 1)
         idActiveLayerNameAdd = Mid(idActiveLayerFullName, InStr(idActiveLayerFullName, "-") + 1)
         Dim idActiveLayerNameAddHead As Object
@@ -225,6 +226,7 @@ Public Class idObjectLayerRenameDia
         ' Hidden so the user can pick in the drawing; every exit path below shows it again.
         Me.Hide()
 
+        Dim idPickedLayerName As Object = Nothing
         Do
             Dim acadMText As AcadEntity = Nothing
             Dim acadMTextPoint As Object = Nothing
@@ -237,9 +239,9 @@ Public Class idObjectLayerRenameDia
                     Exit Sub
                 End If
             Else
-                idActiveLayerName = acadMText.Layer
+                idPickedLayerName = acadMText.Layer
                 Dim idActiveLayerGroup As Object
-                idActiveLayerGroup = Strings.Left(idActiveLayerName, 4)
+                idActiveLayerGroup = Strings.Left(idPickedLayerName, 4)
 
                 ' Only objects whose layer starts with the same four-character group as the dialog
                 ' are accepted, because the object list loaded from the file belongs to that
@@ -255,6 +257,7 @@ Public Class idObjectLayerRenameDia
             End If
         Loop
 
+        idActiveLayerName = idPickedLayerName
         ' Makes the picked object's layer current, because the rename acts on the active layer.
         Dim activeLayer As Autodesk.AutoCAD.Interop.Common.AcadLayer = ThisDrawing.Layers.Add(idActiveLayerName)
         ThisDrawing.ActiveLayer = activeLayer

@@ -91,13 +91,14 @@ Public Class idRegionLayerNameDia
 
     Private Sub idWallHeightTextBox_KeyPress(sender As Object, e As KeyPressEventArgs) Handles idWallHeightTextBox.KeyPress
         On Error Resume Next
-        If InStr("1234567890", Chr(AscW(e.KeyChar))) = 0 Then
-            e.Handled = False
+        If InStr("1234567890.", Chr(AscW(e.KeyChar))) = 0 And Not Char.IsControl(e.KeyChar) Then
+            e.Handled = True
         End If
     End Sub
 
     Private Sub idWallHeightTextBox_TextChanged(sender As Object, e As EventArgs) Handles idWallHeightTextBox.TextChanged
         On Error Resume Next
+        If Not IsNumeric(idWallHeightTextBox.Text) Then Exit Sub
         If idWallHeightTextBox.Text <= 0 Then
             idWallHeightTextBox.Text = ""
             MsgBox("牆高不可小於 0。", vbCritical, "draleLia室內設計師")
@@ -116,10 +117,10 @@ Public Class idRegionLayerNameDia
         ' Renaming to a name that already exists raises an error. On Error Resume Next leaves it
         ' in Err.Number, which is checked below.
         ThisDrawing.ActiveLayer.Name = idActiveLayerName & "-" & idRegionComboBox.Text
-        idWorkLayerName = idActiveLayerName & "-" & idRegionComboBox.Text
         If Err.Number <> 0 Then
             MsgBox("區域名稱圖層【" & idActiveLayerName & "-" & idRegionComboBox.Text & "】已經存在！" & vbNewLine & " " & vbNewLine & "圖面無法建立相同的【區域名稱圖層】。", vbCritical, "draleLia室內設計師")
         Else
+            idWorkLayerName = idActiveLayerName & "-" & idRegionComboBox.Text
             ' Hidden so the user can pick a point in the drawing, and shown again if the pick
             ' fails.
             Me.Hide()
@@ -143,7 +144,7 @@ Public Class idRegionLayerNameDia
             Next
             ' HPBOUND 0 makes BOUNDARY build a region instead of a polyline, which is what the
             ' AcDbRegion check below relies on.
-            ThisDrawing.SetVariable("HPBOUND", 0)
+            ThisDrawing.SetVariable("HPBOUND", CShort(0))
             ThisDrawing.SendCommand("_-boundary" & vbCr & idPoint2 & vbCr & vbCr)
             Dim idEntObj2 As Object
             idEntObj2 = Nothing

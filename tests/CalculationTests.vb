@@ -198,6 +198,18 @@ Public Class CalculationTests
     End Sub
 
     <Fact>
+    Public Sub QuittingAfterARefusedNameKeepsTheLayerAlreadyThere()
+        StructureArea()
+        host.Drawing.Layers.Add("Z_結構03-客廳")
+        host.TypeAnswering(AddressOf HostFixture.CloseIt, "idZA03")
+        Dim dia = Opened(Of Global.draleLia.idRegionLayerNameDia)()
+        Find(Of ComboBox)(dia, "idRegionComboBox").Text = "客廳"
+        Answering(Press("OK"), Sub() Find(Of Button)(dia, "idRegionNameOK").PerformClick())
+        Find(Of Button)(dia, "idQuit").PerformClick()
+        Assert.NotNull(Layer("Z_結構03-客廳"))
+    End Sub
+
+    <Fact>
     Public Sub APointOutsideEveryOutlineMakesNoRegion()
         StructureArea()
         host.TypeAnswering(AddressOf HostFixture.CloseIt, "idZA02")

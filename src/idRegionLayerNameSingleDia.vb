@@ -97,13 +97,14 @@ Public Class idRegionLayerNameSingleDia
     Private Sub idWallHeightTextBox_KeyPress(sender As Object, e As KeyPressEventArgs) Handles idWallHeightTextBox.KeyPress
         On Error Resume Next
 
-        If InStr("1234567890", Chr(AscW(e.KeyChar))) = 0 Then e.Handled = False
+        If InStr("1234567890.", Chr(AscW(e.KeyChar))) = 0 AndAlso Not Char.IsControl(e.KeyChar) Then e.Handled = True
     End Sub
 
     Private Sub idWallHeightTextBox_TextChanged(sender As Object, e As EventArgs) Handles idWallHeightTextBox.TextChanged
 
         On Error Resume Next
 
+        If Not IsNumeric(idWallHeightTextBox.Text) Then Exit Sub
         If idWallHeightTextBox.Text <= 0 Then
             idWallHeightTextBox.Text = ""
             MsgBox("牆高不可小於 0。", vbCritical, "draleLia室內設計師")
@@ -129,7 +130,7 @@ Public Class idRegionLayerNameSingleDia
             ' Err was cleared just before, so any error here is taken to mean the Z_ layer name is
             ' already in use.
             ThisDrawing.ActiveLayer.Name = "Z_" & idRegionComboBox.Text
-            idWorkLayerName = "Z_" & idRegionComboBox.Text
+            If Err.Number = 0 Then idWorkLayerName = "Z_" & idRegionComboBox.Text
 
             If Err.Number <> 0 Then
                 MsgBox("區域名稱圖層【Z_" & idRegionComboBox.Text & "】已經存在！" & vbNewLine & " " & vbNewLine & "圖面無法建立相同的【區域名稱圖層】。", vbCritical, "draleLia室內設計師")
@@ -163,7 +164,7 @@ Public Class idRegionLayerNameSingleDia
             '===================================================================================
             '變更系統變數 = "0" 設定【面域】【不顯示邊界陰影】
             '===================================================================================
-            ThisDrawing.SetVariable("HPBOUND", 0)
+            ThisDrawing.SetVariable("HPBOUND", CShort(0))
 
             '===================================================================================
             '使用「_-boundary」轉換【閉合聚合線】為【面域】

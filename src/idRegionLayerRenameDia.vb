@@ -44,9 +44,10 @@ Public Class idRegionLayerRenameDia
         idActiveLayerGroupName = Strings.Left(OldLayerName, 4)
 
         ' InStr returns 0 when the name has no "-", so Left gets length -1 and fails; Resume Next
-        ' then leaves idActiveLayerName unchanged. For "Z_名稱00-客廳" this gives "Z_名稱00", and the
-        ' next line gives "客廳".
+        ' skips it and the whole name is taken. For "Z_名稱00-客廳" this gives "Z_名稱00", and the
+        ' line after gives "客廳".
         idActiveLayerName = Strings.Left(OldLayerName, InStr(OldLayerName, "-") - 1)
+        If InStr(OldLayerName, "-") = 0 Then idActiveLayerName = OldLayerName
 
         idActiveLayerNameAdd = Mid(OldLayerName, InStr(OldLayerName, "-") + 1)
 
@@ -133,9 +134,9 @@ Public Class idRegionLayerRenameDia
                     Return
                 End If
             Else
-                idActiveLayerName = Name.Layer
+                rotateOLAY = Name.Layer
 
-                OLAYname = Strings.Left(idActiveLayerName, 4)
+                OLAYname = Strings.Left(rotateOLAY, 4)
 
                 ' Only objects whose layer starts with the same four characters as the layer
                 ' active at load are accepted.
@@ -153,13 +154,14 @@ Public Class idRegionLayerRenameDia
         '---------以下處理區域名稱圖層-----------------------------    
 
         '檢查目前區域名稱圖層狀態 
-        acLayer = ThisDrawing.Layers.Add(idActiveLayerName)
+        acLayer = ThisDrawing.Layers.Add(rotateOLAY)
         ' The rename in idRenameOK_Click acts on the active layer, so the picked object's layer
         ' must be made active here.
         ThisDrawing.ActiveLayer = acLayer
         rotateOLAY = ThisDrawing.ActiveLayer.Name
 
         idActiveLayerName = Strings.Left(rotateOLAY, InStr(rotateOLAY, "-") - 1)
+        If InStr(rotateOLAY, "-") = 0 Then idActiveLayerName = rotateOLAY
         idActiveLayerNameAdd = Mid(rotateOLAY, InStr(rotateOLAY, "-") + 1)
 
         idActiveLayerNameShowLabel.Text = rotateOLAY

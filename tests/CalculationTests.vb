@@ -317,6 +317,23 @@ Public Class CalculationTests
     End Sub
 
     <Fact>
+    Public Sub RenamingAfterARefusedPickKeepsThePrefix()
+        StructureArea()
+        Dim wall = Outline("0_結構牆柱", 300, 0, 10, 10)
+        Outline("Z_結構06-客廳", 200, 0, 100, 100)
+        host.Drawing.ActiveLayer = Layer("Z_結構06-客廳")
+        host.TypeAnswering(AddressOf HostFixture.CloseIt, "idRegionLayerRename")
+        Dim dia = Opened(Of Global.draleLia.idRegionLayerRenameDia)()
+        ' A wall of another group is refused; Cancel goes back to the dialog.
+        CommandLine.Feed(wall.Handle)
+        Answering(Press("Cancel"), Sub() Find(Of Button)(dia, "idGetEntity").PerformClick())
+        Find(Of ComboBox)(dia, "idRegionComboBox").SelectedItem = "主臥室"
+        Find(Of Button)(dia, "idRenameOK").PerformClick()
+        Assert.Equal("Z_結構06-主臥室", host.Drawing.ActiveLayer.Name)
+        dia.Close()
+    End Sub
+
+    <Fact>
     Public Sub EditingTheRoomList()
         host.TypeAnswering(AddressOf HostFixture.CloseIt, "idRegionEditName")
         Dim dia = Opened(Of Global.draleLia.idRegionNameEditDia)()

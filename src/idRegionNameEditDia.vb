@@ -18,7 +18,7 @@ Public Class idRegionNameEditDia
         FileOpen(1, "C:\室內設計中心\估算名稱\空間類別.txt", OpenMode.Input)
         If Err.Number <> 0 Then
             ' A missing or unreadable category file leaves the name empty, so Case Else shows the
-            ' message and closes the dialog.
+            ' message and leaves the dialog open for a category to be chosen.
             idRegionName = ""
         Else
             Input(1, idRegionName)
@@ -47,7 +47,6 @@ Public Class idRegionNameEditDia
                 idRadioButton9.Checked = True
             Case Else
                 MsgBox("請選擇【空間類別】。", MsgBoxStyle.Critical, "draleLia室內設計師")
-                Me.Close()
         End Select
     End Sub
     Private Sub idRegionNameEdit()
@@ -67,9 +66,9 @@ Public Class idRegionNameEditDia
             idEditLayerName.Text = ""
         Else
             While Not EOF(1)
-                ' Input splits on commas as well as line breaks, so a name containing a comma
-                ' comes back as two lines.
-                Input(1, idRegionName_bu)
+                ' LineInput reads each whole line, so a name containing a comma stays on one
+                ' line.
+                idRegionName_bu = LineInput(1)
                 idEditLayerName.Text = idEditLayerName.Text & idRegionName_bu & vbCrLf
             End While
         End If
@@ -152,14 +151,14 @@ Public Class idRegionNameEditDia
     End Sub
     Private Sub idFontSizeTextBox_KeyPress1(sender As Object, e As KeyPressEventArgs) Handles idFontSizeTextBox.KeyPress
         On Error Resume Next
-        If InStr("1234567890", Chr(AscW(e.KeyChar))) = 0 Then
-            e.Handled = False
+        If InStr("1234567890", Chr(AscW(e.KeyChar))) = 0 And Not Char.IsControl(e.KeyChar) Then
+            e.Handled = True
         End If
     End Sub
     Private Sub idRowSpaceTextBox_KeyPress1(sender As Object, e As KeyPressEventArgs) Handles idRowSpaceTextBox.KeyPress
         On Error Resume Next
-        If InStr("1234567890", Chr(AscW(e.KeyChar))) = 0 Then
-            e.Handled = False
+        If InStr("1234567890", Chr(AscW(e.KeyChar))) = 0 And Not Char.IsControl(e.KeyChar) Then
+            e.Handled = True
         End If
     End Sub
     Private Sub idFontSizeTextBox_TextChanged(sender As Object, e As EventArgs) Handles idFontSizeTextBox.TextChanged

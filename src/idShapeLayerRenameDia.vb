@@ -38,7 +38,8 @@ Public Class idShapeLayerRenameDia
         ' Layer names have the form prefix-region-object. For "S_傢俱-客廳-沙發" the group is "S_傢俱",
         ' the name "S_傢俱", the region "客廳" and the object "沙發". With no "-", InStr gives 0 and
         ' Left(..., -1) raises an error, which On Error Resume Next skips, so the variable keeps
-        ' its old value.
+        ' the whole name set just before.
+        idActiveLayerName = idActiveLayerFullName
         idActiveLayerName = Microsoft.VisualBasic.Left(idActiveLayerFullName, (Microsoft.VisualBasic.InStr(idActiveLayerFullName, "-") - 1))    '取得【外形名稱】圖層
         idActiveLayerNameAdd = Microsoft.VisualBasic.Mid(idActiveLayerFullName, (Microsoft.VisualBasic.InStr(idActiveLayerFullName, "-") + 1))
         Dim idActiveLayerObject As Object = Microsoft.VisualBasic.Mid(idActiveLayerNameAdd, (Microsoft.VisualBasic.InStr(idActiveLayerNameAdd, "-") + 1))   '取得【外形名稱】項目
@@ -169,8 +170,8 @@ idObjectReadAgin:
                 GoTo idObjectReadAgin
             End If
         Else
-            idActiveLayerName = idGetLayerObject.Layer   '圖層名稱
-            idActiveLayerGroup = Microsoft.VisualBasic.Left(idActiveLayerName, 4)   '圖層名稱
+            idActiveLayer = idGetLayerObject.Layer   '圖層名稱
+            idActiveLayerGroup = Microsoft.VisualBasic.Left(idActiveLayer, 4)   '圖層名稱
             ' Only objects whose layer starts with the same four-character group as the layer
             ' active at load are accepted.
             If idActiveLayerGroupName = idActiveLayerGroup Then
@@ -184,6 +185,7 @@ idObjectReadAgin:
             End If
         End If
 
+        idActiveLayerName = idActiveLayer
         ' The picked object's layer is made active because the rename in idRenameOK_Click always
         ' acts on ThisDrawing.ActiveLayer.
         idNewLayer = ThisDrawing.Layers.Add(idActiveLayerName)

@@ -73,7 +73,7 @@ Partial Module idMainPaper
         idLayout = ThisDrawing.Layouts.Add("A2_直框圖紙")
         ThisDrawing.ActiveLayout = idLayout
         ' Item 0 is left in place.
-        For idcount = 1 To ThisDrawing.PaperSpace.Count - 1
+        For idcount = ThisDrawing.PaperSpace.Count - 1 To 1 Step -1
             ThisDrawing.PaperSpace.Item(idcount).Delete()
         Next
         '=========== 設定列印圖面型式
@@ -208,10 +208,11 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.2, Autodesk.AutoCAD.Interop.Common.AcZoomScaleType.acZoomScaledRelativePSpace)
         ThisDrawing.MSpace = False
         '=========== 將圖說物件設為應用層
-        idLayer = ThisDrawing.Layers.Item("W_圖說")
+        idLayer = ThisDrawing.Layers.Add("W_圖說")
         idLayer.color = 7
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomAll()
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.95, Autodesk.AutoCAD.Interop.Common.AcZoomScaleType.acZoomScaledRelative)

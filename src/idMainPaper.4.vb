@@ -92,7 +92,7 @@ Partial Module idMainPaper
 
         ' Index 0 is left in place, and every later paper-space entity is removed before the title
         ' block goes in.
-        For LL = 1 To ThisDrawing.PaperSpace.Count - 1
+        For LL = ThisDrawing.PaperSpace.Count - 1 To 1 Step -1
             ThisDrawing.PaperSpace.Item(LL).Delete()
         Next LL
 
@@ -215,10 +215,11 @@ Partial Module idMainPaper
         Application.AcadApplication.ZoomScaled(0.2, AcZoomScaleType.acZoomScaledRelativePSpace)
         ThisDrawing.MSpace = False
 
-        idLayer = ThisDrawing.Layers.Item("W_圖說")
+        idLayer = ThisDrawing.Layers.Add("W_圖說")
         idLayer.color = AcColor.acWhite
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Application.AcadApplication.ZoomAll()

@@ -86,7 +86,7 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayout = idNewLayout
 
         '刪除原有物件
-        For i As Integer = 1 To ThisDrawing.PaperSpace.Count - 1
+        For i As Integer = ThisDrawing.PaperSpace.Count - 1 To 1 Step -1
             ThisDrawing.PaperSpace.Item(i).Delete()
         Next
 
@@ -217,10 +217,11 @@ Partial Module idMainPaper
         ThisDrawing.MSpace = False
 
         'W_圖說 LAYER 開啟圖層,設為現用圖層
-        idNewLayer = ThisDrawing.Layers.Item("W_圖說")
+        idNewLayer = ThisDrawing.Layers.Add("W_圖說")
         idNewLayer.color = 7
         idNewLayer.Linetype = "CONTINUOUS"
         idNewLayer.LayerOn = True
+        idNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = idNewLayer
 
         'Range 尺寸

@@ -85,7 +85,7 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayout = idLayout
 
         ' Starts at 1, so the first paper-space object is kept and the rest are deleted.
-        For i = 1 To ThisDrawing.PaperSpace.Count - 1
+        For i = ThisDrawing.PaperSpace.Count - 1 To 1 Step -1
             ThisDrawing.PaperSpace.Item(i).Delete()
         Next
 
@@ -230,10 +230,11 @@ Partial Module idMainPaper
         ' 選擇圖層
         Dim idLayer0 As AcadLayer
 
-        idLayer0 = ThisDrawing.Layers.Item("W_圖說")
+        idLayer0 = ThisDrawing.Layers.Add("W_圖說")
         idLayer0.color = AcColor.acWhite
         idLayer0.Linetype = "CONTINUOUS"
         idLayer0.LayerOn = True
+        idLayer0.Freeze = False
         ThisDrawing.ActiveLayer = idLayer0
 
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomAll()

@@ -89,7 +89,7 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayout = idLayout
 
         ' Item 0 is kept, and the other paper-space entities of the new layout are deleted.
-        For idcount = 1 To ThisDrawing.PaperSpace.Count - 1
+        For idcount = ThisDrawing.PaperSpace.Count - 1 To 1 Step -1
             ThisDrawing.PaperSpace.Item(idcount).Delete()
         Next
 
@@ -213,10 +213,11 @@ Partial Module idMainPaper
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.2, AcZoomScaleType.acZoomScaledRelativePSpace)
         ThisDrawing.MSpace = False
 
-        idLayerText = ThisDrawing.Layers.Item("W_圖說")
+        idLayerText = ThisDrawing.Layers.Add("W_圖說")
         idLayerText.color = 7        '設置圖層顏色(白)
         idLayerText.Linetype = "CONTINUOUS"
         idLayerText.LayerOn = True
+        idLayerText.Freeze = False
         ThisDrawing.ActiveLayer = idLayerText
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomAll()
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative)

@@ -10,8 +10,8 @@ Partial Module idMainPaper
     ''' all seven.
     ''' </summary>
     Public Sub idDrawScaleVP1_100()
-        ' Every error is skipped, so a missing layer, a cancelled pick or an absent plot style
-        ' does not stop the remaining steps.
+        ' Every error is skipped, so a missing layer or an absent plot style does not stop the
+        ' remaining steps. A cancelled pick ends the command.
         On Error Resume Next
         '-*-*-*-*-*-*-*-*-*-*-*-*-*-*-*-*-*-*-*-*-*-*-*-*-*-*-*-*-*-*-*-*-*-*-*-*
         Dim vpPoint(2) As Double, VpHeight As Double, VpCenterX As Double, VpCentery As Double, s As Object
@@ -34,9 +34,8 @@ Partial Module idMainPaper
         ' act on the viewport contents rather than the sheet. Zooming to extents first shows the
         ' whole drawing for the pick.
         ThisApplication.AcadApplication.ZoomExtents()
-        ' If the pick is cancelled, s is not a point array. Both reads below then fail silently,
-        ' and the center stays at 0,0.
         s = ThisDrawing.Utility.GetPoint(, "請選擇【圖形中心點】： ")
+        If s Is Nothing Then Exit Sub
         VpCenterX = s(0)
         VpCentery = s(1)
         vpPoint(0) = VpCenterX
@@ -58,6 +57,7 @@ Partial Module idMainPaper
         idLayerName02.Color = AcColor.acRed
         idLayerName02.Linetype = "CONTINUOUS"
         idLayerName02.LayerOn = True
+        idLayerName02.Freeze = False
         ThisDrawing.ActiveLayer = idLayerName02
         MsgBox("    出圖比例：1 / 100    ", vbOKOnly, "draleLia室內設計師")
     End Sub
@@ -79,6 +79,7 @@ Partial Module idMainPaper
         ThisDrawing.MSpace = True
         ThisApplication.AcadApplication.ZoomExtents()
         s = ThisDrawing.Utility.GetPoint(, "請選擇【圖形中心點】： ")
+        If s Is Nothing Then Exit Sub
         VpCenterX = s(0)
         VpCentery = s(1)
         vpPoint(0) = VpCenterX
@@ -94,6 +95,7 @@ Partial Module idMainPaper
         idLayerName02.Color = AcColor.acRed
         idLayerName02.Linetype = "CONTINUOUS"
         idLayerName02.LayerOn = True
+        idLayerName02.Freeze = False
         ThisDrawing.ActiveLayer = idLayerName02
         MsgBox("    出圖比例：1 / 120    ", vbOKOnly, "draleLia室內設計師")
 
@@ -116,6 +118,7 @@ Partial Module idMainPaper
         ThisDrawing.MSpace = True
         ThisApplication.AcadApplication.ZoomExtents()
         s = ThisDrawing.Utility.GetPoint(, "請選擇【圖形中心點】： ")
+        If s Is Nothing Then Exit Sub
         VpCenterX = s(0)
         VpCentery = s(1)
         vpPoint(0) = VpCenterX
@@ -131,6 +134,7 @@ Partial Module idMainPaper
         idLayerName02.Color = AcColor.acRed
         idLayerName02.Linetype = "CONTINUOUS"
         idLayerName02.LayerOn = True
+        idLayerName02.Freeze = False
         ThisDrawing.ActiveLayer = idLayerName02
         MsgBox("    出圖比例：1 / 150    ", vbOKOnly, "draleLia室內設計師")
 
@@ -153,6 +157,7 @@ Partial Module idMainPaper
         ThisDrawing.MSpace = True
         ThisApplication.AcadApplication.ZoomExtents()
         s = ThisDrawing.Utility.GetPoint(, "請選擇【圖形中心點】： ")
+        If s Is Nothing Then Exit Sub
         VpCenterX = s(0)
         VpCentery = s(1)
         vpPoint(0) = VpCenterX
@@ -168,6 +173,7 @@ Partial Module idMainPaper
         idLayerName02.Color = AcColor.acRed
         idLayerName02.Linetype = "CONTINUOUS"
         idLayerName02.LayerOn = True
+        idLayerName02.Freeze = False
         ThisDrawing.ActiveLayer = idLayerName02
         MsgBox("    出圖比例：1 / 180    ", vbOKOnly, "draleLia室內設計師")
 
@@ -190,6 +196,7 @@ Partial Module idMainPaper
         ThisDrawing.MSpace = True
         ThisApplication.AcadApplication.ZoomExtents()
         s = ThisDrawing.Utility.GetPoint(, "請選擇【圖形中心點】： ")
+        If s Is Nothing Then Exit Sub
         VpCenterX = s(0)
         VpCentery = s(1)
         vpPoint(0) = VpCenterX
@@ -205,6 +212,7 @@ Partial Module idMainPaper
         idLayerName02.Color = AcColor.acRed
         idLayerName02.Linetype = "CONTINUOUS"
         idLayerName02.LayerOn = True
+        idLayerName02.Freeze = False
         ThisDrawing.ActiveLayer = idLayerName02
         MsgBox("    出圖比例：1 / 200    ", vbOKOnly, "draleLia室內設計師")
 
@@ -227,6 +235,7 @@ Partial Module idMainPaper
         ThisDrawing.MSpace = True
         ThisApplication.AcadApplication.ZoomExtents()
         s = ThisDrawing.Utility.GetPoint(, "請選擇【圖形中心點】： ")
+        If s Is Nothing Then Exit Sub
         VpCenterX = s(0)
         VpCentery = s(1)
         vpPoint(0) = VpCenterX
@@ -242,6 +251,7 @@ Partial Module idMainPaper
         idLayerName02.Color = AcColor.acRed
         idLayerName02.Linetype = "CONTINUOUS"
         idLayerName02.LayerOn = True
+        idLayerName02.Freeze = False
         ThisDrawing.ActiveLayer = idLayerName02
         MsgBox("    出圖比例：1 / 250    ", vbOKOnly, "draleLia室內設計師")
 
@@ -264,6 +274,7 @@ Partial Module idMainPaper
         ThisDrawing.MSpace = True
         ThisApplication.AcadApplication.ZoomExtents()
         s = ThisDrawing.Utility.GetPoint(, "請選擇【圖形中心點】： ")
+        If s Is Nothing Then Exit Sub
         VpCenterX = s(0)
         VpCentery = s(1)
         vpPoint(0) = VpCenterX
@@ -279,6 +290,7 @@ Partial Module idMainPaper
         idLayerName02.Color = AcColor.acRed
         idLayerName02.Linetype = "CONTINUOUS"
         idLayerName02.LayerOn = True
+        idLayerName02.Freeze = False
         ThisDrawing.ActiveLayer = idLayerName02
         MsgBox("    出圖比例：1 / 300    ", vbOKOnly, "draleLia室內設計師")
 

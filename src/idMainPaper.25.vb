@@ -20,8 +20,8 @@ Partial Module idMainPaper
     '''</summary>
     Public Sub idDrawScaleVP1_400()
 
-        ' On Error Resume Next skips any failing step, such as a missing layer, a cancelled pick
-        ' or a missing .ctb. The command still ends with the confirmation box.
+        ' On Error Resume Next skips any failing step, such as a missing layer or a missing .ctb.
+        ' The command still ends with the confirmation box. A cancelled pick ends the command.
         On Error Resume Next
 
         ' Paper space must be active before MSpace is set, because MSpace switches into a viewport
@@ -44,10 +44,9 @@ Partial Module idMainPaper
         '
         Dim oResult1 As Object
         oResult1 = ThisDrawing.Utility.GetPoint(, "請選擇【圖形中心點】： ")
+        If oResult1 Is Nothing Then Exit Sub
         '
         Dim oPoint1, oPoint2, oPoint3(2) As Double
-        ' If the pick is cancelled or fails, oResult1 stays Nothing and these reads fail. The
-        ' coordinates then keep 0, so the view centres on the origin.
         oPoint1 = oResult1(0)
         oPoint2 = oResult1(1)
         oPoint3(0) = oPoint1
@@ -71,6 +70,7 @@ Partial Module idMainPaper
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ' This layer is made current last, so annotation drawn next lands on it in red. The paper
         ' commands set it back to white.
         ThisDrawing.ActiveLayer = oLayer
@@ -102,6 +102,7 @@ Partial Module idMainPaper
         '
         Dim oResult1 As Object
         oResult1 = ThisDrawing.Utility.GetPoint(, "請選擇【圖形中心點】： ")
+        If oResult1 Is Nothing Then Exit Sub
         '
         Dim oPoint1, oPoint2, oPoint3(2) As Double
         oPoint1 = oResult1(0)
@@ -121,6 +122,7 @@ Partial Module idMainPaper
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         '
         MsgBox("    出圖比例：1 / 500    ", MsgBoxStyle.OkOnly, "draleLia室內設計師")
@@ -150,6 +152,7 @@ Partial Module idMainPaper
         '
         Dim oResult1 As Object
         oResult1 = ThisDrawing.Utility.GetPoint(, "請選擇【圖形中心點】： ")
+        If oResult1 Is Nothing Then Exit Sub
         '
         Dim oPoint1, oPoint2, oPoint3(2) As Double
         oPoint1 = oResult1(0)
@@ -169,6 +172,7 @@ Partial Module idMainPaper
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         '
         MsgBox("    出圖比例：1 / 600    ", MsgBoxStyle.OkOnly, "draleLia室內設計師")
@@ -198,6 +202,7 @@ Partial Module idMainPaper
         '
         Dim oResult1 As Object
         oResult1 = ThisDrawing.Utility.GetPoint(, "請選擇【圖形中心點】： ")
+        If oResult1 Is Nothing Then Exit Sub
         '
         Dim oPoint1, oPoint2, oPoint3(2) As Double
         oPoint1 = oResult1(0)
@@ -217,6 +222,7 @@ Partial Module idMainPaper
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         '
         MsgBox("    出圖比例：1 / 800    ", MsgBoxStyle.OkOnly, "draleLia室內設計師")
@@ -246,6 +252,7 @@ Partial Module idMainPaper
         '
         Dim oResult1 As Object
         oResult1 = ThisDrawing.Utility.GetPoint(, "請選擇【圖形中心點】： ")
+        If oResult1 Is Nothing Then Exit Sub
         '
         Dim oPoint1, oPoint2, oPoint3(2) As Double
         oPoint1 = oResult1(0)
@@ -265,6 +272,7 @@ Partial Module idMainPaper
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         '
         MsgBox("    出圖比例：1 / 1000   ", MsgBoxStyle.OkOnly, "draleLia室內設計師")
@@ -300,6 +308,7 @@ Partial Module idMainPaper
         oLayer.color = AcColor.acWhite
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         '
         AcadApp.AcadApplication.ZoomAll()
@@ -339,6 +348,7 @@ Partial Module idMainPaper
         oLayer.color = AcColor.acWhite
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         '
         AcadApp.AcadApplication.ZoomAll()
@@ -370,6 +380,7 @@ Partial Module idMainPaper
         oLayer.color = CType(8, AcColor)
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ' In the command string below, each space acts as Enter. TILEMODE 0 moves to the layout,
         ' PSPACE leaves any viewport, then DIMSCALE is set.
         ThisDrawing.ActiveLayer = oLayer
@@ -415,6 +426,7 @@ Partial Module idMainPaper
         oLayer1.color = AcColor.acRed
         oLayer1.Linetype = "CONTINUOUS"
         oLayer1.LayerOn = True
+        oLayer1.Freeze = False
         ThisDrawing.ActiveLayer = oLayer1
 
     End Sub

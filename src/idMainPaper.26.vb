@@ -26,6 +26,7 @@ Partial Module idMainPaper
         oLayer.Linetype = "CONTINUOUS"
         '重新指定視埠
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ' New viewports go on the current layer, so the viewport layer is made current first.
         ThisDrawing.ActiveLayer = oLayer
         'pro07.09
@@ -53,6 +54,7 @@ Partial Module idMainPaper
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ' The frame layer is current when _-VPORTS with the _O option turns a picked object into a
         ' viewport.
         ThisDrawing.ActiveLayer = oLayer
@@ -78,6 +80,7 @@ Partial Module idMainPaper
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         'pro07.13
         ThisDrawing.MSpace = True
@@ -101,6 +104,7 @@ Partial Module idMainPaper
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         ' MSpace True activates a viewport so _DDVIEW works on its model view.
         ThisDrawing.MSpace = True
@@ -127,11 +131,13 @@ Partial Module idMainPaper
             MsgBox("圖紙已鎖護！" & vbCrLf & vbCrLf & "如需編輯圖說，請先解除圖紙鎖護。", MsgBoxStyle.Critical, "draleLia室內設計師")
             Exit Sub
         End If
+        oLayer = Nothing
         oLayer = ThisDrawing.Layers.Item("W_圖說")
         ' Annotation is red only while editing, and the other routines set it back to white.
         oLayer.color = AcColor.acRed
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         ThisDrawing.SendCommand("_DDATTE" & vbCr)
     End Sub

@@ -60,6 +60,7 @@ Public Class idMainPublish
         la.color = 7
         la.Linetype = "CONTINUOUS"
         la.LayerOn = True
+        la.Freeze = False
         ThisDrawing.ActiveLayer = la
 
         Dim Lname As String = ""
@@ -78,6 +79,7 @@ Public Class idMainPublish
             Dim _LineCount As Integer = 0
             While Not EOF(1)
 
+                Err.Clear()
                 Input(1, Lname)
                 Input(1, Lcolor)
                 Input(1, Ltype)
@@ -87,7 +89,7 @@ Public Class idMainPublish
                 ' An empty name, an empty linetype or a color of 0 rejects the file. A blank line
                 ' reads as empty fields and is rejected the same way. Layers already changed by
                 ' earlier lines keep their new state.
-                If (Lname = "") Or (Lcolor = 0) Or (Ltype = "") Then
+                If (Err.Number <> 0) Or (Lname = "") Or (Lcolor = 0) Or (Ltype = "") Then
                     MsgBox(path & " 檔案不正確。" & vbCrLf & "第 " & _LineCount & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     ' File number 1 is closed before leaving so the next idPlot call can open it
                     ' again. Exit Sub also skips the shared PlotYZ file and leaves PageCount
@@ -133,13 +135,14 @@ Public Class idMainPublish
             Dim _LineCount As Integer = 0
             While Not EOF(1)
 
+                Err.Clear()
                 Input(1, Lname)
                 Input(1, Lcolor)
                 Input(1, Ltype)
                 Input(1, Lflag)
 
                 _LineCount += 1
-                If (Lname = "") Or (Lcolor = 0) Or (Ltype = "") Then
+                If (Err.Number <> 0) Or (Lname = "") Or (Lcolor = 0) Or (Ltype = "") Then
                     MsgBox(path & " 檔案不正確。" & vbCrLf & "第 " & _LineCount & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     System.Diagnostics.Process.Start("notepad.exe", path)
@@ -179,6 +182,7 @@ Public Class idMainPublish
         la.color = 7
         la.Linetype = "CONTINUOUS"
         la.LayerOn = True
+        la.Freeze = False
         ThisDrawing.ActiveLayer = la
         idPlotFrame.Checked = False
     End Sub
@@ -200,6 +204,7 @@ Public Class idMainPublish
         la.color = 7
         la.Linetype = "CONTINUOUS"
         la.LayerOn = True
+        la.Freeze = False
         ThisDrawing.ActiveLayer = la
         ' If the box was ticked, this raises CheckedChanged, which sets W_視埠 to the same values
         ' again.
@@ -392,6 +397,7 @@ Public Class idMainPublish
         If idPlotB.Checked = True Then
             idPlotName = "PlotB_天花配置圖"
             idPlot()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_B")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -408,6 +414,7 @@ Public Class idMainPublish
         If idPlotC1.Checked = True Then
             idPlotName = "PlotC1_平面尺寸放樣圖"
             idPlot()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_C1")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -424,6 +431,7 @@ Public Class idMainPublish
         If idPlotC2.Checked = True Then
             idPlotName = "PlotC2_天花尺寸放樣圖"
             idPlot()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_C2")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -440,6 +448,7 @@ Public Class idMainPublish
         If idPlotC3.Checked = True Then
             idPlotName = "PlotC3_天花設備放樣圖"
             idPlot()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_C3")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -459,6 +468,7 @@ Public Class idMainPublish
             ' The hatch option applies only to the D1–D3 and E–Q sheets, and only when
             ' idPlotHatchAll is ticked.
             idPlotHatchOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_D1")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -476,6 +486,7 @@ Public Class idMainPublish
             idPlotName = "PlotD2_牆面材料標示圖"
             idPlot()
             idPlotHatchOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_D2")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -493,6 +504,7 @@ Public Class idMainPublish
             idPlotName = "PlotD3_地坪材料標示圖"
             idPlot()
             idPlotHatchOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_D3")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -511,6 +523,7 @@ Public Class idMainPublish
             idPlot()
             idPlotHatchOption()
             idPlotRefQOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_E")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -529,6 +542,7 @@ Public Class idMainPublish
             idPlot()
             idPlotHatchOption()
             idPlotRefQOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_F")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -547,6 +561,7 @@ Public Class idMainPublish
             idPlot()
             idPlotHatchOption()
             idPlotRefQEFOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_G")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -565,6 +580,7 @@ Public Class idMainPublish
             idPlot()
             idPlotHatchOption()
             idPlotRefQEFOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_H")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -583,6 +599,7 @@ Public Class idMainPublish
             idPlot()
             idPlotHatchOption()
             idPlotRefQEFOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_I")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -601,6 +618,7 @@ Public Class idMainPublish
             idPlot()
             idPlotHatchOption()
             idPlotRefQOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_J")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -619,6 +637,7 @@ Public Class idMainPublish
             idPlot()
             idPlotHatchOption()
             idPlotRefQOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_K")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -637,6 +656,7 @@ Public Class idMainPublish
             idPlot()
             idPlotHatchOption()
             idPlotRefQOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_L")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -655,6 +675,7 @@ Public Class idMainPublish
             idPlot()
             idPlotHatchOption()
             idPlotRefQOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_M")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -673,6 +694,7 @@ Public Class idMainPublish
             idPlot()
             idPlotHatchOption()
             idPlotRefQOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_N")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -691,6 +713,7 @@ Public Class idMainPublish
             idPlot()
             idPlotHatchOption()
             idPlotRefQOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_O")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -709,6 +732,7 @@ Public Class idMainPublish
             idPlot()
             idPlotHatchOption()
             idPlotRefQOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_P")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -727,6 +751,7 @@ Public Class idMainPublish
             idPlot()
             ' Q takes the hatch option but neither furniture option.
             idPlotHatchOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_Q")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -744,6 +769,7 @@ Public Class idMainPublish
             idPlotName = "PlotR_景觀設施配置圖"
             ' R, like A to C3, takes neither option.
             idPlot()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_R")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -763,6 +789,7 @@ Public Class idMainPublish
             ' layers differ.
             idPlotName = "Plot0A_原有平面配置圖"
             idPlot()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_0A")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -778,6 +805,7 @@ Public Class idMainPublish
         If idPlot0B.Checked = True Then
             idPlotName = "Plot0B_原有天花配置圖"
             idPlot()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_0B")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -794,6 +822,7 @@ Public Class idMainPublish
 
             idPlotName = "PlotXA_原有平面拆除圖"
             idPlot()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_XA")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -809,6 +838,7 @@ Public Class idMainPublish
         If idPlotXB.Checked = True Then
             idPlotName = "PlotXB_原有天花拆除圖"
             idPlot()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_XB")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -867,6 +897,7 @@ Public Class idMainPublish
         If idPlotB.Checked = True Then
             idPlotName = "PlotB_天花配置圖"
             idPlot()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_B")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -881,6 +912,7 @@ Public Class idMainPublish
         If idPlotC1.Checked = True Then
             idPlotName = "PlotC1_平面尺寸放樣圖"
             idPlot()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_C1")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -895,6 +927,7 @@ Public Class idMainPublish
         If idPlotC2.Checked = True Then
             idPlotName = "PlotC2_天花尺寸放樣圖"
             idPlot()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_C2")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -909,6 +942,7 @@ Public Class idMainPublish
         If idPlotC3.Checked = True Then
             idPlotName = "PlotC3_天花設備放樣圖"
             idPlot()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_C3")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -924,6 +958,7 @@ Public Class idMainPublish
             idPlotName = "PlotD1_天花材料標示圖"
             idPlot()
             idPlotHatchOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_D1")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -939,6 +974,7 @@ Public Class idMainPublish
             idPlotName = "PlotD2_牆面材料標示圖"
             idPlot()
             idPlotHatchOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_D2")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -954,6 +990,7 @@ Public Class idMainPublish
             idPlotName = "PlotD3_地坪材料標示圖"
             idPlot()
             idPlotHatchOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_D3")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -970,6 +1007,7 @@ Public Class idMainPublish
             idPlot()
             idPlotHatchOption()
             idPlotRefQOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_E")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -986,6 +1024,7 @@ Public Class idMainPublish
             idPlot()
             idPlotHatchOption()
             idPlotRefQOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_F")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -1002,6 +1041,7 @@ Public Class idMainPublish
             idPlot()
             idPlotHatchOption()
             idPlotRefQEFOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_G")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -1018,6 +1058,7 @@ Public Class idMainPublish
             idPlot()
             idPlotHatchOption()
             idPlotRefQEFOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_H")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -1034,6 +1075,7 @@ Public Class idMainPublish
             idPlot()
             idPlotHatchOption()
             idPlotRefQEFOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_I")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -1050,6 +1092,7 @@ Public Class idMainPublish
             idPlot()
             idPlotHatchOption()
             idPlotRefQOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_J")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -1066,6 +1109,7 @@ Public Class idMainPublish
             idPlot()
             idPlotHatchOption()
             idPlotRefQOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_K")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -1082,6 +1126,7 @@ Public Class idMainPublish
             idPlot()
             idPlotHatchOption()
             idPlotRefQOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_L")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -1098,6 +1143,7 @@ Public Class idMainPublish
             idPlot()
             idPlotHatchOption()
             idPlotRefQOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_M")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -1114,6 +1160,7 @@ Public Class idMainPublish
             idPlot()
             idPlotHatchOption()
             idPlotRefQOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_N")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -1130,6 +1177,7 @@ Public Class idMainPublish
             idPlot()
             idPlotHatchOption()
             idPlotRefQOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_O")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -1146,6 +1194,7 @@ Public Class idMainPublish
             idPlot()
             idPlotHatchOption()
             idPlotRefQOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_P")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -1161,6 +1210,7 @@ Public Class idMainPublish
             idPlotName = "PlotQ_傢俱式樣索引圖"
             idPlot()
             idPlotHatchOption()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_Q")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -1175,6 +1225,7 @@ Public Class idMainPublish
         If idPlotR.Checked = True Then
             idPlotName = "PlotR_景觀設施配置圖"
             idPlot()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_R")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -1189,6 +1240,7 @@ Public Class idMainPublish
         If idPlot0A.Checked = True Then
             idPlotName = "Plot0A_原有平面配置圖"
             idPlot()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_0A")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -1203,6 +1255,7 @@ Public Class idMainPublish
         If idPlot0B.Checked = True Then
             idPlotName = "Plot0B_原有天花配置圖"
             idPlot()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_0B")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -1217,6 +1270,7 @@ Public Class idMainPublish
         If idPlotXA.Checked = True Then
             idPlotName = "PlotXA_原有平面拆除圖"
             idPlot()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_XA")
             la.color = 8
             la.Linetype = "CONTINUOUS"
@@ -1231,6 +1285,7 @@ Public Class idMainPublish
         If idPlotXB.Checked = True Then
             idPlotName = "PlotXB_原有天花拆除圖"
             idPlot()
+            la = Nothing
             la = ThisDrawing.Layers.Item("W_XB")
             la.color = 8
             la.Linetype = "CONTINUOUS"

@@ -245,10 +245,10 @@ Module idMainV
         ' prompt.
         idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "繪製平面圖顯示區", Chr(3) & Chr(3) & "_xclip" & Chr(32))
         idMenuItem.HelpString = idLicenseOrganization
-        ' DIESEL macro evaluated when the item is picked. If XCLIPFRAME is 1 it sends "_xclipframe
-        ' 0", otherwise "_xclipframe 1", so each pick flips the frame. The trailing space ends the
+        ' DIESEL macro evaluated when the item is picked. If XCLIPFRAME is 0 it sends "_xclipframe
+        ' 1", otherwise "_xclipframe 0", so each pick flips the frame. The trailing space ends the
         ' input.
-        idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "開關平面圖顯示框", "$M=$(if,$(eq,$(getvar,xclipframe),1)," & Chr(3) & Chr(3) & "_xclipframe 0," & Chr(3) & Chr(3) & "_xclipframe 1) ")
+        idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "開關平面圖顯示框", "$M=$(if,$(eq,$(getvar,xclipframe),0)," & Chr(3) & Chr(3) & "_xclipframe 1," & Chr(3) & Chr(3) & "_xclipframe 0) ")
         idMenuItem.HelpString = idLicenseOrganization
 
         idMenuItem = idMenu.AddSeparator(idMenu.Count + 1)

@@ -232,9 +232,9 @@ Module idMainW
         idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "繪製平面圖顯示區", Chr(3) & Chr(3) & "_xclip ")
         idMenuItem.HelpString = idLicenseOrganization
 
-        ' This DIESEL macro reads XCLIPFRAME and sends 0 when it is 1, otherwise 1. A value of 2
-        ' therefore also turns into 1. The two Chr(3) first cancel any running command.
-        idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "開關平面圖顯示框", "$M=$(if,$(eq,$(getvar,xclipframe),1)," & Chr(3) & Chr(3) & "_xclipframe 0," & Chr(3) & Chr(3) & "_xclipframe 1) ")
+        ' This DIESEL macro reads XCLIPFRAME and sends 1 when it is 0, otherwise 0. A value of 2
+        ' therefore also turns into 0. The two Chr(3) first cancel any running command.
+        idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "開關平面圖顯示框", "$M=$(if,$(eq,$(getvar,xclipframe),0)," & Chr(3) & Chr(3) & "_xclipframe 1," & Chr(3) & Chr(3) & "_xclipframe 0) ")
         idMenuItem.HelpString = idLicenseOrganization
         idMenuItem = idMenu.AddSeparator(idMenu.Count + 1)
 

@@ -245,9 +245,9 @@ Module idMainX
             ' The trailing space acts as Enter, so XCLIP starts and waits for a selection.
             idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "繪製平面圖顯示區", ChrW(3) & ChrW(3) & "_xclip ")
             idMenuItem.HelpString = idLicenseOrganization
-            ' A DIESEL toggle. If XCLIPFRAME is 1 it sends _xclipframe 0, otherwise _xclipframe 1.
+            ' A DIESEL toggle. If XCLIPFRAME is 0 it sends _xclipframe 1, otherwise _xclipframe 0.
             ' Commas separate DIESEL arguments, so the command text inside cannot contain commas.
-            idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "開關平面圖顯示框", "$M=$(if,$(eq,$(getvar,xclipframe),1)," & ChrW(3) & ChrW(3) & "_xclipframe 0," & ChrW(3) & ChrW(3) & "_xclipframe 1) ")
+            idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "開關平面圖顯示框", "$M=$(if,$(eq,$(getvar,xclipframe),0)," & ChrW(3) & ChrW(3) & "_xclipframe 1," & ChrW(3) & ChrW(3) & "_xclipframe 0) ")
             idMenuItem.HelpString = idLicenseOrganization
             idMenuItem = idMenu.AddSeparator(idMenu.Count + 1)
             idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "顯示天花配置圖", "idDrawViewB" & vbCr)

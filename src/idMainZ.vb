@@ -316,10 +316,10 @@ Module idMainZ
         ' In the macro above, the trailing space ends the command name the way Enter does.
         idMenuItem.HelpString = idLicenseOrganization
 
-        ' DIESEL toggle: when XCLIPFRAME is 1 it sends "_xclipframe 0"; any other value sends
-        ' "_xclipframe 1". For example, 1 becomes 0, and 0 or 2 becomes 1. The trailing space
+        ' DIESEL toggle: when XCLIPFRAME is 0 it sends "_xclipframe 1"; any other value sends
+        ' "_xclipframe 0". For example, 0 becomes 1, and 1 or 2 becomes 0. The trailing space
         ' submits the value.
-        idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "開關平面圖顯示框", "$M=$(if,$(eq,$(getvar,xclipframe),1)," & Chr(3) & Chr(3) & "_xclipframe" & " 0," & Chr(3) & Chr(3) & "_xclipframe" & " 1) ")
+        idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "開關平面圖顯示框", "$M=$(if,$(eq,$(getvar,xclipframe),0)," & Chr(3) & Chr(3) & "_xclipframe" & " 1," & Chr(3) & Chr(3) & "_xclipframe" & " 0) ")
         idMenuItem.HelpString = idLicenseOrganization
 
         ' 分隔線

@@ -222,6 +222,7 @@ Module idMainShape
         idLayer.color = AcColor.acWhite
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
     End Sub
     ''' <summary>
@@ -340,6 +341,7 @@ Module idMainShape
         idLayer.color = AcColor.acWhite
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         ' All later group-wide steps work from this name: idShapeShow, the numbered sublayers, the
@@ -357,6 +359,7 @@ Module idMainShape
         idLayer.color = AcColor.acWhite
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         idShapeActiveLayer = ThisDrawing.ActiveLayer.Name
@@ -376,6 +379,7 @@ Module idMainShape
         idLayer.color = AcColor.acWhite
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         idShapeActiveLayer = ThisDrawing.ActiveLayer.Name
@@ -392,6 +396,7 @@ Module idMainShape
         idLayer.color = AcColor.acWhite
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         idShapeActiveLayer = ThisDrawing.ActiveLayer.Name
@@ -410,6 +415,7 @@ Module idMainShape
         idLayer.color = AcColor.acWhite
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         idShapeActiveLayer = ThisDrawing.ActiveLayer.Name
@@ -426,6 +432,7 @@ Module idMainShape
         idLayer.color = AcColor.acWhite
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         idShapeActiveLayer = ThisDrawing.ActiveLayer.Name
@@ -442,6 +449,7 @@ Module idMainShape
         idLayer.color = AcColor.acWhite
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         idShapeActiveLayer = ThisDrawing.ActiveLayer.Name
@@ -458,6 +466,7 @@ Module idMainShape
         idLayer.color = AcColor.acWhite
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         idShapeActiveLayer = ThisDrawing.ActiveLayer.Name
@@ -474,6 +483,7 @@ Module idMainShape
         idLayer.color = AcColor.acWhite
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         idShapeActiveLayer = ThisDrawing.ActiveLayer.Name
@@ -490,6 +500,7 @@ Module idMainShape
         idLayer.color = AcColor.acWhite
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         idShapeActiveLayer = ThisDrawing.ActiveLayer.Name
@@ -521,6 +532,7 @@ Module idMainShape
         idLayer.color = CType(8, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         ' 開所有【建立外形】顯示。
         For Each idLayer In ThisDrawing.Layers
@@ -555,6 +567,7 @@ Module idMainShape
         idLayer.color = CType(10, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         ' Show opens the dialog without waiting, so this Sub returns while the dialog is still
@@ -571,6 +584,7 @@ Module idMainShape
         idLayer.color = CType(20, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -585,6 +599,7 @@ Module idMainShape
         idLayer.color = CType(30, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -599,6 +614,7 @@ Module idMainShape
         idLayer.color = CType(40, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -613,6 +629,7 @@ Module idMainShape
         idLayer.color = CType(50, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -627,6 +644,7 @@ Module idMainShape
         idLayer.color = CType(60, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -641,6 +659,7 @@ Module idMainShape
         idLayer.color = CType(70, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -655,6 +674,7 @@ Module idMainShape
         idLayer.color = CType(90, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -669,6 +689,7 @@ Module idMainShape
         idLayer.color = CType(66, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -683,6 +704,7 @@ Module idMainShape
         idLayer.color = CType(86, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -697,6 +719,7 @@ Module idMainShape
         idLayer.color = CType(110, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -711,6 +734,7 @@ Module idMainShape
         idLayer.color = CType(120, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -725,6 +749,7 @@ Module idMainShape
         idLayer.color = CType(130, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -739,6 +764,7 @@ Module idMainShape
         idLayer.color = CType(140, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -753,6 +779,7 @@ Module idMainShape
         idLayer.color = CType(150, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -767,6 +794,7 @@ Module idMainShape
         idLayer.color = CType(160, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -781,6 +809,7 @@ Module idMainShape
         idLayer.color = CType(170, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -795,6 +824,7 @@ Module idMainShape
         idLayer.color = CType(180, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -809,6 +839,7 @@ Module idMainShape
         idLayer.color = CType(190, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -823,6 +854,7 @@ Module idMainShape
         idLayer.color = CType(200, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -837,6 +869,7 @@ Module idMainShape
         idLayer.color = CType(210, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -851,6 +884,7 @@ Module idMainShape
         idLayer.color = CType(220, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -865,6 +899,7 @@ Module idMainShape
         idLayer.color = CType(230, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -879,6 +914,7 @@ Module idMainShape
         idLayer.color = CType(240, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -893,6 +929,7 @@ Module idMainShape
         idLayer.color = CType(14, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -907,6 +944,7 @@ Module idMainShape
         idLayer.color = CType(34, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -921,6 +959,7 @@ Module idMainShape
         idLayer.color = CType(54, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -935,6 +974,7 @@ Module idMainShape
         idLayer.color = CType(74, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -949,6 +989,7 @@ Module idMainShape
         idLayer.color = CType(194, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -963,6 +1004,7 @@ Module idMainShape
         idLayer.color = CType(214, AcColor)
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idDialog As idShapeLayerNameDia = New idShapeLayerNameDia()
@@ -1097,6 +1139,7 @@ Module idMainShape
         idLayer.color = AcColor.acWhite
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idStr As String = ""
@@ -1111,12 +1154,13 @@ Module idMainShape
             FileOpen(1, idStr3, Microsoft.VisualBasic.OpenMode.Input)
             Dim idLNum As Integer = 0
             While Not EOF(1)    '讀完檔案所有文字
+                Err.Clear()
                 Input(1, idStr)    '名稱
                 Input(1, idLIntColor)    '顏色
                 Input(1, idStr2)    '線型
                 Input(1, idLBoolOn)    '開啟
                 idLNum += 1
-                If idStr = "" Or idLIntColor = 0 Or idStr2 = "" Then
+                If Err.Number <> 0 Or idStr = "" Or idLIntColor = 0 Or idStr2 = "" Then
                     MsgBox(idStr3 & " 檔案不正確。" & Chr(13) & Chr(10) & "第 " & idLNum & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", idStr3)
@@ -1146,12 +1190,13 @@ Module idMainShape
             FileOpen(1, idStr3, Microsoft.VisualBasic.OpenMode.Input)
             Dim idLNum As Integer = 0
             While Not EOF(1)    '讀完檔案所有文字
+                Err.Clear()
                 Input(1, idStr)    '名稱
                 Input(1, idLIntColor)    '顏色
                 Input(1, idStr2)    '線型
                 Input(1, idLBoolOn)    '開啟
                 idLNum += 1
-                If idStr = "" Or idLIntColor = 0 Or idStr2 = "" Then
+                If Err.Number <> 0 Or idStr = "" Or idLIntColor = 0 Or idStr2 = "" Then
                     MsgBox(idStr3 & " 檔案不正確。" & Chr(13) & Chr(10) & "第 " & idLNum & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", idStr3)
@@ -1173,6 +1218,7 @@ Module idMainShape
         idShapeShow()
         ' When no group has been chosen, idShapeActiveLayer is empty and Item fails. That error is
         ' skipped, so layer 0 stays current.
+        ThisDrawing.Layers.Item(idShapeActiveLayer).Freeze = False
         ThisDrawing.ActiveLayer = ThisDrawing.Layers.Item(idShapeActiveLayer)
         ThisDrawing.ActiveLayer.LayerOn = True
         idShapeAreaNoOff = False
@@ -1197,6 +1243,7 @@ Module idMainShape
         idLayer.color = AcColor.acWhite
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idStr As String = ""
@@ -1211,12 +1258,13 @@ Module idMainShape
             FileOpen(1, idStr3, Microsoft.VisualBasic.OpenMode.Input)
             Dim idLNum As Integer = 0
             While Not EOF(1)    '讀完檔案所有文字
+                Err.Clear()
                 Input(1, idStr)    '名稱
                 Input(1, idLIntColor)    '顏色
                 Input(1, idStr2)    '線型
                 Input(1, idLBoolOn)    '開啟
                 idLNum += 1
-                If idStr = "" Or idLIntColor = 0 Or idStr2 = "" Then
+                If Err.Number <> 0 Or idStr = "" Or idLIntColor = 0 Or idStr2 = "" Then
                     MsgBox(idStr3 & " 檔案不正確。" & Chr(13) & Chr(10) & "第 " & idLNum & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", idStr3)
@@ -1242,12 +1290,13 @@ Module idMainShape
             FileOpen(1, idStr3, Microsoft.VisualBasic.OpenMode.Input)
             Dim idLNum As Integer = 0
             While Not EOF(1)    '讀完檔案所有文字
+                Err.Clear()
                 Input(1, idStr)    '名稱
                 Input(1, idLIntColor)    '顏色
                 Input(1, idStr2)    '線型
                 Input(1, idLBoolOn)    '開啟
                 idLNum += 1
-                If idStr = "" Or idLIntColor = 0 Or idStr2 = "" Then
+                If Err.Number <> 0 Or idStr = "" Or idLIntColor = 0 Or idStr2 = "" Then
                     MsgBox(idStr3 & " 檔案不正確。" & Chr(13) & Chr(10) & "第 " & idLNum & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", idStr3)
@@ -1284,6 +1333,7 @@ Module idMainShape
             idDrawRefFB()
             idDrawRefGB()
         End If
+        ThisDrawing.Layers.Item(idShapeActiveLayer).Freeze = False
         ThisDrawing.ActiveLayer = ThisDrawing.Layers.Item(idShapeActiveLayer)
         ThisDrawing.ActiveLayer.LayerOn = True
         idShapeAreaNoOff = False
@@ -1433,7 +1483,7 @@ Module idMainShape
         On Error Resume Next
         ' With HPBOUND set to 1, BOUNDARY creates a polyline instead of a region. The setting
         ' stays in the drawing after the command.
-        ThisDrawing.SetVariable("HPBOUND", 1)
+        ThisDrawing.SetVariable("HPBOUND", CShort(1))
         ' The leading underscore runs the English command name in localized AutoCAD builds, and
         ' the hyphen selects the command-line form without the dialog. The trailing vbCr acts as
         ' Enter.

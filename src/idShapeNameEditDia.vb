@@ -82,10 +82,9 @@ Public Class idShapeNameEditDia
         If Err.Number <> 0 Then
             idEditLayerName.Text = ""
         Else
-            ' Input reads one comma- or line-delimited field at a time, and each field becomes its
-            ' own line in the box.
+            ' LineInput reads each whole line, so a name containing a comma stays on one line.
             Do Until EOF(1)
-                Input(1, idReadFileDataA)
+                idReadFileDataA = LineInput(1)
                 idEditLayerName.Text = idEditLayerName.Text & idReadFileDataA & vbCrLf
             Loop
         End If
@@ -131,8 +130,8 @@ Public Class idShapeNameEditDia
 
         On Error Resume Next
 
-        If InStr("1234567890", Chr(AscW(e.KeyChar))) = 0 Then
-            e.Handled = False
+        If InStr("1234567890", Chr(AscW(e.KeyChar))) = 0 And Not Char.IsControl(e.KeyChar) Then
+            e.Handled = True
         End If
 
     End Sub
@@ -141,8 +140,8 @@ Public Class idShapeNameEditDia
 
         On Error Resume Next
 
-        If InStr("1234567890", Chr(AscW(e.KeyChar))) = 0 Then
-            e.Handled = False
+        If InStr("1234567890", Chr(AscW(e.KeyChar))) = 0 And Not Char.IsControl(e.KeyChar) Then
+            e.Handled = True
         End If
 
     End Sub

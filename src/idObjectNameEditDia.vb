@@ -106,9 +106,9 @@ Public Class idObjectNameEditDia
             idEditLayerName.Text = ""
         Else
             Do Until EOF(1)
-                ' Input reads comma-delimited fields, so an item holding a comma comes back as two
-                ' lines. Each append fires TextChanged and enables saving.
-                Input(1, idCountFileText) : idEditLayerName.Text = idEditLayerName.Text & idCountFileText & vbNewLine
+                ' LineInput reads each whole line, so an item holding a comma stays on one line.
+                ' Each append fires TextChanged and enables saving.
+                idCountFileText = LineInput(1) : idEditLayerName.Text = idEditLayerName.Text & idCountFileText & vbNewLine
             Loop
         End If
         FileClose(1)
@@ -142,12 +142,12 @@ Public Class idObjectNameEditDia
 
     Private Sub idFontSizeTextBox_KeyPress(sender As Object, e As KeyPressEventArgs) Handles idFontSizeTextBox.KeyPress
         On Error Resume Next
-        If (InStr("1234567890", Chr(AscW(e.KeyChar)))) = 0 Then e.Handled = False
+        If (InStr("1234567890", Chr(AscW(e.KeyChar)))) = 0 AndAlso Not Char.IsControl(e.KeyChar) Then e.Handled = True
     End Sub
 
     Private Sub idRowSpaceTextBox_KeyPress(sender As Object, e As KeyPressEventArgs) Handles idRowSpaceTextBox.KeyPress
         On Error Resume Next
-        If (InStr("1234567890", Chr(AscW(e.KeyChar)))) = 0 Then e.Handled = False
+        If (InStr("1234567890", Chr(AscW(e.KeyChar)))) = 0 AndAlso Not Char.IsControl(e.KeyChar) Then e.Handled = True
     End Sub
 
     Private Sub idFontSizeTextBox_TextChanged(sender As Object, e As EventArgs) Handles idFontSizeTextBox.TextChanged

@@ -78,6 +78,7 @@ Public Class idDrawManagerDia
         idAcadLayer.color = 7
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idAcadLayer
 
@@ -182,7 +183,13 @@ Public Class idDrawManagerDia
         ' dialogs.
         Me.Hide()
 
-        My.Computer.FileSystem.DeleteFile("C:\室內設計中心\圖面檔案\" & idDrawNameListBox.Text & ".txt", Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
+        If My.Computer.FileSystem.FileExists("C:\室內設計中心\圖面檔案\" & idDrawNameTextBox.Text & ".txt") = False Then
+            MsgBox("C:\室內設計中心\圖面檔案\" & idDrawNameTextBox.Text & ".txt 圖面檔案不存在！", MsgBoxStyle.Critical, "draleLia室內設計師")
+            Me.Show()
+            Return
+        End If
+
+        My.Computer.FileSystem.DeleteFile("C:\室內設計中心\圖面檔案\" & idDrawNameTextBox.Text & ".txt", Microsoft.VisualBasic.FileIO.UIOption.AllDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
 
         idDrawingShow.Text = "顯示圖面"
 
@@ -234,6 +241,7 @@ Public Class idDrawManagerDia
         idAcadLayer.color = 7
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idAcadLayer
 
@@ -249,6 +257,7 @@ Public Class idDrawManagerDia
             FileOpen(1, idFilenameS, Microsoft.VisualBasic.OpenMode.Input)
             intLine = 0
             Do Until EOF(1)
+                Err.Clear()
                 Input(1, idLayerName)
                 Input(1, idLayerColor)
                 Input(1, idLinetypeName)
@@ -256,7 +265,7 @@ Public Class idDrawManagerDia
                 intLine = intLine + 1
                 ' A blank line or a missing field leaves a name or linetype empty or the colour 0.
                 ' Colour 0 is rejected, so a preset can never set a layer to it.
-                If idLayerName = "" Or idLayerColor = 0 Or idLinetypeName = "" Then
+                If Err.Number <> 0 Or idLayerName = "" Or idLayerColor = 0 Or idLinetypeName = "" Then
                     MsgBox(idFilenameS & " 檔案不正確。" & vbCrLf & "第 " & CStr(intLine) & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     System.Diagnostics.Process.Start("notepad.exe", idFilenameS)
@@ -264,12 +273,11 @@ Public Class idDrawManagerDia
                 End If
 
                 ' The leading "*" makes Like match every layer whose name ends with the saved
-                ' name, so one line can restyle several layers; for example, "WALL" becomes
-                ' "*WALL" and matches "WALL" and "A-WALL". Characters such as ?, # and [ in a name
-                ' act as Like wildcards too.
-                idLayerName = "*" & idLayerName
+                ' name, so one line can restyle several layers; for example, "*WALL" matches
+                ' "WALL" and "A-WALL". The plain comparison keeps a name holding ?, # or [ ]
+                ' matching its own layer.
                 For Each idAcadLayer In ThisDrawing.Layers
-                    If idAcadLayer.Name Like idLayerName Then
+                    If idAcadLayer.Name = idLayerName Or idAcadLayer.Name Like "*" & idLayerName Then
                         idAcadLayer.color = idLayerColor
                         idAcadLayer.Linetype = idLinetypeName
                         idAcadLayer.LayerOn = idLayerOn

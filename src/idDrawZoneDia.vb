@@ -57,6 +57,7 @@ Public Class idDrawZoneDia
         idLayer.color = 9
         idLayer.Linetype = "DIVIDE"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idLayer.Plottable = False
 
         ' 設定為目前圖層
@@ -74,6 +75,7 @@ Public Class idDrawZoneDia
         idLayer.color = 9
         idLayer.Linetype = "DIVIDE"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ' Entities on a locked layer cannot be deleted, so the layer is unlocked before the scan.
         idLayer.Lock = False
         idLayer.Plottable = False
@@ -426,6 +428,7 @@ Public Class idDrawZoneDia
         idLayer.color = 9
         idLayer.Linetype = "DIVIDE"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idLayer.Lock = True
         idLayer.Plottable = False
         ThisDrawing.ActiveLayer = idLayer
@@ -445,6 +448,7 @@ Public Class idDrawZoneDia
         idLayer.color = 1
         idLayer.Linetype = "DIVIDE"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         idLayer.Lock = False
         idLayer.Plottable = False
         ThisDrawing.ActiveLayer = idLayer
@@ -464,6 +468,7 @@ Public Class idDrawZoneDia
             idLayer.color = 9
             idLayer.Linetype = "DIVIDE"
             idLayer.LayerOn = True
+            idLayer.Freeze = False
             ' Unlocked before the scan, because entities on a locked layer cannot be deleted.
             idLayer.Lock = False
             idLayer.Plottable = False

@@ -182,10 +182,10 @@ Partial Module idMain
         acadToolItem.SetBitmaps(".\idIcons\idLayoff.bmp", ".\idIcons\idLayoff.bmp")
         acadToolItem = acadToolbar.AddToolbarButton(acadToolbar.Count + 1, "打開圖面中的所有圖層", "打開圖面中的所有圖層", Chr(3) & Chr(3) & "_layon" & vbCr, Type.Missing) '打開圖面中的所有圖層
         acadToolItem.SetBitmaps(".\idIcons\idLayon.bmp", ".\idIcons\idLayon.bmp")
-        acadToolItem = acadToolbar.AddToolbarButton(acadToolbar.Count + 1, "打開圖面中所有 draleLia 的圖層", "打開圖面中所有 draleLia 的圖層", "idLayersOnAll" & vbCr, Type.Missing) '打開圖面中所有 draleLia 的圖層
+        acadToolItem = acadToolbar.AddToolbarButton(acadToolbar.Count + 1, "打開圖面中所有 draleLia 的圖層", "打開圖面中所有 draleLia 的圖層", Chr(3) & Chr(3) & "idLayersOnAll" & vbCr, Type.Missing) '打開圖面中所有 draleLia 的圖層
         acadToolItem.SetBitmaps(".\idIcons\idLayersOnAll.bmp", ".\idIcons\idLayersOnAll.bmp")
         acadToolItem = acadToolbar.AddSeparator(acadToolbar.Count + 1)
-        acadToolItem = acadToolbar.AddToolbarButton(acadToolbar.Count + 1, "關閉圖面中所有 draleLia 的圖層", "關閉圖面中所有 draleLia 的圖層", "idLayersOffAll" & vbCr, Type.Missing) '關閉圖面中所有 draleLia 的圖層
+        acadToolItem = acadToolbar.AddToolbarButton(acadToolbar.Count + 1, "關閉圖面中所有 draleLia 的圖層", "關閉圖面中所有 draleLia 的圖層", Chr(3) & Chr(3) & "idLayersOffAll" & vbCr, Type.Missing) '關閉圖面中所有 draleLia 的圖層
         acadToolItem.SetBitmaps(".\idIcons\idLayersOffAll.bmp", ".\idIcons\idLayersOffAll.bmp")
 
         acadToolItem = acadToolbar.AddToolbarButton(acadToolbar.Count + 1, "變更為目前圖層", "將選取的物件的圖層性質變更為目前圖層", Chr(3) & Chr(3) & "_laycur" & vbCr, Type.Missing) '變更為目前圖層

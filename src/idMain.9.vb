@@ -32,6 +32,7 @@ Partial Public Module idMain
         layer.color = AcColor.acWhite
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
         ' The loop also reaches layer 0, so every layer ends off while 0 stays current.
         For Each layer In ThisDrawing.Layers
@@ -81,6 +82,7 @@ Partial Public Module idMain
         layer.color = AcColor.acWhite
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
         lineText = ""
         extraText = ""
@@ -123,6 +125,7 @@ Partial Public Module idMain
         layer.color = AcColor.acWhite
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
         Dim lineText As String = ""
         Dim extraText As String = ""

@@ -41,6 +41,7 @@ Partial Module idMain0A
         newLayer.color = AcColor.acRed
         newLayer.Linetype = "HIDDEN"
         newLayer.LayerOn = True
+        newLayer.Freeze = False
         ' The layer is made current before the design center opens, so blocks inserted from the
         ' library land on it.
         ThisDrawing.ActiveLayer = newLayer
@@ -78,6 +79,7 @@ Partial Module idMain0A
         newLayer.color = AcColor.acRed
         newLayer.Linetype = "HIDDEN"
         newLayer.LayerOn = True
+        newLayer.Freeze = False
         ThisDrawing.ActiveLayer = newLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\G_隱藏牆燈.dwg\圖塊" + vbCr)
@@ -110,6 +112,7 @@ Partial Module idMain0A
         newLayer.color = AcColor.acRed
         newLayer.Linetype = "HIDDEN"
         newLayer.LayerOn = True
+        newLayer.Freeze = False
         ThisDrawing.ActiveLayer = newLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\G_隱藏地燈.dwg\圖塊" + vbCr)
@@ -127,6 +130,7 @@ Partial Module idMain0A
         ' CONTINUOUS is present in every drawing, so commands that use it skip the load check.
         newLayer.Linetype = "CONTINUOUS"
         newLayer.LayerOn = True
+        newLayer.Freeze = False
         ThisDrawing.ActiveLayer = newLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\G_平面燈具.dwg\圖塊" + vbCr)
@@ -142,6 +146,7 @@ Partial Module idMain0A
         newLayer.color = AcColor.acRed
         newLayer.Linetype = "CONTINUOUS"
         newLayer.LayerOn = True
+        newLayer.Freeze = False
         ThisDrawing.ActiveLayer = newLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\H_平面電力設備.dwg\圖塊" + vbCr)
@@ -159,6 +164,7 @@ Partial Module idMain0A
         newLayer.color = AcColor.acRed
         newLayer.Linetype = "CONTINUOUS"
         newLayer.LayerOn = True
+        newLayer.Freeze = False
         ThisDrawing.ActiveLayer = newLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\I_平面給水設備.dwg\圖塊" + vbCr)
@@ -174,6 +180,7 @@ Partial Module idMain0A
         newLayer.color = AcColor.acRed
         newLayer.Linetype = "CONTINUOUS"
         newLayer.LayerOn = True
+        newLayer.Freeze = False
         ThisDrawing.ActiveLayer = newLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\J_平面空調設備.dwg\圖塊" + vbCr)
@@ -189,6 +196,7 @@ Partial Module idMain0A
         newLayer.color = AcColor.acRed
         newLayer.Linetype = "CONTINUOUS"
         newLayer.LayerOn = True
+        newLayer.Freeze = False
         ThisDrawing.ActiveLayer = newLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\K_平面消防設備.dwg\圖塊" + vbCr)
@@ -204,6 +212,7 @@ Partial Module idMain0A
         newLayer.color = AcColor.acRed
         newLayer.Linetype = "CONTINUOUS"
         newLayer.LayerOn = True
+        newLayer.Freeze = False
         ThisDrawing.ActiveLayer = newLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\L_平面資訊設備.dwg\圖塊" + vbCr)
@@ -219,6 +228,7 @@ Partial Module idMain0A
         newLayer.color = AcColor.acRed
         newLayer.Linetype = "CONTINUOUS"
         newLayer.LayerOn = True
+        newLayer.Freeze = False
         ThisDrawing.ActiveLayer = newLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\M_平面保全設備.dwg\圖塊" + vbCr)
@@ -234,6 +244,7 @@ Partial Module idMain0A
         newLayer.color = AcColor.acRed
         newLayer.Linetype = "CONTINUOUS"
         newLayer.LayerOn = True
+        newLayer.Freeze = False
         ThisDrawing.ActiveLayer = newLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\N_平面視聽設備.dwg\圖塊" + vbCr)
@@ -249,6 +260,7 @@ Partial Module idMain0A
         newLayer.color = AcColor.acRed
         newLayer.Linetype = "CONTINUOUS"
         newLayer.LayerOn = True
+        newLayer.Freeze = False
         ThisDrawing.ActiveLayer = newLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\O_平面指標設備.dwg\圖塊" + vbCr)
@@ -264,6 +276,7 @@ Partial Module idMain0A
         newLayer.color = AcColor.acRed
         newLayer.Linetype = "CONTINUOUS"
         newLayer.LayerOn = True
+        newLayer.Freeze = False
         ThisDrawing.ActiveLayer = newLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\P_平面招牌設備.dwg\圖塊" + vbCr)
@@ -293,6 +306,7 @@ Partial Module idMain0A
         newLayer.color = AcColor.acRed
         newLayer.Linetype = "DIVIDE2"
         newLayer.LayerOn = True
+        newLayer.Freeze = False
         ThisDrawing.ActiveLayer = newLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\0_區域分界.dwg\圖塊" + vbCr)
@@ -310,6 +324,7 @@ Partial Module idMain0A
         newLayer.color = AcColor.acRed
         newLayer.Linetype = "CONTINUOUS"
         newLayer.LayerOn = True
+        newLayer.Freeze = False
         ThisDrawing.ActiveLayer = newLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\0_區域座標.dwg\圖塊" + vbCr)
@@ -327,6 +342,7 @@ Partial Module idMain0A
         newLayer.color = AcColor.acRed
         newLayer.Linetype = "CONTINUOUS"
         newLayer.LayerOn = True
+        newLayer.Freeze = False
         ThisDrawing.ActiveLayer = newLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\0_區域編號.dwg\圖塊" + vbCr)
@@ -346,6 +362,7 @@ Partial Module idMain0A
         newLayer.color = AcColor.acRed
         newLayer.Linetype = "CONTINUOUS"
         newLayer.LayerOn = True
+        newLayer.Freeze = False
         ThisDrawing.ActiveLayer = newLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\0_區域編號.dwg\圖塊" + vbCr)
@@ -377,6 +394,7 @@ Partial Module idMain0A
         newLayer.color = AcColor.acRed
         newLayer.Linetype = "CENTER"
         newLayer.LayerOn = True
+        newLayer.Freeze = False
         ThisDrawing.ActiveLayer = newLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\中心線.dwg\圖塊" + vbCr)
@@ -394,6 +412,7 @@ Partial Module idMain0A
         newLayer.color = AcColor.acRed
         newLayer.Linetype = "CONTINUOUS"
         newLayer.LayerOn = True
+        newLayer.Freeze = False
         ThisDrawing.ActiveLayer = newLayer
         ' The hyphen form runs the toolbar command without a dialog. It is queued ahead of the
         ' design center commands, so the dimension toolbar is shown first.
@@ -415,6 +434,7 @@ Partial Module idMain0A
         newLayer.color = AcColor.acRed
         newLayer.Linetype = "CONTINUOUS"
         newLayer.LayerOn = True
+        newLayer.Freeze = False
         ThisDrawing.ActiveLayer = newLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\文字說明.dwg\圖塊" + vbCr)

@@ -29,6 +29,7 @@ Partial Module idMain0A
     idLayer.color = 1 'AutoCAD.Interop.Common.AcColor.acRed
     idLayer.Linetype = "DIVIDE2"
     idLayer.LayerOn = True
+    idLayer.Freeze = False
     ThisDrawing.ActiveLayer = idLayer
 
     '執行檔palette
@@ -55,6 +56,7 @@ Partial Module idMain0A
     idLayer.color = 1 'AutoCAD.Interop.Common.AcColor.acRed
     idLayer.Linetype = "CONTINUOUS"
     idLayer.LayerOn = True
+    idLayer.Freeze = False
     ThisDrawing.ActiveLayer = idLayer
 
     '執行檔palette
@@ -79,6 +81,7 @@ Partial Module idMain0A
     idLayer.color = 1 'AutoCAD.Interop.Common.AcColor.acRed
     idLayer.Linetype = "CONTINUOUS"
     idLayer.LayerOn = True
+    idLayer.Freeze = False
     ThisDrawing.ActiveLayer = idLayer
 
     '執行檔palette
@@ -105,6 +108,7 @@ Partial Module idMain0A
     idLayer.color = 1 'AutoCAD.Interop.Common.AcColor.acRed
     idLayer.Linetype = "CONTINUOUS"
     idLayer.LayerOn = True
+    idLayer.Freeze = False
     ThisDrawing.ActiveLayer = idLayer
 
     '執行檔palette
@@ -184,6 +188,7 @@ Partial Module idMain0A
     idLayer.color = 1 'AutoCAD.Interop.Common.AcColor.acRed
     idLayer.Linetype = "CONTINUOUS"
     idLayer.LayerOn = True
+    idLayer.Freeze = False
     ThisDrawing.ActiveLayer = idLayer
 
     '執行檔palette
@@ -225,6 +230,7 @@ Partial Module idMain0A
     idLayer.color = 1 'AutoCAD.Interop.Common.AcColor.acRed
     idLayer.Linetype = "CONTINUOUS"
     idLayer.LayerOn = True
+    idLayer.Freeze = False
     ThisDrawing.ActiveLayer = idLayer
 
     '執行檔palette
@@ -264,6 +270,7 @@ Partial Module idMain0A
     idLayer.color = 1 'AutoCAD.Interop.Common.AcColor.acRed
     idLayer.Linetype = "CONTINUOUS"
     idLayer.LayerOn = True
+    idLayer.Freeze = False
     ThisDrawing.ActiveLayer = idLayer
 
     '執行檔palette
@@ -303,6 +310,7 @@ Partial Module idMain0A
     idLayer.color = 1 'AutoCAD.Interop.Common.AcColor.acRed
     idLayer.Linetype = "CONTINUOUS"
     idLayer.LayerOn = True
+    idLayer.Freeze = False
     ThisDrawing.ActiveLayer = idLayer
 
     '執行檔palette
@@ -342,6 +350,7 @@ Partial Module idMain0A
     idLayer.color = 1 'AutoCAD.Interop.Common.AcColor.acRed
     idLayer.Linetype = "CONTINUOUS"
     idLayer.LayerOn = True
+    idLayer.Freeze = False
     ThisDrawing.ActiveLayer = idLayer
 
     '執行檔palette

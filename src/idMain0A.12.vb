@@ -29,6 +29,7 @@ Partial Module idMain0A
         layerObj.color = AcColor.acRed
         layerObj.Linetype = "CONTINUOUS"
         layerObj.LayerOn = True
+        layerObj.Freeze = False
         ThisDrawing.ActiveLayer = layerObj
         ' Each vbCr acts as Enter, answering one command prompt in turn.
         If idDraw0ADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
@@ -56,6 +57,7 @@ Partial Module idMain0A
         layerObj.color = AcColor.acRed
         layerObj.Linetype = "CONTINUOUS"
         layerObj.LayerOn = True
+        layerObj.Freeze = False
         ThisDrawing.ActiveLayer = layerObj
         If idDraw0ADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
     End Sub
@@ -68,6 +70,7 @@ Partial Module idMain0A
         layerObj.color = AcColor.acRed
         layerObj.Linetype = "CONTINUOUS"
         layerObj.LayerOn = True
+        layerObj.Freeze = False
         ThisDrawing.ActiveLayer = layerObj
         If idDraw0ADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_地材分界線.dwg\圖塊" & vbCr)
     End Sub
@@ -94,6 +97,7 @@ Partial Module idMain0A
         ' This only takes effect once DIVIDE2 is in the drawing.
         layerObj.Linetype = "DIVIDE2"
         layerObj.LayerOn = True
+        layerObj.Freeze = False
         ThisDrawing.ActiveLayer = layerObj
         If idDraw0ADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_空間分界線.dwg\圖塊" & vbCr)
     End Sub

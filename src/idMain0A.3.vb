@@ -36,6 +36,7 @@ Partial Module idMain0A
         lyr.color = AcColor.acWhite
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
 
         ThisDrawing.ActiveLayer = lyr
 
@@ -48,15 +49,16 @@ Partial Module idMain0A
             Do While Not (EOF(1))
                 ' Each record holds four fields: layer name, colour number, linetype name and
                 ' visibility.
+                Err.Clear()
                 Input(1, strLayer)
                 Input(1, iLineColor)
                 Input(1, strLineColor)
                 Input(1, LyVisible)
                 iRow += 1
-                ' A blank colour field reads as 0, so colour 0 counts as empty too. The first bad
-                ' row ends the whole routine, which means the second settings file is not applied
-                ' either.
-                If strLayer = "" Or iLineColor = 0 Or strLineColor = "" Then
+                ' A field that cannot be read, such as a blank colour, and colour 0 count as empty.
+                ' The first bad row ends the whole routine, which means the second settings file is
+                ' not applied either.
+                If Err.Number <> 0 Or strLayer = "" Or iLineColor = 0 Or strLineColor = "" Then
                     MsgBox(FileName & " 檔案不正確。" & vbNewLine & "第 " & iRow & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     ' Notepad opens only after the file is closed, so the user can edit the file
@@ -90,12 +92,13 @@ Partial Module idMain0A
             FileOpen(1, FileName, OpenMode.Input)
             Dim iRow As Integer = 0
             Do While Not (EOF(1))
+                Err.Clear()
                 Input(1, strLayer)
                 Input(1, iLineColor)
                 Input(1, strLineColor)
                 Input(1, LyVisible)
                 iRow += 1
-                If strLayer = "" Or iLineColor = 0 Or strLineColor = "" Then
+                If Err.Number <> 0 Or strLayer = "" Or iLineColor = 0 Or strLineColor = "" Then
                     MsgBox(FileName & " 檔案不正確。" & vbNewLine & "第 " & iRow & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", FileName)
@@ -143,6 +146,7 @@ Partial Module idMain0A
         lyr.color = AcColor.acRed
         lyr.Linetype = "建築地界"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
 
         ' The design center opens only when idDraw0ADC is True; a Boolean field starts as False.
@@ -161,6 +165,7 @@ Partial Module idMain0A
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
 
         If idDraw0ADC Then
@@ -179,6 +184,7 @@ Partial Module idMain0A
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
 
         If idDraw0ADC Then
@@ -196,6 +202,7 @@ Partial Module idMain0A
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
 
         If idDraw0ADC Then
@@ -212,6 +219,7 @@ Partial Module idMain0A
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
 
         If idDraw0ADC Then
@@ -228,6 +236,7 @@ Partial Module idMain0A
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
 
         If idDraw0ADC Then
@@ -244,6 +253,7 @@ Partial Module idMain0A
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
 
         If idDraw0ADC Then
@@ -260,6 +270,7 @@ Partial Module idMain0A
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
 
         If idDraw0ADC Then
@@ -275,6 +286,7 @@ Partial Module idMain0A
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
 
         If idDraw0ADC Then
@@ -291,6 +303,7 @@ Partial Module idMain0A
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
 
         If idDraw0ADC Then
@@ -308,6 +321,7 @@ Partial Module idMain0A
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
 
         If idDraw0ADC Then
@@ -324,6 +338,7 @@ Partial Module idMain0A
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
 
         If idDraw0ADC Then
@@ -339,6 +354,7 @@ Partial Module idMain0A
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
 
         If idDraw0ADC Then
@@ -355,6 +371,7 @@ Partial Module idMain0A
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
 
         If idDraw0ADC Then
@@ -372,6 +389,7 @@ Partial Module idMain0A
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
 
         If idDraw0ADC Then
@@ -389,6 +407,7 @@ Partial Module idMain0A
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
 
         If idDraw0ADC Then
@@ -405,6 +424,7 @@ Partial Module idMain0A
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
 
         If idDraw0ADC Then
@@ -430,6 +450,7 @@ Partial Module idMain0A
         lyr.color = 1
         lyr.Linetype = "HIDDEN"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
 
         If idDraw0ADC Then

@@ -41,6 +41,7 @@ Partial Module idMain0A
         ' The layer may have been switched off earlier. Turning it on keeps new geometry on it
         ' visible.
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ' Made current before the design center opens, so blocks brought in from it land on this
         ' layer.
         ThisDrawing.ActiveLayer = nLayer
@@ -66,6 +67,7 @@ Partial Module idMain0A
         ' CONTINUOUS is always present in a drawing, so unlike HIDDEN no load check is needed.
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_高牆.dwg\圖塊" & vbCr)
@@ -80,6 +82,7 @@ Partial Module idMain0A
         nLayer.color = AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_矮牆.dwg\圖塊" & vbCr)
@@ -94,6 +97,7 @@ Partial Module idMain0A
         nLayer.color = AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_女兒牆.dwg\圖塊" & vbCr)
@@ -108,6 +112,7 @@ Partial Module idMain0A
         nLayer.color = AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_花台.dwg\圖塊" & vbCr)
@@ -122,6 +127,7 @@ Partial Module idMain0A
         nLayer.color = AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_陽台.dwg\圖塊" & vbCr)
@@ -136,6 +142,7 @@ Partial Module idMain0A
         nLayer.color = AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_露台.dwg\圖塊" & vbCr)
@@ -150,6 +157,7 @@ Partial Module idMain0A
         nLayer.color = AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_階梯.dwg\圖塊" & vbCr)
@@ -164,6 +172,7 @@ Partial Module idMain0A
         nLayer.color = AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_欄杆.dwg\圖塊" & vbCr)
@@ -185,6 +194,7 @@ Partial Module idMain0A
         nLayer.color = AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_單扇門.dwg\圖塊" & vbCr)
@@ -200,6 +210,7 @@ Partial Module idMain0A
         nLayer.color = AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_雙扇門.dwg\圖塊" & vbCr)
@@ -215,6 +226,7 @@ Partial Module idMain0A
         nLayer.color = AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_子母門.dwg\圖塊" & vbCr)
@@ -230,6 +242,7 @@ Partial Module idMain0A
         nLayer.color = AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_隱藏門.dwg\圖塊" & vbCr)
@@ -245,6 +258,7 @@ Partial Module idMain0A
         nLayer.color = AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_縮拉門.dwg\圖塊" & vbCr)
@@ -260,6 +274,7 @@ Partial Module idMain0A
         nLayer.color = AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_落地門.dwg\圖塊" & vbCr)
@@ -275,6 +290,7 @@ Partial Module idMain0A
         nLayer.color = AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_鐵捲門.dwg\圖塊" & vbCr)
@@ -290,6 +306,7 @@ Partial Module idMain0A
         nLayer.color = AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_橫開門.dwg\圖塊" & vbCr)
@@ -305,6 +322,7 @@ Partial Module idMain0A
         nLayer.color = AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_旋轉門.dwg\圖塊" & vbCr)
@@ -320,6 +338,7 @@ Partial Module idMain0A
         nLayer.color = AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_折疊門.dwg\圖塊" & vbCr)
@@ -335,6 +354,7 @@ Partial Module idMain0A
         nLayer.color = AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_門扇.dwg\圖塊" & vbCr)
@@ -354,6 +374,7 @@ Partial Module idMain0A
         nLayer.color = AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_外推窗.dwg\圖塊" & vbCr)
@@ -369,6 +390,7 @@ Partial Module idMain0A
         nLayer.color = AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_雙扇窗.dwg\圖塊" & vbCr)
@@ -384,6 +406,7 @@ Partial Module idMain0A
         nLayer.color = AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_三扇窗.dwg\圖塊" & vbCr)
@@ -399,6 +422,7 @@ Partial Module idMain0A
         nLayer.color = AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_四扇窗.dwg\圖塊" & vbCr)
@@ -414,6 +438,7 @@ Partial Module idMain0A
         nLayer.color = AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_落地窗.dwg\圖塊" & vbCr)
@@ -429,6 +454,7 @@ Partial Module idMain0A
         nLayer.color = AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_鐵鋁窗.dwg\圖塊" & vbCr)

@@ -34,6 +34,7 @@ Partial Module idMain0A
             .color = AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
 
         ' The layer is turned on before it is made current, so anything drawn next is visible.
@@ -77,6 +78,7 @@ Partial Module idMain0A
             ' ensures unless the load failed.
             .Linetype = "HIDDEN"
             .LayerOn = True
+            .Freeze = False
         End With
 
         ThisDrawing.ActiveLayer = oLayer
@@ -96,6 +98,7 @@ Partial Module idMain0A
             .color = AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
 
         ThisDrawing.ActiveLayer = oLayer
@@ -115,6 +118,7 @@ Partial Module idMain0A
             .color = AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
 
         ThisDrawing.ActiveLayer = oLayer
@@ -134,6 +138,7 @@ Partial Module idMain0A
             .color = AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
 
         ThisDrawing.ActiveLayer = oLayer
@@ -153,6 +158,7 @@ Partial Module idMain0A
             .color = AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
 
         ThisDrawing.ActiveLayer = oLayer
@@ -173,6 +179,7 @@ Partial Module idMain0A
             .color = AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
 
         ThisDrawing.ActiveLayer = oLayer
@@ -193,6 +200,7 @@ Partial Module idMain0A
             .color = AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
 
         ThisDrawing.ActiveLayer = oLayer
@@ -212,6 +220,7 @@ Partial Module idMain0A
             .color = AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
 
         ThisDrawing.ActiveLayer = oLayer
@@ -232,6 +241,7 @@ Partial Module idMain0A
             .color = AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
 
         ThisDrawing.ActiveLayer = oLayer
@@ -251,6 +261,7 @@ Partial Module idMain0A
             .color = AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
 
         ThisDrawing.ActiveLayer = oLayer
@@ -282,6 +293,7 @@ Partial Module idMain0A
             .color = AcColor.acRed
             .Linetype = "HIDDEN"
             .LayerOn = True
+            .Freeze = False
         End With
 
         ThisDrawing.ActiveLayer = oLayer
@@ -313,6 +325,7 @@ Partial Module idMain0A
             .color = AcColor.acRed
             .Linetype = "HIDDEN"
             .LayerOn = True
+            .Freeze = False
         End With
 
         ThisDrawing.ActiveLayer = oLayer
@@ -333,6 +346,7 @@ Partial Module idMain0A
             .color = AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
 
         ThisDrawing.ActiveLayer = oLayer
@@ -354,6 +368,7 @@ Partial Module idMain0A
             .color = AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
 
         ThisDrawing.ActiveLayer = oLayer
@@ -374,6 +389,7 @@ Partial Module idMain0A
             .color = AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
 
         ThisDrawing.ActiveLayer = oLayer
@@ -394,6 +410,7 @@ Partial Module idMain0A
             .color = AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
 
         ThisDrawing.ActiveLayer = oLayer
@@ -415,6 +432,7 @@ Partial Module idMain0A
             .color = AcColor.acRed
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
         ThisDrawing.ActiveLayer = oLayer
         If idDraw0ADC Then
@@ -463,6 +481,7 @@ Partial Module idMain0A
             .color = CType(8, AcColor)
             .Linetype = "CENTER"
             .LayerOn = True
+            .Freeze = False
         End With
 
         ' This is the layer drawn on next. The block library below still opens the same file as
@@ -497,6 +516,7 @@ Partial Module idMain0A
             .color = AcColor.acRed
             .Linetype = "HIDDEN"
             .LayerOn = True
+            .Freeze = False
         End With
 
         ThisDrawing.ActiveLayer = oLayer

@@ -37,6 +37,7 @@ Partial Module idMain0A
         Layerobj.color = AcColor.acRed
         Layerobj.Linetype = "HIDDEN"
         Layerobj.LayerOn = True
+        Layerobj.Freeze = False
 
         ' New geometry drawn after the command lands on the current layer.
         ThisDrawing.ActiveLayer = Layerobj
@@ -65,6 +66,7 @@ Partial Module idMain0A
         Layerobj.color = AcColor.acRed
         Layerobj.Linetype = "CONTINUOUS"
         Layerobj.LayerOn = True
+        Layerobj.Freeze = False
 
         ThisDrawing.ActiveLayer = Layerobj
         If idDraw0ADC = True Then
@@ -84,6 +86,7 @@ Partial Module idMain0A
         Layerobj.color = AcColor.acRed
         Layerobj.Linetype = "CONTINUOUS"
         Layerobj.LayerOn = True
+        Layerobj.Freeze = False
 
         ThisDrawing.ActiveLayer = Layerobj
         If idDraw0ADC = True Then
@@ -111,6 +114,7 @@ Partial Module idMain0A
         Layerobj.color = AcColor.acRed
         Layerobj.Linetype = "HIDDEN"
         Layerobj.LayerOn = True
+        Layerobj.Freeze = False
 
         ThisDrawing.ActiveLayer = Layerobj
         If idDraw0ADC = True Then
@@ -138,6 +142,7 @@ Partial Module idMain0A
         Layerobj.color = AcColor.acRed
         Layerobj.Linetype = "HIDDEN"
         Layerobj.LayerOn = True
+        Layerobj.Freeze = False
 
         ThisDrawing.ActiveLayer = Layerobj
         If idDraw0ADC = True Then
@@ -159,6 +164,7 @@ Partial Module idMain0A
         Layerobj.color = AcColor.acRed
         Layerobj.Linetype = "CONTINUOUS"
         Layerobj.LayerOn = True
+        Layerobj.Freeze = False
 
         ThisDrawing.ActiveLayer = Layerobj
         If idDraw0ADC = True Then
@@ -205,6 +211,7 @@ Partial Module idMain0A
         Layer_Obj.color = CType(8, AcColor)
         Layer_Obj.Linetype = "CENTER"
         Layer_Obj.LayerOn = True
+        Layer_Obj.Freeze = False
 
         ' Only the second layer becomes current. The first one is just created or reset.
         ThisDrawing.ActiveLayer = Layer_Obj
@@ -236,6 +243,7 @@ Partial Module idMain0A
         Layer_Obj.color = AcColor.acRed
         Layer_Obj.Linetype = "HIDDEN"
         Layer_Obj.LayerOn = True
+        Layer_Obj.Freeze = False
 
         ThisDrawing.ActiveLayer = Layer_Obj
         If idDraw0ADC = True Then
@@ -267,6 +275,7 @@ Partial Module idMain0A
         Layer_Obj.color = AcColor.acRed
         Layer_Obj.Linetype = "HIDDEN"
         Layer_Obj.LayerOn = True
+        Layer_Obj.Freeze = False
 
         ThisDrawing.ActiveLayer = Layer_Obj
         If idDraw0ADC = True Then
@@ -287,6 +296,7 @@ Partial Module idMain0A
         Layer_Obj.color = AcColor.acRed
         Layer_Obj.Linetype = "CONTINUOUS"
         Layer_Obj.LayerOn = True
+        Layer_Obj.Freeze = False
 
         ThisDrawing.ActiveLayer = Layer_Obj
         If idDraw0ADC = True Then
@@ -305,6 +315,7 @@ Partial Module idMain0A
         Layerobj.color = AcColor.acRed
         Layerobj.Linetype = "CONTINUOUS"
         Layerobj.LayerOn = True
+        Layerobj.Freeze = False
         ThisDrawing.ActiveLayer = Layerobj
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_系統矮櫃.dwg" & "\圖塊" & vbCr)
@@ -333,6 +344,7 @@ Partial Module idMain0A
         Layerobj.color = AcColor.acRed
         Layerobj.Linetype = "HIDDEN"
         Layerobj.LayerOn = True
+        Layerobj.Freeze = False
 
         ThisDrawing.ActiveLayer = Layerobj
         If idDraw0ADC = True Then
@@ -361,6 +373,7 @@ Partial Module idMain0A
         Layerobj.color = AcColor.acRed
         Layerobj.Linetype = "HIDDEN"
         Layerobj.LayerOn = True
+        Layerobj.Freeze = False
 
         ThisDrawing.ActiveLayer = Layerobj
         If idDraw0ADC = True Then
@@ -379,6 +392,7 @@ Partial Module idMain0A
         Layerobj.color = AcColor.acRed
         Layerobj.Linetype = "CONTINUOUS"
         Layerobj.LayerOn = True
+        Layerobj.Freeze = False
         ThisDrawing.ActiveLayer = Layerobj
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\Q_方桌几.dwg" & "\圖塊" & vbCr)
@@ -395,6 +409,7 @@ Partial Module idMain0A
         Layerobj.color = AcColor.acRed
         Layerobj.Linetype = "CONTINUOUS"
         Layerobj.LayerOn = True
+        Layerobj.Freeze = False
         ThisDrawing.ActiveLayer = Layerobj
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\Q_圓桌几.dwg" & "\圖塊" & vbCr)
@@ -411,6 +426,7 @@ Partial Module idMain0A
         Layerobj.color = AcColor.acRed
         Layerobj.Linetype = "CONTINUOUS"
         Layerobj.LayerOn = True
+        Layerobj.Freeze = False
         ThisDrawing.ActiveLayer = Layerobj
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\Q_單椅.dwg" & "\圖塊" & vbCr)
@@ -426,6 +442,7 @@ Partial Module idMain0A
         Layerobj.color = AcColor.acRed
         Layerobj.Linetype = "CONTINUOUS"
         Layerobj.LayerOn = True
+        Layerobj.Freeze = False
         ThisDrawing.ActiveLayer = Layerobj
         If idDraw0ADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\Q_椅凳.dwg" & "\圖塊" & vbCr)

@@ -31,6 +31,7 @@ Partial Module idMain0A
         ' A layer that is switched off could still become current, but whatever is drawn next
         ' would not show.
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ' The layer is made current last, so symbols inserted next land on it with the settings
         ' just applied.
         ThisDrawing.ActiveLayer = NewLayer
@@ -60,6 +61,7 @@ Partial Module idMain0A
         NewLayer.color = 1
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
 
         If idDraw0ADC = True Then
@@ -80,6 +82,7 @@ Partial Module idMain0A
         NewLayer.color = 1
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
 
         If idDraw0ADC = True Then
@@ -100,6 +103,7 @@ Partial Module idMain0A
         NewLayer.color = 1
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
 
         If idDraw0ADC = True Then
@@ -120,6 +124,7 @@ Partial Module idMain0A
         NewLayer.color = 1
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
 
         If idDraw0ADC = True Then
@@ -140,6 +145,7 @@ Partial Module idMain0A
         NewLayer.color = 1
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
 
         If idDraw0ADC = True Then
@@ -160,6 +166,7 @@ Partial Module idMain0A
         NewLayer.color = 1
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
 
         If idDraw0ADC = True Then
@@ -180,6 +187,7 @@ Partial Module idMain0A
         NewLayer.color = 1
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
 
         If idDraw0ADC = True Then
@@ -200,6 +208,7 @@ Partial Module idMain0A
         NewLayer.color = 1
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
 
         If idDraw0ADC = True Then
@@ -223,6 +232,7 @@ Partial Module idMain0A
         NewLayer.color = 1
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
 
         If idDraw0ADC = True Then
@@ -243,6 +253,7 @@ Partial Module idMain0A
         NewLayer.color = 1
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
 
         If idDraw0ADC = True Then
@@ -263,6 +274,7 @@ Partial Module idMain0A
         NewLayer.color = 1
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
 
         If idDraw0ADC = True Then
@@ -283,6 +295,7 @@ Partial Module idMain0A
         NewLayer.color = 1
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
 
         If idDraw0ADC = True Then
@@ -303,6 +316,7 @@ Partial Module idMain0A
         NewLayer.color = 1
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
 
         If idDraw0ADC = True Then
@@ -323,6 +337,7 @@ Partial Module idMain0A
         NewLayer.color = 1
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
 
         If idDraw0ADC = True Then
@@ -343,6 +358,7 @@ Partial Module idMain0A
         NewLayer.color = 1
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
 
         If idDraw0ADC = True Then
@@ -363,6 +379,7 @@ Partial Module idMain0A
         NewLayer.color = 1
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
 
         If idDraw0ADC = True Then
@@ -383,6 +400,7 @@ Partial Module idMain0A
         NewLayer.color = 1
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
 
         If idDraw0ADC = True Then
@@ -404,6 +422,7 @@ Partial Module idMain0A
         NewLayer.color = 1
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
 
         If idDraw0ADC = True Then
@@ -425,6 +444,7 @@ Partial Module idMain0A
         NewLayer.color = 1
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
 
         If idDraw0ADC = True Then
@@ -445,6 +465,7 @@ Partial Module idMain0A
         NewLayer.color = 1
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
 
         If idDraw0ADC = True Then
@@ -465,6 +486,7 @@ Partial Module idMain0A
         NewLayer.color = 1
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
 
         If idDraw0ADC = True Then
@@ -485,6 +507,7 @@ Partial Module idMain0A
         NewLayer.color = 1
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
 
         If idDraw0ADC = True Then
@@ -507,6 +530,7 @@ Partial Module idMain0A
         NewLayer.color = 1
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
 
         If idDraw0ADC = True Then
@@ -527,6 +551,7 @@ Partial Module idMain0A
         NewLayer.color = 1
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
 
         If idDraw0ADC = True Then
@@ -547,6 +572,7 @@ Partial Module idMain0A
         NewLayer.color = 1
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
 
         If idDraw0ADC = True Then
@@ -567,6 +593,7 @@ Partial Module idMain0A
         NewLayer.color = 1
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
 
         If idDraw0ADC = True Then

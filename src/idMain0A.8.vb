@@ -29,6 +29,7 @@ Partial Module idMain0A
         p0.color = 1 'acRed
         p0.Linetype = "CONTINUOUS"
         p0.LayerOn = True
+        p0.Freeze = False
         ' Making the layer current last means color, linetype and visibility are already set when
         ' drawing on it starts.
         ThisDrawing.ActiveLayer = p0
@@ -56,6 +57,7 @@ Partial Module idMain0A
         p0.color = 1 'acRed
         p0.Linetype = "CONTINUOUS"
         p0.LayerOn = True
+        p0.Freeze = False
         ThisDrawing.ActiveLayer = p0
 
         If idDraw0ADC = True Then
@@ -78,6 +80,7 @@ Partial Module idMain0A
         p0.color = 1 'acRed
         p0.Linetype = "CONTINUOUS"
         p0.LayerOn = True
+        p0.Freeze = False
         ThisDrawing.ActiveLayer = p0
 
         If idDraw0ADC = True Then
@@ -102,6 +105,7 @@ Partial Module idMain0A
         p0.color = 1 'acRed
         p0.Linetype = "CONTINUOUS"
         p0.LayerOn = True
+        p0.Freeze = False
         ThisDrawing.ActiveLayer = p0
 
         If idDraw0ADC = True Then
@@ -122,6 +126,7 @@ Partial Module idMain0A
         p0.color = 1 'acRed
         p0.Linetype = "CONTINUOUS"
         p0.LayerOn = True
+        p0.Freeze = False
         ThisDrawing.ActiveLayer = p0
 
         If idDraw0ADC = True Then
@@ -142,6 +147,7 @@ Partial Module idMain0A
         p0.color = 1 'acRed
         p0.Linetype = "CONTINUOUS"
         p0.LayerOn = True
+        p0.Freeze = False
         ThisDrawing.ActiveLayer = p0
 
         If idDraw0ADC = True Then
@@ -162,6 +168,7 @@ Partial Module idMain0A
         p0.color = 1 'acRed
         p0.Linetype = "CONTINUOUS"
         p0.LayerOn = True
+        p0.Freeze = False
         ThisDrawing.ActiveLayer = p0
 
         If idDraw0ADC = True Then
@@ -182,6 +189,7 @@ Partial Module idMain0A
         p0.color = 1 ' acRed
         p0.Linetype = "CONTINUOUS"
         p0.LayerOn = True
+        p0.Freeze = False
         ThisDrawing.ActiveLayer = p0
 
         If idDraw0ADC = True Then
@@ -202,6 +210,7 @@ Partial Module idMain0A
         p0.color = 1 ' acRed
         p0.Linetype = "CONTINUOUS"
         p0.LayerOn = True
+        p0.Freeze = False
         ThisDrawing.ActiveLayer = p0
 
         If idDraw0ADC = True Then
@@ -230,6 +239,7 @@ Partial Module idMain0A
         p0.color = 1 'acRed
         p0.Linetype = "CONTINUOUS"
         p0.LayerOn = True
+        p0.Freeze = False
         ThisDrawing.ActiveLayer = p0
 
         If idDraw0ADC = True Then
@@ -256,6 +266,7 @@ Partial Module idMain0A
         p0.color = 1 'acRed
         p0.Linetype = "CONTINUOUS"
         p0.LayerOn = True
+        p0.Freeze = False
         ThisDrawing.ActiveLayer = p0
 
         If idDraw0ADC = True Then
@@ -282,6 +293,7 @@ Partial Module idMain0A
         p0.color = 1 'acRed
         p0.Linetype = "CONTINUOUS"
         p0.LayerOn = True
+        p0.Freeze = False
         ThisDrawing.ActiveLayer = p0
 
         If idDraw0ADC = True Then
@@ -306,6 +318,7 @@ Partial Module idMain0A
         p0.color = 1 'acRed
         p0.Linetype = "CONTINUOUS"
         p0.LayerOn = True
+        p0.Freeze = False
         ThisDrawing.ActiveLayer = p0
 
         If idDraw0ADC = True Then
@@ -330,6 +343,7 @@ Partial Module idMain0A
         p0.color = 1 'acRed
         p0.Linetype = "CONTINUOUS"
         p0.LayerOn = True
+        p0.Freeze = False
         ThisDrawing.ActiveLayer = p0
 
         If idDraw0ADC = True Then
@@ -354,6 +368,7 @@ Partial Module idMain0A
         p0.color = 1 'acRed
         p0.Linetype = "CONTINUOUS"
         p0.LayerOn = True
+        p0.Freeze = False
         ThisDrawing.ActiveLayer = p0
 
         If idDraw0ADC = True Then
@@ -378,6 +393,7 @@ Partial Module idMain0A
         p0.color = 1 'acRed
         p0.Linetype = "CONTINUOUS"
         p0.LayerOn = True
+        p0.Freeze = False
         ThisDrawing.ActiveLayer = p0
 
         If idDraw0ADC = True Then
@@ -402,6 +418,7 @@ Partial Module idMain0A
         p0.color = 1 'acRed
         p0.Linetype = "CONTINUOUS"
         p0.LayerOn = True
+        p0.Freeze = False
         ThisDrawing.ActiveLayer = p0
 
         If idDraw0ADC = True Then
@@ -424,6 +441,7 @@ Partial Module idMain0A
         p0.color = 1 'acRed
         p0.Linetype = "CONTINUOUS"
         p0.LayerOn = True
+        p0.Freeze = False
         ThisDrawing.ActiveLayer = p0
 
         If idDraw0ADC = True Then
@@ -446,6 +464,7 @@ Partial Module idMain0A
         p0.color = 1 'acRed
         p0.Linetype = "CONTINUOUS"
         p0.LayerOn = True
+        p0.Freeze = False
         ThisDrawing.ActiveLayer = p0
 
         If idDraw0ADC = True Then
@@ -468,6 +487,7 @@ Partial Module idMain0A
         p0.color = 1 'acRed
         p0.Linetype = "CONTINUOUS"
         p0.LayerOn = True
+        p0.Freeze = False
         ThisDrawing.ActiveLayer = p0
 
         If idDraw0ADC = True Then
@@ -490,6 +510,7 @@ Partial Module idMain0A
         p0.color = 1 'acRed
         p0.Linetype = "CONTINUOUS"
         p0.LayerOn = True
+        p0.Freeze = False
         ThisDrawing.ActiveLayer = p0
 
         If idDraw0ADC = True Then
@@ -512,6 +533,7 @@ Partial Module idMain0A
         p0.color = 1 'acRed
         p0.Linetype = "CONTINUOUS"
         p0.LayerOn = True
+        p0.Freeze = False
         ThisDrawing.ActiveLayer = p0
 
         If idDraw0ADC = True Then
@@ -534,6 +556,7 @@ Partial Module idMain0A
         p0.color = 1 'acRed
         p0.Linetype = "CONTINUOUS"
         p0.LayerOn = True
+        p0.Freeze = False
         ThisDrawing.ActiveLayer = p0
 
         If idDraw0ADC = True Then
@@ -574,6 +597,7 @@ Partial Module idMain0A
         ' Relies on the load step above, so keep that step ahead of this line.
         p0.Linetype = "HIDDEN"
         p0.LayerOn = True
+        p0.Freeze = False
         ThisDrawing.ActiveLayer = p0
 
         If idDraw0ADC = True Then

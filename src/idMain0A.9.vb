@@ -31,6 +31,7 @@ Partial Module idMain0A
         idLayer0.Linetype = "HIDDEN"
         ' Turned on in case an existing layer of this name was off, so new objects are visible.
         idLayer0.LayerOn = True
+        idLayer0.Freeze = False
         ThisDrawing.ActiveLayer = idLayer0
         ' Each vbCr acts as Enter and ends one input: open DesignCenter, start navigation, then
         ' give the library path. The path ends in the library drawing's block folder, so its
@@ -48,6 +49,7 @@ Partial Module idMain0A
         ' CONTINUOUS exists in every drawing, so solid-line layers need no load step.
         idLayer0.Linetype = "CONTINUOUS"
         idLayer0.LayerOn = True
+        idLayer0.Freeze = False
         ThisDrawing.ActiveLayer = idLayer0
         If idDraw0ADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\E_衛浴低吊櫃.dwg\圖塊" & vbCr)
     End Sub
@@ -61,6 +63,7 @@ Partial Module idMain0A
         idLayer0.color = AcColor.acRed
         idLayer0.Linetype = "CONTINUOUS"
         idLayer0.LayerOn = True
+        idLayer0.Freeze = False
         ThisDrawing.ActiveLayer = idLayer0
         If idDraw0ADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\E_衛浴矮櫃.dwg\圖塊" & vbCr)
     End Sub
@@ -83,6 +86,7 @@ Partial Module idMain0A
         idLayer0.color = AcColor.acRed
         idLayer0.Linetype = "HIDDEN"
         idLayer0.LayerOn = True
+        idLayer0.Freeze = False
         ThisDrawing.ActiveLayer = idLayer0
         If idDraw0ADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\E_衛浴層板.dwg\圖塊" & vbCr)
     End Sub
@@ -96,6 +100,7 @@ Partial Module idMain0A
         idLayer0.color = AcColor.acRed
         idLayer0.Linetype = "CONTINUOUS"
         idLayer0.LayerOn = True
+        idLayer0.Freeze = False
         ThisDrawing.ActiveLayer = idLayer0
         If idDraw0ADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\E_衛浴設備.dwg\圖塊" & vbCr)
     End Sub
@@ -109,6 +114,7 @@ Partial Module idMain0A
         idLayer0.color = AcColor.acRed
         idLayer0.Linetype = "CONTINUOUS"
         idLayer0.LayerOn = True
+        idLayer0.Freeze = False
         ThisDrawing.ActiveLayer = idLayer0
         If idDraw0ADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\E_衛浴電器.dwg\圖塊" & vbCr)
     End Sub
@@ -122,6 +128,7 @@ Partial Module idMain0A
         idLayer0.color = AcColor.acRed
         idLayer0.Linetype = "CONTINUOUS"
         idLayer0.LayerOn = True
+        idLayer0.Freeze = False
         ThisDrawing.ActiveLayer = idLayer0
         If idDraw0ADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\E_衛浴五金.dwg\圖塊" & vbCr)
     End Sub
@@ -139,6 +146,7 @@ Partial Module idMain0A
         idLayer0.color = AcColor.acRed
         idLayer0.Linetype = "CONTINUOUS"
         idLayer0.LayerOn = True
+        idLayer0.Freeze = False
         ThisDrawing.ActiveLayer = idLayer0
         If idDraw0ADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\F_廚具高櫃.dwg\圖塊" & vbCr)
     End Sub
@@ -162,6 +170,7 @@ Partial Module idMain0A
         idLayer0.color = AcColor.acRed
         idLayer0.Linetype = "HIDDEN"
         idLayer0.LayerOn = True
+        idLayer0.Freeze = False
         ThisDrawing.ActiveLayer = idLayer0
         If idDraw0ADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\F_廚具高吊櫃.dwg\圖塊" & vbCr)
     End Sub
@@ -181,6 +190,7 @@ Partial Module idMain0A
         idLayer0.color = AcColor.acRed
         idLayer0.Linetype = "HIDDEN"
         idLayer0.LayerOn = True
+        idLayer0.Freeze = False
         ThisDrawing.ActiveLayer = idLayer0
         If idDraw0ADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\F_廚具中吊櫃.dwg\圖塊" & vbCr)
     End Sub
@@ -194,6 +204,7 @@ Partial Module idMain0A
         idLayer0.color = AcColor.acRed
         idLayer0.Linetype = "CONTINUOUS"
         idLayer0.LayerOn = True
+        idLayer0.Freeze = False
         ThisDrawing.ActiveLayer = idLayer0
         If idDraw0ADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\F_廚具低吊櫃.dwg\圖塊" & vbCr)
     End Sub
@@ -207,6 +218,7 @@ Partial Module idMain0A
         idLayer0.color = AcColor.acRed
         idLayer0.Linetype = "CONTINUOUS"
         idLayer0.LayerOn = True
+        idLayer0.Freeze = False
         ThisDrawing.ActiveLayer = idLayer0
         If idDraw0ADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\F_廚具矮櫃.dwg\圖塊" & vbCr)
     End Sub
@@ -226,6 +238,7 @@ Partial Module idMain0A
         idLayer0.color = AcColor.acRed
         idLayer0.Linetype = "HIDDEN"
         idLayer0.LayerOn = True
+        idLayer0.Freeze = False
         ThisDrawing.ActiveLayer = idLayer0
         If idDraw0ADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\F_廚具層板.dwg\圖塊" & vbCr)
     End Sub
@@ -239,6 +252,7 @@ Partial Module idMain0A
         idLayer0.color = AcColor.acRed
         idLayer0.Linetype = "CONTINUOUS"
         idLayer0.LayerOn = True
+        idLayer0.Freeze = False
         ThisDrawing.ActiveLayer = idLayer0
         If idDraw0ADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\F_廚具設備.dwg\圖塊" & vbCr)
     End Sub
@@ -252,6 +266,7 @@ Partial Module idMain0A
         idLayer0.color = AcColor.acRed
         idLayer0.Linetype = "CONTINUOUS"
         idLayer0.LayerOn = True
+        idLayer0.Freeze = False
         ThisDrawing.ActiveLayer = idLayer0
         If idDraw0ADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\F_廚具電器.dwg\圖塊" & vbCr)
     End Sub
@@ -265,6 +280,7 @@ Partial Module idMain0A
         idLayer0.color = AcColor.acRed
         idLayer0.Linetype = "CONTINUOUS"
         idLayer0.LayerOn = True
+        idLayer0.Freeze = False
         ThisDrawing.ActiveLayer = idLayer0
         If idDraw0ADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\F_廚具五金.dwg\圖塊" & vbCr)
     End Sub
@@ -281,6 +297,7 @@ Partial Module idMain0A
         idLayer0.color = AcColor.acRed
         idLayer0.Linetype = "CONTINUOUS"
         idLayer0.LayerOn = True
+        idLayer0.Freeze = False
         ThisDrawing.ActiveLayer = idLayer0
         If idDraw0ADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\G_壁燈.dwg\圖塊" & vbCr)
     End Sub
@@ -294,6 +311,7 @@ Partial Module idMain0A
         idLayer0.color = AcColor.acRed
         idLayer0.Linetype = "CONTINUOUS"
         idLayer0.LayerOn = True
+        idLayer0.Freeze = False
         ThisDrawing.ActiveLayer = idLayer0
         If idDraw0ADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\G_檯燈.dwg\圖塊" & vbCr)
     End Sub
@@ -307,6 +325,7 @@ Partial Module idMain0A
         idLayer0.color = AcColor.acRed
         idLayer0.Linetype = "CONTINUOUS"
         idLayer0.LayerOn = True
+        idLayer0.Freeze = False
         ThisDrawing.ActiveLayer = idLayer0
         If idDraw0ADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\G_落地燈.dwg\圖塊" & vbCr)
     End Sub
@@ -320,6 +339,7 @@ Partial Module idMain0A
         idLayer0.color = AcColor.acRed
         idLayer0.Linetype = "CONTINUOUS"
         idLayer0.LayerOn = True
+        idLayer0.Freeze = False
         ThisDrawing.ActiveLayer = idLayer0
         If idDraw0ADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\G_地板燈.dwg\圖塊" & vbCr)
     End Sub
@@ -333,6 +353,7 @@ Partial Module idMain0A
         idLayer0.color = AcColor.acRed
         idLayer0.Linetype = "CONTINUOUS"
         idLayer0.LayerOn = True
+        idLayer0.Freeze = False
         ThisDrawing.ActiveLayer = idLayer0
         If idDraw0ADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\G_庭園燈.dwg\圖塊" & vbCr)
     End Sub

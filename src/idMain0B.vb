@@ -333,6 +333,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acWhite
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
 
     ItemName = ""
@@ -352,6 +353,7 @@ Module idMain0B
       ' is assigned straight to the layer colour, and the linetype must already be loaded in the
       ' drawing. An assignment that fails is passed over by On Error Resume Next.
       Do Until EOF(1)
+        Err.Clear()
         Input(1, ItemName)
         Input(1, ItemColor)
         Input(1, ItemLinetype)
@@ -363,7 +365,7 @@ Module idMain0B
         ' the second file and the reference routines are all skipped. Records before the bad one
         ' have already been applied. aii counts records, and the message reports that count as the
         ' line number.
-        If ItemName = "" Or ItemColor = 0 Or ItemLinetype = "" Then
+        If Err.Number <> 0 Or ItemName = "" Or ItemColor = 0 Or ItemLinetype = "" Then
           MsgBox(idFile & " 檔案不正確。" & vbCrLf & _
             "第 " & aii & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbOKOnly + vbCritical, "draleLia室內設計師")
           FileClose(1)
@@ -402,12 +404,13 @@ Module idMain0B
       Dim aii As Integer = 0
 
       Do Until EOF(1)
+        Err.Clear()
         Input(1, ItemName)
         Input(1, ItemColor)
         Input(1, ItemLinetype)
         Input(1, ItemOn)
         aii = aii + 1
-        If ItemName = "" Or ItemColor = 0 Or ItemLinetype = "" Then
+        If Err.Number <> 0 Or ItemName = "" Or ItemColor = 0 Or ItemLinetype = "" Then
           MsgBox(idFile & " 檔案不正確。" & vbCrLf & _
             "第 " & aii & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbOKOnly + vbCritical, "draleLia室內設計師")
           FileClose(1)
@@ -454,6 +457,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers '選取0_原可見樑為作用圖層
     ' idDraw0BDC is True only from the end of idDraw0B until idDraw0BDCoff clears it. Otherwise
     ' this command only prepares the layer and leaves DesignCenter closed.
@@ -491,6 +495,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "HIDDEN"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers '選取0_原隱藏樑為作用圖層
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -520,6 +525,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -549,6 +555,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -567,6 +574,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -585,6 +593,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -603,6 +612,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -621,6 +631,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -639,6 +650,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -657,6 +669,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -675,6 +688,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -693,6 +707,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -711,6 +726,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -732,6 +748,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -750,6 +767,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -768,6 +786,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -788,6 +807,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -807,6 +827,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -826,6 +847,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -845,6 +867,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -864,6 +887,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -883,6 +907,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -914,6 +939,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "HIDDEN"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -933,6 +959,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -951,6 +978,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -969,6 +997,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -987,6 +1016,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -1005,6 +1035,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -1023,6 +1054,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -1041,6 +1073,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -1059,6 +1092,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -1077,6 +1111,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -1095,6 +1130,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -1125,6 +1161,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CENTER"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -1143,6 +1180,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     ' The hyphen form of TOOLBAR takes its options at the command line, and _s shows the toolbar
     ' named 標註. It comes before the idDraw0BDC check, so the toolbar is shown even when
@@ -1165,6 +1203,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -1195,6 +1234,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "DIVIDE2"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -1213,6 +1253,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -1232,6 +1273,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
 
     ' Unlike the other items, this one ignores idDraw0BDC. It always closes DesignCenter and
@@ -1256,6 +1298,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -1274,6 +1317,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -1292,6 +1336,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -1310,6 +1355,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -1328,6 +1374,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -1346,6 +1393,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _
@@ -1364,6 +1412,7 @@ Module idMain0B
     ItemLayers.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
     ItemLayers.Linetype = "CONTINUOUS"
     ItemLayers.LayerOn = True
+    ItemLayers.Freeze = False
     ThisDrawing.ActiveLayer = ItemLayers
     If idDraw0BDC = True Then
       Call ThisDrawing.SendCommand("_adcenter" & Chr(13) & _

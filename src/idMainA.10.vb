@@ -44,6 +44,7 @@ Partial Module idMainA
         ' Add may hand back an existing layer that was switched off, so it is turned on before
         ' becoming current.
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
         If idDrawADC = True Then
             ' Each vbCr acts as Enter. The first opens the design center, and the second runs its
@@ -76,6 +77,7 @@ Partial Module idMainA
         lyr.color = AcColor.acRed
         lyr.Linetype = "HIDDEN"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
         If idDrawADC = True Then
             Call ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\F_廚具中吊櫃.dwg\圖塊" & vbCr)
@@ -95,6 +97,7 @@ Partial Module idMainA
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
         If idDrawADC = True Then
             Call ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\F_廚具低吊櫃.dwg\圖塊" & vbCr)
@@ -111,6 +114,7 @@ Partial Module idMainA
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
         If idDrawADC = True Then
             Call ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\F_廚具矮櫃.dwg\圖塊" & vbCr)
@@ -140,6 +144,7 @@ Partial Module idMainA
         lyr.color = AcColor.acRed
         lyr.Linetype = "HIDDEN"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
         If idDrawADC = True Then
             Call ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\F_廚具層板.dwg\圖塊" & vbCr)
@@ -156,6 +161,7 @@ Partial Module idMainA
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
         If idDrawADC = True Then
             Call ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\F_廚具設備.dwg\圖塊" & vbCr)
@@ -172,6 +178,7 @@ Partial Module idMainA
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
         If idDrawADC = True Then
             Call ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\F_廚具電器.dwg\圖塊" & vbCr)
@@ -187,6 +194,7 @@ Partial Module idMainA
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
         If idDrawADC = True Then
             Call ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\F_廚具五金.dwg\圖塊" & vbCr)
@@ -206,6 +214,7 @@ Partial Module idMainA
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
         If idDrawADC = True Then
             Call ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\G_壁燈.dwg\圖塊" & vbCr)
@@ -221,6 +230,7 @@ Partial Module idMainA
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
         If idDrawADC = True Then
             Call ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\G_檯燈.dwg\圖塊" & vbCr)
@@ -236,6 +246,7 @@ Partial Module idMainA
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
         If idDrawADC = True Then
             Call ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\G_落地燈.dwg\圖塊" & vbCr)
@@ -251,6 +262,7 @@ Partial Module idMainA
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
         If idDrawADC = True Then
             Call ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\G_地板燈.dwg\圖塊" & vbCr)
@@ -266,6 +278,7 @@ Partial Module idMainA
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
         If idDrawADC = True Then
             Call ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\G_庭園燈.dwg\圖塊" & vbCr)
@@ -294,6 +307,7 @@ Partial Module idMainA
         lyr.color = AcColor.acRed
         lyr.Linetype = "HIDDEN"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
         If idDrawADC = True Then
             Call ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\G_水底燈.dwg\圖塊" & vbCr)
@@ -323,6 +337,7 @@ Partial Module idMainA
         lyr.color = AcColor.acRed
         lyr.Linetype = "HIDDEN"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
         If idDrawADC = True Then
             Call ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\G_隱藏牆燈.dwg\圖塊" & vbCr)
@@ -352,6 +367,7 @@ Partial Module idMainA
         lyr.color = AcColor.acRed
         lyr.Linetype = "HIDDEN"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
         If idDrawADC = True Then
             Call ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\G_隱藏地燈.dwg\圖塊" & vbCr)
@@ -367,6 +383,7 @@ Partial Module idMainA
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
         If idDrawADC = True Then
             Call ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\G_平面燈具.dwg\圖塊" & vbCr)
@@ -393,6 +410,7 @@ Partial Module idMainA
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
         If idDrawADC = True Then
             Call ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\H_平面電力設備.dwg\圖塊" & vbCr)
@@ -413,6 +431,7 @@ Partial Module idMainA
         lyr.color = AcColor.acRed
         lyr.Linetype = "CONTINUOUS"
         lyr.LayerOn = True
+        lyr.Freeze = False
         ThisDrawing.ActiveLayer = lyr
         If idDrawADC = True Then
             Call ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\I_平面給水設備.dwg\圖塊" & vbCr)

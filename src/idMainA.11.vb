@@ -23,6 +23,7 @@ Partial Module idMainA
         idAcadLayer.Linetype = "CONTINUOUS"
         ' Turned on in case the layer already existed and was off, so new objects show.
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ' Made current only after its properties are set, so drawing starts with the final
         ' settings.
         ThisDrawing.ActiveLayer = idAcadLayer
@@ -43,6 +44,7 @@ Partial Module idMainA
         idAcadLayer.color = AcColor.acRed
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
 
         If idDrawADC = True Then
@@ -60,6 +62,7 @@ Partial Module idMainA
         idAcadLayer.color = AcColor.acRed
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\L_平面資訊設備.dwg\圖塊" & vbCr)
@@ -76,6 +79,7 @@ Partial Module idMainA
         idAcadLayer.color = AcColor.acRed
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\M_平面保全設備.dwg\圖塊" & vbCr)
@@ -92,6 +96,7 @@ Partial Module idMainA
         idAcadLayer.color = AcColor.acRed
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\N_平面視聽設備.dwg\圖塊" & vbCr)
@@ -108,6 +113,7 @@ Partial Module idMainA
         idAcadLayer.color = AcColor.acRed
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
 
         If idDrawADC = True Then
@@ -125,6 +131,7 @@ Partial Module idMainA
         idAcadLayer.color = AcColor.acRed
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
 
         If idDrawADC = True Then
@@ -158,6 +165,7 @@ Partial Module idMainA
         ' is skipped, and the layer keeps its previous line type.
         idAcadLayer.Linetype = "DIVIDE2"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_區域分界.dwg\圖塊" & vbCr)
@@ -174,6 +182,7 @@ Partial Module idMainA
         idAcadLayer.color = AcColor.acRed
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_區域座標.dwg\圖塊" & vbCr)
@@ -190,6 +199,7 @@ Partial Module idMainA
         idAcadLayer.color = AcColor.acRed
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
 
         If idDrawADC = True Then
@@ -207,6 +217,7 @@ Partial Module idMainA
         idAcadLayer.color = AcColor.acRed
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_區域編號.dwg\圖塊" & vbCr)
@@ -233,6 +244,7 @@ Partial Module idMainA
         idAcadLayer.color = AcColor.acRed
         idAcadLayer.Linetype = "CENTER"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\中心線.dwg\圖塊" & vbCr)
@@ -249,6 +261,7 @@ Partial Module idMainA
         idAcadLayer.color = AcColor.acRed
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
 
         ' The dimension command also shows the 標註 toolbar (_s), even when DesignCenter stays
@@ -270,6 +283,7 @@ Partial Module idMainA
         idAcadLayer.color = AcColor.acRed
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
 
         If idDrawADC = True Then
@@ -299,6 +313,7 @@ Partial Module idMainA
         idAcadLayer.color = AcColor.acRed
         idAcadLayer.Linetype = "DIVIDE2"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
 
         If idDrawADC = True Then
@@ -316,6 +331,7 @@ Partial Module idMainA
         idAcadLayer.color = AcColor.acRed
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
 
         If idDrawADC = True Then
@@ -337,6 +353,7 @@ Partial Module idMainA
         idAcadLayer.color = AcColor.acRed
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
 
         ThisDrawing.SendCommand("_adcclose" & vbCr)

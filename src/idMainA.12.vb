@@ -20,6 +20,7 @@ Partial Module idMainA
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ' Making the new layer current puts anything drawn next on the legend layer.
         ThisDrawing.ActiveLayer = idLayer
 
@@ -76,6 +77,7 @@ Partial Module idMainA
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ' The hatch layer is made current before the library is opened, so hatches placed from it
         ' land on this layer.
         ThisDrawing.ActiveLayer = idLayer
@@ -100,6 +102,7 @@ Partial Module idMainA
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawADC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
@@ -120,6 +123,7 @@ Partial Module idMainA
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawADC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
@@ -140,6 +144,7 @@ Partial Module idMainA
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawADC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
@@ -160,6 +165,7 @@ Partial Module idMainA
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawADC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
@@ -180,6 +186,7 @@ Partial Module idMainA
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawADC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
@@ -200,6 +207,7 @@ Partial Module idMainA
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawADC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)

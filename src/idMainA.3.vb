@@ -21,6 +21,7 @@ Partial Module idMainA
         Mylayer.color = 7
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
 
         Dim strTemp As String = ""
@@ -38,6 +39,7 @@ Partial Module idMainA
             ' Each record is four comma-separated fields in order: layer name, colour number,
             ' linetype name, on flag (True/False).
             Do While EOF(1) = False
+                Err.Clear()
                 Input(1, strTemp)
                 Input(1, intTemp)
                 Input(1, strTempC)
@@ -47,7 +49,7 @@ Partial Module idMainA
                 intIndex = intIndex + 1
                 ' A colour of 0 or a blank name or linetype rejects the file: the routine exits at
                 ' once, leaving the second file unapplied, and opens the file in Notepad.
-                If strTemp = "" Or intTemp = 0 Or strTempC = "" Then
+                If Err.Number <> 0 Or strTemp = "" Or intTemp = 0 Or strTempC = "" Then
                     MsgBox(strPath & " 檔案不正確。" & vbCrLf & "第 " & intIndex & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     Call Process.Start("notepad.exe", strPath)
@@ -78,12 +80,13 @@ Partial Module idMainA
             FileOpen(1, strPath, OpenMode.Input)
             Dim intIndex As Integer = 0
             Do While EOF(1) = False
+                Err.Clear()
                 Input(1, strTemp)
                 Input(1, intTemp)
                 Input(1, strTempC)
                 Input(1, booTemp)
                 intIndex = intIndex + 1
-                If strTemp = "" Or intTemp = 0 Or strTempC = "" Then
+                If Err.Number <> 0 Or strTemp = "" Or intTemp = 0 Or strTempC = "" Then
                     MsgBox(strPath & " 檔案不正確。" & vbCrLf & "第 " & intIndex & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     Call Process.Start("notepad.exe", strPath)
@@ -131,6 +134,7 @@ Partial Module idMainA
         Mylayer.color = 1
         Mylayer.Linetype = "建築地界"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
         ' Each vbCr acts as Enter, so the string runs ADCENTER, then ADCNAVIGATE with the block
         ' library path.
@@ -146,6 +150,7 @@ Partial Module idMainA
         Mylayer.color = 1
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
         If idDrawADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_結構牆柱.dwg\圖塊" & vbCr)
     End Sub
@@ -160,6 +165,7 @@ Partial Module idMainA
         Mylayer.color = 1
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
         If idDrawADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_隔間牆.dwg\圖塊" & vbCr)
     End Sub
@@ -172,6 +178,7 @@ Partial Module idMainA
         Mylayer.color = 1
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
         If idDrawADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_輕隔間牆.dwg\圖塊" & vbCr)
     End Sub
@@ -184,6 +191,7 @@ Partial Module idMainA
         Mylayer.color = 1
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
         If idDrawADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_磚隔間牆.dwg\圖塊" & vbCr)
     End Sub
@@ -196,6 +204,7 @@ Partial Module idMainA
         Mylayer.color = 1
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
         If idDrawADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_RC隔間牆.dwg\圖塊" & vbCr)
     End Sub
@@ -208,6 +217,7 @@ Partial Module idMainA
         Mylayer.color = 1
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
         If idDrawADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_玻璃隔間牆.dwg\圖塊" & vbCr)
     End Sub
@@ -220,6 +230,7 @@ Partial Module idMainA
         Mylayer.color = 1
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
         If idDrawADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_木板隔間牆.dwg\圖塊" & vbCr)
     End Sub
@@ -233,6 +244,7 @@ Partial Module idMainA
         Mylayer.color = 1
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
         If idDrawADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_管道間.dwg\圖塊" & vbCr)
     End Sub
@@ -246,6 +258,7 @@ Partial Module idMainA
         Mylayer.color = 1
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
         ' The library file uses an H_ prefix, not the 0_ prefix of the layer name.
         If idDrawADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\H_電力箱.dwg\圖塊" & vbCr)
@@ -260,6 +273,7 @@ Partial Module idMainA
         Mylayer.color = 1
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
         If idDrawADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\H_電氣箱.dwg\圖塊" & vbCr)
     End Sub
@@ -273,6 +287,7 @@ Partial Module idMainA
         Mylayer.color = 1
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
         If idDrawADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\K_消防箱.dwg\圖塊" & vbCr)
     End Sub
@@ -286,6 +301,7 @@ Partial Module idMainA
         Mylayer.color = 1
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
         If idDrawADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_電梯.dwg\圖塊" & vbCr)
     End Sub
@@ -299,6 +315,7 @@ Partial Module idMainA
         Mylayer.color = 1
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
         If idDrawADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_樓梯.dwg\圖塊" & vbCr)
     End Sub
@@ -312,6 +329,7 @@ Partial Module idMainA
         Mylayer.color = 1
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
         If idDrawADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_樓梯扶手.dwg\圖塊" & vbCr)
     End Sub
@@ -325,6 +343,7 @@ Partial Module idMainA
         Mylayer.color = 1
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
         ' Shares the stair block library with idDrawA9.
         If idDrawADC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_樓梯.dwg\圖塊" & vbCr)

@@ -27,6 +27,7 @@ Partial Module idMainA
         idDocLayer.Linetype = "CONTINUOUS"
         ' Turned on before it is made current, so objects drawn on it show up straight away.
         idDocLayer.LayerOn = True
+        idDocLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idDocLayer
         If idDrawADC = True Then
@@ -65,6 +66,7 @@ Partial Module idMainA
         idDocLayer.color = 1
         idDocLayer.Linetype = "HIDDEN"
         idDocLayer.LayerOn = True
+        idDocLayer.Freeze = False
         ThisDrawing.ActiveLayer = idDocLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_天花屋簷.dwg\圖塊" & vbCr)
@@ -95,6 +97,7 @@ Partial Module idMainA
         idDocLayer.color = 1
         idDocLayer.Linetype = "HIDDEN"
         idDocLayer.LayerOn = True
+        idDocLayer.Freeze = False
         ThisDrawing.ActiveLayer = idDocLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_遮雨棚.dwg\圖塊" & vbCr)
@@ -110,6 +113,7 @@ Partial Module idMainA
         idDocLayer.color = 1
         idDocLayer.Linetype = "CONTINUOUS"
         idDocLayer.LayerOn = True
+        idDocLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idDocLayer
         If idDrawADC = True Then
@@ -126,6 +130,7 @@ Partial Module idMainA
         idDocLayer.color = 1
         idDocLayer.Linetype = "CONTINUOUS"
         idDocLayer.LayerOn = True
+        idDocLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idDocLayer
         If idDrawADC = True Then
@@ -142,6 +147,7 @@ Partial Module idMainA
         idDocLayer.color = 1
         idDocLayer.Linetype = "CONTINUOUS"
         idDocLayer.LayerOn = True
+        idDocLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idDocLayer
         If idDrawADC = True Then
@@ -159,6 +165,7 @@ Partial Module idMainA
         idDocLayer.color = 1
         idDocLayer.Linetype = "CONTINUOUS"
         idDocLayer.LayerOn = True
+        idDocLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idDocLayer
         If idDrawADC = True Then
@@ -176,6 +183,7 @@ Partial Module idMainA
         idDocLayer.color = 1
         idDocLayer.Linetype = "CONTINUOUS"
         idDocLayer.LayerOn = True
+        idDocLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idDocLayer
         If idDrawADC = True Then
@@ -193,6 +201,7 @@ Partial Module idMainA
         idDocLayer.color = 1
         idDocLayer.Linetype = "CONTINUOUS"
         idDocLayer.LayerOn = True
+        idDocLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idDocLayer
         If idDrawADC = True Then
@@ -209,6 +218,7 @@ Partial Module idMainA
         idDocLayer.color = 1
         idDocLayer.Linetype = "CONTINUOUS"
         idDocLayer.LayerOn = True
+        idDocLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idDocLayer
         If idDrawADC = True Then
@@ -225,6 +235,7 @@ Partial Module idMainA
         idDocLayer.color = 1
         idDocLayer.Linetype = "CONTINUOUS"
         idDocLayer.LayerOn = True
+        idDocLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idDocLayer
         If idDrawADC = True Then
@@ -245,6 +256,7 @@ Partial Module idMainA
         idDocLayer.color = 1
         idDocLayer.Linetype = "CONTINUOUS"
         idDocLayer.LayerOn = True
+        idDocLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idDocLayer
         If idDrawADC = True Then
@@ -260,6 +272,7 @@ Partial Module idMainA
         idDocLayer.color = 1
         idDocLayer.Linetype = "CONTINUOUS"
         idDocLayer.LayerOn = True
+        idDocLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idDocLayer
         If idDrawADC = True Then
@@ -275,6 +288,7 @@ Partial Module idMainA
         idDocLayer.color = 1
         idDocLayer.Linetype = "CONTINUOUS"
         idDocLayer.LayerOn = True
+        idDocLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idDocLayer
         If idDrawADC = True Then
@@ -290,6 +304,7 @@ Partial Module idMainA
         idDocLayer.color = 1
         idDocLayer.Linetype = "CONTINUOUS"
         idDocLayer.LayerOn = True
+        idDocLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idDocLayer
         If idDrawADC = True Then
@@ -305,6 +320,7 @@ Partial Module idMainA
         idDocLayer.color = 1
         idDocLayer.Linetype = "CONTINUOUS"
         idDocLayer.LayerOn = True
+        idDocLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idDocLayer
         If idDrawADC = True Then
@@ -320,6 +336,7 @@ Partial Module idMainA
         idDocLayer.color = 1
         idDocLayer.Linetype = "CONTINUOUS"
         idDocLayer.LayerOn = True
+        idDocLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idDocLayer
         If idDrawADC = True Then
@@ -335,6 +352,7 @@ Partial Module idMainA
         idDocLayer.color = 1
         idDocLayer.Linetype = "CONTINUOUS"
         idDocLayer.LayerOn = True
+        idDocLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idDocLayer
         If idDrawADC = True Then
@@ -350,6 +368,7 @@ Partial Module idMainA
         idDocLayer.color = 1
         idDocLayer.Linetype = "CONTINUOUS"
         idDocLayer.LayerOn = True
+        idDocLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idDocLayer
         If idDrawADC = True Then
@@ -365,6 +384,7 @@ Partial Module idMainA
         idDocLayer.color = 1
         idDocLayer.Linetype = "CONTINUOUS"
         idDocLayer.LayerOn = True
+        idDocLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idDocLayer
         If idDrawADC = True Then
@@ -380,6 +400,7 @@ Partial Module idMainA
         idDocLayer.color = 1
         idDocLayer.Linetype = "CONTINUOUS"
         idDocLayer.LayerOn = True
+        idDocLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idDocLayer
         If idDrawADC = True Then
@@ -395,6 +416,7 @@ Partial Module idMainA
         idDocLayer.color = 1
         idDocLayer.Linetype = "CONTINUOUS"
         idDocLayer.LayerOn = True
+        idDocLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idDocLayer
         If idDrawADC = True Then

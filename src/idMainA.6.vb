@@ -27,6 +27,7 @@ Partial Module idMainA
         ' The layer is turned back on in case it was switched off, so that what is drawn next can
         ' be seen.
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ' The active layer is set last, once colour and line type are done. Objects drawn after
         ' this command land on this layer.
         ThisDrawing.ActiveLayer = idLayer
@@ -50,6 +51,7 @@ Partial Module idMainA
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_窗檯板.dwg\圖塊" & vbCr)
@@ -68,6 +70,7 @@ Partial Module idMainA
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_窗帘.dwg\圖塊" & vbCr)
@@ -88,6 +91,7 @@ Partial Module idMainA
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_高櫃.dwg\圖塊" & vbCr)
@@ -129,6 +133,7 @@ Partial Module idMainA
         idLayerY.color = CType(8, AcColor)
         idLayerY.Linetype = "CENTER"
         idLayerY.LayerOn = True
+        idLayerY.Freeze = False
         ThisDrawing.ActiveLayer = idLayerY
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_高櫃.dwg\圖塊" & vbCr)
@@ -160,6 +165,7 @@ Partial Module idMainA
         idLayerZ.color = AcColor.acRed
         idLayerZ.Linetype = "HIDDEN"
         idLayerZ.LayerOn = True
+        idLayerZ.Freeze = False
         ThisDrawing.ActiveLayer = idLayerZ
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_高吊櫃.dwg\圖塊" & vbCr)
@@ -190,6 +196,7 @@ Partial Module idMainA
         idLayerZ.color = AcColor.acRed
         idLayerZ.Linetype = "HIDDEN"
         idLayerZ.LayerOn = True
+        idLayerZ.Freeze = False
         ThisDrawing.ActiveLayer = idLayerZ
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_中吊櫃.dwg\圖塊" & vbCr)
@@ -211,6 +218,7 @@ Partial Module idMainA
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_低吊櫃.dwg\圖塊" & vbCr)
@@ -230,6 +238,7 @@ Partial Module idMainA
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_矮櫃.dwg\圖塊" & vbCr)
@@ -258,6 +267,7 @@ Partial Module idMainA
         idLayerY.color = AcColor.acRed
         idLayerY.Linetype = "HIDDEN"
         idLayerY.LayerOn = True
+        idLayerY.Freeze = False
         ThisDrawing.ActiveLayer = idLayerY
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_層板.dwg\圖塊" & vbCr)
@@ -287,6 +297,7 @@ Partial Module idMainA
         idLayerY.color = AcColor.acRed
         idLayerY.Linetype = "HIDDEN"
         idLayerY.LayerOn = True
+        idLayerY.Freeze = False
         ThisDrawing.ActiveLayer = idLayerY
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_櫃門示意.dwg\圖塊" & vbCr)
@@ -306,6 +317,7 @@ Partial Module idMainA
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_系統高櫃.dwg\圖塊" & vbCr)
@@ -343,6 +355,7 @@ Partial Module idMainA
         idLayerY.color = CType(8, AcColor)
         idLayerY.Linetype = "CENTER"
         idLayerY.LayerOn = True
+        idLayerY.Freeze = False
         ThisDrawing.ActiveLayer = idLayerY
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_系統高櫃.dwg\圖塊" & vbCr)
@@ -371,6 +384,7 @@ Partial Module idMainA
         idLayerZ.color = AcColor.acRed
         idLayerZ.Linetype = "HIDDEN"
         idLayerZ.LayerOn = True
+        idLayerZ.Freeze = False
         ThisDrawing.ActiveLayer = idLayerZ
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_系統高吊櫃.dwg\圖塊" & vbCr)
@@ -401,6 +415,7 @@ Partial Module idMainA
         idLayerZ.color = AcColor.acRed
         idLayerZ.Linetype = "HIDDEN"
         idLayerZ.LayerOn = True
+        idLayerZ.Freeze = False
         ThisDrawing.ActiveLayer = idLayerZ
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_系統中吊櫃.dwg\圖塊" & vbCr)
@@ -420,6 +435,7 @@ Partial Module idMainA
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_系統低吊櫃.dwg\圖塊" & vbCr)

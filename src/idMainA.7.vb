@@ -26,6 +26,7 @@ Partial Module idMainA
         ' The layer is turned on before it becomes current, so the blocks inserted next are
         ' visible.
         idNewLayer.LayerOn = True
+        idNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = idNewLayer
         If idDrawADC = True Then
             ' Each vbCr acts as Enter. The first ends _adcenter, the second ends _adcnavigate, and
@@ -61,6 +62,7 @@ Partial Module idMainA
         ' check and Load come before this line.
         aA1.Linetype = "HIDDEN"
         aA1.LayerOn = True
+        aA1.Freeze = False
         ThisDrawing.ActiveLayer = aA1
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -86,6 +88,7 @@ Partial Module idMainA
         aA1.color = AcColor.acRed
         aA1.Linetype = "HIDDEN"
         aA1.LayerOn = True
+        aA1.Freeze = False
         ThisDrawing.ActiveLayer = aA1
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -105,6 +108,7 @@ Partial Module idMainA
         idNewLayer.color = AcColor.acRed
         idNewLayer.Linetype = "CONTINUOUS"
         idNewLayer.LayerOn = True
+        idNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = idNewLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -122,6 +126,7 @@ Partial Module idMainA
         idNewLayer.color = AcColor.acRed
         idNewLayer.Linetype = "CONTINUOUS"
         idNewLayer.LayerOn = True
+        idNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = idNewLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -139,6 +144,7 @@ Partial Module idMainA
         idNewLayer.color = AcColor.acRed
         idNewLayer.Linetype = "CONTINUOUS"
         idNewLayer.LayerOn = True
+        idNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = idNewLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -156,6 +162,7 @@ Partial Module idMainA
         idNewLayer.color = AcColor.acRed
         idNewLayer.Linetype = "CONTINUOUS"
         idNewLayer.LayerOn = True
+        idNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = idNewLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -173,6 +180,7 @@ Partial Module idMainA
         idNewLayer.color = AcColor.acRed
         idNewLayer.Linetype = "CONTINUOUS"
         idNewLayer.LayerOn = True
+        idNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = idNewLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -190,6 +198,7 @@ Partial Module idMainA
         idNewLayer.color = AcColor.acRed
         idNewLayer.Linetype = "CONTINUOUS"
         idNewLayer.LayerOn = True
+        idNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = idNewLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -207,6 +216,7 @@ Partial Module idMainA
         idNewLayer.color = AcColor.acRed
         idNewLayer.Linetype = "CONTINUOUS"
         idNewLayer.LayerOn = True
+        idNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = idNewLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -224,6 +234,7 @@ Partial Module idMainA
         idNewLayer.color = AcColor.acRed
         idNewLayer.Linetype = "CONTINUOUS"
         idNewLayer.LayerOn = True
+        idNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = idNewLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -241,6 +252,7 @@ Partial Module idMainA
         idNewLayer.color = AcColor.acRed
         idNewLayer.Linetype = "CONTINUOUS"
         idNewLayer.LayerOn = True
+        idNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = idNewLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -258,6 +270,7 @@ Partial Module idMainA
         idNewLayer.color = AcColor.acRed
         idNewLayer.Linetype = "CONTINUOUS"
         idNewLayer.LayerOn = True
+        idNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = idNewLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -275,6 +288,7 @@ Partial Module idMainA
         idNewLayer.color = AcColor.acRed
         idNewLayer.Linetype = "CONTINUOUS"
         idNewLayer.LayerOn = True
+        idNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = idNewLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -292,6 +306,7 @@ Partial Module idMainA
         idNewLayer.color = AcColor.acRed
         idNewLayer.Linetype = "CONTINUOUS"
         idNewLayer.LayerOn = True
+        idNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = idNewLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -309,6 +324,7 @@ Partial Module idMainA
         idNewLayer.color = AcColor.acRed
         idNewLayer.Linetype = "CONTINUOUS"
         idNewLayer.LayerOn = True
+        idNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = idNewLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -329,6 +345,7 @@ Partial Module idMainA
         idNewLayer.color = AcColor.acRed
         idNewLayer.Linetype = "CONTINUOUS"
         idNewLayer.LayerOn = True
+        idNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = idNewLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -346,6 +363,7 @@ Partial Module idMainA
         idNewLayer.color = AcColor.acRed
         idNewLayer.Linetype = "CONTINUOUS"
         idNewLayer.LayerOn = True
+        idNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = idNewLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -363,6 +381,7 @@ Partial Module idMainA
         idNewLayer.color = AcColor.acRed
         idNewLayer.Linetype = "CONTINUOUS"
         idNewLayer.LayerOn = True
+        idNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = idNewLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -380,6 +399,7 @@ Partial Module idMainA
         idNewLayer.color = AcColor.acRed
         idNewLayer.Linetype = "CONTINUOUS"
         idNewLayer.LayerOn = True
+        idNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = idNewLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -397,6 +417,7 @@ Partial Module idMainA
         idNewLayer.color = AcColor.acRed
         idNewLayer.Linetype = "CONTINUOUS"
         idNewLayer.LayerOn = True
+        idNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = idNewLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -414,6 +435,7 @@ Partial Module idMainA
         idNewLayer.color = AcColor.acRed
         idNewLayer.Linetype = "CONTINUOUS"
         idNewLayer.LayerOn = True
+        idNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = idNewLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -431,6 +453,7 @@ Partial Module idMainA
         idNewLayer.color = AcColor.acRed
         idNewLayer.Linetype = "CONTINUOUS"
         idNewLayer.LayerOn = True
+        idNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = idNewLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -448,6 +471,7 @@ Partial Module idMainA
         idNewLayer.color = AcColor.acRed
         idNewLayer.Linetype = "CONTINUOUS"
         idNewLayer.LayerOn = True
+        idNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = idNewLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -466,6 +490,7 @@ Partial Module idMainA
         idNewLayer.color = AcColor.acRed
         idNewLayer.Linetype = "CONTINUOUS"
         idNewLayer.LayerOn = True
+        idNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = idNewLayer
         If idDrawADC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr &

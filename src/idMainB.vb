@@ -288,6 +288,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acWhite
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       '-----------------------------------
       id1 = ""
@@ -306,6 +307,7 @@ Module idMainB  '-----------------------------
          Do Until EOF(1)
             ' Unquoted fields end at a comma, so a name that contains a comma must be quoted in
             ' the file.
+            Err.Clear()
             Input(1, id1)
             Input(1, idLayerColor)
             Input(1, idLayerLinetype)
@@ -313,7 +315,7 @@ Module idMainB  '-----------------------------
             idError += 1
             ' Colour 0 is refused together with an empty name or linetype. A blank line reads as
             ' empty fields and fails the same check.
-            If id1 = "" Or idLayerColor = 0 Or idLayerLinetype = "" Then
+            If Err.Number <> 0 Or id1 = "" Or idLayerColor = 0 Or idLayerLinetype = "" Then
                MsgBox(idFileName & " 檔案不正確。" & vbCrLf & "第 " & idError & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。",
                       MsgBoxStyle.Critical,
                       "draleLia室內設計師")
@@ -346,12 +348,13 @@ Module idMainB  '-----------------------------
          FileOpen(1, idFileName, OpenMode.Input)
          Dim idError As Integer = 0
          Do Until EOF(1)
+            Err.Clear()
             Input(1, id1)
             Input(1, idLayerColor)
             Input(1, idLayerLinetype)
             Input(1, idLayerState)
             idError += 1
-            If id1 = "" Or idLayerColor = 0 Or idLayerLinetype = "" Then
+            If Err.Number <> 0 Or id1 = "" Or idLayerColor = 0 Or idLayerLinetype = "" Then
                MsgBox(idFileName & " 檔案不正確。" & vbCrLf & "第 " & idError & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。",
                       MsgBoxStyle.Critical,
                       "draleLia室內設計師")
@@ -406,6 +409,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       ' Sends DesignCenter to the 圖塊 node inside the library drawing, so the path must match the
       ' file on disk.
@@ -437,6 +441,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "HIDDEN"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_隱藏樑.dwg\圖塊" & vbCr)
       '--------------------------
@@ -463,6 +468,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_天花屋簷.dwg\圖塊" & vbCr)
       '--------------------------
@@ -489,6 +495,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_遮雨棚.dwg\圖塊" & vbCr)
       '--------------------------
@@ -505,6 +512,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_造型天花.dwg\圖塊" & vbCr)
       '------------------------------------------------
@@ -520,6 +528,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_暗架天花.dwg\圖塊" & vbCr)
       '------------------------------------------------
@@ -535,6 +544,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_明架天花.dwg\圖塊" & vbCr)
       '------------------------------------------------
@@ -550,6 +560,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_光溝天花.dwg\圖塊" & vbCr)
       '------------------------------------------------
@@ -565,6 +576,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_包樑天花.dwg\圖塊" & vbCr)
       '------------------------------------------------
@@ -580,6 +592,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_天花線板.dwg\圖塊" & vbCr)
       '------------------------------------------------
@@ -595,6 +608,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_天井窗.dwg\圖塊" & vbCr)
       '------------------------------------------------
@@ -610,6 +624,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_窗帘盒.dwg\圖塊" & vbCr)
       '------------------------------------------------
@@ -625,6 +640,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_維修孔.dwg\圖塊" & vbCr)
       '------------------------------------------------
@@ -643,6 +659,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\0_門扇上框.dwg\圖塊" & vbCr)
    End Sub  '-----------------------------
@@ -660,6 +677,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\E_天花衛浴設備.dwg\圖塊" & vbCr)
    End Sub  '-----------------------------
@@ -675,6 +693,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\F_天花廚具設備.dwg\圖塊" & vbCr)
 
@@ -693,6 +712,7 @@ Module idMainB  '-----------------------------
         idLayer.Color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\G_吊式燈.dwg\圖塊" & vbCr)
 
@@ -709,6 +729,7 @@ Module idMainB  '-----------------------------
         idLayer.Color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\G_嵌入燈.dwg\圖塊" & vbCr)
 
@@ -725,6 +746,7 @@ Module idMainB  '-----------------------------
         idLayer.Color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\G_吸頂燈.dwg\圖塊" & vbCr)
     End Sub  '-----------------------------
@@ -740,6 +762,7 @@ Module idMainB  '-----------------------------
         idLayer.Color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\G_軌道燈.dwg\圖塊" & vbCr)
     End Sub  '-----------------------------
@@ -755,6 +778,7 @@ Module idMainB  '-----------------------------
         idLayer.Color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\G_OA燈.dwg\圖塊" & vbCr)
         '-----------------------------------------------
@@ -771,6 +795,7 @@ Module idMainB  '-----------------------------
         idLayer.Color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\G_吊扇燈.dwg\圖塊" & vbCr)
 
@@ -796,6 +821,7 @@ Module idMainB  '-----------------------------
         idLayer.Color = AcColor.acRed
         idLayer.Linetype = "HIDDEN"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\G_隱藏天燈.dwg\圖塊" & vbCr)
 
@@ -812,6 +838,7 @@ Module idMainB  '-----------------------------
         idLayer.Color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\G_天花燈具.dwg\圖塊" & vbCr)
 
@@ -827,6 +854,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\H_天花電力設備.dwg\圖塊" & vbCr)
 
@@ -842,6 +870,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\I_天花給水設備.dwg\圖塊" & vbCr)
    End Sub  '-----------------------------
@@ -857,6 +886,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\J_天花空調設備.dwg\圖塊" & vbCr)
    End Sub  '-----------------------------
@@ -872,6 +902,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\K_天花消防設備.dwg\圖塊" & vbCr)
    End Sub  '-----------------------------
@@ -887,6 +918,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\L_天花資訊設備.dwg\圖塊" & vbCr)
    End Sub  '-----------------------------
@@ -902,6 +934,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\M_天花保全設備.dwg\圖塊" & vbCr)
    End Sub  '-----------------------------
@@ -917,6 +950,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\N_天花視聽設備.dwg\圖塊" & vbCr)
    End Sub  '-----------------------------
@@ -932,6 +966,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\O_天花指標設備.dwg\圖塊" & vbCr)
    End Sub  '-----------------------------
@@ -947,6 +982,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\P_天花招牌設備.dwg\圖塊" & vbCr)
    End Sub  '-----------------------------
@@ -974,6 +1010,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CENTER"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\中心線.dwg\圖塊" & vbCr)
    End Sub  '-----------------------------
@@ -989,6 +1026,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       '------------------------------
       ' 打開標註標準工具列 - 使用工具列方式。
@@ -1008,6 +1046,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\文字說明.dwg\圖塊" & vbCr)
    End Sub  '-----------------------------
@@ -1035,6 +1074,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "DIVIDE2"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\詳大樣框.dwg\圖塊" & vbCr)
    End Sub  '-----------------------------
@@ -1050,6 +1090,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\B_圖例說明.dwg\圖塊" & vbCr)
    End Sub  '-----------------------------
@@ -1067,6 +1108,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       '----------------------
       ThisDrawing.SendCommand("_adcclose" & vbCr)
@@ -1088,6 +1130,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       ' Points DesignCenter at the hatch pattern file instead of a block drawing. All seven
       ' fill-tone commands use the same file and differ only in their layers.
@@ -1105,6 +1148,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
    End Sub  '-----------------------------
@@ -1120,6 +1164,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
    End Sub  '-----------------------------
@@ -1135,6 +1180,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
    End Sub  '-----------------------------
@@ -1150,6 +1196,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
    End Sub  '-----------------------------
@@ -1165,6 +1212,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
    End Sub  '-----------------------------
@@ -1180,6 +1228,7 @@ Module idMainB  '-----------------------------
       idLayer.Color = AcColor.acRed
       idLayer.Linetype = "CONTINUOUS"
       idLayer.LayerOn = True
+      idLayer.Freeze = False
       ThisDrawing.ActiveLayer = idLayer
       If idDrawBDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
    End Sub  '-----------------------------

@@ -237,6 +237,7 @@ Module idMainC2
         aLayer.Color = AcColor.acWhite
         aLayer.Linetype = "CONTINUOUS"
         aLayer.LayerOn = True
+        aLayer.Freeze = False
         ThisDrawing.ActiveLayer = aLayer
 
         '載入預設圖層、顏色、線條
@@ -252,6 +253,7 @@ Module idMainC2
             ' Each record holds four comma-separated fields: layer name, colour index, linetype
             ' name and an on/off flag. idCount counts records, not physical lines.
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, idText)
                 Input(1, idColor)
                 Input(1, idLinetype)
@@ -259,7 +261,7 @@ Module idMainC2
 
                 idCount = idCount + 1
                 ' A colour of 0 is rejected together with empty fields.
-                If idText = "" Or idColor = 0 Or idLinetype = "" Then
+                If Err.Number <> 0 Or idText = "" Or idColor = 0 Or idLinetype = "" Then
                     MsgBox(idDrawFile & " 檔案不正確。" & vbCrLf & "第 " & idCount & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     System.Diagnostics.Process.Start("notepad.exe", idDrawFile)
@@ -295,13 +297,14 @@ Module idMainC2
             FileOpen(1, idDrawFile, Microsoft.VisualBasic.OpenMode.Input)
             Dim idCount As Integer = 0
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, idText)
                 Input(1, idColor)
                 Input(1, idLinetype)
                 Input(1, idOn)
 
                 idCount = idCount + 1
-                If idText = "" Or idColor = 0 Or idLinetype = "" Then
+                If Err.Number <> 0 Or idText = "" Or idColor = 0 Or idLinetype = "" Then
                     MsgBox(idDrawFile & " 檔案不正確。" & vbCrLf & "第 " & idCount & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     System.Diagnostics.Process.Start("notepad.exe", idDrawFile)
@@ -336,6 +339,7 @@ Module idMainC2
         idLayer.Color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         '顯示設計中心  - 載入圖塊
@@ -360,6 +364,7 @@ Module idMainC2
         idLayer.Color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         '顯示設計中心  - 載入圖塊
@@ -395,6 +400,7 @@ Module idMainC2
         idLayer.Color = AcColor.acRed
         idLayer.Linetype = "CENTER"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         '顯示設計中心  - 載入圖塊
@@ -416,6 +422,7 @@ Module idMainC2
         idLayer.Color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         '顯示標註工具列
@@ -440,6 +447,7 @@ Module idMainC2
         idLayer.Color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         '顯示設計中心  - 載入圖塊
@@ -473,6 +481,7 @@ Module idMainC2
         idLayer.Color = AcColor.acRed
         idLayer.Linetype = "DIVIDE2"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         '顯示設計中心  - 載入圖塊
@@ -494,6 +503,7 @@ Module idMainC2
         idLayer.Color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         '顯示設計中心  - 載入圖塊
@@ -519,6 +529,7 @@ Module idMainC2
         idLayer.Color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
 

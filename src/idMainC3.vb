@@ -158,6 +158,7 @@ Module idMainC3
         ' layer visible even though every other layer was switched off.
         idLayer = ThisDrawing.Layers.Item("0")
         idLayer.Color = 7 : idLayer.Linetype = "CONTINUOUS" : idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         idLayerNam = ""
@@ -170,6 +171,7 @@ Module idMainC3
             FileOpen(1, idLayerTxt, Microsoft.VisualBasic.OpenMode.Input)
             idI = 0
             While Not EOF(1)
+                Err.Clear()
                 Input(1, idLayerNam)
                 Input(1, idLayerNum)
                 Input(1, idLayerLin)
@@ -178,7 +180,7 @@ Module idMainC3
                 ' idI counts records, not physical lines. A blank name, a blank linetype or colour
                 ' 0 stops all processing, including the second file. Layers not yet reached stay
                 ' off.
-                If idLayerNam = "" Or idLayerNum = 0 Or idLayerLin = "" Then
+                If Err.Number <> 0 Or idLayerNam = "" Or idLayerNum = 0 Or idLayerLin = "" Then
                     MsgBox(idLayerTxt & " 檔案不正確。" & vbCrLf &
                            "第 " & CStr(idI) & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.OkOnly Or MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
@@ -209,12 +211,13 @@ Module idMainC3
             FileOpen(1, idLayerTxt, Microsoft.VisualBasic.OpenMode.Input)
             idI = 0
             While Not EOF(1)
+                Err.Clear()
                 Input(1, idLayerNam)
                 Input(1, idLayerNum)
                 Input(1, idLayerLin)
                 Input(1, idLayerSta)
                 idI = idI + 1
-                If idLayerNam = "" Or idLayerNum = 0 Or idLayerLin = "" Then
+                If Err.Number <> 0 Or idLayerNam = "" Or idLayerNum = 0 Or idLayerLin = "" Then
                     MsgBox(idLayerTxt & " 檔案不正確。" & vbCrLf &
                            "第 " & CStr(idI) & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.OkOnly Or MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
@@ -248,6 +251,7 @@ Module idMainC3
         ' layer are overwritten.
         idLayerCen = ThisDrawing.Layers.Add("C3_天花高度標示")
         idLayerCen.Color = 1 : idLayerCen.Linetype = "CONTINUOUS" : idLayerCen.LayerOn = True
+        idLayerCen.Freeze = False
         ThisDrawing.ActiveLayer = idLayerCen
 
         If idDrawC3DC = True Then
@@ -263,6 +267,7 @@ Module idMainC3
         Dim idLayerCen As AcadLayer
         idLayerCen = ThisDrawing.Layers.Add("C3_大樣索引標示")
         idLayerCen.Color = 1 : idLayerCen.Linetype = "CONTINUOUS" : idLayerCen.LayerOn = True
+        idLayerCen.Freeze = False
         ThisDrawing.ActiveLayer = idLayerCen
 
         If idDrawC3DC = True Then
@@ -292,6 +297,7 @@ Module idMainC3
         idLayerCen = ThisDrawing.Layers.Add("C3_中心線")
         ' The linetype must already exist in the drawing before it can be assigned to the layer.
         idLayerCen.Color = 1 : idLayerCen.Linetype = "CENTER" : idLayerCen.LayerOn = True
+        idLayerCen.Freeze = False
         ThisDrawing.ActiveLayer = idLayerCen
 
         If idDrawC3DC = True Then
@@ -308,6 +314,7 @@ Module idMainC3
         idLayerCen.Color = 1
         idLayerCen.Linetype = "CONTINUOUS"
         idLayerCen.LayerOn = True
+        idLayerCen.Freeze = False
         ThisDrawing.ActiveLayer = idLayerCen
 
         ' This shows the toolbar named 標註 through the command line.
@@ -325,6 +332,7 @@ Module idMainC3
         Dim idLayerCen As AcadLayer
         idLayerCen = ThisDrawing.Layers.Add("C3_文字說明")
         idLayerCen.Color = 1 : idLayerCen.Linetype = "CONTINUOUS" : idLayerCen.LayerOn = True
+        idLayerCen.Freeze = False
         ThisDrawing.ActiveLayer = idLayerCen
 
         If idDrawC3DC = True Then
@@ -350,6 +358,7 @@ Module idMainC3
 
         idLayerCen = ThisDrawing.Layers.Add("C3_詳大樣框")
         idLayerCen.Color = 1 : idLayerCen.Linetype = "DIVIDE2" : idLayerCen.LayerOn = True
+        idLayerCen.Freeze = False
         ThisDrawing.ActiveLayer = idLayerCen
 
         If idDrawC3DC = True Then
@@ -364,6 +373,7 @@ Module idMainC3
         Dim idLayerCen As AcadLayer
         idLayerCen = ThisDrawing.Layers.Add("C3_圖例說明")
         idLayerCen.Color = 1 : idLayerCen.Linetype = "CONTINUOUS" : idLayerCen.LayerOn = True
+        idLayerCen.Freeze = False
         ThisDrawing.ActiveLayer = idLayerCen
 
         If idDrawC3DC = True Then
@@ -380,6 +390,7 @@ Module idMainC3
         ' and zooms instead of navigating, and then calls idMainCount.idBlocksManage.
         idLayerCen = ThisDrawing.Layers.Add("C3_圖例說明")
         idLayerCen.Color = 1 : idLayerCen.Linetype = "CONTINUOUS" : idLayerCen.LayerOn = True
+        idLayerCen.Freeze = False
         ThisDrawing.ActiveLayer = idLayerCen
 
         ThisDrawing.SendCommand("_adcclose" & Chr(13))

@@ -29,6 +29,7 @@ Partial Module idMainCount
             hL = 2.8
         Else
             Input(1, hL)
+            If Err.Number <> 0 Then hL = 2.8
         End If
         FileClose(1)
 ' The command keeps asking for regions until the user cancels.
@@ -226,6 +227,7 @@ Quit1:
         LayerNew.color = 40
         LayerNew.Linetype = "CONTINUOUS"
         LayerNew.LayerOn = True
+        LayerNew.Freeze = False
         ThisDrawing.ActiveLayer = LayerNew
         Dim FrmNewRgn As New idRegionLayerNameSingleDia
         ' Show opens the dialog modeless, so this sub returns at once.

@@ -348,6 +348,7 @@ Partial Module idMainCount
         layer.color = 8
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ' If Layers.Add fails, layer stays Nothing, this line is skipped, and idCountActiveLayer
         ' receives the previously active layer's name.
         ThisDrawing.ActiveLayer = layer
@@ -377,6 +378,7 @@ Partial Module idMainCount
         layer.color = 8
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name '接收作用中的圖層名稱
         idAreaCountW() '施作面積
@@ -406,6 +408,7 @@ Partial Module idMainCount
         layer.color = 8
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name '接收作用中的圖層名稱
         idAreaCountD() '自定面積
@@ -434,6 +437,7 @@ Partial Module idMainCount
         layer.color = 8
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name '接收作用中的圖層名稱
         ' idCount runs twice here. The first run uses Count_結構面積, then idCountName is overwritten
@@ -464,6 +468,7 @@ Partial Module idMainCount
         layer.color = 8
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name '接收作用中的圖層名稱
         ' As in idCountA01, the structural-area count runs before the object count.
@@ -493,6 +498,7 @@ Partial Module idMainCount
         layer.color = 8
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name '接收作用中的圖層名稱
         ' As in idCountA01, the structural-area count runs before the object count.
@@ -522,6 +528,7 @@ Partial Module idMainCount
         layer.color = 8
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name '接收作用中的圖層名稱
         ' As in idCountA01, the structural-area count runs before the object count.
@@ -551,6 +558,7 @@ Partial Module idMainCount
         layer.color = 8
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
         idCountActiveLayer = ThisDrawing.ActiveLayer.Name '接收作用中的圖層名稱
         ' As in idCountA01, the structural-area count runs before the object count.

@@ -27,6 +27,7 @@ Partial Module idMainCount
         ' A reused layer that was switched off is switched back on, so objects drawn on it are
         ' visible.
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ' Making the layer current sends anything drawn next onto it.
         ThisDrawing.ActiveLayer = objLayer
 
@@ -45,6 +46,7 @@ Partial Module idMainCount
         objLayer.color = 14
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -58,6 +60,7 @@ Partial Module idMainCount
         objLayer.color = 34
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -71,6 +74,7 @@ Partial Module idMainCount
         objLayer.color = 54
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -84,6 +88,7 @@ Partial Module idMainCount
         objLayer.color = 74
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -97,6 +102,7 @@ Partial Module idMainCount
         objLayer.color = 194
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -110,6 +116,7 @@ Partial Module idMainCount
         objLayer.color = 214
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -125,6 +132,7 @@ Partial Module idMainCount
         objLayer.color = 10
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -138,6 +146,7 @@ Partial Module idMainCount
         objLayer.color = 20
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -151,6 +160,7 @@ Partial Module idMainCount
         objLayer.color = 30
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -164,6 +174,7 @@ Partial Module idMainCount
         objLayer.color = 40
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -177,6 +188,7 @@ Partial Module idMainCount
         objLayer.color = 50
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -190,6 +202,7 @@ Partial Module idMainCount
         objLayer.color = 60
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -203,6 +216,7 @@ Partial Module idMainCount
         objLayer.color = 70
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -216,6 +230,7 @@ Partial Module idMainCount
         objLayer.color = 90
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -229,6 +244,7 @@ Partial Module idMainCount
         objLayer.color = 66
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -242,6 +258,7 @@ Partial Module idMainCount
         objLayer.color = 86
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -255,6 +272,7 @@ Partial Module idMainCount
         objLayer.color = 110
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -268,6 +286,7 @@ Partial Module idMainCount
         objLayer.color = 120
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -281,6 +300,7 @@ Partial Module idMainCount
         objLayer.color = 130
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -294,6 +314,7 @@ Partial Module idMainCount
         objLayer.color = 140
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -307,6 +328,7 @@ Partial Module idMainCount
         objLayer.color = 150
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -320,6 +342,7 @@ Partial Module idMainCount
         objLayer.color = 160
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -333,6 +356,7 @@ Partial Module idMainCount
         objLayer.color = 170
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -346,6 +370,7 @@ Partial Module idMainCount
         objLayer.color = 180
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -359,6 +384,7 @@ Partial Module idMainCount
         objLayer.color = 190
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -372,6 +398,7 @@ Partial Module idMainCount
         objLayer.color = 200
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -385,6 +412,7 @@ Partial Module idMainCount
         objLayer.color = 210
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -398,6 +426,7 @@ Partial Module idMainCount
         objLayer.color = 220
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -411,6 +440,7 @@ Partial Module idMainCount
         objLayer.color = 230
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -428,6 +458,7 @@ Partial Module idMainCount
         objLayer.color = 240
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -444,6 +475,7 @@ Partial Module idMainCount
         objLayer.color = 14
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia
@@ -460,6 +492,7 @@ Partial Module idMainCount
         objLayer.color = 34
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
         ThisDrawing.ActiveLayer = objLayer
 
         Dim objForm As New idRegionLayerNameDia

@@ -32,6 +32,7 @@ Partial Module idMainCount
         ' Turned on because it is about to become the active layer, and objects drawn on a layer
         ' that is off would not show.
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -58,6 +59,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -81,6 +83,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -104,6 +107,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -123,6 +127,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -142,6 +147,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -161,6 +167,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -180,6 +187,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -203,6 +211,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -226,6 +235,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -249,6 +259,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -271,6 +282,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -290,6 +302,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -309,6 +322,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -328,6 +342,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -347,6 +362,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -366,6 +382,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -385,6 +402,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -404,6 +422,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -423,6 +442,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -445,6 +465,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -464,6 +485,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -483,6 +505,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -502,6 +525,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -524,6 +548,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -547,6 +572,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -566,6 +592,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -585,6 +612,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -604,6 +632,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -626,6 +655,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -648,6 +678,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -679,6 +710,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer
@@ -706,6 +738,7 @@ Partial Module idMainCount
         'Set the Linetype of the Layer to Continuous
         objLayer.Linetype = "CONTINUOUS"
         objLayer.LayerOn = True
+        objLayer.Freeze = False
 
         'Make the new Layer the active Layer
         ThisDrawing.ActiveLayer = objLayer

@@ -33,6 +33,7 @@ Partial Module idMainCount
         idAcadLayer.color = 120
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ' The layer is made current before the dialog opens, so the dialog and later drawing act
         ' on this layer.
         ThisDrawing.ActiveLayer = idAcadLayer
@@ -55,6 +56,7 @@ Partial Module idMainCount
         idAcadLayer.color = 130
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
 
         Dim idObjectLayerNameDia As New idObjectLayerNameDia
@@ -74,6 +76,7 @@ Partial Module idMainCount
         idAcadLayer.color = 140
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idAcadLayer
 
@@ -93,6 +96,7 @@ Partial Module idMainCount
         idAcadLayer.color = 150
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
 
         Dim idObjectLayerNameDia As New idObjectLayerNameDia
@@ -110,6 +114,7 @@ Partial Module idMainCount
         idAcadLayer.color = 160
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
 
         Dim idObjectLayerNameDia As New idObjectLayerNameDia
@@ -127,6 +132,7 @@ Partial Module idMainCount
         idAcadLayer.color = 170
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
 
         Dim idObjectLayerNameDia As New idObjectLayerNameDia
@@ -145,6 +151,7 @@ Partial Module idMainCount
         idAcadLayer.color = 180
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
 
         Dim idObjectLayerNameDia As New idObjectLayerNameDia
@@ -162,6 +169,7 @@ Partial Module idMainCount
         idAcadLayer.color = 190
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idAcadLayer
 
@@ -180,6 +188,7 @@ Partial Module idMainCount
         idAcadLayer.color = 200
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idAcadLayer
 
@@ -199,6 +208,7 @@ Partial Module idMainCount
         idAcadLayer.color = 210
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
 
         Dim idObjectLayerNameDia As New idObjectLayerNameDia
@@ -216,6 +226,7 @@ Partial Module idMainCount
         idAcadLayer.color = 220
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
 
         Dim idObjectLayerNameDia As New idObjectLayerNameDia
@@ -233,6 +244,7 @@ Partial Module idMainCount
         idAcadLayer.color = 230
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
 
         Dim idObjectLayerNameDia As New idObjectLayerNameDia
@@ -250,6 +262,7 @@ Partial Module idMainCount
         idAcadLayer.color = 240
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idAcadLayer
 
@@ -270,6 +283,7 @@ Partial Module idMainCount
         idAcadLayer.color = 14
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idAcadLayer
 
@@ -288,6 +302,7 @@ Partial Module idMainCount
         idAcadLayer.color = 34
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
 
         Dim idObjectLayerNameDia As New idObjectLayerNameDia
@@ -305,6 +320,7 @@ Partial Module idMainCount
         idAcadLayer.color = 54
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
 
         Dim idObjectLayerNameDia As New idObjectLayerNameDia
@@ -323,6 +339,7 @@ Partial Module idMainCount
         idAcadLayer.color = 74
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
 
         Dim idObjectLayerNameDia As New idObjectLayerNameDia
@@ -340,6 +357,7 @@ Partial Module idMainCount
         idAcadLayer.color = 194
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
 
         Dim idObjectLayerNameDia As New idObjectLayerNameDia
@@ -357,6 +375,7 @@ Partial Module idMainCount
         idAcadLayer.color = 214
         idAcadLayer.Linetype = "CONTINUOUS"
         idAcadLayer.LayerOn = True
+        idAcadLayer.Freeze = False
         ThisDrawing.ActiveLayer = idAcadLayer
 
         Dim idObjectLayerNameDia As New idObjectLayerNameDia

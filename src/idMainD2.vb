@@ -184,6 +184,7 @@ Module idMainD2
         idLayer.Color = 7
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         strLayerName = ""
@@ -195,6 +196,7 @@ Module idMainD2
             FileOpen(1, idLayers, OpenMode.Input)   ' 開啟檔案。
             intCount = 0
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, strLayerName)
                 Input(1, intLayerColor)
                 Input(1, strLayerLinetype)
@@ -205,7 +207,7 @@ Module idMainD2
                 ' Input reads comma-separated fields, four per record: name, colour, linetype,
                 ' on flag, for example 中心線, 1, CENTER, True. Colour 0 is rejected along with
                 ' blank names and linetypes.
-                If strLayerName = "" Or intLayerColor = 0 Or strLayerLinetype = "" Then
+                If Err.Number <> 0 Or strLayerName = "" Or intLayerColor = 0 Or strLayerLinetype = "" Then
                     MsgBox(idLayers & " 檔案不正確。" & vbCrLf & "第 " & intCount & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbCritical, "draleLia室內設計師")
                     FileClose(1) ' 關閉檔案。
                     Process.Start("notepad.exe", idLayers)  '使用 記事本 開啟檔案
@@ -243,12 +245,13 @@ Module idMainD2
             FileOpen(1, idLayers, OpenMode.Input)   ' 開啟檔案。
             intCount = 0
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, strLayerName)
                 Input(1, intLayerColor)
                 Input(1, strLayerLinetype)
                 Input(1, blnLayerOff)
                 intCount = intCount + 1
-                If strLayerName = "" Or intLayerColor = 0 Or strLayerLinetype = "" Then
+                If Err.Number <> 0 Or strLayerName = "" Or intLayerColor = 0 Or strLayerLinetype = "" Then
                     MsgBox(idLayers & " 檔案不正確。" & vbCrLf & "第 " & intCount & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbCritical, "draleLia室內設計師")
                     FileClose(1) ' 關閉檔案。
                     Process.Start("notepad.exe", idLayers)  '使用 記事本 開啟檔案
@@ -282,6 +285,7 @@ Module idMainD2
         idLayer.Color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawD2DC = True Then
@@ -306,6 +310,7 @@ Module idMainD2
         idLayer.Color = 1
         idLayer.Linetype = "CENTER"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawD2DC = True Then
@@ -319,6 +324,7 @@ Module idMainD2
         idLayer.Color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         ThisDrawing.SendCommand("_-toolbar 標註 _s" & vbCr)
         If idDrawD2DC = True Then
@@ -332,6 +338,7 @@ Module idMainD2
         idLayer.Color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawD2DC = True Then
@@ -350,6 +357,7 @@ Module idMainD2
         idLayer.Color = 1
         idLayer.Linetype = "DIVIDE2"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawD2DC = True Then
@@ -363,6 +371,7 @@ Module idMainD2
         idLayer.Color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawD2DC = True Then
@@ -376,6 +385,7 @@ Module idMainD2
         idLayer.Color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         ' DesignCenter is closed here, but the flag stays True, so the next D2 command opens

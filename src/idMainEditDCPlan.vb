@@ -63,6 +63,7 @@ Partial Module idMainEditDCPlan
             .color = 7
             .Linetype = "CONTINUOUS"
             .LayerOn = True
+            .Freeze = False
         End With
 
         ' Made current after the reset so new objects use color 7 and a continuous linetype.

@@ -24,6 +24,7 @@ Partial Module idMainExchangeLayers
         lay.Linetype = "CONTINUOUS"
         ' Turns the layer back on if it already existed and had been switched off.
         lay.LayerOn = True
+        lay.Freeze = False
 
         ' The layer is made current only after its properties are set, so anything drawn next gets
         ' this color and style.
@@ -40,6 +41,7 @@ Partial Module idMainExchangeLayers
         lay.color = 12
         lay.Linetype = "CONTINUOUS"
         lay.LayerOn = True
+        lay.Freeze = False
 
         ThisDrawing.ActiveLayer = lay
     End Sub
@@ -54,6 +56,7 @@ Partial Module idMainExchangeLayers
         lay.color = 12
         lay.Linetype = "CONTINUOUS"
         lay.LayerOn = True
+        lay.Freeze = False
 
         ThisDrawing.ActiveLayer = lay
     End Sub
@@ -68,6 +71,7 @@ Partial Module idMainExchangeLayers
         lay.color = 12
         lay.Linetype = "CONTINUOUS"
         lay.LayerOn = True
+        lay.Freeze = False
 
         ThisDrawing.ActiveLayer = lay
     End Sub
@@ -82,6 +86,7 @@ Partial Module idMainExchangeLayers
         lay.color = 12
         lay.Linetype = "CONTINUOUS"
         lay.LayerOn = True
+        lay.Freeze = False
 
         ThisDrawing.ActiveLayer = lay
     End Sub
@@ -97,6 +102,7 @@ Partial Module idMainExchangeLayers
         lay.color = 12
         lay.Linetype = "CONTINUOUS"
         lay.LayerOn = True
+        lay.Freeze = False
 
         ThisDrawing.ActiveLayer = lay
     End Sub
@@ -112,6 +118,7 @@ Partial Module idMainExchangeLayers
         lay.color = 12
         lay.Linetype = "CONTINUOUS"
         lay.LayerOn = True
+        lay.Freeze = False
 
         ThisDrawing.ActiveLayer = lay
     End Sub
@@ -126,6 +133,7 @@ Partial Module idMainExchangeLayers
         lay.color = 12
         lay.Linetype = "CONTINUOUS"
         lay.LayerOn = True
+        lay.Freeze = False
 
         ThisDrawing.ActiveLayer = lay
     End Sub
@@ -141,6 +149,7 @@ Partial Module idMainExchangeLayers
         lay.color = 12
         lay.Linetype = "CONTINUOUS"
         lay.LayerOn = True
+        lay.Freeze = False
 
         ThisDrawing.ActiveLayer = lay
     End Sub
@@ -155,6 +164,7 @@ Partial Module idMainExchangeLayers
         lay.color = 12
         lay.Linetype = "CONTINUOUS"
         lay.LayerOn = True
+        lay.Freeze = False
 
         ThisDrawing.ActiveLayer = lay
     End Sub
@@ -170,6 +180,7 @@ Partial Module idMainExchangeLayers
         lay.color = 12
         lay.Linetype = "CONTINUOUS"
         lay.LayerOn = True
+        lay.Freeze = False
 
         ThisDrawing.ActiveLayer = lay
     End Sub
@@ -202,6 +213,7 @@ Partial Module idMainExchangeLayers
         ' fails.
         lay.Linetype = "HIDDEN"
         lay.LayerOn = True
+        lay.Freeze = False
 
         ThisDrawing.ActiveLayer = lay
     End Sub
@@ -228,6 +240,7 @@ Partial Module idMainExchangeLayers
         lay.color = 12
         lay.Linetype = "HIDDEN"
         lay.LayerOn = True
+        lay.Freeze = False
 
         ThisDrawing.ActiveLayer = lay
     End Sub
@@ -245,6 +258,7 @@ Partial Module idMainExchangeLayers
         lay.color = 12
         lay.Linetype = "CONTINUOUS"
         lay.LayerOn = True
+        lay.Freeze = False
 
         ThisDrawing.ActiveLayer = lay
     End Sub
@@ -260,6 +274,7 @@ Partial Module idMainExchangeLayers
         lay.color = 12
         lay.Linetype = "CONTINUOUS"
         lay.LayerOn = True
+        lay.Freeze = False
 
         ThisDrawing.ActiveLayer = lay
     End Sub
@@ -286,6 +301,7 @@ Partial Module idMainExchangeLayers
         lay.color = 12
         lay.Linetype = "HIDDEN"
         lay.LayerOn = True
+        lay.Freeze = False
 
         ThisDrawing.ActiveLayer = lay
     End Sub
@@ -301,6 +317,7 @@ Partial Module idMainExchangeLayers
         lay.color = 12
         lay.Linetype = "CONTINUOUS"
         lay.LayerOn = True
+        lay.Freeze = False
 
         ThisDrawing.ActiveLayer = lay
     End Sub
@@ -316,6 +333,7 @@ Partial Module idMainExchangeLayers
         lay.color = 12
         lay.Linetype = "CONTINUOUS"
         lay.LayerOn = True
+        lay.Freeze = False
 
         ThisDrawing.ActiveLayer = lay
     End Sub
@@ -331,6 +349,7 @@ Partial Module idMainExchangeLayers
         lay.color = 12
         lay.Linetype = "CONTINUOUS"
         lay.LayerOn = True
+        lay.Freeze = False
 
         ThisDrawing.ActiveLayer = lay
     End Sub
@@ -346,6 +365,7 @@ Partial Module idMainExchangeLayers
         lay.color = 12
         lay.Linetype = "CONTINUOUS"
         lay.LayerOn = True
+        lay.Freeze = False
 
         ThisDrawing.ActiveLayer = lay
     End Sub
@@ -372,6 +392,7 @@ Partial Module idMainExchangeLayers
         lay.color = 12
         lay.Linetype = "HIDDEN"
         lay.LayerOn = True
+        lay.Freeze = False
 
         ThisDrawing.ActiveLayer = lay
     End Sub
@@ -398,6 +419,7 @@ Partial Module idMainExchangeLayers
         lay.color = 12
         lay.Linetype = "HIDDEN"
         lay.LayerOn = True
+        lay.Freeze = False
 
         ThisDrawing.ActiveLayer = lay
     End Sub
@@ -413,6 +435,7 @@ Partial Module idMainExchangeLayers
         lay.color = 12
         lay.Linetype = "CONTINUOUS"
         lay.LayerOn = True
+        lay.Freeze = False
 
         ThisDrawing.ActiveLayer = lay
     End Sub
@@ -428,6 +451,7 @@ Partial Module idMainExchangeLayers
         lay.color = 12
         lay.Linetype = "CONTINUOUS"
         lay.LayerOn = True
+        lay.Freeze = False
 
         ThisDrawing.ActiveLayer = lay
     End Sub

@@ -53,6 +53,7 @@ Partial Module idMainExchangeLayers
         ' A layer that already existed may have been switched off. Turning it on keeps what is
         ' drawn on it visible once it becomes current.
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ' The layer is made current only after its colour, linetype and on state are set, so new
         ' objects pick up the finished settings.
         ThisDrawing.ActiveLayer = iLayer
@@ -70,6 +71,7 @@ Partial Module idMainExchangeLayers
         iLayer.color = 12
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
     End Sub
 
@@ -82,6 +84,7 @@ Partial Module idMainExchangeLayers
         iLayer.color = 12
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
     End Sub
 
@@ -94,6 +97,7 @@ Partial Module idMainExchangeLayers
         iLayer.color = 12
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
     End Sub
 
@@ -106,6 +110,7 @@ Partial Module idMainExchangeLayers
         iLayer.color = 12
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
     End Sub
 
@@ -118,6 +123,7 @@ Partial Module idMainExchangeLayers
         iLayer.color = 12
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
     End Sub
 
@@ -130,6 +136,7 @@ Partial Module idMainExchangeLayers
         iLayer.color = 12
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
     End Sub
 
@@ -142,6 +149,7 @@ Partial Module idMainExchangeLayers
         iLayer.color = 12
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
     End Sub
 
@@ -154,6 +162,7 @@ Partial Module idMainExchangeLayers
         iLayer.color = 12
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
     End Sub
 
@@ -177,6 +186,7 @@ Partial Module idMainExchangeLayers
         iLayer.color = 12
         iLayer.Linetype = "HIDDEN"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
     End Sub
 
@@ -198,6 +208,7 @@ Partial Module idMainExchangeLayers
         iLayer.color = 12
         iLayer.Linetype = "HIDDEN"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
     End Sub
 
@@ -219,6 +230,7 @@ Partial Module idMainExchangeLayers
         iLayer.color = 12
         iLayer.Linetype = "HIDDEN"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
     End Sub
 
@@ -231,6 +243,7 @@ Partial Module idMainExchangeLayers
         iLayer.color = 12
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
     End Sub
 
@@ -243,6 +256,7 @@ Partial Module idMainExchangeLayers
         iLayer.color = 12
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
     End Sub
 
@@ -255,6 +269,7 @@ Partial Module idMainExchangeLayers
         iLayer.color = 12
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
     End Sub
 
@@ -267,6 +282,7 @@ Partial Module idMainExchangeLayers
         iLayer.color = 12
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
     End Sub
 
@@ -279,6 +295,7 @@ Partial Module idMainExchangeLayers
         iLayer.color = 12
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
     End Sub
 
@@ -291,6 +308,7 @@ Partial Module idMainExchangeLayers
         iLayer.color = 12
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
     End Sub
 
@@ -303,6 +321,7 @@ Partial Module idMainExchangeLayers
         iLayer.color = 12
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
     End Sub
 
@@ -315,6 +334,7 @@ Partial Module idMainExchangeLayers
         iLayer.color = 12
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
     End Sub
 
@@ -327,6 +347,7 @@ Partial Module idMainExchangeLayers
         iLayer.color = 12
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
     End Sub
 
@@ -339,6 +360,7 @@ Partial Module idMainExchangeLayers
         iLayer.color = 12
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
     End Sub
 
@@ -351,6 +373,7 @@ Partial Module idMainExchangeLayers
         iLayer.color = 12
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
     End Sub
 
@@ -363,6 +386,7 @@ Partial Module idMainExchangeLayers
         iLayer.color = 12
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
     End Sub
 
@@ -375,6 +399,7 @@ Partial Module idMainExchangeLayers
         iLayer.color = 12
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
     End Sub
 
@@ -387,6 +412,7 @@ Partial Module idMainExchangeLayers
         iLayer.color = 12
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
     End Sub
 

@@ -22,6 +22,7 @@ Partial Module idMainExchangeLayers
         ' Turns the layer back on if it was off. It does not thaw a frozen layer, and a frozen
         ' layer cannot become current, so the next line would then fail silently.
         oNewLayer.LayerOn = True
+        oNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = oNewLayer
     End Sub
     Public Sub idXLayer0A143()
@@ -33,6 +34,7 @@ Partial Module idMainExchangeLayers
         oNewLayer.color = CType(12, AcColor)
         oNewLayer.Linetype = "CONTINUOUS"
         oNewLayer.LayerOn = True
+        oNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = oNewLayer
     End Sub
     Public Sub idXLayer0A144()
@@ -44,6 +46,7 @@ Partial Module idMainExchangeLayers
         oNewLayer.color = CType(12, AcColor)
         oNewLayer.Linetype = "CONTINUOUS"
         oNewLayer.LayerOn = True
+        oNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = oNewLayer
     End Sub
     Public Sub idXLayer0A145()
@@ -55,6 +58,7 @@ Partial Module idMainExchangeLayers
         oNewLayer.color = CType(12, AcColor)
         oNewLayer.Linetype = "CONTINUOUS"
         oNewLayer.LayerOn = True
+        oNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = oNewLayer
     End Sub
     Public Sub idXLayer0A146()
@@ -66,6 +70,7 @@ Partial Module idMainExchangeLayers
         oNewLayer.color = CType(12, AcColor)
         oNewLayer.Linetype = "CONTINUOUS"
         oNewLayer.LayerOn = True
+        oNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = oNewLayer
     End Sub
     Public Sub idXLayer0A147()
@@ -77,6 +82,7 @@ Partial Module idMainExchangeLayers
         oNewLayer.color = CType(12, AcColor)
         oNewLayer.Linetype = "CONTINUOUS"
         oNewLayer.LayerOn = True
+        oNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = oNewLayer
     End Sub
     Public Sub idXLayer0A148()
@@ -88,6 +94,7 @@ Partial Module idMainExchangeLayers
         oNewLayer.color = CType(12, AcColor)
         oNewLayer.Linetype = "CONTINUOUS"
         oNewLayer.LayerOn = True
+        oNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = oNewLayer
     End Sub
     Public Sub idXLayer0A149()
@@ -99,6 +106,7 @@ Partial Module idMainExchangeLayers
         oNewLayer.color = CType(12, AcColor)
         oNewLayer.Linetype = "CONTINUOUS"
         oNewLayer.LayerOn = True
+        oNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = oNewLayer
     End Sub
     Public Sub idXLayer0A150()
@@ -110,6 +118,7 @@ Partial Module idMainExchangeLayers
         oNewLayer.color = CType(12, AcColor)
         oNewLayer.Linetype = "CONTINUOUS"
         oNewLayer.LayerOn = True
+        oNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = oNewLayer
     End Sub
     Public Sub idXLayer0A151()
@@ -121,6 +130,7 @@ Partial Module idMainExchangeLayers
         oNewLayer.color = CType(12, AcColor)
         oNewLayer.Linetype = "CONTINUOUS"
         oNewLayer.LayerOn = True
+        oNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = oNewLayer
     End Sub
     ''' <summary>
@@ -156,6 +166,7 @@ Partial Module idMainExchangeLayers
         ' step must come before this line.
         oNewLayer.Linetype = "DIVIDE2"
         oNewLayer.LayerOn = True
+        oNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = oNewLayer
     End Sub
     Public Sub idXLayer0A153()
@@ -167,6 +178,7 @@ Partial Module idMainExchangeLayers
         oNewLayer.color = CType(12, AcColor)
         oNewLayer.Linetype = "CONTINUOUS"
         oNewLayer.LayerOn = True
+        oNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = oNewLayer
     End Sub
     Public Sub idXLayer0A154()
@@ -178,6 +190,7 @@ Partial Module idMainExchangeLayers
         oNewLayer.color = CType(12, AcColor)
         oNewLayer.Linetype = "CONTINUOUS"
         oNewLayer.LayerOn = True
+        oNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = oNewLayer
     End Sub
     Public Sub idXLayer0A155()
@@ -189,6 +202,7 @@ Partial Module idMainExchangeLayers
         oNewLayer.color = CType(12, AcColor)
         oNewLayer.Linetype = "CONTINUOUS"
         oNewLayer.LayerOn = True
+        oNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = oNewLayer
     End Sub
     ''' <summary>
@@ -213,6 +227,7 @@ Partial Module idMainExchangeLayers
         oNewLayer.color = CType(12, AcColor)
         oNewLayer.Linetype = "CENTER"
         oNewLayer.LayerOn = True
+        oNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = oNewLayer
     End Sub
     Public Sub idXLayer0A157()
@@ -224,6 +239,7 @@ Partial Module idMainExchangeLayers
         oNewLayer.color = CType(12, AcColor)
         oNewLayer.Linetype = "CONTINUOUS"
         oNewLayer.LayerOn = True
+        oNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = oNewLayer
     End Sub
     Public Sub idXLayer0A158()
@@ -235,6 +251,7 @@ Partial Module idMainExchangeLayers
         oNewLayer.color = CType(12, AcColor)
         oNewLayer.Linetype = "CONTINUOUS"
         oNewLayer.LayerOn = True
+        oNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = oNewLayer
     End Sub
     ''' <summary>
@@ -259,6 +276,7 @@ Partial Module idMainExchangeLayers
         oNewLayer.color = CType(12, AcColor)
         oNewLayer.Linetype = "DIVIDE2"
         oNewLayer.LayerOn = True
+        oNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = oNewLayer
     End Sub
     Public Sub idXLayer0A160()
@@ -270,6 +288,7 @@ Partial Module idMainExchangeLayers
         oNewLayer.color = CType(12, AcColor)
         oNewLayer.Linetype = "CONTINUOUS"
         oNewLayer.LayerOn = True
+        oNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = oNewLayer
     End Sub
     Public Sub idXLayer0A169()
@@ -281,6 +300,7 @@ Partial Module idMainExchangeLayers
         oNewLayer.color = CType(12, AcColor)
         oNewLayer.Linetype = "CONTINUOUS"
         oNewLayer.LayerOn = True
+        oNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = oNewLayer
     End Sub
     ''' <summary>
@@ -305,6 +325,7 @@ Partial Module idMainExchangeLayers
         oNewLayer.color = CType(12, AcColor)
         oNewLayer.Linetype = "DIVIDE2"
         oNewLayer.LayerOn = True
+        oNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = oNewLayer
     End Sub
     Public Sub idXLayer0B1()
@@ -316,6 +337,7 @@ Partial Module idMainExchangeLayers
         oNewLayer.color = CType(12, AcColor)
         oNewLayer.Linetype = "CONTINUOUS"
         oNewLayer.LayerOn = True
+        oNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = oNewLayer
     End Sub
     ''' <summary>
@@ -340,6 +362,7 @@ Partial Module idMainExchangeLayers
         oNewLayer.color = CType(12, AcColor)
         oNewLayer.Linetype = "HIDDEN"
         oNewLayer.LayerOn = True
+        oNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = oNewLayer
     End Sub
     Public Sub idXLayer0B3()
@@ -351,6 +374,7 @@ Partial Module idMainExchangeLayers
         oNewLayer.color = CType(12, AcColor)
         oNewLayer.Linetype = "CONTINUOUS"
         oNewLayer.LayerOn = True
+        oNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = oNewLayer
     End Sub
 End Module

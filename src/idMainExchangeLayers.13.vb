@@ -36,6 +36,7 @@ Partial Module idMainExchangeLayers
         idXLayer.Linetype = "CONTINUOUS"            'Quotes
         ' This only turns the layer on and does not thaw or unlock it.
         idXLayer.LayerOn = True
+        idXLayer.Freeze = False
         ' Making the layer current comes last, so the objects drawn next land on it with the
         ' settings above.
         ThisDrawing.ActiveLayer = idXLayer
@@ -51,6 +52,7 @@ Partial Module idMainExchangeLayers
         idXLayer.color = 12
         idXLayer.Linetype = "CONTINUOUS"            'Quotes
         idXLayer.LayerOn = True
+        idXLayer.Freeze = False
         ThisDrawing.ActiveLayer = idXLayer
     End Sub
     '
@@ -64,6 +66,7 @@ Partial Module idMainExchangeLayers
         idXLayer.color = 12
         idXLayer.Linetype = "CONTINUOUS"            'Quotes
         idXLayer.LayerOn = True
+        idXLayer.Freeze = False
         ThisDrawing.ActiveLayer = idXLayer
     End Sub
     '
@@ -77,6 +80,7 @@ Partial Module idMainExchangeLayers
         idXLayer.color = 12
         idXLayer.Linetype = "CONTINUOUS"            'Quotes
         idXLayer.LayerOn = True
+        idXLayer.Freeze = False
         ThisDrawing.ActiveLayer = idXLayer
     End Sub
     '
@@ -90,6 +94,7 @@ Partial Module idMainExchangeLayers
         idXLayer.color = 12
         idXLayer.Linetype = "CONTINUOUS"            'Quotes
         idXLayer.LayerOn = True
+        idXLayer.Freeze = False
         ThisDrawing.ActiveLayer = idXLayer
     End Sub
     '
@@ -103,6 +108,7 @@ Partial Module idMainExchangeLayers
         idXLayer.color = 12
         idXLayer.Linetype = "CONTINUOUS"            'Quotes
         idXLayer.LayerOn = True
+        idXLayer.Freeze = False
         ThisDrawing.ActiveLayer = idXLayer
     End Sub
     '
@@ -116,6 +122,7 @@ Partial Module idMainExchangeLayers
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
        idXLayer.LayerOn = True
+       idXLayer.Freeze = False
        ThisDrawing.ActiveLayer = idXLayer
     End Sub
     '
@@ -129,6 +136,7 @@ Partial Module idMainExchangeLayers
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
        idXLayer.LayerOn = True
+       idXLayer.Freeze = False
        ThisDrawing.ActiveLayer = idXLayer
     End Sub
     '
@@ -142,6 +150,7 @@ Partial Module idMainExchangeLayers
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
        idXLayer.LayerOn = True
+       idXLayer.Freeze = False
        ThisDrawing.ActiveLayer = idXLayer
     End Sub
     '
@@ -155,6 +164,7 @@ Partial Module idMainExchangeLayers
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
        idXLayer.LayerOn = True
+       idXLayer.Freeze = False
        ThisDrawing.ActiveLayer = idXLayer
     End Sub
     '
@@ -168,6 +178,7 @@ Partial Module idMainExchangeLayers
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
        idXLayer.LayerOn = True
+       idXLayer.Freeze = False
        ThisDrawing.ActiveLayer = idXLayer
     End Sub
     '
@@ -181,6 +192,7 @@ Partial Module idMainExchangeLayers
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
        idXLayer.LayerOn = True
+       idXLayer.Freeze = False
        ThisDrawing.ActiveLayer = idXLayer
     End Sub
     '
@@ -194,6 +206,7 @@ Partial Module idMainExchangeLayers
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
        idXLayer.LayerOn = True
+       idXLayer.Freeze = False
        ThisDrawing.ActiveLayer = idXLayer
     End Sub
     '
@@ -207,6 +220,7 @@ Partial Module idMainExchangeLayers
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
        idXLayer.LayerOn = True
+       idXLayer.Freeze = False
        ThisDrawing.ActiveLayer = idXLayer
     End Sub
     '
@@ -220,6 +234,7 @@ Partial Module idMainExchangeLayers
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
        idXLayer.LayerOn = True
+       idXLayer.Freeze = False
        ThisDrawing.ActiveLayer = idXLayer
     End Sub
     '
@@ -233,6 +248,7 @@ Partial Module idMainExchangeLayers
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
        idXLayer.LayerOn = True
+       idXLayer.Freeze = False
        ThisDrawing.ActiveLayer = idXLayer
     End Sub
     '
@@ -246,6 +262,7 @@ Partial Module idMainExchangeLayers
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
        idXLayer.LayerOn = True
+       idXLayer.Freeze = False
        ThisDrawing.ActiveLayer = idXLayer
     End Sub
     '
@@ -259,6 +276,7 @@ Partial Module idMainExchangeLayers
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
        idXLayer.LayerOn = True
+       idXLayer.Freeze = False
        ThisDrawing.ActiveLayer = idXLayer
     End Sub
     '
@@ -272,6 +290,7 @@ Partial Module idMainExchangeLayers
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
        idXLayer.LayerOn = True
+       idXLayer.Freeze = False
        ThisDrawing.ActiveLayer = idXLayer
     End Sub
     '
@@ -305,6 +324,7 @@ Partial Module idMainExchangeLayers
        ' linetype it already had.
        idXLayer.Linetype = "HIDDEN"            'Quotes
        idXLayer.LayerOn = True
+       idXLayer.Freeze = False
        ThisDrawing.ActiveLayer = idXLayer
     End Sub
     '
@@ -318,6 +338,7 @@ Partial Module idMainExchangeLayers
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
        idXLayer.LayerOn = True
+       idXLayer.Freeze = False
        ThisDrawing.ActiveLayer = idXLayer
     End Sub
     '
@@ -331,6 +352,7 @@ Partial Module idMainExchangeLayers
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
        idXLayer.LayerOn = True
+       idXLayer.Freeze = False
        ThisDrawing.ActiveLayer = idXLayer
     End Sub
     '
@@ -344,6 +366,7 @@ Partial Module idMainExchangeLayers
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
        idXLayer.LayerOn = True
+       idXLayer.Freeze = False
        ThisDrawing.ActiveLayer = idXLayer
     End Sub
     '
@@ -357,6 +380,7 @@ Partial Module idMainExchangeLayers
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
        idXLayer.LayerOn = True
+       idXLayer.Freeze = False
        ThisDrawing.ActiveLayer = idXLayer
     End Sub
     '
@@ -370,6 +394,7 @@ Partial Module idMainExchangeLayers
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
        idXLayer.LayerOn = True
+       idXLayer.Freeze = False
        ThisDrawing.ActiveLayer = idXLayer
     End Sub
     '
@@ -383,6 +408,7 @@ Partial Module idMainExchangeLayers
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
        idXLayer.LayerOn = True
+       idXLayer.Freeze = False
        ThisDrawing.ActiveLayer = idXLayer
     End Sub
     '
@@ -396,6 +422,7 @@ Partial Module idMainExchangeLayers
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
        idXLayer.LayerOn = True
+       idXLayer.Freeze = False
        ThisDrawing.ActiveLayer = idXLayer
     End Sub
     '
@@ -409,6 +436,7 @@ Partial Module idMainExchangeLayers
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
        idXLayer.LayerOn = True
+       idXLayer.Freeze = False
        ThisDrawing.ActiveLayer = idXLayer
     End Sub
     '
@@ -422,6 +450,7 @@ Partial Module idMainExchangeLayers
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
        idXLayer.LayerOn = True
+       idXLayer.Freeze = False
        ThisDrawing.ActiveLayer = idXLayer
     End Sub
     '
@@ -435,6 +464,7 @@ Partial Module idMainExchangeLayers
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
        idXLayer.LayerOn = True
+       idXLayer.Freeze = False
        ThisDrawing.ActiveLayer = idXLayer
     End Sub
 End Module

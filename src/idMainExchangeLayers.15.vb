@@ -28,6 +28,7 @@ Partial Module idMainExchangeLayers
         ' Turning the layer on before making it current keeps new objects visible as they are
         ' drawn on it.
         layer.LayerOn = True
+        layer.Freeze = False
         ' The current layer applies to the whole drawing, so it stays in effect after this sub
         ' returns until something else changes it.
         ThisDrawing.ActiveLayer = layer
@@ -39,6 +40,7 @@ Partial Module idMainExchangeLayers
         layer.color = acRed
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
     Sub idXLayerA18()
@@ -48,6 +50,7 @@ Partial Module idMainExchangeLayers
         layer.color = acRed
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
     Sub idXLayerA14()
@@ -57,6 +60,7 @@ Partial Module idMainExchangeLayers
         layer.color = acRed
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
     Sub idXLayerA15()
@@ -66,6 +70,7 @@ Partial Module idMainExchangeLayers
         layer.color = acRed
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
     Sub idXLayerA16()
@@ -75,6 +80,7 @@ Partial Module idMainExchangeLayers
         layer.color = acRed
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
     Sub idXLayerA19()
@@ -84,6 +90,7 @@ Partial Module idMainExchangeLayers
         layer.color = acRed
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
     Sub idXLayerA17()
@@ -93,6 +100,7 @@ Partial Module idMainExchangeLayers
         layer.color = acRed
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
     Sub idXLayerA22()
@@ -102,6 +110,7 @@ Partial Module idMainExchangeLayers
         layer.color = acRed
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
     Sub idXLayerA23()
@@ -111,6 +120,7 @@ Partial Module idMainExchangeLayers
         layer.color = acRed
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
     Sub idXLayerA24()
@@ -120,6 +130,7 @@ Partial Module idMainExchangeLayers
         layer.color = acRed
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
     Sub idXLayerA25()
@@ -129,6 +140,7 @@ Partial Module idMainExchangeLayers
         layer.color = acRed
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
     Sub idXLayerA26()
@@ -138,6 +150,7 @@ Partial Module idMainExchangeLayers
         layer.color = acRed
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
     Sub idXLayerA27()
@@ -147,6 +160,7 @@ Partial Module idMainExchangeLayers
         layer.color = acRed
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
     Sub idXLayerA28()
@@ -156,6 +170,7 @@ Partial Module idMainExchangeLayers
         layer.color = acRed
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
     Sub idXLayerA29()
@@ -165,6 +180,7 @@ Partial Module idMainExchangeLayers
         layer.color = acRed
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
     Sub idXLayerA30()
@@ -174,6 +190,7 @@ Partial Module idMainExchangeLayers
         layer.color = acRed
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
     Sub idXLayerA31()
@@ -183,6 +200,7 @@ Partial Module idMainExchangeLayers
         layer.color = acRed
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
     Sub idXLayerA32()
@@ -192,6 +210,7 @@ Partial Module idMainExchangeLayers
         layer.color = acRed
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
     Sub idXLayerA33()
@@ -201,6 +220,7 @@ Partial Module idMainExchangeLayers
         layer.color = acRed
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
     Sub idXLayerA34()
@@ -210,6 +230,7 @@ Partial Module idMainExchangeLayers
         layer.color = acRed
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
     Sub idXLayerA35()
@@ -219,6 +240,7 @@ Partial Module idMainExchangeLayers
         layer.color = acRed
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
     Sub idXLayerA36()
@@ -228,6 +250,7 @@ Partial Module idMainExchangeLayers
         layer.color = acRed
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
     Sub idXLayerA37()
@@ -237,6 +260,7 @@ Partial Module idMainExchangeLayers
         layer.color = acRed
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
     Sub idXLayerA38()
@@ -246,6 +270,7 @@ Partial Module idMainExchangeLayers
         layer.color = acRed
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
     Sub idXLayerA39()
@@ -255,6 +280,7 @@ Partial Module idMainExchangeLayers
         layer.color = acRed
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
     ''' <summary>
@@ -282,6 +308,7 @@ Partial Module idMainExchangeLayers
         ' This assignment succeeds only when HIDDEN was found by the loop or loaded just above.
         layer.Linetype = "HIDDEN"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
     Sub idXLayerA41()
@@ -291,6 +318,7 @@ Partial Module idMainExchangeLayers
         layer.color = acRed
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
     Sub idXLayerA42()
@@ -300,6 +328,7 @@ Partial Module idMainExchangeLayers
         layer.color = acRed
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
 
@@ -313,6 +342,7 @@ Partial Module idMainExchangeLayers
         layer.color = acRed
         layer.Linetype = "CONTINUOUS"
         layer.LayerOn = True
+        layer.Freeze = False
         ThisDrawing.ActiveLayer = layer
     End Sub
 End Module

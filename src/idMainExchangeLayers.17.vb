@@ -43,6 +43,7 @@ Partial Module idMainExchangeLayers
         newLayer.color = 8
         newLayer.Linetype = "CENTER"
         newLayer.LayerOn = True
+        newLayer.Freeze = False
         ' Only this second layer becomes current. The first layer is left on but not active.
         ThisDrawing.ActiveLayer = newLayer
     End Sub
@@ -71,6 +72,7 @@ Partial Module idMainExchangeLayers
         ' layer's previous line type.
         newLayer.Linetype = "HIDDEN"
         newLayer.LayerOn = True
+        newLayer.Freeze = False
         ' Setting the new layer current is last, so its colour and line type are already in place
         ' when drawing starts on it.
         ThisDrawing.ActiveLayer = newLayer
@@ -94,6 +96,7 @@ Partial Module idMainExchangeLayers
         newLayer.color = Common.AcColor.acRed
         newLayer.Linetype = "HIDDEN"
         newLayer.LayerOn = True
+        newLayer.Freeze = False
         ThisDrawing.ActiveLayer = newLayer
     End Sub
     ''' <summary>
@@ -108,6 +111,7 @@ Partial Module idMainExchangeLayers
         nLayer.color = Common.AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
     End Sub
     Public Sub idXLayerA63()
@@ -119,6 +123,7 @@ Partial Module idMainExchangeLayers
         nLayer.color = Common.AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
     End Sub
     Public Sub idXLayerA64()
@@ -140,6 +145,7 @@ Partial Module idMainExchangeLayers
         newLayer.color = Common.AcColor.acRed
         newLayer.Linetype = "HIDDEN"
         newLayer.LayerOn = True
+        newLayer.Freeze = False
         ThisDrawing.ActiveLayer = newLayer
     End Sub
     Public Sub idXLayerA65()
@@ -161,6 +167,7 @@ Partial Module idMainExchangeLayers
         newLayer.color = Common.AcColor.acRed
         newLayer.Linetype = "HIDDEN"
         newLayer.LayerOn = True
+        newLayer.Freeze = False
         ThisDrawing.ActiveLayer = newLayer
     End Sub
     ''' <summary>
@@ -177,6 +184,7 @@ Partial Module idMainExchangeLayers
         nLayer.color = Common.AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
     End Sub
     Public Sub idXLayerA67()
@@ -188,6 +196,7 @@ Partial Module idMainExchangeLayers
         nLayer.color = Common.AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
     End Sub
     Public Sub idXLayerA68()
@@ -199,6 +208,7 @@ Partial Module idMainExchangeLayers
         nLayer.color = Common.AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
     End Sub
     Public Sub idXLayerA69()
@@ -210,6 +220,7 @@ Partial Module idMainExchangeLayers
         nLayer.color = Common.AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
     End Sub
     Public Sub idXLayerA70()
@@ -221,6 +232,7 @@ Partial Module idMainExchangeLayers
         nLayer.color = Common.AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
     End Sub
     Public Sub idXLayerA71()
@@ -232,6 +244,7 @@ Partial Module idMainExchangeLayers
         nLayer.color = Common.AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
     End Sub
     Public Sub idXLayerA72()
@@ -243,6 +256,7 @@ Partial Module idMainExchangeLayers
         nLayer.color = Common.AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
     End Sub
     Public Sub idXLayerA73()
@@ -254,6 +268,7 @@ Partial Module idMainExchangeLayers
         nLayer.color = Common.AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
     End Sub
     Public Sub idXLayerA74()
@@ -265,6 +280,7 @@ Partial Module idMainExchangeLayers
         nLayer.color = Common.AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
     End Sub
     Public Sub idXLayerA75()
@@ -276,6 +292,7 @@ Partial Module idMainExchangeLayers
         nLayer.color = Common.AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
     End Sub
     Public Sub idXLayerA76()
@@ -287,6 +304,7 @@ Partial Module idMainExchangeLayers
         nLayer.color = Common.AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
     End Sub
     Public Sub idXLayerA77()
@@ -298,6 +316,7 @@ Partial Module idMainExchangeLayers
         nLayer.color = Common.AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
     End Sub
     Public Sub idXLayerA78()
@@ -309,6 +328,7 @@ Partial Module idMainExchangeLayers
         nLayer.color = Common.AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
     End Sub
     Public Sub idXLayerA79()
@@ -320,6 +340,7 @@ Partial Module idMainExchangeLayers
         nLayer.color = Common.AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
     End Sub
     Public Sub idXLayerA80()
@@ -331,6 +352,7 @@ Partial Module idMainExchangeLayers
         nLayer.color = Common.AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
     End Sub
     Public Sub idXLayerA81()
@@ -342,6 +364,7 @@ Partial Module idMainExchangeLayers
         nLayer.color = Common.AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
     End Sub
     Public Sub idXLayerA82()
@@ -353,6 +376,7 @@ Partial Module idMainExchangeLayers
         nLayer.color = Common.AcColor.acRed
         nLayer.Linetype = "CONTINUOUS"
         nLayer.LayerOn = True
+        nLayer.Freeze = False
         ThisDrawing.ActiveLayer = nLayer
     End Sub
 End Module

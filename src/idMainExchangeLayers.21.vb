@@ -21,6 +21,7 @@ Partial Module idMainExchangeLayers
         ' A reused layer may have been turned off. Turning it on keeps new objects visible once
         ' the layer is current.
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ' A frozen layer cannot become current, and LayerOn does not thaw it. In that case the
         ' previous current layer stays active and no message is shown.
         ThisDrawing.ActiveLayer = Mylayer
@@ -33,6 +34,7 @@ Partial Module idMainExchangeLayers
         Mylayer.color = AcColor.acRed
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
     End Sub
     ''' <summary>
@@ -63,6 +65,7 @@ Partial Module idMainExchangeLayers
         ' not contain fails.
         MyNewLayer.Linetype = "DIVIDE2"
         MyNewLayer.LayerOn = True
+        MyNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyNewLayer
     End Sub
     Public Sub idXLayerA160()
@@ -73,6 +76,7 @@ Partial Module idMainExchangeLayers
         Mylayer.color = AcColor.acRed
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
     End Sub
     Public Sub idXLayerA169()
@@ -83,6 +87,7 @@ Partial Module idMainExchangeLayers
         Mylayer.color = AcColor.acRed
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
     End Sub
     ''' <summary>
@@ -104,6 +109,7 @@ Partial Module idMainExchangeLayers
         MyNewLayer.color = AcColor.acRed
         MyNewLayer.Linetype = "DIVIDE2"
         MyNewLayer.LayerOn = True
+        MyNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyNewLayer
     End Sub
     Public Sub idXLayerB1()
@@ -114,6 +120,7 @@ Partial Module idMainExchangeLayers
         Mylayer.color = AcColor.acRed
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
     End Sub
     ''' <summary>
@@ -134,6 +141,7 @@ Partial Module idMainExchangeLayers
         MyNewLayer.color = AcColor.acRed
         MyNewLayer.Linetype = "HIDDEN"
         MyNewLayer.LayerOn = True
+        MyNewLayer.Freeze = False
         ThisDrawing.ActiveLayer = MyNewLayer
     End Sub
     Public Sub idXLayerB3()
@@ -144,6 +152,7 @@ Partial Module idMainExchangeLayers
         Mylayer.color = AcColor.acRed
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
     End Sub
     Public Sub idXLayerB4()
@@ -154,6 +163,7 @@ Partial Module idMainExchangeLayers
         Mylayer.color = AcColor.acRed
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
     End Sub
     Public Sub idXLayerB5()
@@ -164,6 +174,7 @@ Partial Module idMainExchangeLayers
         Mylayer.color = AcColor.acRed
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
     End Sub
     Public Sub idXLayerB6()
@@ -174,6 +185,7 @@ Partial Module idMainExchangeLayers
         Mylayer.color = AcColor.acRed
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
     End Sub
     Public Sub idXLayerB7()
@@ -184,6 +196,7 @@ Partial Module idMainExchangeLayers
         Mylayer.color = AcColor.acRed
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
     End Sub
     Public Sub idXLayerB8()
@@ -194,6 +207,7 @@ Partial Module idMainExchangeLayers
         Mylayer.color = AcColor.acRed
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
     End Sub
     Public Sub idXLayerB9()
@@ -204,6 +218,7 @@ Partial Module idMainExchangeLayers
         Mylayer.color = AcColor.acRed
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
     End Sub
     Public Sub idXLayerB10()
@@ -214,6 +229,7 @@ Partial Module idMainExchangeLayers
         Mylayer.color = AcColor.acRed
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
     End Sub
     Public Sub idXLayerB11()
@@ -224,6 +240,7 @@ Partial Module idMainExchangeLayers
         Mylayer.color = AcColor.acRed
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
     End Sub
     Public Sub idXLayerB12()
@@ -234,6 +251,7 @@ Partial Module idMainExchangeLayers
         Mylayer.color = AcColor.acRed
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
     End Sub
     Public Sub idXLayerB13()
@@ -244,6 +262,7 @@ Partial Module idMainExchangeLayers
         Mylayer.color = AcColor.acRed
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
     End Sub
     Public Sub idXLayerB14()
@@ -254,6 +273,7 @@ Partial Module idMainExchangeLayers
         Mylayer.color = AcColor.acRed
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
     End Sub
     Public Sub idXLayerB15()
@@ -264,6 +284,7 @@ Partial Module idMainExchangeLayers
         Mylayer.color = AcColor.acRed
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
     End Sub
     Public Sub idXLayerB16()
@@ -274,6 +295,7 @@ Partial Module idMainExchangeLayers
         Mylayer.color = AcColor.acRed
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
     End Sub
     Public Sub idXLayerB17()
@@ -284,6 +306,7 @@ Partial Module idMainExchangeLayers
         Mylayer.color = AcColor.acRed
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
     End Sub
     Public Sub idXLayerB18()
@@ -294,6 +317,7 @@ Partial Module idMainExchangeLayers
         Mylayer.color = AcColor.acRed
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
     End Sub
     Public Sub idXLayerB19()
@@ -304,6 +328,7 @@ Partial Module idMainExchangeLayers
         Mylayer.color = AcColor.acRed
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
     End Sub
     Public Sub idXLayerB20()
@@ -314,6 +339,7 @@ Partial Module idMainExchangeLayers
         Mylayer.color = AcColor.acRed
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
     End Sub
     Public Sub idXLayerB21()
@@ -324,6 +350,7 @@ Partial Module idMainExchangeLayers
         Mylayer.color = AcColor.acRed
         Mylayer.Linetype = "CONTINUOUS"
         Mylayer.LayerOn = True
+        Mylayer.Freeze = False
         ThisDrawing.ActiveLayer = Mylayer
     End Sub
 End Module

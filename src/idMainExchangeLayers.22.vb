@@ -20,6 +20,7 @@ Partial Module idMainExchangeLayers
         s.color = 1
         s.Linetype = "CONTINUOUS"
         s.LayerOn = True
+        s.Freeze = False
         ' The layer is made current only after its properties are set, so the user draws on it
         ' right away.
         ThisDrawing.ActiveLayer = s
@@ -44,6 +45,7 @@ Partial Module idMainExchangeLayers
         alayer.color = 1
         alayer.Linetype = "HIDDEN"
         alayer.LayerOn = True
+        alayer.Freeze = False
         ThisDrawing.ActiveLayer = alayer
     End Sub
 
@@ -55,6 +57,7 @@ Partial Module idMainExchangeLayers
         s.color = 1
         s.Linetype = "CONTINUOUS"
         s.LayerOn = True
+        s.Freeze = False
         ThisDrawing.ActiveLayer = s
     End Sub
     '圖層B_天花電力設備
@@ -65,6 +68,7 @@ Partial Module idMainExchangeLayers
         s.color = 1
         s.Linetype = "CONTINUOUS"
         s.LayerOn = True
+        s.Freeze = False
         ThisDrawing.ActiveLayer = s
     End Sub
     '圖層B_天花給水設備
@@ -75,6 +79,7 @@ Partial Module idMainExchangeLayers
         s.color = 1
         s.Linetype = "CONTINUOUS"
         s.LayerOn = True
+        s.Freeze = False
         ThisDrawing.ActiveLayer = s
     End Sub
     '圖層B_天花空調設備
@@ -85,6 +90,7 @@ Partial Module idMainExchangeLayers
         s.color = 1
         s.Linetype = "CONTINUOUS"
         s.LayerOn = True
+        s.Freeze = False
         ThisDrawing.ActiveLayer = s
     End Sub
     '圖層B_天花消防設備
@@ -95,6 +101,7 @@ Partial Module idMainExchangeLayers
         s.color = 1
         s.Linetype = "CONTINUOUS"
         s.LayerOn = True
+        s.Freeze = False
         ThisDrawing.ActiveLayer = s
     End Sub
     '圖層B_天花資訊設備
@@ -105,6 +112,7 @@ Partial Module idMainExchangeLayers
         s.color = 1
         s.Linetype = "CONTINUOUS"
         s.LayerOn = True
+        s.Freeze = False
         ThisDrawing.ActiveLayer = s
     End Sub
     '圖層B_天花保全設備
@@ -115,6 +123,7 @@ Partial Module idMainExchangeLayers
         s.color = 1
         s.Linetype = "CONTINUOUS"
         s.LayerOn = True
+        s.Freeze = False
         ThisDrawing.ActiveLayer = s
     End Sub
     '圖層B_天花視聽設備
@@ -125,6 +134,7 @@ Partial Module idMainExchangeLayers
         s.color = 1
         s.Linetype = "CONTINUOUS"
         s.LayerOn = True
+        s.Freeze = False
         ThisDrawing.ActiveLayer = s
     End Sub
     '圖層B_天花指標設備
@@ -135,6 +145,7 @@ Partial Module idMainExchangeLayers
         s.color = 1
         s.Linetype = "CONTINUOUS"
         s.LayerOn = True
+        s.Freeze = False
         ThisDrawing.ActiveLayer = s
     End Sub
     '圖層B_天花招牌設備
@@ -145,6 +156,7 @@ Partial Module idMainExchangeLayers
         s.color = 1
         s.Linetype = "CONTINUOUS"
         s.LayerOn = True
+        s.Freeze = False
         ThisDrawing.ActiveLayer = s
     End Sub
     '圖層B_中心線
@@ -166,6 +178,7 @@ Partial Module idMainExchangeLayers
         alayer.color = 1
         alayer.Linetype = "CENTER"
         alayer.LayerOn = True
+        alayer.Freeze = False
         ThisDrawing.ActiveLayer = alayer
     End Sub
     '圖層B_標註尺寸
@@ -176,6 +189,7 @@ Partial Module idMainExchangeLayers
         s.color = 1
         s.Linetype = "CONTINUOUS"
         s.LayerOn = True
+        s.Freeze = False
         ThisDrawing.ActiveLayer = s
     End Sub
     '圖層B_文字說明
@@ -186,6 +200,7 @@ Partial Module idMainExchangeLayers
         s.color = 1
         s.Linetype = "CONTINUOUS"
         s.LayerOn = True
+        s.Freeze = False
         ThisDrawing.ActiveLayer = s
     End Sub
     '圖層B_詳大樣框
@@ -205,6 +220,7 @@ Partial Module idMainExchangeLayers
         alayer.color = 1
         alayer.Linetype = "DIVIDE2"
         alayer.LayerOn = True
+        alayer.Freeze = False
         ThisDrawing.ActiveLayer = alayer
     End Sub
     '圖層B_圖例說明
@@ -215,6 +231,7 @@ Partial Module idMainExchangeLayers
         s.color = 1
         s.Linetype = "CONTINUOUS"
         s.LayerOn = True
+        s.Freeze = False
         ThisDrawing.ActiveLayer = s
     End Sub
     ''' <summary>

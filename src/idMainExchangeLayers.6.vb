@@ -34,6 +34,7 @@ Partial Module idMainExchangeLayers
         ' This only turns the layer on. It does not thaw or unlock it, and making a frozen layer
         ' current fails below and is skipped.
         LayerTmp.LayerOn = True  '設定Layer on
+        LayerTmp.Freeze = False
         ' This is kept last so new objects go onto a layer whose colour and linetype are already
         ' set.
         ThisDrawing.ActiveLayer = LayerTmp
@@ -47,6 +48,7 @@ Partial Module idMainExchangeLayers
         LayerTmp.Color = 12 '色彩
         LayerTmp.Linetype = "CONTINUOUS" '線形
         LayerTmp.LayerOn = True  '設定Layer on
+        LayerTmp.Freeze = False
         ThisDrawing.ActiveLayer = LayerTmp
     End Sub
 
@@ -58,6 +60,7 @@ Partial Module idMainExchangeLayers
         LayerTmp.Color = 12 '色彩
         LayerTmp.Linetype = "CONTINUOUS" '線形
         LayerTmp.LayerOn = True  '設定Layer on
+        LayerTmp.Freeze = False
         ThisDrawing.ActiveLayer = LayerTmp
     End Sub
 
@@ -69,6 +72,7 @@ Partial Module idMainExchangeLayers
         LayerTmp.Color = 12 '色彩
         LayerTmp.Linetype = "CONTINUOUS" '線形
         LayerTmp.LayerOn = True  '設定Layer on
+        LayerTmp.Freeze = False
         ThisDrawing.ActiveLayer = LayerTmp
     End Sub
 
@@ -80,6 +84,7 @@ Partial Module idMainExchangeLayers
         LayerTmp.Color = 12 '色彩
         LayerTmp.Linetype = "CONTINUOUS" '線形
         LayerTmp.LayerOn = True  '設定Layer on
+        LayerTmp.Freeze = False
         ThisDrawing.ActiveLayer = LayerTmp
     End Sub
 
@@ -91,6 +96,7 @@ Partial Module idMainExchangeLayers
         LayerTmp.Color = 12 '色彩
         LayerTmp.Linetype = "CONTINUOUS" '線形
         LayerTmp.LayerOn = True  '設定Layer on
+        LayerTmp.Freeze = False
         ThisDrawing.ActiveLayer = LayerTmp
     End Sub
 
@@ -102,6 +108,7 @@ Partial Module idMainExchangeLayers
         LayerTmp.Color = 12 '色彩
         LayerTmp.Linetype = "CONTINUOUS" '線形
         LayerTmp.LayerOn = True  '設定Layer on
+        LayerTmp.Freeze = False
         ThisDrawing.ActiveLayer = LayerTmp
     End Sub
 
@@ -113,6 +120,7 @@ Partial Module idMainExchangeLayers
         LayerTmp.Color = 12 '色彩
         LayerTmp.Linetype = "CONTINUOUS" '線形
         LayerTmp.LayerOn = True  '設定Layer on
+        LayerTmp.Freeze = False
         ThisDrawing.ActiveLayer = LayerTmp
     End Sub
 
@@ -124,6 +132,7 @@ Partial Module idMainExchangeLayers
         LayerTmp.Color = 12 '色彩
         LayerTmp.Linetype = "CONTINUOUS" '線形
         LayerTmp.LayerOn = True  '設定Layer on
+        LayerTmp.Freeze = False
         ThisDrawing.ActiveLayer = LayerTmp
     End Sub
 
@@ -135,6 +144,7 @@ Partial Module idMainExchangeLayers
         LayerTmp.Color = 12 '色彩
         LayerTmp.Linetype = "CONTINUOUS" '線形
         LayerTmp.LayerOn = True  '設定Layer on
+        LayerTmp.Freeze = False
         ThisDrawing.ActiveLayer = LayerTmp
     End Sub
 
@@ -146,6 +156,7 @@ Partial Module idMainExchangeLayers
         LayerTmp.Color = 12 '色彩
         LayerTmp.Linetype = "CONTINUOUS" '線形
         LayerTmp.LayerOn = True  '設定Layer on
+        LayerTmp.Freeze = False
         ThisDrawing.ActiveLayer = LayerTmp
     End Sub
 
@@ -157,6 +168,7 @@ Partial Module idMainExchangeLayers
         LayerTmp.Color = 12 '色彩
         LayerTmp.Linetype = "CONTINUOUS" '線形
         LayerTmp.LayerOn = True  '設定Layer on
+        LayerTmp.Freeze = False
         ThisDrawing.ActiveLayer = LayerTmp
     End Sub
 
@@ -168,6 +180,7 @@ Partial Module idMainExchangeLayers
         LayerTmp.Color = 12 '色彩
         LayerTmp.Linetype = "CONTINUOUS" '線形
         LayerTmp.LayerOn = True  '設定Layer on
+        LayerTmp.Freeze = False
         ThisDrawing.ActiveLayer = LayerTmp
     End Sub
 
@@ -203,6 +216,7 @@ Partial Module idMainExchangeLayers
         ' check-and-load step above.
         LayerTmp.Linetype = "HIDDEN" '線形
         LayerTmp.LayerOn = True  '設定Layer on
+        LayerTmp.Freeze = False
         ThisDrawing.ActiveLayer = LayerTmp
     End Sub
 
@@ -230,6 +244,7 @@ Partial Module idMainExchangeLayers
         LayerTmp.Color = 12 '色彩
         LayerTmp.Linetype = "HIDDEN" '線形
         LayerTmp.LayerOn = True  '設定Layer on
+        LayerTmp.Freeze = False
         ThisDrawing.ActiveLayer = LayerTmp
     End Sub
 
@@ -241,6 +256,7 @@ Partial Module idMainExchangeLayers
         LayerTmp.Color = 12 '色彩
         LayerTmp.Linetype = "CONTINUOUS" '線形
         LayerTmp.LayerOn = True  '設定Layer on
+        LayerTmp.Freeze = False
         ThisDrawing.ActiveLayer = LayerTmp
     End Sub
 
@@ -252,6 +268,7 @@ Partial Module idMainExchangeLayers
         LayerTmp.Color = 12 '色彩
         LayerTmp.Linetype = "CONTINUOUS" '線形
         LayerTmp.LayerOn = True  '設定Layer on
+        LayerTmp.Freeze = False
         ThisDrawing.ActiveLayer = LayerTmp
     End Sub
 
@@ -263,6 +280,7 @@ Partial Module idMainExchangeLayers
         LayerTmp.Color = 12 '色彩
         LayerTmp.Linetype = "CONTINUOUS" '線形
         LayerTmp.LayerOn = True  '設定Layer on
+        LayerTmp.Freeze = False
         ThisDrawing.ActiveLayer = LayerTmp
     End Sub
 
@@ -274,6 +292,7 @@ Partial Module idMainExchangeLayers
         LayerTmp.Color = 12 '色彩
         LayerTmp.Linetype = "CONTINUOUS" '線形
         LayerTmp.LayerOn = True  '設定Layer on
+        LayerTmp.Freeze = False
         ThisDrawing.ActiveLayer = LayerTmp
     End Sub
 
@@ -285,6 +304,7 @@ Partial Module idMainExchangeLayers
         LayerTmp.Color = 12 '色彩
         LayerTmp.Linetype = "CONTINUOUS" '線形
         LayerTmp.LayerOn = True  '設定Layer on
+        LayerTmp.Freeze = False
         ThisDrawing.ActiveLayer = LayerTmp
     End Sub
 
@@ -296,6 +316,7 @@ Partial Module idMainExchangeLayers
         LayerTmp.Color = 12 '色彩
         LayerTmp.Linetype = "CONTINUOUS" '線形
         LayerTmp.LayerOn = True  '設定Layer on
+        LayerTmp.Freeze = False
         ThisDrawing.ActiveLayer = LayerTmp
     End Sub
 
@@ -307,6 +328,7 @@ Partial Module idMainExchangeLayers
         LayerTmp.Color = 12 '色彩
         LayerTmp.Linetype = "CONTINUOUS" '線形
         LayerTmp.LayerOn = True  '設定Layer on
+        LayerTmp.Freeze = False
         ThisDrawing.ActiveLayer = LayerTmp
     End Sub
 
@@ -318,6 +340,7 @@ Partial Module idMainExchangeLayers
         LayerTmp.Color = 12 '色彩
         LayerTmp.Linetype = "CONTINUOUS" '線形
         LayerTmp.LayerOn = True  '設定Layer on
+        LayerTmp.Freeze = False
         ThisDrawing.ActiveLayer = LayerTmp
     End Sub
 
@@ -329,6 +352,7 @@ Partial Module idMainExchangeLayers
         LayerTmp.Color = 12 '色彩
         LayerTmp.Linetype = "CONTINUOUS" '線形
         LayerTmp.LayerOn = True  '設定Layer on
+        LayerTmp.Freeze = False
         ThisDrawing.ActiveLayer = LayerTmp
     End Sub
 
@@ -340,6 +364,7 @@ Partial Module idMainExchangeLayers
         LayerTmp.Color = 12 '色彩
         LayerTmp.Linetype = "CONTINUOUS" '線形
         LayerTmp.LayerOn = True  '設定Layer on
+        LayerTmp.Freeze = False
         ThisDrawing.ActiveLayer = LayerTmp
     End Sub
 
@@ -351,6 +376,7 @@ Partial Module idMainExchangeLayers
         LayerTmp.Color = 12 '色彩
         LayerTmp.Linetype = "CONTINUOUS" '線形
         LayerTmp.LayerOn = True  '設定Layer on
+        LayerTmp.Freeze = False
         ThisDrawing.ActiveLayer = LayerTmp
     End Sub
 
@@ -362,6 +388,7 @@ Partial Module idMainExchangeLayers
         LayerTmp.Color = 12 '色彩
         LayerTmp.Linetype = "CONTINUOUS" '線形
         LayerTmp.LayerOn = True  '設定Layer on
+        LayerTmp.Freeze = False
         ThisDrawing.ActiveLayer = LayerTmp
     End Sub
 
@@ -373,6 +400,7 @@ Partial Module idMainExchangeLayers
         LayerTmp.Color = 12 '色彩
         LayerTmp.Linetype = "CONTINUOUS" '線形
         LayerTmp.LayerOn = True  '設定Layer on
+        LayerTmp.Freeze = False
         ThisDrawing.ActiveLayer = LayerTmp
     End Sub
 

@@ -28,6 +28,7 @@ Partial Module idMainExchangeLayers
         ' This only turns the layer on. It does not thaw it, and a frozen layer cannot be made
         ' current, so in that case the switch below is skipped by Resume Next.
         Layer40.LayerOn = True
+        Layer40.Freeze = False
         ' Done last, after the layer is on, so new objects go onto a visible layer.
         ThisDrawing.ActiveLayer = Layer40
 
@@ -44,6 +45,7 @@ Partial Module idMainExchangeLayers
         Layer40.Color = 12
         Layer40.Linetype = "CONTINUOUS"
         Layer40.LayerOn = True
+        Layer40.Freeze = False
         ThisDrawing.ActiveLayer = Layer40
 
     End Sub
@@ -59,6 +61,7 @@ Partial Module idMainExchangeLayers
         Layer40.Color = 12
         Layer40.Linetype = "CONTINUOUS"
         Layer40.LayerOn = True
+        Layer40.Freeze = False
         ThisDrawing.ActiveLayer = Layer40
 
     End Sub
@@ -74,6 +77,7 @@ Partial Module idMainExchangeLayers
         Layer40.Color = 12
         Layer40.Linetype = "CONTINUOUS"
         Layer40.LayerOn = True
+        Layer40.Freeze = False
         ThisDrawing.ActiveLayer = Layer40
 
     End Sub
@@ -89,6 +93,7 @@ Partial Module idMainExchangeLayers
         Layer40.Color = 12
         Layer40.Linetype = "CONTINUOUS"
         Layer40.LayerOn = True
+        Layer40.Freeze = False
         ThisDrawing.ActiveLayer = Layer40
 
     End Sub
@@ -104,6 +109,7 @@ Partial Module idMainExchangeLayers
         Layer40.Color = 12
         Layer40.Linetype = "CONTINUOUS"
         Layer40.LayerOn = True
+        Layer40.Freeze = False
         ThisDrawing.ActiveLayer = Layer40
 
     End Sub
@@ -119,6 +125,7 @@ Partial Module idMainExchangeLayers
         Layer40.Color = 12
         Layer40.Linetype = "CONTINUOUS"
         Layer40.LayerOn = True
+        Layer40.Freeze = False
         ThisDrawing.ActiveLayer = Layer40
 
     End Sub
@@ -134,6 +141,7 @@ Partial Module idMainExchangeLayers
         Layer40.Color = 12
         Layer40.Linetype = "CONTINUOUS"
         Layer40.LayerOn = True
+        Layer40.Freeze = False
         ThisDrawing.ActiveLayer = Layer40
 
     End Sub
@@ -149,6 +157,7 @@ Partial Module idMainExchangeLayers
         Layer40.Color = 12
         Layer40.Linetype = "CONTINUOUS"
         Layer40.LayerOn = True
+        Layer40.Freeze = False
         ThisDrawing.ActiveLayer = Layer40
 
     End Sub
@@ -164,6 +173,7 @@ Partial Module idMainExchangeLayers
         Layer40.Color = 12
         Layer40.Linetype = "CONTINUOUS"
         Layer40.LayerOn = True
+        Layer40.Freeze = False
         ThisDrawing.ActiveLayer = Layer40
 
     End Sub
@@ -179,6 +189,7 @@ Partial Module idMainExchangeLayers
         Layer40.Color = 12
         Layer40.Linetype = "CONTINUOUS"
         Layer40.LayerOn = True
+        Layer40.Freeze = False
         ThisDrawing.ActiveLayer = Layer40
 
     End Sub
@@ -194,6 +205,7 @@ Partial Module idMainExchangeLayers
         Layer40.Color = 12
         Layer40.Linetype = "CONTINUOUS"
         Layer40.LayerOn = True
+        Layer40.Freeze = False
         ThisDrawing.ActiveLayer = Layer40
 
     End Sub
@@ -209,6 +221,7 @@ Partial Module idMainExchangeLayers
         Layer40.Color = 12
         Layer40.Linetype = "CONTINUOUS"
         Layer40.LayerOn = True
+        Layer40.Freeze = False
         ThisDrawing.ActiveLayer = Layer40
 
     End Sub
@@ -250,6 +263,7 @@ Partial Module idMainExchangeLayers
         ' Valid only after HIDDEN has been found or loaded above; otherwise this line is skipped.
         Layer40.Linetype = "HIDDEN"
         Layer40.LayerOn = True
+        Layer40.Freeze = False
         ThisDrawing.ActiveLayer = Layer40
 
     End Sub
@@ -265,6 +279,7 @@ Partial Module idMainExchangeLayers
         Layer40.Color = 12
         Layer40.Linetype = "CONTINUOUS"
         Layer40.LayerOn = True
+        Layer40.Freeze = False
         ThisDrawing.ActiveLayer = Layer40
 
     End Sub
@@ -280,6 +295,7 @@ Partial Module idMainExchangeLayers
         Layer40.Color = 12
         Layer40.Linetype = "CONTINUOUS"
         Layer40.LayerOn = True
+        Layer40.Freeze = False
         ThisDrawing.ActiveLayer = Layer40
 
     End Sub
@@ -295,6 +311,7 @@ Partial Module idMainExchangeLayers
         Layer40.Color = 12
         Layer40.Linetype = "CONTINUOUS"
         Layer40.LayerOn = True
+        Layer40.Freeze = False
         ThisDrawing.ActiveLayer = Layer40
 
     End Sub
@@ -310,6 +327,7 @@ Partial Module idMainExchangeLayers
         Layer40.Color = 12
         Layer40.Linetype = "CONTINUOUS"
         Layer40.LayerOn = True
+        Layer40.Freeze = False
         ThisDrawing.ActiveLayer = Layer40
 
     End Sub
@@ -325,6 +343,7 @@ Partial Module idMainExchangeLayers
         Layer40.Color = 12
         Layer40.Linetype = "CONTINUOUS"
         Layer40.LayerOn = True
+        Layer40.Freeze = False
         ThisDrawing.ActiveLayer = Layer40
 
     End Sub
@@ -340,6 +359,7 @@ Partial Module idMainExchangeLayers
         Layer40.Color = 12
         Layer40.Linetype = "CONTINUOUS"
         Layer40.LayerOn = True
+        Layer40.Freeze = False
         ThisDrawing.ActiveLayer = Layer40
 
     End Sub
@@ -355,6 +375,7 @@ Partial Module idMainExchangeLayers
         Layer40.Color = 12
         Layer40.Linetype = "CONTINUOUS"
         Layer40.LayerOn = True
+        Layer40.Freeze = False
         ThisDrawing.ActiveLayer = Layer40
 
     End Sub
@@ -370,6 +391,7 @@ Partial Module idMainExchangeLayers
         Layer40.Color = 12
         Layer40.Linetype = "CONTINUOUS"
         Layer40.LayerOn = True
+        Layer40.Freeze = False
         ThisDrawing.ActiveLayer = Layer40
 
     End Sub
@@ -385,6 +407,7 @@ Partial Module idMainExchangeLayers
         Layer40.Color = 12
         Layer40.Linetype = "CONTINUOUS"
         Layer40.LayerOn = True
+        Layer40.Freeze = False
         ThisDrawing.ActiveLayer = Layer40
 
     End Sub
@@ -418,6 +441,7 @@ Partial Module idMainExchangeLayers
         Layer40.Color = 12
         Layer40.Linetype = "HIDDEN"
         Layer40.LayerOn = True
+        Layer40.Freeze = False
         ThisDrawing.ActiveLayer = Layer40
 
     End Sub
@@ -451,6 +475,7 @@ Partial Module idMainExchangeLayers
         Layer40.Color = 12
         Layer40.Linetype = "HIDDEN"
         Layer40.LayerOn = True
+        Layer40.Freeze = False
         ThisDrawing.ActiveLayer = Layer40
 
     End Sub
@@ -469,6 +494,7 @@ Partial Module idMainExchangeLayers
         Layer40.Color = 12
         Layer40.Linetype = "CONTINUOUS"
         Layer40.LayerOn = True
+        Layer40.Freeze = False
         ThisDrawing.ActiveLayer = Layer40
 
     End Sub
@@ -484,6 +510,7 @@ Partial Module idMainExchangeLayers
         Layer40.Color = 12
         Layer40.Linetype = "CONTINUOUS"
         Layer40.LayerOn = True
+        Layer40.Freeze = False
         ThisDrawing.ActiveLayer = Layer40
 
     End Sub

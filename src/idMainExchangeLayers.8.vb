@@ -17,6 +17,7 @@ Partial Module idMainExchangeLayers
         ' A reused layer may have been turned off, so it is switched back on before it becomes
         ' current.
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
     End Sub
     '建立圖層
@@ -28,6 +29,7 @@ Partial Module idMainExchangeLayers
         L.color = 12  'Red
         L.Linetype = "CONTINUOUS"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
     End Sub
     '建立圖層
@@ -39,6 +41,7 @@ Partial Module idMainExchangeLayers
         L.color = 12  'Red
         L.Linetype = "CONTINUOUS"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
     End Sub
     '建立圖層
@@ -78,6 +81,7 @@ Partial Module idMainExchangeLayers
         ' silently as well.
         L.Linetype = "CENTER"
         L.LayerOn = True
+        L.Freeze = False
         ' Only the last layer made is current, which is the companion layer and not the base
         ' layer.
         ThisDrawing.ActiveLayer = L
@@ -104,6 +108,7 @@ Partial Module idMainExchangeLayers
         ' when reordering.
         L.Linetype = "HIDDEN"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
     End Sub
     '建立圖層
@@ -126,6 +131,7 @@ Partial Module idMainExchangeLayers
         L.color = 12  'Red
         L.Linetype = "HIDDEN"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
     End Sub
     '建立圖層
@@ -137,6 +143,7 @@ Partial Module idMainExchangeLayers
         L.color = 12  'Red
         L.Linetype = "CONTINUOUS"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
     End Sub
     '建立圖層
@@ -148,6 +155,7 @@ Partial Module idMainExchangeLayers
         L.color = 12  'Red
         L.Linetype = "CONTINUOUS"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
     End Sub
     '建立圖層
@@ -170,6 +178,7 @@ Partial Module idMainExchangeLayers
         L.color = 12  'Red
         L.Linetype = "HIDDEN"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
     End Sub
     '建立圖層
@@ -192,6 +201,7 @@ Partial Module idMainExchangeLayers
         L.color = 12  'Red
         L.Linetype = "HIDDEN"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
     End Sub
     '建立圖層
@@ -205,6 +215,7 @@ Partial Module idMainExchangeLayers
         L.color = 12  'Red
         L.Linetype = "CONTINUOUS"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
     End Sub
     '建立圖層
@@ -233,6 +244,7 @@ Partial Module idMainExchangeLayers
         L.color = 8
         L.Linetype = "CENTER"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
     End Sub
     '建立圖層
@@ -255,6 +267,7 @@ Partial Module idMainExchangeLayers
         L.color = 12  'Red
         L.Linetype = "HIDDEN"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
     End Sub
     '建立圖層
@@ -277,6 +290,7 @@ Partial Module idMainExchangeLayers
         L.color = 12  'Red
         L.Linetype = "HIDDEN"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
     End Sub
     '建立圖層
@@ -288,6 +302,7 @@ Partial Module idMainExchangeLayers
         L.color = 12  'Red
         L.Linetype = "CONTINUOUS"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
     End Sub
     '建立圖層
@@ -299,6 +314,7 @@ Partial Module idMainExchangeLayers
         L.color = 12  'Red
         L.Linetype = "CONTINUOUS"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
     End Sub
     '建立圖層
@@ -321,6 +337,7 @@ Partial Module idMainExchangeLayers
         L.color = 12  'Red
         L.Linetype = "HIDDEN"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
     End Sub
 End Module

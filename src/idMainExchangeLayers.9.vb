@@ -44,6 +44,7 @@ Partial Module idMainExchangeLayers
         ' case the ActiveLayer assignment is skipped by the error handler and the previous layer
         ' stays current.
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
 
@@ -62,6 +63,7 @@ Partial Module idMainExchangeLayers
         ' needed.
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
 
@@ -73,6 +75,7 @@ Partial Module idMainExchangeLayers
         tLayer1.color = CType(12, AcColor)
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
 
@@ -84,6 +87,7 @@ Partial Module idMainExchangeLayers
         tLayer1.color = CType(12, AcColor)
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
 
@@ -97,6 +101,7 @@ Partial Module idMainExchangeLayers
         tLayer1.color = CType(12, AcColor)
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
     Public Sub idXLayer0A70()
@@ -107,6 +112,7 @@ Partial Module idMainExchangeLayers
         tLayer1.color = CType(12, AcColor)
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
     Public Sub idXLayer0A71()
@@ -117,6 +123,7 @@ Partial Module idMainExchangeLayers
         tLayer1.color = CType(12, AcColor)
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
     Public Sub idXLayer0A72()
@@ -127,6 +134,7 @@ Partial Module idMainExchangeLayers
         tLayer1.color = CType(12, AcColor)
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
     Public Sub idXLayer0A73()
@@ -137,6 +145,7 @@ Partial Module idMainExchangeLayers
         tLayer1.color = CType(12, AcColor)
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
     Public Sub idXLayer0A74()
@@ -147,6 +156,7 @@ Partial Module idMainExchangeLayers
         tLayer1.color = CType(12, AcColor)
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
     Public Sub idXLayer0A75()
@@ -157,6 +167,7 @@ Partial Module idMainExchangeLayers
         tLayer1.color = CType(12, AcColor)
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
     Public Sub idXLayer0A76()
@@ -167,6 +178,7 @@ Partial Module idMainExchangeLayers
         tLayer1.color = CType(12, AcColor)
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
     Public Sub idXLayer0A77()
@@ -177,6 +189,7 @@ Partial Module idMainExchangeLayers
         tLayer1.color = CType(12, AcColor)
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
     Public Sub idXLayer0A78()
@@ -187,6 +200,7 @@ Partial Module idMainExchangeLayers
         tLayer1.color = CType(12, AcColor)
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
     Public Sub idXLayer0A79()
@@ -197,6 +211,7 @@ Partial Module idMainExchangeLayers
         tLayer1.color = CType(12, AcColor)
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
     Public Sub idXLayer0A80()
@@ -207,6 +222,7 @@ Partial Module idMainExchangeLayers
         tLayer1.color = CType(12, AcColor)
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
     Public Sub idXLayer0A81()
@@ -217,6 +233,7 @@ Partial Module idMainExchangeLayers
         tLayer1.color = CType(12, AcColor)
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
     Public Sub idXLayer0A82()
@@ -227,6 +244,7 @@ Partial Module idMainExchangeLayers
         tLayer1.color = CType(12, AcColor)
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
     Public Sub idXLayer0A83()
@@ -237,6 +255,7 @@ Partial Module idMainExchangeLayers
         tLayer1.color = CType(12, AcColor)
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
     Public Sub idXLayer0A84()
@@ -247,6 +266,7 @@ Partial Module idMainExchangeLayers
         tLayer1.color = CType(12, AcColor)
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
     Public Sub idXLayer0A85()
@@ -257,6 +277,7 @@ Partial Module idMainExchangeLayers
         tLayer1.color = CType(12, AcColor)
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
     Public Sub idXLayer0A86()
@@ -267,6 +288,7 @@ Partial Module idMainExchangeLayers
         tLayer1.color = CType(12, AcColor)
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
     Public Sub idXLayer0A87()
@@ -277,6 +299,7 @@ Partial Module idMainExchangeLayers
         tLayer1.color = CType(12, AcColor)
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
     Public Sub idXLayer0A88()
@@ -287,6 +310,7 @@ Partial Module idMainExchangeLayers
         tLayer1.color = CType(12, AcColor)
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
     Public Sub idXLayer0A89()
@@ -297,6 +321,7 @@ Partial Module idMainExchangeLayers
         tLayer1.color = CType(12, AcColor)
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
     Public Sub idXLayer0A90()
@@ -307,6 +332,7 @@ Partial Module idMainExchangeLayers
         tLayer1.color = CType(12, AcColor)
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
     Public Sub idXLayer0A91()
@@ -317,6 +343,7 @@ Partial Module idMainExchangeLayers
         tLayer1.color = CType(12, AcColor)
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
     Public Sub idXLayer0A92()
@@ -327,6 +354,7 @@ Partial Module idMainExchangeLayers
         tLayer1.color = CType(12, AcColor)
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
     Public Sub idXLayer0A93()
@@ -337,6 +365,7 @@ Partial Module idMainExchangeLayers
         tLayer1.color = CType(12, AcColor)
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
     Public Sub idXLayer0A94()
@@ -347,6 +376,7 @@ Partial Module idMainExchangeLayers
         tLayer1.color = CType(12, AcColor)
         tLayer1.Linetype = "CONTINUOUS"
         tLayer1.LayerOn = True
+        tLayer1.Freeze = False
         ThisDrawing.ActiveLayer = tLayer1
     End Sub
 

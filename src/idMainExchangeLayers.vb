@@ -68,6 +68,7 @@ Partial Module idMainExchangeLayers
         idLayerA.color = AcColor.acWhite
         idLayerA.Linetype = "CONTINUOUS"
         idLayerA.LayerOn = True
+        idLayerA.Freeze = False
         ThisDrawing.ActiveLayer = idLayerA
 
         ' Chr(13) acts as Enter to finish the command.

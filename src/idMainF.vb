@@ -184,6 +184,7 @@ Module idMainF
         idTempLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acWhite
         idTempLayer.Linetype = "CONTINUOUS"
         idTempLayer.LayerOn = True
+        idTempLayer.Freeze = False
         ThisDrawing.ActiveLayer = idTempLayer
 
         Dim idLayerName As String = ""
@@ -200,6 +201,7 @@ Module idMainF
             ' Input reads comma-separated fields, not lines. Each record is four fields: name,
             ' color, linetype, on flag. idLineNo counts records.
             While Not EOF(1)
+                Err.Clear()
                 Input(1, idLayerName)
                 Input(1, idLayerColorName)
                 Input(1, idLayerLineName)
@@ -209,7 +211,7 @@ Module idMainF
                 ' file is closed and opened in Notepad for correction, and idDrawFShow exits
                 ' without the second file or the reference layers. The calling idDrawF sub still
                 ' goes on to set its own layer.
-                If idLayerName = "" Or idLayerColorName = 0 Or idLayerLineName = "" Then
+                If Err.Number <> 0 Or idLayerName = "" Or idLayerColorName = 0 Or idLayerLineName = "" Then
                     MsgBox(idWFileName & " 檔案不正確。" & vbCrLf & "第 " & idLineNo & " 行錯誤，" & "名稱、顏色、線型項目不可以空白或空行。", vbCritical + vbOKOnly, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", idWFileName)
@@ -244,12 +246,13 @@ Module idMainF
             FileOpen(1, idWFileName, OpenMode.Input, OpenAccess.Default)
             Dim idLineNo As Integer = 0
             While Not EOF(1)
+                Err.Clear()
                 Input(1, idLayerName)
                 Input(1, idLayerColorName)
                 Input(1, idLayerLineName)
                 Input(1, idLayerOnName)
                 idLineNo = idLineNo + 1
-                If idLayerName = "" Or idLayerColorName = 0 Or idLayerLineName = "" Then
+                If Err.Number <> 0 Or idLayerName = "" Or idLayerColorName = 0 Or idLayerLineName = "" Then
                     MsgBox(idWFileName & " 檔案不正確。" & vbCrLf & "第 " & idLineNo & " 行錯誤，" & "名稱、顏色、線型項目不可以空白或空行。", vbCritical + vbOKOnly, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", idWFileName)
@@ -311,6 +314,7 @@ Module idMainF
         idTempLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idTempLayer.Linetype = "HIDDEN"
         idTempLayer.LayerOn = True
+        idTempLayer.Freeze = False
         ' New objects are drawn on this layer.
         ThisDrawing.ActiveLayer = idTempLayer
         ' DesignCenter is opened and pointed at the blocks of the matching library drawing only
@@ -331,6 +335,7 @@ Module idMainF
         idTempLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idTempLayer.Linetype = "CONTINUOUS"
         idTempLayer.LayerOn = True
+        idTempLayer.Freeze = False
         ThisDrawing.ActiveLayer = idTempLayer
         If idDrawFDC = True Then
             '//插入fix畫面    
@@ -358,6 +363,7 @@ Module idMainF
         idTempLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idTempLayer.Linetype = "HIDDEN"
         idTempLayer.LayerOn = True
+        idTempLayer.Freeze = False
         ThisDrawing.ActiveLayer = idTempLayer
         If idDrawFDC = True Then
             '//插入fix畫面    
@@ -385,6 +391,7 @@ Module idMainF
         idTempLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idTempLayer.Linetype = "HIDDEN"
         idTempLayer.LayerOn = True
+        idTempLayer.Freeze = False
         ThisDrawing.ActiveLayer = idTempLayer
         If idDrawFDC = True Then
             '//插入fix畫面    
@@ -402,6 +409,7 @@ Module idMainF
         idTempLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idTempLayer.Linetype = "CONTINUOUS"
         idTempLayer.LayerOn = True
+        idTempLayer.Freeze = False
         ThisDrawing.ActiveLayer = idTempLayer
         If idDrawFDC = True Then
             '//插入fix畫面   
@@ -419,6 +427,7 @@ Module idMainF
         idTempLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idTempLayer.Linetype = "CONTINUOUS"
         idTempLayer.LayerOn = True
+        idTempLayer.Freeze = False
         ThisDrawing.ActiveLayer = idTempLayer
         If idDrawFDC = True Then
             '//插入fix畫面   
@@ -446,6 +455,7 @@ Module idMainF
         idTempLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idTempLayer.Linetype = "HIDDEN"
         idTempLayer.LayerOn = True
+        idTempLayer.Freeze = False
         ThisDrawing.ActiveLayer = idTempLayer
         If idDrawFDC = True Then
             '//插入fix畫面    
@@ -467,6 +477,7 @@ Module idMainF
         idTempLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idTempLayer.Linetype = "CONTINUOUS"
         idTempLayer.LayerOn = True
+        idTempLayer.Freeze = False
         ThisDrawing.ActiveLayer = idTempLayer
         If idDrawFDC = True Then
             '//插入fix畫面    
@@ -486,6 +497,7 @@ Module idMainF
         idTempLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idTempLayer.Linetype = "CONTINUOUS"
         idTempLayer.LayerOn = True
+        idTempLayer.Freeze = False
         ThisDrawing.ActiveLayer = idTempLayer
         If idDrawFDC = True Then
             '//插入fix畫面    
@@ -505,6 +517,7 @@ Module idMainF
         idTempLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idTempLayer.Linetype = "CONTINUOUS"
         idTempLayer.LayerOn = True
+        idTempLayer.Freeze = False
         ThisDrawing.ActiveLayer = idTempLayer
         If idDrawFDC = True Then
             '//插入fix畫面
@@ -532,6 +545,7 @@ Module idMainF
         idTempLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idTempLayer.Linetype = "廚具排煙管"
         idTempLayer.LayerOn = True
+        idTempLayer.Freeze = False
         ThisDrawing.ActiveLayer = idTempLayer
         If idDrawFDC = True Then
             '//插入fix畫面
@@ -557,6 +571,7 @@ Module idMainF
         idTempLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idTempLayer.Linetype = "其它管線"
         idTempLayer.LayerOn = True
+        idTempLayer.Freeze = False
         ThisDrawing.ActiveLayer = idTempLayer
         If idDrawFDC = True Then
             '//插入fix畫面
@@ -582,6 +597,7 @@ Module idMainF
         idTempLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idTempLayer.Linetype = "HIDDEN"
         idTempLayer.LayerOn = True
+        idTempLayer.Freeze = False
         ThisDrawing.ActiveLayer = idTempLayer
         If idDrawFDC = True Then
             '//插入fix畫面
@@ -597,6 +613,7 @@ Module idMainF
         idTempLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idTempLayer.Linetype = "CONTINUOUS"
         idTempLayer.LayerOn = True
+        idTempLayer.Freeze = False
         ThisDrawing.ActiveLayer = idTempLayer
         If idDrawFDC = True Then
             '//插入fix畫面
@@ -622,6 +639,7 @@ Module idMainF
         idTempLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idTempLayer.Linetype = "CENTER"
         idTempLayer.LayerOn = True
+        idTempLayer.Freeze = False
         ThisDrawing.ActiveLayer = idTempLayer
         If idDrawFDC = True Then
             '//插入fix畫面
@@ -637,6 +655,7 @@ Module idMainF
         idTempLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idTempLayer.Linetype = "CONTINUOUS"
         idTempLayer.LayerOn = True
+        idTempLayer.Freeze = False
         ThisDrawing.ActiveLayer = idTempLayer
         ' This also shows the 標註 toolbar for dimensioning.
         ThisDrawing.SendCommand("_-toolbar 標註 _s" & vbCr)
@@ -654,6 +673,7 @@ Module idMainF
         idTempLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idTempLayer.Linetype = "CONTINUOUS"
         idTempLayer.LayerOn = True
+        idTempLayer.Freeze = False
         ThisDrawing.ActiveLayer = idTempLayer
         If idDrawFDC = True Then
             '//插入fix畫面
@@ -679,6 +699,7 @@ Module idMainF
         idTempLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idTempLayer.Linetype = "DIVIDE2"
         idTempLayer.LayerOn = True
+        idTempLayer.Freeze = False
         ThisDrawing.ActiveLayer = idTempLayer
         If idDrawFDC = True Then
             '//插入fix畫面
@@ -694,6 +715,7 @@ Module idMainF
         idTempLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idTempLayer.Linetype = "CONTINUOUS"
         idTempLayer.LayerOn = True
+        idTempLayer.Freeze = False
         ThisDrawing.ActiveLayer = idTempLayer
         If idDrawFDC = True Then
             '//插入fix畫面
@@ -714,6 +736,7 @@ Module idMainF
         idTempLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idTempLayer.Linetype = "CONTINUOUS"
         idTempLayer.LayerOn = True
+        idTempLayer.Freeze = False
         ThisDrawing.ActiveLayer = idTempLayer
         ThisDrawing.SendCommand("_adcclose" & vbCr)
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomExtents()

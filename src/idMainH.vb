@@ -218,6 +218,7 @@ Module idMainH
         idLayer.color = 7
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         '建立所需圖層
         Dim idLayName As String = ""
@@ -232,6 +233,7 @@ Module idMainH
                 ' Each record is four Input fields: layer name, color number, linetype name and
                 ' on/off. iCount counts records, so the number in the message matches a text line
                 ' only when each record sits on one line.
+                Err.Clear()
                 Input(1, idLayName)
                 Input(1, idColor)
                 Input(1, idLinetype)
@@ -240,7 +242,7 @@ Module idMainH
                 ' Color 0 is rejected along with a blank name or linetype. One bad record stops
                 ' the whole routine, so the second file and the reference layers are skipped, and
                 ' the file opens in Notepad for editing.
-                If idLayName = "" Or idColor = 0 Or idLinetype = "" Then
+                If Err.Number <> 0 Or idLayName = "" Or idColor = 0 Or idLinetype = "" Then
                     MsgBox(FilName & " 檔案不正確。" & vbCrLf & _
                     "第 " & iCount & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     ' Channel 1 must be closed before Notepad opens the file, and before the
@@ -272,12 +274,13 @@ Module idMainH
             FileOpen(1, FilName, Microsoft.VisualBasic.OpenMode.Input)
             Dim iCount As Integer = 0
             Do Until EOF(1)
+                Err.Clear()
                 Input(1, idLayName)
                 Input(1, idColor)
                 Input(1, idLinetype)
                 Input(1, idOnOff)
                 iCount = iCount + 1
-                If idLayName = "" Or idColor = 0 Or idLinetype = "" Then
+                If Err.Number <> 0 Or idLayName = "" Or idColor = 0 Or idLinetype = "" Then
                     MsgBox(FilName & " 檔案不正確。" & vbCrLf & _
                     "第 " & iCount & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
@@ -330,6 +333,7 @@ Module idMainH
         ' the error is skipped.
         idLayer = ThisDrawing.Layers.Item("B_原天花電力設備")
         idLayer.color = 14
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("B_天花電力設備")
         idLayer.color = 11
         ' Add returns the existing layer when the name is already present, so repeat calls just
@@ -338,6 +342,7 @@ Module idMainH
         idLayer.color = 1
         idLayer.Linetype = "HIDDEN"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         ' Each vbCr acts as Enter. DesignCenter opens, then adcnavigate takes the path. The
         ' trailing \圖塊 node points at the block list of that library drawing.
@@ -350,12 +355,14 @@ Module idMainH
         Dim idLayer As AcadLayer
         idLayer = ThisDrawing.Layers.Item("A_原平面電力設備")
         idLayer.color = 14
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("A_平面電力設備")
         idLayer.color = 11
         idLayer = ThisDrawing.Layers.Add("H_平面電力設備")
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawHDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\H_平面電力設備.dwg\圖塊" & vbCr)
     End Sub
@@ -368,6 +375,7 @@ Module idMainH
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawHDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\H_電力插座面板.dwg\圖塊" & vbCr)
     End Sub
@@ -380,6 +388,7 @@ Module idMainH
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawHDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\H_弱電插座面板.dwg\圖塊" & vbCr)
     End Sub
@@ -390,12 +399,14 @@ Module idMainH
         Dim idLayer As AcadLayer
         idLayer = ThisDrawing.Layers.Item("0_原電力箱")
         idLayer.color = 14
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("0_電力箱")
         idLayer.color = 11
         idLayer = ThisDrawing.Layers.Add("H_電力箱")
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawHDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\H_電力箱.dwg\圖塊" & vbCr)
     End Sub
@@ -406,12 +417,14 @@ Module idMainH
         Dim idLayer As AcadLayer
         idLayer = ThisDrawing.Layers.Item("0_原電氣箱")
         idLayer.color = 14
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("0_電氣箱")
         idLayer.color = 11
         idLayer = ThisDrawing.Layers.Add("H_電氣箱")
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawHDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\H_電氣箱.dwg\圖塊" & vbCr)
     End Sub
@@ -424,6 +437,7 @@ Module idMainH
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawHDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\H_接線箱.dwg\圖塊" & vbCr)
     End Sub
@@ -436,6 +450,7 @@ Module idMainH
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawHDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\H_接線盒.dwg\圖塊" & vbCr)
     End Sub
@@ -455,6 +470,7 @@ Module idMainH
         idLayer.color = 1
         idLayer.Linetype = "電線管"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawHDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\H_電線管.dwg\圖塊" & vbCr)
     End Sub
@@ -474,6 +490,7 @@ Module idMainH
         idLayer.color = 1
         idLayer.Linetype = "其它管線"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawHDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\H_其它電力管線.dwg\圖塊" & vbCr)
     End Sub
@@ -492,6 +509,7 @@ Module idMainH
         idLayer.color = 1
         idLayer.Linetype = "HIDDEN"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawHDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\樑柱穿孔.dwg\圖塊" & vbCr)
     End Sub
@@ -504,6 +522,7 @@ Module idMainH
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawHDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\設備索引.dwg\圖塊" & vbCr)
     End Sub
@@ -522,6 +541,7 @@ Module idMainH
         idLayer.color = 1
         idLayer.Linetype = "CENTER"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawHDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\中心線.dwg\圖塊" & vbCr)
     End Sub
@@ -534,6 +554,7 @@ Module idMainH
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         ' This shows the toolbar named 標註, and _s is its Show option.
         ThisDrawing.SendCommand("_-toolbar 標註 _s" & vbCr)
@@ -548,6 +569,7 @@ Module idMainH
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawHDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\文字說明.dwg\圖塊" & vbCr)
     End Sub
@@ -567,6 +589,7 @@ Module idMainH
         idLayer.color = 1
         idLayer.Linetype = "DIVIDE2"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawHDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\詳大樣框.dwg\圖塊" & vbCr)
     End Sub
@@ -579,6 +602,7 @@ Module idMainH
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawHDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\H_圖例說明.dwg\圖塊" & vbCr)
     End Sub
@@ -593,6 +617,7 @@ Module idMainH
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         ' DesignCenter is closed without clearing idDrawHDC, so the next idDrawH command opens it
         ' again.

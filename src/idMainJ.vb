@@ -254,6 +254,7 @@ Module idMainJ
         idLayer.color = 7
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         Dim idS As String = ""
@@ -271,6 +272,7 @@ Module idMainJ
             FileOpen(1, idFileName, Microsoft.VisualBasic.OpenMode.Input)
             idNum = 0
             While Not EOF(1)
+                Err.Clear()
                 Input(1, idS)
                 Input(1, idC)
                 Input(1, idL)
@@ -282,7 +284,7 @@ Module idMainJ
                 ' closed and opened in Notepad for correction. Exit Sub also skips the second file
                 ' and the reference drawings, and changes already made by earlier records stay in
                 ' place.
-                If idS = "" Or idC = 0 Or idL = "" Then
+                If Err.Number <> 0 Or idS = "" Or idC = 0 Or idL = "" Then
                     MsgBox(idFileName + " 檔案不正確。" + vbCrLf + "第 " + CStr(idNum) + " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", idFileName)
@@ -316,12 +318,13 @@ Module idMainJ
             FileOpen(1, idFileName, Microsoft.VisualBasic.OpenMode.Input)
             idNum = 0
             While Not EOF(1)
+                Err.Clear()
                 Input(1, idS)
                 Input(1, idC)
                 Input(1, idL)
                 Input(1, idP)
                 idNum = idNum + 1
-                If idS = "" Or idC = 0 Or idL = "" Then
+                If Err.Number <> 0 Or idS = "" Or idC = 0 Or idL = "" Then
                     MsgBox(idFileName + " 檔案不正確。" + vbCrLf + "第 " + CStr(idNum) + " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", idFileName)
@@ -369,6 +372,7 @@ Module idMainJ
         ' apart from the new equipment drawn in colour 1.
         idLayer = ThisDrawing.Layers.Item("B_原天花空調設備")
         idLayer.color = 14
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("B_天花空調設備")
         idLayer.color = 11
 
@@ -378,6 +382,7 @@ Module idMainJ
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ' The layer must exist and be on before it is made current.
         ThisDrawing.ActiveLayer = idLayer
 
@@ -404,6 +409,7 @@ Module idMainJ
         Dim idLayer As Interop.Common.AcadLayer
         idLayer = ThisDrawing.Layers.Item("A_原平面空調設備")
         idLayer.color = 14
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("A_平面空調設備")
         idLayer.color = 11
 
@@ -411,6 +417,7 @@ Module idMainJ
         idLayer.color = 1
         idLayer.Linetype = "HIDDEN"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawJDC = True Then
@@ -426,6 +433,7 @@ Module idMainJ
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawJDC = True Then
@@ -448,6 +456,7 @@ Module idMainJ
         idLayer.color = 1
         idLayer.Linetype = "HIDDEN"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawJDC = True Then
@@ -463,6 +472,7 @@ Module idMainJ
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawJDC = True Then
@@ -487,6 +497,7 @@ Module idMainJ
         idLayer.color = 1
         idLayer.Linetype = "空調軟管"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawJDC = True Then
@@ -509,6 +520,7 @@ Module idMainJ
         idLayer.color = 1
         idLayer.Linetype = "冷煤送入管"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawJDC = True Then
@@ -531,6 +543,7 @@ Module idMainJ
         idLayer.color = 1
         idLayer.Linetype = "冷煤回出管"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawJDC = True Then
@@ -553,6 +566,7 @@ Module idMainJ
         idLayer.color = 1
         idLayer.Linetype = "冰水送入管"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawJDC = True Then
@@ -574,6 +588,7 @@ Module idMainJ
         idLayer.color = 1
         idLayer.Linetype = "冰水回出管"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawJDC = True Then
@@ -596,6 +611,7 @@ Module idMainJ
         idLayer.color = 1
         idLayer.Linetype = "空氣送入管"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawJDC = True Then
@@ -618,6 +634,7 @@ Module idMainJ
         idLayer.color = 1
         idLayer.Linetype = "空氣回出管"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawJDC = True Then
@@ -640,6 +657,7 @@ Module idMainJ
         idLayer.color = 1
         idLayer.Linetype = "空調排水管"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawJDC = True Then
@@ -662,6 +680,7 @@ Module idMainJ
         idLayer.color = 1
         idLayer.Linetype = "其它管線"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawJDC = True Then
@@ -683,6 +702,7 @@ Module idMainJ
         idLayer.color = 1
         idLayer.Linetype = "HIDDEN"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawJDC = True Then
@@ -698,6 +718,7 @@ Module idMainJ
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawJDC = True Then
@@ -720,6 +741,7 @@ Module idMainJ
         idLayer.color = 1
         idLayer.Linetype = "CENTER"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         If idDrawJDC = True Then
@@ -735,6 +757,7 @@ Module idMainJ
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         ' The hyphenated command runs without a dialog. It shows the toolbar named 標註.
         ThisDrawing.SendCommand("_-toolbar 標註 _s" & vbCr)
@@ -751,6 +774,7 @@ Module idMainJ
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawJDC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & _
@@ -772,6 +796,7 @@ Module idMainJ
         idLayer.color = 1
         idLayer.Linetype = "DIVIDE2"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawJDC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & _
@@ -786,6 +811,7 @@ Module idMainJ
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawJDC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & _
@@ -802,6 +828,7 @@ Module idMainJ
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         ThisDrawing.SendCommand("_adcclose" & vbCr)

@@ -223,6 +223,7 @@ Module idMainK
         idLayer.color = 7
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ' Layer 0 is made current and on, so a known visible layer is current when aa calls this
         ' without a handler.
         ThisDrawing.ActiveLayer = idLayer
@@ -241,6 +242,7 @@ Module idMainK
                 ' Each record is four comma-separated fields read in order: layer name, colour
                 ' number, linetype name, and True or False for the on state. Input reads field by
                 ' field, so a record with a missing field shifts every later field.
+                Err.Clear()
                 Input(1, idStr1)
                 Input(1, idStr2)
                 Input(1, idStr3)
@@ -252,7 +254,7 @@ Module idMainK
                 ' Notepad, and the whole method ends. The second settings file and the reference
                 ' layers are then skipped, while layers matched by earlier records keep their
                 ' changes.
-                If idStr1 = "" Or idStr2 = Nothing Or idStr3 = "" Then
+                If Err.Number <> 0 Or idStr1 = "" Or idStr2 = Nothing Or idStr3 = "" Then
                     MsgBox(idFile & " 檔案不正確。" & vbCrLf & "第 " & idCount & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", idFile)
@@ -284,13 +286,14 @@ Module idMainK
             FileOpen(1, idFile, Microsoft.VisualBasic.OpenMode.Input)
             Dim idCount As Integer = 0
             Do While Not EOF(1)    ' Loop until end of file.
+                Err.Clear()
                 Input(1, idStr1)
                 Input(1, idStr2)
                 Input(1, idStr3)
                 Input(1, idStr4)
 
                 idCount += 1
-                If idStr1 = "" Or idStr2 = Nothing Or idStr3 = "" Then
+                If Err.Number <> 0 Or idStr1 = "" Or idStr2 = Nothing Or idStr3 = "" Then
                     MsgBox(idFile & " 檔案不正確。" & vbCrLf & "第 " & idCount & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", idFile)
@@ -341,6 +344,7 @@ Module idMainK
         ' on, so these recolourings apply only to layers already in the drawing.
         idLayer = ThisDrawing.Layers.Item("B_原天花消防設備")
         idLayer.color = 14
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("B_天花消防設備")
         idLayer.color = 11
         ' The new layer gets colour 1 and is made current, so blocks inserted from the library
@@ -349,6 +353,7 @@ Module idMainK
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
         ' Each vbCr ends one command or answers one prompt. The sequence opens DesignCenter,
@@ -381,12 +386,14 @@ Module idMainK
         End If
         idLayer = ThisDrawing.Layers.Item("A_原平面消防設備")
         idLayer.color = 14
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("A_平面消防設備")
         idLayer.color = 11
         idLayer = ThisDrawing.Layers.Add("K_平面消防設備")
         idLayer.color = 1
         idLayer.Linetype = "HIDDEN"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
         If idDrawKDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -403,6 +410,7 @@ Module idMainK
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
         If idDrawKDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -424,6 +432,7 @@ Module idMainK
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
         If idDrawKDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -451,6 +460,7 @@ Module idMainK
         idLayer.color = 1
         idLayer.Linetype = "消防給水管"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
         If idDrawKDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -478,6 +488,7 @@ Module idMainK
         idLayer.color = 1
         idLayer.Linetype = "自動灑水管"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
         If idDrawKDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -505,6 +516,7 @@ Module idMainK
         idLayer.color = 1
         idLayer.Linetype = "火警系統管線"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
         If idDrawKDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -532,6 +544,7 @@ Module idMainK
         idLayer.color = 1
         idLayer.Linetype = "廣播系統管線"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
         If idDrawKDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -559,6 +572,7 @@ Module idMainK
         idLayer.color = 1
         idLayer.Linetype = "緊急照明管線"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
         If idDrawKDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -586,6 +600,7 @@ Module idMainK
         idLayer.color = 1
         idLayer.Linetype = "排煙吸氣管"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
         If idDrawKDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -613,6 +628,7 @@ Module idMainK
         idLayer.color = 1
         idLayer.Linetype = "空氣供給管"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
         If idDrawKDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -642,6 +658,7 @@ Module idMainK
         idLayer.color = 1
         idLayer.Linetype = "其它管線"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
         If idDrawKDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -669,6 +686,7 @@ Module idMainK
         idLayer.color = 1
         idLayer.Linetype = "HIDDEN"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
         If idDrawKDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -685,6 +703,7 @@ Module idMainK
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
         If idDrawKDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -712,6 +731,7 @@ Module idMainK
         idLayer.color = 1
         idLayer.Linetype = "CENTER"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
         If idDrawKDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -728,6 +748,7 @@ Module idMainK
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
         ' The leading dash runs TOOLBAR at the command line without its dialog, and _s answers the
@@ -748,6 +769,7 @@ Module idMainK
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
         If idDrawKDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -775,6 +797,7 @@ Module idMainK
         idLayer.color = 1
         idLayer.Linetype = "DIVIDE2"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
         If idDrawKDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -791,6 +814,7 @@ Module idMainK
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
         If idDrawKDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr &
@@ -808,6 +832,7 @@ Module idMainK
         idLayer.color = 1
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
 
         ThisDrawing.ActiveLayer = idLayer
         ' Same close, zoom and regen as in aa. This runs before idMainCount.idBlocksManage, with

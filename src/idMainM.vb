@@ -190,6 +190,7 @@ Module idMainM
         idLayer.color = AcColor.acWhite
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         '
         Dim idLayerName As String = ""
@@ -204,6 +205,7 @@ Module idMainM
             FileOpen(1, idFilePathName, Microsoft.VisualBasic.OpenMode.Input)
             Dim idLiNumber As Integer = 0
             While Not EOF(1)
+                Err.Clear()
                 Input(1, idLayerName)
                 Input(1, idLayerColor)
                 Input(1, idLayerLinetype)
@@ -212,7 +214,7 @@ Module idMainM
                 ' An empty name, color 0 or empty linetype stops the whole reset. The file is
                 ' closed and opened in Notepad, and the second file and the reference routines are
                 ' skipped.
-                If idLayerName = "" Or idLayerColor = 0 Or idLayerLinetype = "" Then
+                If Err.Number <> 0 Or idLayerName = "" Or idLayerColor = 0 Or idLayerLinetype = "" Then
                     MsgBox(idFilePathName + " 檔案不正確。" + vbCrLf + "第 " + CStr(idLiNumber) + " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", idFilePathName)
@@ -243,12 +245,13 @@ Module idMainM
             FileOpen(1, idFilePathName, Microsoft.VisualBasic.OpenMode.Input)
             Dim idLiNumber As Integer = 0
             While Not EOF(1)
+                Err.Clear()
                 Input(1, idLayerName)
                 Input(1, idLayerColor)
                 Input(1, idLayerLinetype)
                 Input(1, idLayerOn)
                 idLiNumber += 1
-                If idLayerName = "" Or idLayerColor = 0 Or idLayerLinetype = "" Then
+                If Err.Number <> 0 Or idLayerName = "" Or idLayerColor = 0 Or idLayerLinetype = "" Then
                     MsgBox(idFilePathName + " 檔案不正確。" + vbCrLf + "第 " + CStr(idLiNumber) + " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", idFilePathName)
@@ -298,6 +301,7 @@ Module idMainM
         ' Item, not Add: these layers are only recolored, never created.
         Dim idLayer As AcadLayer = ThisDrawing.Layers.Item("B_原天花保全設備")
         idLayer.color = 14
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("B_天花保全設備")
         idLayer.color = 11
         ' Add also returns the layer when the name already exists, so repeated runs reuse it. It
@@ -306,6 +310,7 @@ Module idMainM
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "HIDDEN"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         ' The block library opens only while idDrawMDC is True. The path ends in "\圖塊" so
         ' DesignCenter lands on that drawing's blocks.
@@ -318,12 +323,14 @@ Module idMainM
         idDrawMShow()
         Dim idLayer As AcadLayer = ThisDrawing.Layers.Item("A_原平面保全設備")
         idLayer.color = 14
+        idLayer = Nothing
         idLayer = ThisDrawing.Layers.Item("A_平面保全設備")
         idLayer.color = 11
         idLayer = ThisDrawing.Layers.Add("M_平面保全設備")
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawMDC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\M_平面保全設備.dwg\圖塊" + vbCr)
@@ -336,6 +343,7 @@ Module idMainM
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawMDC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\M_保全開關面板.dwg\圖塊" + vbCr)
@@ -348,6 +356,7 @@ Module idMainM
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawMDC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\M_保全設備箱.dwg\圖塊" + vbCr)
@@ -370,6 +379,7 @@ Module idMainM
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "保全線管"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawMDC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\M_保全線管.dwg\圖塊" + vbCr)
@@ -391,6 +401,7 @@ Module idMainM
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "其它管線"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawMDC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\M_其它保全管線.dwg\圖塊" + vbCr)
@@ -411,6 +422,7 @@ Module idMainM
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "HIDDEN"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawMDC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\樑柱穿孔.dwg\圖塊" + vbCr)
@@ -423,6 +435,7 @@ Module idMainM
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawMDC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\設備索引.dwg\圖塊" + vbCr)
@@ -443,6 +456,7 @@ Module idMainM
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CENTER"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawMDC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\中心線.dwg\圖塊" + vbCr)
@@ -455,6 +469,7 @@ Module idMainM
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         ' Also shows the 標註 toolbar alongside the dimension layer.
         ThisDrawing.SendCommand("_-toolbar 標註 _s" + vbCr)
@@ -469,6 +484,7 @@ Module idMainM
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawMDC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\文字說明.dwg\圖塊" + vbCr)
@@ -490,6 +506,7 @@ Module idMainM
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "DIVIDE2"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawMDC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\詳大樣框.dwg\圖塊" + vbCr)
@@ -502,6 +519,7 @@ Module idMainM
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         If idDrawMDC = True Then
             ThisDrawing.SendCommand("_adcenter" + vbCr + "_adcnavigate" + vbCr + "C:\室內設計中心\平面圖庫\M_圖例說明.dwg\圖塊" + vbCr)
@@ -515,6 +533,7 @@ Module idMainM
         idLayer.color = AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         ' Closes DesignCenter and zooms the same way ac does before idMainCount.idBlocksManage
         ' runs.

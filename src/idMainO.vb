@@ -186,6 +186,7 @@ Module idMainO
         idObjLayer.color = AcColor.acWhite
         idObjLayer.Linetype = "CONTINUOUS"
         idObjLayer.LayerOn = True
+        idObjLayer.Freeze = False
         ThisDrawing.ActiveLayer = idObjLayer
 
         idSearchLayer = ""
@@ -200,6 +201,7 @@ Module idMainO
             FileOpen(1, idFilename, Microsoft.VisualBasic.OpenMode.Input)
             idCount = 0
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, idSearchLayer)
                 Input(1, idSearchColor)
                 Input(1, idSearchLinetype)
@@ -209,7 +211,7 @@ Module idMainO
                 ' and linetypes. On a bad record the file opens in Notepad and the whole routine
                 ' exits. The second file and the reference layers are skipped, but layers changed
                 ' by earlier records keep their new settings.
-                If idSearchLayer = "" Or idSearchColor = 0 Or idSearchLinetype = "" Then
+                If Err.Number <> 0 Or idSearchLayer = "" Or idSearchColor = 0 Or idSearchLinetype = "" Then
                     MsgBox(idFilename & " 檔案不正確。" & vbCrLf & "第 " & idCount & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     Call Process.Start("notepad.exe", idFilename)
@@ -240,12 +242,13 @@ Module idMainO
             FileOpen(1, idFilename, Microsoft.VisualBasic.OpenMode.Input)
             idCount = 0
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, idSearchLayer)
                 Input(1, idSearchColor)
                 Input(1, idSearchLinetype)
                 Input(1, idSearchLayerOn)
                 idCount = idCount + 1
-                If idSearchLayer = "" Or idSearchColor = 0 Or idSearchLinetype = "" Then
+                If Err.Number <> 0 Or idSearchLayer = "" Or idSearchColor = 0 Or idSearchLinetype = "" Then
                     MsgBox(idFilename & " 檔案不正確。" & vbCrLf & "第 " & idCount & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     Call Process.Start("notepad.exe", idFilename)
@@ -300,6 +303,7 @@ Module idMainO
         ' under the new red layer.
         idObjLayer = ThisDrawing.Layers.Item("B_原天花指標設備")
         idObjLayer.color = 14
+        idObjLayer = Nothing
         idObjLayer = ThisDrawing.Layers.Item("B_天花指標設備")
         idObjLayer.color = 11
         ' Layers.Add returns the existing layer when the name is already present, so repeated runs
@@ -308,6 +312,7 @@ Module idMainO
         idObjLayer.color = AcColor.acRed
         idObjLayer.Linetype = "HIDDEN"
         idObjLayer.LayerOn = True
+        idObjLayer.Freeze = False
         ThisDrawing.ActiveLayer = idObjLayer
         If idDrawODC = True Then
             ' adcnavigate takes the path to the 圖塊 node inside the library drawing, which lists
@@ -323,12 +328,14 @@ Module idMainO
         Call idDrawOShow()
         idObjLayer = ThisDrawing.Layers.Item("A_原平面指標設備")
         idObjLayer.color = 14
+        idObjLayer = Nothing
         idObjLayer = ThisDrawing.Layers.Item("A_平面指標設備")
         idObjLayer.color = 11
         idObjLayer = ThisDrawing.Layers.Add("O_平面指標設備")
         idObjLayer.color = AcColor.acRed
         idObjLayer.Linetype = "CONTINUOUS"
         idObjLayer.LayerOn = True
+        idObjLayer.Freeze = False
         ThisDrawing.ActiveLayer = idObjLayer
         If idDrawODC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\O_平面指標設備.dwg\圖塊" & vbCr)
@@ -344,6 +351,7 @@ Module idMainO
         idObjLayer.color = AcColor.acRed
         idObjLayer.Linetype = "CONTINUOUS"
         idObjLayer.LayerOn = True
+        idObjLayer.Freeze = False
         ThisDrawing.ActiveLayer = idObjLayer
         If idDrawODC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\O_指標開關面板.dwg\圖塊" & vbCr)
@@ -359,6 +367,7 @@ Module idMainO
         idObjLayer.color = AcColor.acRed
         idObjLayer.Linetype = "CONTINUOUS"
         idObjLayer.LayerOn = True
+        idObjLayer.Freeze = False
         ThisDrawing.ActiveLayer = idObjLayer
         If idDrawODC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\O_指標設備箱.dwg\圖塊" & vbCr)
@@ -382,6 +391,7 @@ Module idMainO
         idObjLayer.color = AcColor.acRed
         idObjLayer.Linetype = "指標線管"
         idObjLayer.LayerOn = True
+        idObjLayer.Freeze = False
         ThisDrawing.ActiveLayer = idObjLayer
         If idDrawODC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\O_指標線管.dwg\圖塊" & vbCr)
@@ -404,6 +414,7 @@ Module idMainO
         idObjLayer.color = AcColor.acRed
         idObjLayer.Linetype = "其它管線"
         idObjLayer.LayerOn = True
+        idObjLayer.Freeze = False
         ThisDrawing.ActiveLayer = idObjLayer
         If idDrawODC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\O_其它指標管線.dwg\圖塊" & vbCr)
@@ -427,6 +438,7 @@ Module idMainO
         idObjLayer.color = AcColor.acRed
         idObjLayer.Linetype = "HIDDEN"
         idObjLayer.LayerOn = True
+        idObjLayer.Freeze = False
         ThisDrawing.ActiveLayer = idObjLayer
         If idDrawODC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\樑柱穿孔.dwg\圖塊" & vbCr)
@@ -442,6 +454,7 @@ Module idMainO
         idObjLayer.color = AcColor.acRed
         idObjLayer.Linetype = "CONTINUOUS"
         idObjLayer.LayerOn = True
+        idObjLayer.Freeze = False
         ThisDrawing.ActiveLayer = idObjLayer
         If idDrawODC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\設備索引.dwg\圖塊" & vbCr)
@@ -465,6 +478,7 @@ Module idMainO
         idObjLayer.color = AcColor.acRed
         idObjLayer.Linetype = "CENTER"
         idObjLayer.LayerOn = True
+        idObjLayer.Freeze = False
         ThisDrawing.ActiveLayer = idObjLayer
         If idDrawODC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\中心線.dwg\圖塊" & vbCr)
@@ -480,6 +494,7 @@ Module idMainO
         idObjLayer.color = AcColor.acRed
         idObjLayer.Linetype = "CONTINUOUS"
         idObjLayer.LayerOn = True
+        idObjLayer.Freeze = False
         ThisDrawing.ActiveLayer = idObjLayer
         ' Shows the 標註 toolbar so dimension tools are at hand on this layer.
         ThisDrawing.SendCommand("_-toolbar 標註 _s" & vbCr)
@@ -497,6 +512,7 @@ Module idMainO
         idObjLayer.color = AcColor.acRed
         idObjLayer.Linetype = "CONTINUOUS"
         idObjLayer.LayerOn = True
+        idObjLayer.Freeze = False
         ThisDrawing.ActiveLayer = idObjLayer
         If idDrawODC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\文字說明.dwg\圖塊" & vbCr)
@@ -520,6 +536,7 @@ Module idMainO
         idObjLayer.color = AcColor.acRed
         idObjLayer.Linetype = "DIVIDE2"
         idObjLayer.LayerOn = True
+        idObjLayer.Freeze = False
         ThisDrawing.ActiveLayer = idObjLayer
         If idDrawODC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\詳大樣框.dwg\圖塊" & vbCr)
@@ -535,6 +552,7 @@ Module idMainO
         idObjLayer.color = AcColor.acRed
         idObjLayer.Linetype = "CONTINUOUS"
         idObjLayer.LayerOn = True
+        idObjLayer.Freeze = False
         ThisDrawing.ActiveLayer = idObjLayer
         If idDrawODC = True Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\O_圖例說明.dwg\圖塊" & vbCr)
@@ -552,6 +570,7 @@ Module idMainO
         idObjLayer.color = AcColor.acRed
         idObjLayer.Linetype = "CONTINUOUS"
         idObjLayer.LayerOn = True
+        idObjLayer.Freeze = False
         ThisDrawing.ActiveLayer = idObjLayer
         ThisDrawing.SendCommand("_adcclose" & vbCr)
         Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ZoomExtents()

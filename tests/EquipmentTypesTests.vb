@@ -80,7 +80,7 @@ Public Class EquipmentTypesTests
         Assert.Equal(14, CInt(host.Drawing.Layers.Item("E_原馬桶").color))
         Assert.Equal("_adcenter | _adcnavigate | C:\室內設計中心\平面圖庫\E_馬桶.dwg\圖塊", LastNavigation(before))
         ' The ceiling equipment, in a drawing without the current ceiling layer: the existing one stays shaded.
-        For Each e In {"H電力", "I給水", "J空調", "K消防", "L資訊", "M保全", "N視聽", "P招牌"}
+        For Each e In {"H電力", "I給水", "J空調", "K消防", "L資訊", "M保全", "N視聽", "O指標", "P招牌"}
             host.TypeQuietly("idDraw" & e(0))
             host.Drawing.Layers.Find("B_天花" & e.Substring(1) & "設備")?.Delete()
             Dim existing = Layer("B_原天花" & e.Substring(1) & "設備")

@@ -252,6 +252,7 @@ Module idMainQ
         ilAy.color = AcColor.acWhite
         ilAy.Linetype = "CONTINUOUS"
         ilAy.LayerOn = True
+        ilAy.Freeze = False
         ' Layer 0 is reset to white and continuous, turned on and made current before the file
         ' rules run, so the drawing always keeps a visible current layer.
         ThisDrawing.ActiveLayer = ilAy
@@ -275,6 +276,7 @@ Module idMainQ
                 ' Each record is four fields read in order: layer name, colour number, linetype
                 ' name and an on/off Boolean. A record with an empty name, colour 0 or an empty
                 ' linetype is rejected, and that includes blank trailing lines.
+                Err.Clear()
                 Input(1, idLayerName)
                 Input(1, idLayerColor)
                 Input(1, idLayerLineType)
@@ -283,7 +285,7 @@ Module idMainQ
                 ' matches the file only when each record sits on its own line.
                 idLineIndex = idLineIndex + 1
                 '檢查資料正確性
-                If idLayerName = "" Or idLayerColor = 0 Or idLayerLineType = "" Then
+                If Err.Number <> 0 Or idLayerName = "" Or idLayerColor = 0 Or idLayerLineType = "" Then
                     '資料顯示不正確會提示，停止顯示圖層設定工作
                     MsgBox(idShowLayerDoc & " 檔案不正確。" & vbCr & vbLf & "第 " & idLineIndex & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
@@ -322,13 +324,14 @@ Module idMainQ
             FileOpen(1, idShowLayerDoc, Microsoft.VisualBasic.OpenMode.Input)
             Dim idLineIndex As Integer = 0
             Do Until EOF(1)
+                Err.Clear()
                 Input(1, idLayerName)
                 Input(1, idLayerColor)
                 Input(1, idLayerLineType)
                 Input(1, idLayerOn)
                 idLineIndex = idLineIndex + 1
                 '檢查資料正確性
-                If idLayerName = "" Or idLayerColor = 0 Or idLayerLineType = "" Then
+                If Err.Number <> 0 Or idLayerName = "" Or idLayerColor = 0 Or idLayerLineType = "" Then
                     '資料顯示不正確會提示，停止顯示圖層設定工作
                     MsgBox(idShowLayerDoc & " 檔案不正確。" & vbCr & vbLf & "第 " & idLineIndex & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
@@ -367,6 +370,7 @@ Module idMainQ
         ' This must come after idDrawQShow, which switched every layer off and turned back on only
         ' the ones listed in the files.
         ilLayer.LayerOn = True
+        ilLayer.Freeze = False
         ThisDrawing.ActiveLayer = ilLayer
 
         '插入圖塊
@@ -387,6 +391,7 @@ Module idMainQ
         ilLayer.color = AcColor.acRed
         ilLayer.Linetype = "CONTINUOUS"
         ilLayer.LayerOn = True
+        ilLayer.Freeze = False
         ThisDrawing.ActiveLayer = ilLayer
 
         '插入圖塊
@@ -405,6 +410,7 @@ Module idMainQ
         ilLayer.color = AcColor.acRed
         ilLayer.Linetype = "CONTINUOUS"
         ilLayer.LayerOn = True
+        ilLayer.Freeze = False
         ThisDrawing.ActiveLayer = ilLayer
         '插入圖塊
         If idDrawQDC = True Then
@@ -422,6 +428,7 @@ Module idMainQ
         ilLayer.color = AcColor.acRed
         ilLayer.Linetype = "CONTINUOUS"
         ilLayer.LayerOn = True
+        ilLayer.Freeze = False
         ThisDrawing.ActiveLayer = ilLayer
         '插入圖塊
         If idDrawQDC = True Then
@@ -450,6 +457,7 @@ Module idMainQ
         ilLayer.color = AcColor.acRed
         ilLayer.Linetype = "CENTER"
         ilLayer.LayerOn = True
+        ilLayer.Freeze = False
         ThisDrawing.ActiveLayer = ilLayer
         '插入圖塊
         If idDrawQDC = True Then
@@ -467,6 +475,7 @@ Module idMainQ
         ilLayer.color = AcColor.acRed
         ilLayer.Linetype = "CONTINUOUS"
         ilLayer.LayerOn = True
+        ilLayer.Freeze = False
         ThisDrawing.ActiveLayer = ilLayer
         '打開標註工具列
         ThisDrawing.SendCommand("_-toolbar 標註" & " _s" & vbCr)
@@ -486,6 +495,7 @@ Module idMainQ
         ilLayer.color = AcColor.acRed
         ilLayer.Linetype = "CONTINUOUS"
         ilLayer.LayerOn = True
+        ilLayer.Freeze = False
         ThisDrawing.ActiveLayer = ilLayer
         '插入圖塊
         If idDrawQDC = True Then
@@ -513,6 +523,7 @@ Module idMainQ
         ilLayer.color = AcColor.acRed
         ilLayer.Linetype = "DIVIDE2"
         ilLayer.LayerOn = True
+        ilLayer.Freeze = False
         ThisDrawing.ActiveLayer = ilLayer
         '插入圖塊
         If idDrawQDC = True Then
@@ -530,6 +541,7 @@ Module idMainQ
         ilLayer.color = AcColor.acRed
         ilLayer.Linetype = "CONTINUOUS"
         ilLayer.LayerOn = True
+        ilLayer.Freeze = False
         ThisDrawing.ActiveLayer = ilLayer
 
         '插入圖塊
@@ -549,6 +561,7 @@ Module idMainQ
         ilLayer.color = AcColor.acRed
         ilLayer.Linetype = "CONTINUOUS"
         ilLayer.LayerOn = True
+        ilLayer.Freeze = False
         ThisDrawing.ActiveLayer = ilLayer
         '關閉設計中心
         ThisDrawing.SendCommand("_adcclose" & vbCr)

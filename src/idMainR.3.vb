@@ -22,6 +22,7 @@ Partial Module idMainR
         oLayer.color = AcColor.acWhite
         oLayer.Linetype = "CONTINUOUS"
         oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
 
         Dim LayerName As String
@@ -38,12 +39,14 @@ Partial Module idMainR
             Dim idj As Integer = 0
             Do While Not EOF(1)
                 ' Each record holds four comma-separated fields: name, colour index, linetype and
-                ' on flag. The variables keep their values from one record to the next.
+                ' on flag. The variables keep their values from one record to the next, so a record
+                ' that cannot be read is rejected below.
+                Err.Clear()
                 Input(1, LayerName) : Input(1, LayerColor) : Input(1, LayerLinetype) : Input(1, LayerLayerOn)
                 idj = idj + 1
                 ' Colour 0 is rejected, as are an empty name and an empty linetype. idj counts
                 ' records read, and it is the number shown in the message.
-                If LayerName = "" Or LayerColor = 0 Or LayerLinetype = "" Then
+                If Err.Number <> 0 Or LayerName = "" Or LayerColor = 0 Or LayerLinetype = "" Then
                     MsgBox(FullName & " 檔案不正確。" & vbNewLine & "第 " & idj & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", FullName)
@@ -78,9 +81,10 @@ Partial Module idMainR
             FileOpen(1, FullName, OpenMode.Input, OpenAccess.Default, OpenShare.Default, -1)
             Dim idj As Integer = 0
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, LayerName) : Input(1, LayerColor) : Input(1, LayerLinetype) : Input(1, LayerLayerOn)
                 idj = idj + 1
-                If LayerName = "" Or LayerColor = 0 Or LayerLinetype = "" Then
+                If Err.Number <> 0 Or LayerName = "" Or LayerColor = 0 Or LayerLinetype = "" Then
                     MsgBox(FullName & " 檔案不正確。" & vbNewLine & "第 " & idj & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", FullName)
@@ -114,6 +118,7 @@ Partial Module idMainR
         ' Layers.Add returns the existing layer when the name is already taken. Repeated calls
         ' therefore reset its colour, linetype and visibility instead of failing.
         oLayer = ThisDrawing.Layers.Add("R_高牆") : oLayer.color = AcColor.acRed : oLayer.Linetype = "CONTINUOUS" : oLayer.LayerOn = True
+        oLayer.Freeze = False
         ' This must come after idDrawRShow, which left layer 0 current, so drawing continues on
         ' the new layer.
         ThisDrawing.ActiveLayer = oLayer
@@ -129,6 +134,7 @@ Partial Module idMainR
         Dim oLayer As AcadLayer
         oLayer = ThisDrawing.Layers.Item("R_原矮牆") : oLayer.color = CType(14, AcColor)
         oLayer = ThisDrawing.Layers.Add("R_矮牆") : oLayer.color = AcColor.acRed : oLayer.Linetype = "CONTINUOUS" : oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         If idDrawRDC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_矮牆.dwg\圖塊" & vbCr)
@@ -140,6 +146,7 @@ Partial Module idMainR
         Dim oLayer As AcadLayer
         oLayer = ThisDrawing.Layers.Item("R_原花園") : oLayer.color = CType(14, AcColor)
         oLayer = ThisDrawing.Layers.Add("R_花園") : oLayer.color = AcColor.acRed : oLayer.Linetype = "CONTINUOUS" : oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         If idDrawRDC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_花園.dwg\圖塊" & vbCr)
@@ -151,6 +158,7 @@ Partial Module idMainR
         Dim oLayer As AcadLayer
         oLayer = ThisDrawing.Layers.Item("R_原步道") : oLayer.color = CType(14, AcColor)
         oLayer = ThisDrawing.Layers.Add("R_步道") : oLayer.color = AcColor.acRed : oLayer.Linetype = "CONTINUOUS" : oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         If idDrawRDC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_步道.dwg\圖塊" & vbCr)
@@ -162,6 +170,7 @@ Partial Module idMainR
         Dim oLayer As AcadLayer
         oLayer = ThisDrawing.Layers.Item("R_原花台") : oLayer.color = CType(14, AcColor)
         oLayer = ThisDrawing.Layers.Add("R_花台") : oLayer.color = AcColor.acRed : oLayer.Linetype = "CONTINUOUS" : oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         If idDrawRDC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_花台.dwg\圖塊" & vbCr)
@@ -173,6 +182,7 @@ Partial Module idMainR
         Dim oLayer As AcadLayer
         oLayer = ThisDrawing.Layers.Item("R_原平台") : oLayer.color = CType(14, AcColor)
         oLayer = ThisDrawing.Layers.Add("R_平台") : oLayer.color = AcColor.acRed : oLayer.Linetype = "CONTINUOUS" : oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         If idDrawRDC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_平台.dwg\圖塊" & vbCr)
@@ -184,6 +194,7 @@ Partial Module idMainR
         Dim oLayer As AcadLayer
         oLayer = ThisDrawing.Layers.Item("R_原樓梯") : oLayer.color = CType(14, AcColor)
         oLayer = ThisDrawing.Layers.Add("R_樓梯") : oLayer.color = AcColor.acRed : oLayer.Linetype = "CONTINUOUS" : oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         If idDrawRDC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_樓梯.dwg\圖塊" & vbCr)
@@ -195,6 +206,7 @@ Partial Module idMainR
         Dim oLayer As AcadLayer
         oLayer = ThisDrawing.Layers.Item("R_原階梯") : oLayer.color = CType(14, AcColor)
         oLayer = ThisDrawing.Layers.Add("R_階梯") : oLayer.color = AcColor.acRed : oLayer.Linetype = "CONTINUOUS" : oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         If idDrawRDC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_階梯.dwg\圖塊" & vbCr)
@@ -206,6 +218,7 @@ Partial Module idMainR
         Dim oLayer As AcadLayer
         oLayer = ThisDrawing.Layers.Item("R_原欄杆") : oLayer.color = CType(14, AcColor)
         oLayer = ThisDrawing.Layers.Add("R_欄杆") : oLayer.color = AcColor.acRed : oLayer.Linetype = "CONTINUOUS" : oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         If idDrawRDC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_欄杆.dwg\圖塊" & vbCr)
@@ -217,6 +230,7 @@ Partial Module idMainR
         Dim oLayer As AcadLayer
         oLayer = ThisDrawing.Layers.Item("R_原扶手") : oLayer.color = CType(14, AcColor)
         oLayer = ThisDrawing.Layers.Add("R_扶手") : oLayer.color = AcColor.acRed : oLayer.Linetype = "CONTINUOUS" : oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         If idDrawRDC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_扶手.dwg\圖塊" & vbCr)
@@ -228,6 +242,7 @@ Partial Module idMainR
         Dim oLayer As AcadLayer
         oLayer = ThisDrawing.Layers.Item("R_原門扇") : oLayer.color = CType(14, AcColor)
         oLayer = ThisDrawing.Layers.Add("R_門扇") : oLayer.color = AcColor.acRed : oLayer.Linetype = "CONTINUOUS" : oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         If idDrawRDC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_門扇.dwg\圖塊" & vbCr)
@@ -239,6 +254,7 @@ Partial Module idMainR
         Dim oLayer As AcadLayer
         oLayer = ThisDrawing.Layers.Item("R_原窗戶") : oLayer.color = CType(14, AcColor)
         oLayer = ThisDrawing.Layers.Add("R_窗戶") : oLayer.color = AcColor.acRed : oLayer.Linetype = "CONTINUOUS" : oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         If idDrawRDC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_窗戶.dwg\圖塊" & vbCr)
@@ -250,6 +266,7 @@ Partial Module idMainR
         Dim oLayer As AcadLayer
         oLayer = ThisDrawing.Layers.Item("R_原桌子") : oLayer.color = CType(14, AcColor)
         oLayer = ThisDrawing.Layers.Add("R_桌子") : oLayer.color = AcColor.acRed : oLayer.Linetype = "CONTINUOUS" : oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         If idDrawRDC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_桌子.dwg\圖塊" & vbCr)
@@ -261,6 +278,7 @@ Partial Module idMainR
         Dim oLayer As AcadLayer
         oLayer = ThisDrawing.Layers.Item("R_原椅子") : oLayer.color = CType(14, AcColor)
         oLayer = ThisDrawing.Layers.Add("R_椅子") : oLayer.color = AcColor.acRed : oLayer.Linetype = "CONTINUOUS" : oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         If idDrawRDC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_椅子.dwg\圖塊" & vbCr)
@@ -272,6 +290,7 @@ Partial Module idMainR
         Dim oLayer As AcadLayer
         oLayer = ThisDrawing.Layers.Item("R_原車場") : oLayer.color = CType(14, AcColor)
         oLayer = ThisDrawing.Layers.Add("R_車場") : oLayer.color = AcColor.acRed : oLayer.Linetype = "CONTINUOUS" : oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         If idDrawRDC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_車場.dwg\圖塊" & vbCr)
@@ -283,6 +302,7 @@ Partial Module idMainR
         Dim oLayer As AcadLayer
         oLayer = ThisDrawing.Layers.Item("R_原車道") : oLayer.color = CType(14, AcColor)
         oLayer = ThisDrawing.Layers.Add("R_車道") : oLayer.color = AcColor.acRed : oLayer.Linetype = "CONTINUOUS" : oLayer.LayerOn = True
+        oLayer.Freeze = False
         ThisDrawing.ActiveLayer = oLayer
         If idDrawRDC Then
             ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_車道.dwg\圖塊" & vbCr)

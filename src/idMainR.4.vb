@@ -32,6 +32,7 @@ Partial Module idMainR
         obj.Linetype = "CONTINUOUS"
         ' Turned on before it becomes current, so objects drawn next are visible at once.
         obj.LayerOn = True
+        obj.Freeze = False
 
         ' Must follow Add, because the active layer is the one new objects go on.
         ThisDrawing.ActiveLayer = obj
@@ -54,6 +55,7 @@ Partial Module idMainR
         obj.color = AcColor.acRed
         obj.Linetype = "CONTINUOUS"
         obj.LayerOn = True
+        obj.Freeze = False
 
         ThisDrawing.ActiveLayer = obj
 
@@ -72,6 +74,7 @@ Partial Module idMainR
         obj.color = AcColor.acRed
         obj.Linetype = "CONTINUOUS"
         obj.LayerOn = True
+        obj.Freeze = False
 
         ThisDrawing.ActiveLayer = obj
 
@@ -90,6 +93,7 @@ Partial Module idMainR
         obj.color = AcColor.acRed
         obj.Linetype = "CONTINUOUS"
         obj.LayerOn = True
+        obj.Freeze = False
 
         ThisDrawing.ActiveLayer = obj
 
@@ -108,6 +112,7 @@ Partial Module idMainR
         obj.color = AcColor.acRed
         obj.Linetype = "CONTINUOUS"
         obj.LayerOn = True
+        obj.Freeze = False
 
         ThisDrawing.ActiveLayer = obj
 
@@ -126,6 +131,7 @@ Partial Module idMainR
         obj.color = AcColor.acRed
         obj.Linetype = "CONTINUOUS"
         obj.LayerOn = True
+        obj.Freeze = False
 
         ThisDrawing.ActiveLayer = obj
 
@@ -144,6 +150,7 @@ Partial Module idMainR
         obj.color = AcColor.acRed
         obj.Linetype = "CONTINUOUS"
         obj.LayerOn = True
+        obj.Freeze = False
 
         ThisDrawing.ActiveLayer = obj
 
@@ -162,6 +169,7 @@ Partial Module idMainR
         obj.color = AcColor.acRed
         obj.Linetype = "CONTINUOUS"
         obj.LayerOn = True
+        obj.Freeze = False
 
         ThisDrawing.ActiveLayer = obj
 
@@ -180,6 +188,7 @@ Partial Module idMainR
         obj.color = AcColor.acRed
         obj.Linetype = "CONTINUOUS"
         obj.LayerOn = True
+        obj.Freeze = False
 
         ThisDrawing.ActiveLayer = obj
 
@@ -198,6 +207,7 @@ Partial Module idMainR
         obj.color = AcColor.acRed
         obj.Linetype = "CONTINUOUS"
         obj.LayerOn = True
+        obj.Freeze = False
 
         ThisDrawing.ActiveLayer = obj
 
@@ -216,6 +226,7 @@ Partial Module idMainR
         obj.color = AcColor.acRed
         obj.Linetype = "CONTINUOUS"
         obj.LayerOn = True
+        obj.Freeze = False
 
         ThisDrawing.ActiveLayer = obj
 
@@ -234,6 +245,7 @@ Partial Module idMainR
         obj.color = AcColor.acRed
         obj.Linetype = "CONTINUOUS"
         obj.LayerOn = True
+        obj.Freeze = False
 
         ThisDrawing.ActiveLayer = obj
 
@@ -252,6 +264,7 @@ Partial Module idMainR
         obj.color = AcColor.acRed
         obj.Linetype = "CONTINUOUS"
         obj.LayerOn = True
+        obj.Freeze = False
 
         ThisDrawing.ActiveLayer = obj
 
@@ -270,6 +283,7 @@ Partial Module idMainR
         obj.color = AcColor.acRed
         obj.Linetype = "CONTINUOUS"
         obj.LayerOn = True
+        obj.Freeze = False
 
         ThisDrawing.ActiveLayer = obj
 
@@ -288,6 +302,7 @@ Partial Module idMainR
         obj.color = AcColor.acRed
         obj.Linetype = "CONTINUOUS"
         obj.LayerOn = True
+        obj.Freeze = False
 
         ThisDrawing.ActiveLayer = obj
 
@@ -306,6 +321,7 @@ Partial Module idMainR
         obj.color = AcColor.acRed
         obj.Linetype = "CONTINUOUS"
         obj.LayerOn = True
+        obj.Freeze = False
 
         ThisDrawing.ActiveLayer = obj
 
@@ -324,6 +340,7 @@ Partial Module idMainR
         obj.color = AcColor.acRed
         obj.Linetype = "CONTINUOUS"
         obj.LayerOn = True
+        obj.Freeze = False
 
         ThisDrawing.ActiveLayer = obj
 
@@ -342,6 +359,7 @@ Partial Module idMainR
         obj.color = AcColor.acRed
         obj.Linetype = "CONTINUOUS"
         obj.LayerOn = True
+        obj.Freeze = False
 
         ThisDrawing.ActiveLayer = obj
 
@@ -360,6 +378,7 @@ Partial Module idMainR
         obj.color = AcColor.acRed
         obj.Linetype = "CONTINUOUS"
         obj.LayerOn = True
+        obj.Freeze = False
 
         ThisDrawing.ActiveLayer = obj
 
@@ -378,6 +397,7 @@ Partial Module idMainR
         obj.color = AcColor.acRed
         obj.Linetype = "CONTINUOUS"
         obj.LayerOn = True
+        obj.Freeze = False
 
         ThisDrawing.ActiveLayer = obj
 
@@ -396,6 +416,7 @@ Partial Module idMainR
         obj.color = AcColor.acRed
         obj.Linetype = "CONTINUOUS"
         obj.LayerOn = True
+        obj.Freeze = False
 
         ThisDrawing.ActiveLayer = obj
 

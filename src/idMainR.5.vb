@@ -24,6 +24,7 @@ Partial Module idMainR
         iLayer.Linetype = "CONTINUOUS"
         ' The layer is turned on before it is made current, so new work drawn on it is visible.
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
         ' Each vbCr acts as Enter at the command line. The first opens DesignCenter, then the
         ' navigate command takes the path as its answer. The segment after ".dwg" picks a node
@@ -44,6 +45,7 @@ Partial Module idMainR
         iLayer.color = AcColor.acRed
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr &
                  "_adcnavigate" & vbCr &
@@ -60,6 +62,7 @@ Partial Module idMainR
         iLayer.color = AcColor.acRed
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr &
                  "_adcnavigate" & vbCr &
@@ -76,6 +79,7 @@ Partial Module idMainR
         iLayer.color = AcColor.acRed
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr &
                  "_adcnavigate" & vbCr &
@@ -92,6 +96,7 @@ Partial Module idMainR
         iLayer.color = AcColor.acRed
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr &
                  "_adcnavigate" & vbCr &
@@ -108,6 +113,7 @@ Partial Module idMainR
         iLayer.color = AcColor.acRed
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr &
                  "_adcnavigate" & vbCr &
@@ -124,6 +130,7 @@ Partial Module idMainR
         iLayer.color = AcColor.acRed
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr &
                  "_adcnavigate" & vbCr &
@@ -140,6 +147,7 @@ Partial Module idMainR
         iLayer.color = AcColor.acRed
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr &
                  "_adcnavigate" & vbCr &
@@ -157,6 +165,7 @@ Partial Module idMainR
         iLayer.color = AcColor.acRed
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr &
                 "_adcnavigate" & vbCr &
@@ -174,6 +183,7 @@ Partial Module idMainR
         iLayer.color = AcColor.acRed
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr &
                  "_adcnavigate" & vbCr &
@@ -190,6 +200,7 @@ Partial Module idMainR
         iLayer.color = AcColor.acRed
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr &
                  "_adcnavigate" & vbCr &
@@ -206,6 +217,7 @@ Partial Module idMainR
         iLayer.color = AcColor.acRed
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr &
                  "_adcnavigate" & vbCr &
@@ -222,6 +234,7 @@ Partial Module idMainR
         iLayer.color = AcColor.acRed
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr &
                  "_adcnavigate" & vbCr &
@@ -238,6 +251,7 @@ Partial Module idMainR
         iLayer.color = AcColor.acRed
         iLayer.Linetype = "CONTINUOUS"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr &
                  "_adcnavigate" & vbCr &
@@ -276,6 +290,7 @@ Partial Module idMainR
         ' cannot be assigned to a layer.
         iLayer.Linetype = "景觀衛浴管線"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr &
                  "_adcnavigate" & vbCr &
@@ -301,6 +316,7 @@ Partial Module idMainR
         iLayer.color = AcColor.acRed
         iLayer.Linetype = "景觀廚具管線"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr &
                  "_adcnavigate" & vbCr &
@@ -326,6 +342,7 @@ Partial Module idMainR
         iLayer.color = AcColor.acRed
         iLayer.Linetype = "景觀燈具管線"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr &
                  "_adcnavigate" & vbCr &
@@ -351,6 +368,7 @@ Partial Module idMainR
         iLayer.color = AcColor.acRed
         iLayer.Linetype = "景觀電力管線"
         iLayer.LayerOn = True
+        iLayer.Freeze = False
         ThisDrawing.ActiveLayer = iLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr &
                  "_adcnavigate" & vbCr &

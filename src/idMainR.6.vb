@@ -27,6 +27,7 @@ Partial Module idMainR
         ' defined in the drawing.
         L.Linetype = "景觀給水管線"
         L.LayerOn = True
+        L.Freeze = False
         ' The layer is made current last, after it is fully set up, so new objects are drawn with
         ' these properties.
         ThisDrawing.ActiveLayer = L
@@ -50,6 +51,7 @@ Partial Module idMainR
         L.color = AcColor.acRed
         L.Linetype = "景觀空調管線"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
         If idDrawRDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_景觀空調管線.dwg\圖塊" & vbCr)
 
@@ -68,6 +70,7 @@ Partial Module idMainR
         L.color = AcColor.acRed
         L.Linetype = "景觀消防管線"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
         If idDrawRDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_景觀消防管線.dwg\圖塊" & vbCr)
 
@@ -86,6 +89,7 @@ Partial Module idMainR
         L.color = AcColor.acRed
         L.Linetype = "景觀資訊管線"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
         If idDrawRDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_景觀資訊管線.dwg\圖塊" & vbCr)
 
@@ -104,6 +108,7 @@ Partial Module idMainR
         L.color = AcColor.acRed
         L.Linetype = "景觀保全管線"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
         If idDrawRDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_景觀保全管線.dwg\圖塊" & vbCr)
 
@@ -122,6 +127,7 @@ Partial Module idMainR
         L.color = AcColor.acRed
         L.Linetype = "景觀視聽管線"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
         If idDrawRDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_景觀視聽管線.dwg\圖塊" & vbCr)
 
@@ -140,6 +146,7 @@ Partial Module idMainR
         L.color = AcColor.acRed
         L.Linetype = "景觀指標管線"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
         If idDrawRDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_景觀指標管線.dwg\圖塊" & vbCr)
 
@@ -158,6 +165,7 @@ Partial Module idMainR
         L.color = AcColor.acRed
         L.Linetype = "景觀招牌管線"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
         If idDrawRDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_景觀招牌管線.dwg\圖塊" & vbCr)
 
@@ -172,6 +180,7 @@ Partial Module idMainR
         ' and load.
         L.Linetype = "CONTINUOUS"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
         If idDrawRDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_景觀地坪高差標示.dwg\圖塊" & vbCr)
 
@@ -184,6 +193,7 @@ Partial Module idMainR
         L.color = AcColor.acRed
         L.Linetype = "CONTINUOUS"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
         If idDrawRDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_景觀設施索引.dwg\圖塊" & vbCr)
 
@@ -203,6 +213,7 @@ Partial Module idMainR
         L.color = AcColor.acRed
         L.Linetype = "DIVIDE2"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
         ' The library drawing is named after the layer, like the other block libraries.
         If idDrawRDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_景觀區域分界.dwg\圖塊" & vbCr)
@@ -216,6 +227,7 @@ Partial Module idMainR
         L.color = AcColor.acRed
         L.Linetype = "CONTINUOUS"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
         If idDrawRDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_景觀區域座標.dwg\圖塊" & vbCr)
 
@@ -228,6 +240,7 @@ Partial Module idMainR
         L.color = AcColor.acRed
         L.Linetype = "CONTINUOUS"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
         If idDrawRDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_景觀區域編號.dwg\圖塊" & vbCr)
 
@@ -240,6 +253,7 @@ Partial Module idMainR
         L.color = AcColor.acRed
         L.Linetype = "CONTINUOUS"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
         ' The shaded-area layers open the hatch pattern file instead of a block library. All four
         ' shades use the same file, so only the layer name differs between these commands.
@@ -254,6 +268,7 @@ Partial Module idMainR
         L.color = AcColor.acRed
         L.Linetype = "CONTINUOUS"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
         If idDrawRDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
 
@@ -266,6 +281,7 @@ Partial Module idMainR
         L.color = AcColor.acRed
         L.Linetype = "CONTINUOUS"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
         If idDrawRDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
 
@@ -278,6 +294,7 @@ Partial Module idMainR
         L.color = AcColor.acRed
         L.Linetype = "CONTINUOUS"
         L.LayerOn = True
+        L.Freeze = False
         ThisDrawing.ActiveLayer = L
         If idDrawRDC = True Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\圖面型式\acadiso.pat" & vbCr)
 

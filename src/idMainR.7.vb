@@ -25,6 +25,7 @@ Partial Module idMainR
         aLayer.color = 1
         aLayer.Linetype = "CONTINUOUS"
         aLayer.LayerOn = True
+        aLayer.Freeze = False
         ThisDrawing.ActiveLayer = aLayer
 
         ' idDrawRDC is module-level and starts as False, so DesignCenter opens only after other
@@ -47,6 +48,7 @@ Partial Module idMainR
         aLayer.color = 1
         aLayer.Linetype = "CONTINUOUS"
         aLayer.LayerOn = True
+        aLayer.Freeze = False
         ThisDrawing.ActiveLayer = aLayer
 
         If idDrawRDC Then
@@ -64,6 +66,7 @@ Partial Module idMainR
         aLayer.color = 1
         aLayer.Linetype = "CONTINUOUS"
         aLayer.LayerOn = True
+        aLayer.Freeze = False
         ThisDrawing.ActiveLayer = aLayer
 
         If idDrawRDC Then
@@ -99,6 +102,7 @@ Partial Module idMainR
         aLayer.color = 1
         aLayer.Linetype = "CENTER"
         aLayer.LayerOn = True
+        aLayer.Freeze = False
         ThisDrawing.ActiveLayer = aLayer
 
         If idDrawRDC Then
@@ -118,6 +122,7 @@ Partial Module idMainR
         aLayer.color = 1
         aLayer.Linetype = "CONTINUOUS"
         aLayer.LayerOn = True
+        aLayer.Freeze = False
         ThisDrawing.ActiveLayer = aLayer
 
         ' The toolbar is shown whether or not idDrawRDC is set. It is queued ahead of the
@@ -139,6 +144,7 @@ Partial Module idMainR
         aLayer.color = 1
         aLayer.Linetype = "CONTINUOUS"
         aLayer.LayerOn = True
+        aLayer.Freeze = False
         ThisDrawing.ActiveLayer = aLayer
 
         If idDrawRDC Then
@@ -167,6 +173,7 @@ Partial Module idMainR
         aLayer.color = 1
         aLayer.Linetype = "DIVIDE2"
         aLayer.LayerOn = True
+        aLayer.Freeze = False
         ThisDrawing.ActiveLayer = aLayer
 
         If idDrawRDC Then
@@ -184,6 +191,7 @@ Partial Module idMainR
         aLayer.color = 1
         aLayer.Linetype = "CONTINUOUS"
         aLayer.LayerOn = True
+        aLayer.Freeze = False
         ThisDrawing.ActiveLayer = aLayer
 
         If idDrawRDC Then
@@ -204,6 +212,7 @@ Partial Module idMainR
         aLayer.color = 1
         aLayer.Linetype = "CONTINUOUS"
         aLayer.LayerOn = True
+        aLayer.Freeze = False
         ThisDrawing.ActiveLayer = aLayer
 
         ThisDrawing.SendCommand("_adcclose" & vbCr)
@@ -233,6 +242,7 @@ Partial Module idMainR
         aLayer.color = 1
         aLayer.Linetype = "CONTINUOUS"
         aLayer.LayerOn = True
+        aLayer.Freeze = False
         ThisDrawing.ActiveLayer = aLayer
 
         If idDrawRDC Then
@@ -251,6 +261,7 @@ Partial Module idMainR
         aLayer.color = 1
         aLayer.Linetype = "CONTINUOUS"
         aLayer.LayerOn = True
+        aLayer.Freeze = False
         ThisDrawing.ActiveLayer = aLayer
 
         If idDrawRDC Then
@@ -269,6 +280,7 @@ Partial Module idMainR
         aLayer.color = 1
         aLayer.Linetype = "CONTINUOUS"
         aLayer.LayerOn = True
+        aLayer.Freeze = False
         ThisDrawing.ActiveLayer = aLayer
 
         If idDrawRDC Then
@@ -287,6 +299,7 @@ Partial Module idMainR
         aLayer.color = 1
         aLayer.Linetype = "CONTINUOUS"
         aLayer.LayerOn = True
+        aLayer.Freeze = False
         ThisDrawing.ActiveLayer = aLayer
 
         If idDrawRDC Then
@@ -305,6 +318,7 @@ Partial Module idMainR
         aLayer.color = 1
         aLayer.Linetype = "CONTINUOUS"
         aLayer.LayerOn = True
+        aLayer.Freeze = False
         ThisDrawing.ActiveLayer = aLayer
 
         If idDrawRDC Then
@@ -322,6 +336,7 @@ Partial Module idMainR
         aLayer.color = 1
         aLayer.Linetype = "CONTINUOUS"
         aLayer.LayerOn = True
+        aLayer.Freeze = False
         ThisDrawing.ActiveLayer = aLayer
 
         If idDrawRDC Then
@@ -340,6 +355,7 @@ Partial Module idMainR
         aLayer.color = 1
         aLayer.Linetype = "CONTINUOUS"
         aLayer.LayerOn = True
+        aLayer.Freeze = False
         ThisDrawing.ActiveLayer = aLayer
 
         If idDrawRDC Then
@@ -358,6 +374,7 @@ Partial Module idMainR
         aLayer.color = 1
         aLayer.Linetype = "CONTINUOUS"
         aLayer.LayerOn = True
+        aLayer.Freeze = False
         ThisDrawing.ActiveLayer = aLayer
 
         If idDrawRDC Then
@@ -376,6 +393,7 @@ Partial Module idMainR
         aLayer.color = 1
         aLayer.Linetype = "CONTINUOUS"
         aLayer.LayerOn = True
+        aLayer.Freeze = False
         ThisDrawing.ActiveLayer = aLayer
 
         If idDrawRDC Then
@@ -394,6 +412,7 @@ Partial Module idMainR
         aLayer.color = 1
         aLayer.Linetype = "CONTINUOUS"
         aLayer.LayerOn = True
+        aLayer.Freeze = False
         ThisDrawing.ActiveLayer = aLayer
 
         If idDrawRDC Then
@@ -412,6 +431,7 @@ Partial Module idMainR
         aLayer.color = 1
         aLayer.Linetype = "CONTINUOUS"
         aLayer.LayerOn = True
+        aLayer.Freeze = False
         ThisDrawing.ActiveLayer = aLayer
 
         If idDrawRDC Then
@@ -430,6 +450,7 @@ Partial Module idMainR
         aLayer.color = 1
         aLayer.Linetype = "CONTINUOUS"
         aLayer.LayerOn = True
+        aLayer.Freeze = False
         ThisDrawing.ActiveLayer = aLayer
 
         If idDrawRDC Then
@@ -448,6 +469,7 @@ Partial Module idMainR
         aLayer.color = 1
         aLayer.Linetype = "CONTINUOUS"
         aLayer.LayerOn = True
+        aLayer.Freeze = False
         ThisDrawing.ActiveLayer = aLayer
 
         If idDrawRDC Then
@@ -466,6 +488,7 @@ Partial Module idMainR
         aLayer.color = 1
         aLayer.Linetype = "CONTINUOUS"
         aLayer.LayerOn = True
+        aLayer.Freeze = False
         ThisDrawing.ActiveLayer = aLayer
 
         If idDrawRDC Then
@@ -484,6 +507,7 @@ Partial Module idMainR
         aLayer.color = 1
         aLayer.Linetype = "CONTINUOUS"
         aLayer.LayerOn = True
+        aLayer.Freeze = False
         ThisDrawing.ActiveLayer = aLayer
 
         If idDrawRDC Then
@@ -502,6 +526,7 @@ Partial Module idMainR
         aLayer.color = 1
         aLayer.Linetype = "CONTINUOUS"
         aLayer.LayerOn = True
+        aLayer.Freeze = False
         ThisDrawing.ActiveLayer = aLayer
 
         If idDrawRDC Then

@@ -22,6 +22,7 @@ Partial Module idMainR
         ' A reused layer may have been switched off, and geometry drawn on an off current layer
         ' would not show. This makes sure it is on before it becomes current.
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ' Set last, so the layer is already fully configured when drawing starts on it.
         ThisDrawing.ActiveLayer = NewLayer
         ' Each vbCr acts as an Enter key press, so this types three entries at the command line:
@@ -46,6 +47,7 @@ Partial Module idMainR
         NewLayer.color = AcColor.acRed
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_建物.dwg\圖塊" & vbCr)
     End Sub
@@ -59,6 +61,7 @@ Partial Module idMainR
         NewLayer.color = AcColor.acRed
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_花卉.dwg\圖塊" & vbCr)
     End Sub
@@ -72,6 +75,7 @@ Partial Module idMainR
         NewLayer.color = AcColor.acRed
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_樹木.dwg\圖塊" & vbCr)
     End Sub
@@ -85,6 +89,7 @@ Partial Module idMainR
         NewLayer.color = AcColor.acRed
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_涼亭.dwg\圖塊" & vbCr)
     End Sub
@@ -98,6 +103,7 @@ Partial Module idMainR
         NewLayer.color = AcColor.acRed
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_石頭.dwg\圖塊" & vbCr)
     End Sub
@@ -111,6 +117,7 @@ Partial Module idMainR
         NewLayer.color = AcColor.acRed
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_假山.dwg\圖塊" & vbCr)
     End Sub
@@ -124,6 +131,7 @@ Partial Module idMainR
         NewLayer.color = AcColor.acRed
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_球場.dwg\圖塊" & vbCr)
     End Sub
@@ -139,6 +147,7 @@ Partial Module idMainR
         NewLayer.color = AcColor.acRed
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_泳池.dwg\圖塊" & vbCr)
     End Sub
@@ -152,6 +161,7 @@ Partial Module idMainR
         NewLayer.color = AcColor.acRed
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_橋樑.dwg\圖塊" & vbCr)
     End Sub
@@ -165,6 +175,7 @@ Partial Module idMainR
         NewLayer.color = AcColor.acRed
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_水池.dwg\圖塊" & vbCr)
     End Sub
@@ -178,6 +189,7 @@ Partial Module idMainR
         NewLayer.color = AcColor.acRed
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_湖泊.dwg\圖塊" & vbCr)
     End Sub
@@ -191,6 +203,7 @@ Partial Module idMainR
         NewLayer.color = AcColor.acRed
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_河流.dwg\圖塊" & vbCr)
     End Sub
@@ -204,6 +217,7 @@ Partial Module idMainR
         NewLayer.color = AcColor.acRed
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_瀑布.dwg\圖塊" & vbCr)
     End Sub
@@ -217,6 +231,7 @@ Partial Module idMainR
         NewLayer.color = AcColor.acRed
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_人物.dwg\圖塊" & vbCr)
     End Sub
@@ -230,6 +245,7 @@ Partial Module idMainR
         NewLayer.color = AcColor.acRed
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_動物.dwg\圖塊" & vbCr)
     End Sub
@@ -243,6 +259,7 @@ Partial Module idMainR
         NewLayer.color = AcColor.acRed
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_汽車.dwg\圖塊" & vbCr)
     End Sub
@@ -256,6 +273,7 @@ Partial Module idMainR
         NewLayer.color = AcColor.acRed
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_標誌.dwg\圖塊" & vbCr)
     End Sub
@@ -269,6 +287,7 @@ Partial Module idMainR
         NewLayer.color = AcColor.acRed
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_圖案.dwg\圖塊" & vbCr)
     End Sub
@@ -282,6 +301,7 @@ Partial Module idMainR
         NewLayer.color = AcColor.acRed
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_飾品.dwg\圖塊" & vbCr)
     End Sub
@@ -295,6 +315,7 @@ Partial Module idMainR
         NewLayer.color = AcColor.acRed
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_器材.dwg\圖塊" & vbCr)
     End Sub
@@ -308,6 +329,7 @@ Partial Module idMainR
         NewLayer.color = AcColor.acRed
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_電器.dwg\圖塊" & vbCr)
     End Sub
@@ -322,6 +344,7 @@ Partial Module idMainR
         NewLayer.color = AcColor.acRed
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_雜項.dwg\圖塊" & vbCr)
     End Sub
@@ -337,6 +360,7 @@ Partial Module idMainR
         NewLayer.color = AcColor.acRed
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         ' The library path is hard-coded and absolute. If the file is absent, the failure is
         ' skipped by On Error Resume Next, but the layer has already been made current by then.
@@ -352,6 +376,7 @@ Partial Module idMainR
         NewLayer.color = AcColor.acRed
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_景觀廚具設備.dwg\圖塊" & vbCr)
     End Sub
@@ -365,6 +390,7 @@ Partial Module idMainR
         NewLayer.color = AcColor.acRed
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_景觀燈具設備.dwg\圖塊" & vbCr)
     End Sub
@@ -378,6 +404,7 @@ Partial Module idMainR
         NewLayer.color = AcColor.acRed
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_景觀電力設備.dwg\圖塊" & vbCr)
     End Sub
@@ -393,6 +420,7 @@ Partial Module idMainR
         NewLayer.color = AcColor.acRed
         NewLayer.Linetype = "CONTINUOUS"
         NewLayer.LayerOn = True
+        NewLayer.Freeze = False
         ThisDrawing.ActiveLayer = NewLayer
         If idDrawRDC Then ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_景觀給水設備.dwg\圖塊" & vbCr)
     End Sub

@@ -18,6 +18,7 @@ Partial Module idMainR
         ' A reused layer may have been turned off, so it is switched back on before it is made
         ' current.
         lname.LayerOn = True
+        lname.Freeze = False
         ThisDrawing.ActiveLayer = lname
         ' Each vbCr acts as Enter. The browser is opened first so that the navigate command has a
         ' palette to act on.
@@ -32,6 +33,7 @@ Partial Module idMainR
         lname.color = AcColor.acRed
         lname.Linetype = "CONTINUOUS"
         lname.LayerOn = True
+        lname.Freeze = False
         ThisDrawing.ActiveLayer = lname
         If idDrawRDC = True Then Call ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_景觀消防設備.dwg\圖塊" & vbCr)
     End Sub
@@ -44,6 +46,7 @@ Partial Module idMainR
         lname.color = AcColor.acRed
         lname.Linetype = "CONTINUOUS"
         lname.LayerOn = True
+        lname.Freeze = False
         ThisDrawing.ActiveLayer = lname
         If idDrawRDC = True Then Call ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_景觀資訊設備.dwg\圖塊" & vbCr)
     End Sub
@@ -56,6 +59,7 @@ Partial Module idMainR
         lname.color = AcColor.acRed
         lname.Linetype = "CONTINUOUS"
         lname.LayerOn = True
+        lname.Freeze = False
         ThisDrawing.ActiveLayer = lname
         If idDrawRDC = True Then Call ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_景觀保全設備.dwg\圖塊" & vbCr)
     End Sub
@@ -68,6 +72,7 @@ Partial Module idMainR
         lname.color = AcColor.acRed
         lname.Linetype = "CONTINUOUS"
         lname.LayerOn = True
+        lname.Freeze = False
         ThisDrawing.ActiveLayer = lname
         If idDrawRDC = True Then Call ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_景觀視聽設備.dwg\圖塊" & vbCr)
     End Sub
@@ -80,6 +85,7 @@ Partial Module idMainR
         lname.color = AcColor.acRed
         lname.Linetype = "CONTINUOUS"
         lname.LayerOn = True
+        lname.Freeze = False
         ThisDrawing.ActiveLayer = lname
         If idDrawRDC = True Then Call ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_景觀指標設備.dwg\圖塊" & vbCr)
     End Sub
@@ -92,6 +98,7 @@ Partial Module idMainR
         lname.color = AcColor.acRed
         lname.Linetype = "CONTINUOUS"
         lname.LayerOn = True
+        lname.Freeze = False
         ThisDrawing.ActiveLayer = lname
         If idDrawRDC = True Then Call ThisDrawing.SendCommand("_adcenter" & vbCr & "_adcnavigate" & vbCr & "C:\室內設計中心\平面圖庫\R_景觀招牌設備.dwg\圖塊" & vbCr)
     End Sub

@@ -181,6 +181,7 @@ Module idMainXA
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acWhite
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
 
@@ -203,6 +204,7 @@ Module idMainXA
             ' For example, XA_*,1,CONTINUOUS,True. The idErrorRow count matches the file line
             ' number only while each record sits on its own line.
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, idLayerName)
                 Input(1, idLayerColor)
                 Input(1, idLayerLinetype)
@@ -212,7 +214,7 @@ Module idMainXA
                 ' Colour 0 is rejected, so valid colours are 1 to 255. Exit Sub skips every file
                 ' after this one, and layers already changed by earlier records keep their new
                 ' settings.
-                If idLayerName = "" Or idLayerColor = 0 Or idLayerLinetype = "" Then
+                If Err.Number <> 0 Or idLayerName = "" Or idLayerColor = 0 Or idLayerLinetype = "" Then
                     MsgBox(idReadFileName & " 檔案不正確。" & vbCrLf & "第 " & idErrorRow & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     ' Notepad opens the file so the record named in the message can be corrected.
@@ -246,12 +248,13 @@ Module idMainXA
             FileOpen(1, idReadFileName, OpenMode.Input)
             Dim idErrorRow As Integer = 0
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, idLayerName)
                 Input(1, idLayerColor)
                 Input(1, idLayerLinetype)
                 Input(1, idLayerOnOff)
                 idErrorRow = idErrorRow + 1
-                If idLayerName = "" Or idLayerColor = 0 Or idLayerLinetype = "" Then
+                If Err.Number <> 0 Or idLayerName = "" Or idLayerColor = 0 Or idLayerLinetype = "" Then
                     MsgBox(idReadFileName & " 檔案不正確。" & vbCrLf & "第 " & idErrorRow & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     System.Diagnostics.Process.Start("notepad.exe", idReadFileName)
@@ -288,6 +291,7 @@ Module idMainXA
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acWhite
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
 
@@ -304,12 +308,13 @@ Module idMainXA
             FileOpen(1, idReadFileName, OpenMode.Input)
             Dim idErrorRow As Integer = 0
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, idLayerName)
                 Input(1, idLayerColor)
                 Input(1, idLayerLinetype)
                 Input(1, idLayerOnOff)
                 idErrorRow = idErrorRow + 1
-                If idLayerName = "" Or idLayerColor = 0 Or idLayerLinetype = "" Then
+                If Err.Number <> 0 Or idLayerName = "" Or idLayerColor = 0 Or idLayerLinetype = "" Then
                     MsgBox(idReadFileName & " 檔案不正確。" & vbCrLf & "第 " & idErrorRow & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     System.Diagnostics.Process.Start("notepad.exe", idReadFileName)
@@ -338,12 +343,13 @@ Module idMainXA
             FileOpen(1, idReadFileName, OpenMode.Input)
             Dim idErrorRow As Integer = 0
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, idLayerName)
                 Input(1, idLayerColor)
                 Input(1, idLayerLinetype)
                 Input(1, idLayerOnOff)
                 idErrorRow = idErrorRow + 1
-                If idLayerName = "" Or idLayerColor = 0 Or idLayerLinetype = "" Then
+                If Err.Number <> 0 Or idLayerName = "" Or idLayerColor = 0 Or idLayerLinetype = "" Then
                     MsgBox(idReadFileName & " 檔案不正確。" & vbCrLf & "第 " & idErrorRow & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     System.Diagnostics.Process.Start("notepad.exe", idReadFileName)
@@ -367,12 +373,13 @@ Module idMainXA
             FileOpen(1, idReadFileName, OpenMode.Input)
             Dim idErrorRow As Integer = 0
             Do While Not EOF(1)
+                Err.Clear()
                 Input(1, idLayerName)
                 Input(1, idLayerColor)
                 Input(1, idLayerLinetype)
                 Input(1, idLayerOnOff)
                 idErrorRow = idErrorRow + 1
-                If idLayerName = "" Or idLayerColor = 0 Or idLayerLinetype = "" Then
+                If Err.Number <> 0 Or idLayerName = "" Or idLayerColor = 0 Or idLayerLinetype = "" Then
                     MsgBox(idReadFileName & " 檔案不正確。" & vbCrLf & "第 " & idErrorRow & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     System.Diagnostics.Process.Start("notepad.exe", idReadFileName)
@@ -417,6 +424,7 @@ Module idMainXA
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "DIVIDE2"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         ThisDrawing.Regen(AcRegenType.acActiveViewport)
         '設定圖庫
@@ -442,6 +450,7 @@ Module idMainXA
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         '設定圖庫
         If True = idDrawXADC Then
@@ -460,6 +469,7 @@ Module idMainXA
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         '設定圖庫
         If True = idDrawXADC Then
@@ -478,6 +488,7 @@ Module idMainXA
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         '設定圖庫
         If True = idDrawXADC Then
@@ -496,6 +507,7 @@ Module idMainXA
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         '設定圖庫
         If True = idDrawXADC Then
@@ -514,6 +526,7 @@ Module idMainXA
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         '設定圖庫
         If True = idDrawXADC Then
@@ -532,6 +545,7 @@ Module idMainXA
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         '設定圖庫
         If True = idDrawXADC Then
@@ -550,6 +564,7 @@ Module idMainXA
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         '設定圖庫
         If True = idDrawXADC Then
@@ -577,6 +592,7 @@ Module idMainXA
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CENTER"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         '設定圖庫
         If True = idDrawXADC Then
@@ -592,6 +608,7 @@ Module idMainXA
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         ' This shows the toolbar named 標註 so that dimension tools are at hand.
         ThisDrawing.SendCommand("_-toolbar" & " 標註" & " _s" & vbCr)
@@ -609,6 +626,7 @@ Module idMainXA
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         '設定圖庫
         If True = idDrawXADC Then
@@ -635,6 +653,7 @@ Module idMainXA
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "DIVIDE2"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         '設定圖庫
         If True = idDrawXADC Then
@@ -650,6 +669,7 @@ Module idMainXA
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
 
         '設定圖庫
@@ -667,6 +687,7 @@ Module idMainXA
         idLayer.color = Autodesk.AutoCAD.Interop.Common.AcColor.acRed
         idLayer.Linetype = "CONTINUOUS"
         idLayer.LayerOn = True
+        idLayer.Freeze = False
         ThisDrawing.ActiveLayer = idLayer
         ' DesignCenter is closed here whatever the value of idDrawXADC.
         ThisDrawing.SendCommand("_adcclose" & vbCr)

@@ -32,6 +32,7 @@ Partial Module idMainCount
         ' The layer is turned on before it is made current, so anything drawn on it straight away
         ' is visible.
         idLayerNameBlue57.LayerOn = True
+        idLayerNameBlue57.Freeze = False
         ' The layer is made current before the dialog opens, so the dialog works with the new
         ' layer already current.
         ThisDrawing.ActiveLayer = idLayerNameBlue57
@@ -51,6 +52,7 @@ Partial Module idMainCount
         idLayerNameCyan58.color = 74
         idLayerNameCyan58.Linetype = "CONTINUOUS"
         idLayerNameCyan58.LayerOn = True
+        idLayerNameCyan58.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameCyan58
         Dim idRegionLayerNameDia2 As New idRegionLayerNameDia
         idRegionLayerNameDia2.Show()
@@ -62,6 +64,7 @@ Partial Module idMainCount
         idLayerNameBlueMagenta59.color = 194
         idLayerNameBlueMagenta59.Linetype = "CONTINUOUS"
         idLayerNameBlueMagenta59.LayerOn = True
+        idLayerNameBlueMagenta59.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameBlueMagenta59
         Dim idRegionLayerNameDia3 As New idRegionLayerNameDia
         idRegionLayerNameDia3.Show()
@@ -73,6 +76,7 @@ Partial Module idMainCount
         idLayerNameMagentaBlue60.color = 214
         idLayerNameMagentaBlue60.Linetype = "CONTINUOUS"
         idLayerNameMagentaBlue60.LayerOn = True
+        idLayerNameMagentaBlue60.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameMagentaBlue60
         Dim idRegionLayerNameDia4 As New idRegionLayerNameDia
         idRegionLayerNameDia4.Show()
@@ -86,6 +90,7 @@ Partial Module idMainCount
         idLayerNameRed61.color = 10
         idLayerNameRed61.Linetype = "CONTINUOUS"
         idLayerNameRed61.LayerOn = True
+        idLayerNameRed61.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameRed61
         Dim idRegionLayerNameDia5 As New idRegionLayerNameDia
         idRegionLayerNameDia5.Show()
@@ -97,6 +102,7 @@ Partial Module idMainCount
         idLayerNameRedYellow62.color = 20
         idLayerNameRedYellow62.Linetype = "CONTINUOUS"
         idLayerNameRedYellow62.LayerOn = True
+        idLayerNameRedYellow62.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameRedYellow62
         Dim idRegionLayerNameDia6 As New idRegionLayerNameDia
         idRegionLayerNameDia6.Show()
@@ -108,6 +114,7 @@ Partial Module idMainCount
         idLayerNameYellowRed63.color = 30
         idLayerNameYellowRed63.Linetype = "CONTINUOUS"
         idLayerNameYellowRed63.LayerOn = True
+        idLayerNameYellowRed63.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameYellowRed63
         Dim idRegionLayerNameDia7 As New idRegionLayerNameDia
         idRegionLayerNameDia7.Show()
@@ -119,6 +126,7 @@ Partial Module idMainCount
         idLayerNameYellow64.color = 40
         idLayerNameYellow64.Linetype = "CONTINUOUS"
         idLayerNameYellow64.LayerOn = True
+        idLayerNameYellow64.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameYellow64
         Dim idRegionLayerNameDia8 As New idRegionLayerNameDia
         idRegionLayerNameDia8.Show()
@@ -130,6 +138,7 @@ Partial Module idMainCount
         idLayerNameGreenYellow65.color = 50
         idLayerNameGreenYellow65.Linetype = "CONTINUOUS"
         idLayerNameGreenYellow65.LayerOn = True
+        idLayerNameGreenYellow65.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameGreenYellow65
         Dim idRegionLayerNameDia9 As New idRegionLayerNameDia
         idRegionLayerNameDia9.Show()
@@ -141,6 +150,7 @@ Partial Module idMainCount
         idLayerNameYellowGreen66.color = 60
         idLayerNameYellowGreen66.Linetype = "CONTINUOUS"
         idLayerNameYellowGreen66.LayerOn = True
+        idLayerNameYellowGreen66.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameYellowGreen66
         Dim idRegionLayerNameDia10 As New idRegionLayerNameDia
         idRegionLayerNameDia10.Show()
@@ -152,6 +162,7 @@ Partial Module idMainCount
         idLayerNameGreen67.color = 70
         idLayerNameGreen67.Linetype = "CONTINUOUS"
         idLayerNameGreen67.LayerOn = True
+        idLayerNameGreen67.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameGreen67
         Dim idRegionLayerNameDia11 As New idRegionLayerNameDia
         idRegionLayerNameDia11.Show()
@@ -163,6 +174,7 @@ Partial Module idMainCount
         idLayerNameCyanGreen68.color = 90
         idLayerNameCyanGreen68.Linetype = "CONTINUOUS"
         idLayerNameCyanGreen68.LayerOn = True
+        idLayerNameCyanGreen68.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameCyanGreen68
         Dim idRegionLayerNameDia12 As New idRegionLayerNameDia
         idRegionLayerNameDia12.Show()
@@ -174,6 +186,7 @@ Partial Module idMainCount
         idLayerNameGreenCyan69.color = 66
         idLayerNameGreenCyan69.Linetype = "CONTINUOUS"
         idLayerNameGreenCyan69.LayerOn = True
+        idLayerNameGreenCyan69.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameGreenCyan69
         Dim idRegionLayerNameDia13 As New idRegionLayerNameDia
         idRegionLayerNameDia13.Show()
@@ -185,6 +198,7 @@ Partial Module idMainCount
         idLayerNameCyan70.color = 86
         idLayerNameCyan70.Linetype = "CONTINUOUS"
         idLayerNameCyan70.LayerOn = True
+        idLayerNameCyan70.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameCyan70
         Dim idRegionLayerNameDia14 As New idRegionLayerNameDia
         idRegionLayerNameDia14.Show()
@@ -196,6 +210,7 @@ Partial Module idMainCount
         idLayerNameBlueCyan71.color = 110
         idLayerNameBlueCyan71.Linetype = "CONTINUOUS"
         idLayerNameBlueCyan71.LayerOn = True
+        idLayerNameBlueCyan71.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameBlueCyan71
         Dim idRegionLayerNameDia15 As New idRegionLayerNameDia
         idRegionLayerNameDia15.Show()
@@ -207,6 +222,7 @@ Partial Module idMainCount
         idLayerNameCyanBlue72.color = 120
         idLayerNameCyanBlue72.Linetype = "CONTINUOUS"
         idLayerNameCyanBlue72.LayerOn = True
+        idLayerNameCyanBlue72.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameCyanBlue72
         Dim idRegionLayerNameDia16 As New idRegionLayerNameDia
         idRegionLayerNameDia16.Show()
@@ -218,6 +234,7 @@ Partial Module idMainCount
         idLayerNameBlue73.color = 130
         idLayerNameBlue73.Linetype = "CONTINUOUS"
         idLayerNameBlue73.LayerOn = True
+        idLayerNameBlue73.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameBlue73
         Dim idRegionLayerNameDia17 As New idRegionLayerNameDia
         idRegionLayerNameDia17.Show()
@@ -229,6 +246,7 @@ Partial Module idMainCount
         idLayerNameMagentaBlue74.color = 140
         idLayerNameMagentaBlue74.Linetype = "CONTINUOUS"
         idLayerNameMagentaBlue74.LayerOn = True
+        idLayerNameMagentaBlue74.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameMagentaBlue74
         Dim idRegionLayerNameDia18 As New idRegionLayerNameDia
         idRegionLayerNameDia18.Show()
@@ -241,6 +259,7 @@ Partial Module idMainCount
         idLayerNameBlueMagenta75.color = 150
         idLayerNameBlueMagenta75.Linetype = "CONTINUOUS"
         idLayerNameBlueMagenta75.LayerOn = True
+        idLayerNameBlueMagenta75.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameBlueMagenta75
         Dim idRegionLayerNameDia19 As New idRegionLayerNameDia
         idRegionLayerNameDia19.Show()
@@ -252,6 +271,7 @@ Partial Module idMainCount
         idLayerNameMagenta76.color = 160
         idLayerNameMagenta76.Linetype = "CONTINUOUS"
         idLayerNameMagenta76.LayerOn = True
+        idLayerNameMagenta76.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameMagenta76
         Dim idRegionLayerNameDia20 As New idRegionLayerNameDia
         idRegionLayerNameDia20.Show()
@@ -263,6 +283,7 @@ Partial Module idMainCount
         idLayerNameRedMagenta77.color = 170
         idLayerNameRedMagenta77.Linetype = "CONTINUOUS"
         idLayerNameRedMagenta77.LayerOn = True
+        idLayerNameRedMagenta77.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameRedMagenta77
         Dim idRegionLayerNameDia21 As New idRegionLayerNameDia
         idRegionLayerNameDia21.Show()
@@ -274,6 +295,7 @@ Partial Module idMainCount
         idLayerNameMagentaRed78.color = 180
         idLayerNameMagentaRed78.Linetype = "CONTINUOUS"
         idLayerNameMagentaRed78.LayerOn = True
+        idLayerNameMagentaRed78.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameMagentaRed78
         Dim idRegionLayerNameDia22 As New idRegionLayerNameDia
         idRegionLayerNameDia22.Show()
@@ -285,6 +307,7 @@ Partial Module idMainCount
         idLayerNameMagentaWhite79.color = 190
         idLayerNameMagentaWhite79.Linetype = "CONTINUOUS"
         idLayerNameMagentaWhite79.LayerOn = True
+        idLayerNameMagentaWhite79.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameMagentaWhite79
         Dim idRegionLayerNameDia23 As New idRegionLayerNameDia
         idRegionLayerNameDia23.Show()
@@ -296,6 +319,7 @@ Partial Module idMainCount
         idLayerNameRedWhite80.color = 200
         idLayerNameRedWhite80.Linetype = "CONTINUOUS"
         idLayerNameRedWhite80.LayerOn = True
+        idLayerNameRedWhite80.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameRedWhite80
         Dim idRegionLayerNameDia24 As New idRegionLayerNameDia
         idRegionLayerNameDia24.Show()
@@ -307,6 +331,7 @@ Partial Module idMainCount
         idLayerNameRedGray81.color = 210
         idLayerNameRedGray81.Linetype = "CONTINUOUS"
         idLayerNameRedGray81.LayerOn = True
+        idLayerNameRedGray81.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameRedGray81
         Dim idRegionLayerNameDia25 As New idRegionLayerNameDia
         idRegionLayerNameDia25.Show()
@@ -318,6 +343,7 @@ Partial Module idMainCount
         idLayerNameRedWhite82.color = 220
         idLayerNameRedWhite82.Linetype = "CONTINUOUS"
         idLayerNameRedWhite82.LayerOn = True
+        idLayerNameRedWhite82.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameRedWhite82
         Dim idRegionLayerNameDia26 As New idRegionLayerNameDia
         idRegionLayerNameDia26.Show()
@@ -329,6 +355,7 @@ Partial Module idMainCount
         idLayerNameRedBlack83.color = 230
         idLayerNameRedBlack83.Linetype = "CONTINUOUS"
         idLayerNameRedBlack83.LayerOn = True
+        idLayerNameRedBlack83.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameRedBlack83
         Dim idRegionLayerNameDia27 As New idRegionLayerNameDia
         idRegionLayerNameDia27.Show()
@@ -340,6 +367,7 @@ Partial Module idMainCount
         idLayerNameWhite84.color = 240
         idLayerNameWhite84.Linetype = "CONTINUOUS"
         idLayerNameWhite84.LayerOn = True
+        idLayerNameWhite84.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameWhite84
         Dim idRegionLayerNameDia28 As New idRegionLayerNameDia
         idRegionLayerNameDia28.Show()
@@ -351,6 +379,7 @@ Partial Module idMainCount
         idLayerNameGray85.color = 14
         idLayerNameGray85.Linetype = "CONTINUOUS"
         idLayerNameGray85.LayerOn = True
+        idLayerNameGray85.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameGray85
         Dim idRegionLayerNameDia29 As New idRegionLayerNameDia
         idRegionLayerNameDia29.Show()
@@ -362,6 +391,7 @@ Partial Module idMainCount
         idLayerNameGrayWhite86.color = 34
         idLayerNameGrayWhite86.Linetype = "CONTINUOUS"
         idLayerNameGrayWhite86.LayerOn = True
+        idLayerNameGrayWhite86.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameGrayWhite86
         Dim idRegionLayerNameDia30 As New idRegionLayerNameDia
         idRegionLayerNameDia30.Show()
@@ -378,6 +408,7 @@ Partial Module idMainCount
         idLayerNameBrown87.color = 54
         idLayerNameBrown87.Linetype = "CONTINUOUS"
         idLayerNameBrown87.LayerOn = True
+        idLayerNameBrown87.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameBrown87
         Dim idRegionLayerNameDia31 As New idRegionLayerNameDia
         idRegionLayerNameDia31.Show()
@@ -390,6 +421,7 @@ Partial Module idMainCount
         idLayerNameBrown88.color = 74
         idLayerNameBrown88.Linetype = "CONTINUOUS"
         idLayerNameBrown88.LayerOn = True
+        idLayerNameBrown88.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameBrown88
         Dim idRegionLayerNameDia32 As New idRegionLayerNameDia
         idRegionLayerNameDia32.Show()
@@ -402,6 +434,7 @@ Partial Module idMainCount
         idLayerNameBrown89.color = 194
         idLayerNameBrown89.Linetype = "CONTINUOUS"
         idLayerNameBrown89.LayerOn = True
+        idLayerNameBrown89.Freeze = False
         ThisDrawing.ActiveLayer = idLayerNameBrown89
         Dim idRegionLayerNameDia33 As New idRegionLayerNameDia
         idRegionLayerNameDia33.Show()

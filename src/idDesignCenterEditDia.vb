@@ -36,8 +36,10 @@ Public Class idDesignCenterEditDia
 
         Dim BlocksFileToEdit As String = "C:\室內設計中心\" + idDesignCenterBlocksDirectory + "\" + idDesignCenterBlocksFile + ".txt"
         If My.Computer.FileSystem.FileExists(BlocksFileToEdit) Then
+            Err.Clear()
             Microsoft.VisualBasic.FileSystem.FileOpen(1, BlocksFileToEdit, Microsoft.VisualBasic.OpenMode.Input)
             Do Until EOF(1)
+                If Err.Number <> 0 Then Exit Do
                 ' Input reads comma-delimited fields, so a comma inside a line splits it into two
                 ' buttons.
                 FileSystem.Input(1, Line)
@@ -74,6 +76,7 @@ Public Class idDesignCenterEditDia
                     idTabPage(PageTotal).Controls.Add(idButton(TextPageTotal))
                     AddHandler idButton(TextPageTotal).Click, AddressOf idButton_Click
                 End If
+                Err.Clear()
             Loop
             Microsoft.VisualBasic.FileSystem.FileClose(1)
         Else

@@ -60,6 +60,11 @@ Public Class idDesignCenterEditExcelDia
         Dim idWorksheet As Object
         idWorkbook = idExcel.Workbooks.Open(idFileName)
         idWorksheet = idWorkbook.Worksheets(1)
+        If Err.Number <> 0 Then
+            MsgBox("【我的圖庫】開啟錯誤！" & vbCrLf & Err.Description, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "draleLia室內設計師")
+            Me.Close()
+            Exit Sub
+        End If
 
         idExcelWorksheetsName = idWorksheet.Name
         idBlocksExcelEdit.Text = idExcelWorksheetsName

@@ -209,6 +209,7 @@ Public Class idEditVMviewDia
 
         ' Output mode empties an existing file before writing. The folder named after the sheet
         ' set must already exist for this open to succeed.
+        Err.Clear()
         FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idVMview.txt", Microsoft.VisualBasic.OpenMode.Output)
 
         ' Write puts each value in quotes with comma separators, which is the form the Load
@@ -244,6 +245,7 @@ Public Class idEditVMviewDia
         Write(1, A4S_DownTextBox.Text)
 
         FileClose(1)
+        If Err.Number <> 0 Then Exit Sub
 
         ' The notice covers the save button's spot and stays until any box changes.
         idMviewCompleteButton.Visible = True

@@ -207,6 +207,7 @@ Public Class idEditXMviewDia
         Else
             ' Output mode replaces the whole file. All 24 fields are rewritten, never just the
             ' edited ones.
+            Err.Clear()
             FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idXMview.txt", Microsoft.VisualBasic.OpenMode.Output)
 
             ' Write stores each value as a quoted, comma-separated field, which Input in the Load
@@ -242,6 +243,7 @@ Public Class idEditXMviewDia
             Write(1, A4S_DownTextBox.Text)
 
             FileClose(1)
+            If Err.Number <> 0 Then Exit Sub
 
             ' idMviewCompleteButton has the same location and size as idMviewOK and sits above it,
             ' so showing it covers the disabled Save button until the next edit.

@@ -361,6 +361,24 @@ Public Class SheetsTests
     End Sub
 
     <Fact>
+    Public Sub MarginsSavedToAMissingSetAreNotShownAsSaved()
+        Dim setFile = host.DataPath("我的圖紙\我的圖紙組.txt")
+        File.WriteAllText(setFile, "空圖紙組")
+        Try
+            For Each kind In {"V", "H", "X"}
+                host.Type("idEdit" & kind & "Mview")
+                Dim dialog = Application.OpenForms.Cast(Of Form)().Last(Function(f) f.GetType().Name = "idEdit" & kind & "MviewDia")
+                Find(Of Button)(dialog, "idMviewOK").PerformClick()
+                Dim saved = Find(Of Button)(dialog, "idMviewCompleteButton").Visible
+                dialog.Close()
+                Assert.False(saved, kind)
+            Next
+        Finally
+            File.WriteAllText(setFile, "我的圖紙")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub APaperSizeDrawsItsFrameAndSetsTheLimits()
         Dim before = host.Drawing.ModelSpace.Count
         Dim messages = Typing(DialogResult.OK, "idPaperA2")

@@ -46,6 +46,7 @@ Module idDrawGroup
             ' Each record is four comma-separated fields in a fixed order: name pattern, colour
             ' index, linetype, on/off. The count is of records, not of physical lines.
             Do Until EOF(1)
+                Err.Clear()
                 Input(1, idReadFig)
                 Input(1, idReadIcolor)
                 Input(1, idReadLtype)
@@ -54,7 +55,7 @@ Module idDrawGroup
                 ' Input leaves a field at its default when it is empty, so a zero colour is
                 ' treated as missing along with an empty name or linetype. Records before the bad
                 ' one have already been applied.
-                If idReadFig = "" Or idReadIcolor = 0 Or idReadLtype = "" Then
+                If Err.Number <> 0 Or idReadFig = "" Or idReadIcolor = 0 Or idReadLtype = "" Then
                     MsgBox(idFilepath & " 檔案不正確。" + vbCrLf + "第 " & idCountLine & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbCritical, "draleLia室內設計師")
                     ' The file is closed before Notepad opens it, so fixed file number 1 is free
                     ' again for the next call.

@@ -9,8 +9,8 @@ Imports OpenApp = Autodesk.AutoCAD.ApplicationServices.Core.Application
 Partial Module idMainCount
 #Region "估算-聚合線面積"
     Public Sub idCalcAreaPolyline()
-        ' Errors are swallowed; the Err.Number checks after the file open and the Excel lookup
-        ' depend on this.
+        ' Until Excel is obtained, errors are swallowed; the Err.Number checks after the file open
+        ' and the Excel lookup depend on this.
         On Error Resume Next
         Dim acDoc As Autodesk.AutoCAD.ApplicationServices.Document = OpenApp.DocumentManager.MdiActiveDocument
         Dim ed As Editor = OpenApp.DocumentManager.MdiActiveDocument.Editor
@@ -29,13 +29,14 @@ Partial Module idMainCount
                       MsgBoxStyle.OkCancel + MsgBoxStyle.Information, "draleLia室內設計師") = MsgBoxResult.Cancel Then Exit Sub
             '讀取牆高資料檔
             Err.Clear()
-            ' If the settings file cannot be opened, the wall height falls back to 2.8 m.
+            ' If the settings file cannot be opened or read, the wall height falls back to 2.8 m.
             FileOpen(1, "C:\室內設計中心\估算名稱\空間牆高.txt", Microsoft.VisualBasic.OpenMode.Input)
             If Err.Number <> 0 Then
                 '空間牆高
                 ht = 2.8
             Else
                 Input(1, ht)
+                If Err.Number <> 0 Then ht = 2.8
             End If
             FileClose(1)
             Err.Clear()
@@ -46,6 +47,7 @@ Partial Module idMainCount
             xlApp = GetObject(, "Excel.Application")
             ' Reuse a running Excel first, then start a new one, and stop if neither works.
             If Err.Number <> 0 Then Err.Clear() : xlApp = CreateObject("Excel.Application", "") : If Err.Number <> 0 Then MsgBox("您的電腦內沒有【Microsoft Excel】試算表！", MsgBoxStyle.Critical, "draleLia室內設計師") : Exit Sub
+            On Error GoTo ExportFailed
             xlApp.Application.Visible = True
             xlApp.SheetsInNewWorkbook = 1
             Dim xlBook As Object
@@ -119,6 +121,9 @@ Partial Module idMainCount
         Else
             MsgBox("沒有選取到任何可計算的【聚合線面積】。", MsgBoxStyle.Information, "draleLia室內設計師")
         End If
+        Exit Sub
+ExportFailed:
+        MsgBox("輸出至【Microsoft Excel】試算表時發生錯誤：" & Err.Description, MsgBoxStyle.Critical, "draleLia室內設計師")
     End Sub
 #End Region
 

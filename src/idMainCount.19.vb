@@ -19,7 +19,7 @@ Partial Module idMainCount
         For Each acadEntity In ThisDrawing.ModelSpace
             Obj = acadEntity.ObjectID
         Next
-        ThisDrawing.SetVariable("HPBOUND", CInt(0))
+        ThisDrawing.SetVariable("HPBOUND", CShort(0))
         ' HPBOUND 0 makes -BOUNDARY create a region rather than a polyline; the check below relies
         ' on getting an AcDbRegion.
         ThisDrawing.SendCommand("_-boundary" + vbCr + strXY + vbCr + vbCr)
@@ -75,7 +75,7 @@ Partial Module idMainCount
             acadLayer.LayerOn = False
         Next
         acadLayer = ThisDrawing.Layers.Item("0")
-        acadLayer.color = 7 : acadLayer.Linetype = "CONTINUOUS" : acadLayer.LayerOn = True : ThisDrawing.ActiveLayer = acadLayer
+        acadLayer.color = 7 : acadLayer.Linetype = "CONTINUOUS" : acadLayer.LayerOn = True : acadLayer.Freeze = False : ThisDrawing.ActiveLayer = acadLayer
 
         Dim idApName As String = "" : Dim idApColor As Integer = Nothing : Dim idApLine As String = "" : Dim idApPrint As Boolean
         Dim idFileName As String = "C:\室內設計中心\我的圖面\繪圖圖面\A_平面配置圖.txt"
@@ -83,10 +83,10 @@ Partial Module idMainCount
             FileOpen(1, idFileName, OpenMode.Input)
             Dim i As Integer = 0
             Do While Not EOF(1)
-                Input(1, idApName) : Input(1, idApColor) : Input(1, idApLine) : Input(1, idApPrint) : i += 1
+                Err.Clear() : Input(1, idApName) : Input(1, idApColor) : Input(1, idApLine) : Input(1, idApPrint) : i += 1
                 ' Reading a blank colour into an Integer gives 0, so colour 0 is rejected along
                 ' with blank fields. i counts records, not physical lines.
-                If idApName = "" Or idApColor = Nothing Or idApLine = "" Then
+                If Err.Number <> 0 Or idApName = "" Or idApColor = Nothing Or idApLine = "" Then
                     MsgBox(idFileName + " 檔案不正確。" & vbCrLf & "第 " & i & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbCritical, "draleLia室內設計師")
                     FileClose(1)
                     System.Diagnostics.Process.Start("notepad.exe", idFileName)
@@ -111,8 +111,8 @@ Partial Module idMainCount
             FileOpen(1, idFileName, OpenMode.Input)
             Dim i As Integer = 0
             Do While Not EOF(1)
-                Input(1, idApName) : Input(1, idApColor) : Input(1, idApLine) : Input(1, idApPrint) : i += 1
-                If idApName = "" Or idApColor = Nothing Or idApLine = "" Then
+                Err.Clear() : Input(1, idApName) : Input(1, idApColor) : Input(1, idApLine) : Input(1, idApPrint) : i += 1
+                If Err.Number <> 0 Or idApName = "" Or idApColor = Nothing Or idApLine = "" Then
                     MsgBox(idFileName + " 檔案不正確。" & vbCrLf & "第 " & i & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbCritical, "draleLia室內設計師")
                     FileClose(1)
                     System.Diagnostics.Process.Start("notepad.exe", idFileName)
@@ -129,6 +129,7 @@ Partial Module idMainCount
         idCountShow()
 
         ' The current layer is switched back on because the loops above may have turned it off.
+        ThisDrawing.Layers.Item(idCountActiveLayer).Freeze = False
         ThisDrawing.ActiveLayer = ThisDrawing.Layers.Item(idCountActiveLayer)
         ThisDrawing.ActiveLayer.LayerOn = True : idAreaRegionSOff = False : idAreaRegionWOff = False : idAreaRegionDOff = False : idCountDrawBRef = False
         ThisDrawing.Regen(AcRegenType.acActiveViewport)
@@ -141,7 +142,7 @@ Partial Module idMainCount
             acadLayer.LayerOn = False
         Next
         acadLayer = ThisDrawing.Layers.Item("0")
-        acadLayer.color = 7 : acadLayer.Linetype = "CONTINUOUS" : acadLayer.LayerOn = True : ThisDrawing.ActiveLayer = acadLayer
+        acadLayer.color = 7 : acadLayer.Linetype = "CONTINUOUS" : acadLayer.LayerOn = True : acadLayer.Freeze = False : ThisDrawing.ActiveLayer = acadLayer
 
         Dim idApName As String = "" : Dim idApColor As Integer = Nothing : Dim idApLine As String = "" : Dim idApPrint As Boolean
         Dim idFileName As String = "C:\室內設計中心\我的圖面\繪圖圖面\B_天花配置圖.txt"
@@ -149,8 +150,8 @@ Partial Module idMainCount
             FileOpen(1, idFileName, OpenMode.Input)
             Dim i As Integer = 0
             Do While Not EOF(1)
-                Input(1, idApName) : Input(1, idApColor) : Input(1, idApLine) : Input(1, idApPrint) : i += 1
-                If idApName = "" Or idApColor = Nothing Or idApLine = "" Then
+                Err.Clear() : Input(1, idApName) : Input(1, idApColor) : Input(1, idApLine) : Input(1, idApPrint) : i += 1
+                If Err.Number <> 0 Or idApName = "" Or idApColor = Nothing Or idApLine = "" Then
                     MsgBox(idFileName + " 檔案不正確。" & vbCrLf & "第 " & i & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbCritical, "draleLia室內設計師")
                     FileClose(1)
                     System.Diagnostics.Process.Start("notepad.exe", idFileName)
@@ -169,8 +170,8 @@ Partial Module idMainCount
             FileOpen(1, idFileName, OpenMode.Input)
             Dim i As Integer = 0
             Do While Not EOF(1)
-                Input(1, idApName) : Input(1, idApColor) : Input(1, idApLine) : Input(1, idApPrint) : i += 1
-                If idApName = "" Or idApColor = Nothing Or idApLine = "" Then
+                Err.Clear() : Input(1, idApName) : Input(1, idApColor) : Input(1, idApLine) : Input(1, idApPrint) : i += 1
+                If Err.Number <> 0 Or idApName = "" Or idApColor = Nothing Or idApLine = "" Then
                     MsgBox(idFileName + " 檔案不正確。" & vbCrLf & "第 " & i & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", vbCritical, "draleLia室內設計師")
                     FileClose(1)
                     System.Diagnostics.Process.Start("notepad.exe", idFileName)
@@ -193,6 +194,7 @@ Partial Module idMainCount
             idDrawRef.idDrawRefQ() : idDrawRef.idDrawRefDoor() : idDrawRef.idDrawRefAB() : idDrawRef.idDrawRefEB() : idDrawRef.idDrawRefFB() : idDrawRef.idDrawRefGB()
         End If
 
+        ThisDrawing.Layers.Item(idCountActiveLayer).Freeze = False
         ThisDrawing.ActiveLayer = ThisDrawing.Layers.Item(idCountActiveLayer)
         ThisDrawing.ActiveLayer.LayerOn = True : idAreaRegionSOff = False : idAreaRegionWOff = False : idAreaRegionDOff = False
         ThisDrawing.Regen(AcRegenType.acActiveViewport)

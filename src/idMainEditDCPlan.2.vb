@@ -10,7 +10,9 @@ Partial Module idMainEditDCPlan
         On Error Resume Next
         ' Adding to the group's Menus creates the popup but does not by itself place it on the
         ' menu bar.
+        idMenu = Nothing
         idMenu = idMenuGroup.Menus.Add("平面配置圖庫")
+        If idMenu Is Nothing Then Exit Sub
         ' Count + 1 lies beyond the last position, so every entry is appended at the end and the
         ' order of these calls is the order shown. To move or insert an entry, place its call
         ' where it should appear; the index expression stays the same.

@@ -13,7 +13,9 @@ Partial Module idMainEditDCPlan
         ' A failing call does not stop the sub. Execution moves to the next line, so later items
         ' still get added, to whatever menu or item the shared fields last held.
         On Error Resume Next
+        idMenu = Nothing
         idMenu = idMenuGroup.Menus.Add("天花配置圖庫")
+        If idMenu Is Nothing Then Exit Sub
         ' Count + 1 always appends. Separators and the sub-menu entry count toward Count too. For
         ' example, after two items and one separator Count is 3, so the next item goes at index 4.
         idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "可  見  樑", "idEditDCPB1" & vbCr)
@@ -124,7 +126,9 @@ Partial Module idMainEditDCPlan
         ' The macro names in this menu and in the ceiling setting-out menu follow separate
         ' numbering. Each macro must stay unique so that items do not run each other's commands.
         On Error Resume Next
+        idMenu = Nothing
         idMenu = idMenuGroup.Menus.Add("平面放樣圖庫")
+        If idMenu Is Nothing Then Exit Sub
         idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "立面索引標示", "idEditDCPC129" & vbCr)
         idMenuItem.HelpString = idLicenseOrganization
         idMenuItem = idMenu.AddSeparator(idMenu.Count + 1)
@@ -156,7 +160,9 @@ Partial Module idMainEditDCPlan
         ' The ceiling setting-out menu repeats the labels of the floor menu's annotation group but
         ' runs its own DCPC2x commands.
         On Error Resume Next
+        idMenu = Nothing
         idMenu = idMenuGroup.Menus.Add("天花放樣圖庫")
+        If idMenu Is Nothing Then Exit Sub
         idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "天花高度標示", "idEditDCPC21" & vbCr)
         idMenuItem.HelpString = idLicenseOrganization
         idMenuItem = idMenu.AddSeparator(idMenu.Count + 1)

@@ -5,10 +5,12 @@ Partial Module idMainEditDCPlan
 
     Private Sub idEditDCPlanMenuF()
         ' Any failing call is skipped and the next line runs, so one bad entry doesn't stop the
-        ' rest of the menu being built. A failed step leaves idMenu or idMenuItem holding whatever
-        ' object it held before. idMenuGroup must already be set before this sub is called.
+        ' rest of the menu being built. A failed step leaves idMenuItem holding whatever object it
+        ' held before. idMenuGroup must already be set before this sub is called.
         On Error Resume Next
+        idMenu = Nothing
         idMenu = idMenuGroup.Menus.Add("廚具設備圖庫")
+        If idMenu Is Nothing Then Exit Sub
         ' Count + 1 is past the last entry, so each call appends. Separators raise Count too, so
         ' the order of these lines is exactly the order on screen, and moving a line moves the
         ' entry.
@@ -72,7 +74,9 @@ Partial Module idMainEditDCPlan
         On Error Resume Next
         ' The menu names passed to Menus.Add differ between the two subs, so the kitchen and
         ' lighting menus stay separate within the same group.
+        idMenu = Nothing
         idMenu = idMenuGroup.Menus.Add("燈具設備圖庫")
+        If idMenu Is Nothing Then Exit Sub
         ' The G numbers run in display order from 1 to 30 without gaps. Inserting an entry means
         ' picking a new command name rather than renumbering the existing ones.
         idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "吊式燈（天花燈具 B）", "idEditDCPG1" & vbCr)

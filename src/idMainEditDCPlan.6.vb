@@ -11,7 +11,9 @@ Partial Module idMainEditDCPlan
         On Error Resume Next
         ' The name passed here is the menu title. Changing it changes which menu this code
         ' creates.
+        idMenu = Nothing
         idMenu = idMenuGroup.Menus.Add("消防設備圖庫")
+        If idMenu Is Nothing Then Exit Sub
         ' Count + 1 points past every existing entry, separators included, so each call appends at
         ' the end. The vbCr at the end of the macro acts as Enter, so the command runs when the
         ' item is picked.
@@ -77,7 +79,9 @@ Partial Module idMainEditDCPlan
         ' Builds the data/IT menu with 13 commands, idEditDCPL1 to idEditDCPL13, following the
         ' same append rules as the fire-protection menu.
         On Error Resume Next
+        idMenu = Nothing
         idMenu = idMenuGroup.Menus.Add("資訊設備圖庫")
+        If idMenu Is Nothing Then Exit Sub
         idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "天花資訊設備", "idEditDCPL1" & vbCr)
         idMenuItem.HelpString = idLicenseOrganization
         idMenuItem = idMenu.AddSeparator(idMenu.Count + 1)
@@ -119,7 +123,9 @@ Partial Module idMainEditDCPlan
         ' Builds the security menu with 13 commands, idEditDCPM1 to idEditDCPM13. Its layout
         ' matches the data/IT menu one for one.
         On Error Resume Next
+        idMenu = Nothing
         idMenu = idMenuGroup.Menus.Add("保全設備圖庫")
+        If idMenu Is Nothing Then Exit Sub
         idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "天花保全設備", "idEditDCPM1" & vbCr)
         idMenuItem.HelpString = idLicenseOrganization
         idMenuItem = idMenu.AddSeparator(idMenu.Count + 1)

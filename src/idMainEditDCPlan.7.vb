@@ -20,7 +20,9 @@ Partial Module idMainEditDCPlan
         ' silently and no menu is built.
         On Error Resume Next
 
+        idMenu = Nothing
         idMenu = idMenuGroup.Menus.Add("視聽設備圖庫")
+        If idMenu Is Nothing Then Exit Sub
         ' The index Count + 1 is one past the current end, so each call appends. The order of
         ' these lines is therefore the display order. Separators also raise Count: after the first
         ' item and its separator, Count is 2 and the next item goes at index 3. The trailing vbCr
@@ -75,7 +77,9 @@ Partial Module idMainEditDCPlan
 
         On Error Resume Next
 
+        idMenu = Nothing
         idMenu = idMenuGroup.Menus.Add("指標設備圖庫")
+        If idMenu Is Nothing Then Exit Sub
         idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "天花指標設備", "idEditDCPO1" & vbCr)
         idMenuItem.HelpString = idLicenseOrganization$
         idMenuItem = idMenu.AddSeparator(idMenu.Count + 1)
@@ -122,7 +126,9 @@ Partial Module idMainEditDCPlan
 
         On Error Resume Next
 
+        idMenu = Nothing
         idMenu = idMenuGroup.Menus.Add("招牌設備圖庫")
+        If idMenu Is Nothing Then Exit Sub
         idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "天花招牌設備", "idEditDCPP1" & vbCr)
         idMenuItem.HelpString = idLicenseOrganization$
         idMenuItem = idMenu.AddSeparator(idMenu.Count + 1)
@@ -170,7 +176,9 @@ Partial Module idMainEditDCPlan
 
         On Error Resume Next
 
+        idMenu = Nothing
         idMenu = idMenuGroup.Menus.Add("傢俱索引圖庫")
+        If idMenu Is Nothing Then Exit Sub
         idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "傢俱式樣索引", "idEditDCPQ1" & vbCr)
         idMenuItem.HelpString = idLicenseOrganization$
         idMenuItem = idMenu.AddSeparator(idMenu.Count + 1)

@@ -12,7 +12,9 @@ Partial Module idMainEditDCPlan
         On Error Resume Next
         ' idMenu, idSubMenu and idMenuItem are not declared in this procedure, so after it returns
         ' they still reference the last menu, submenu and entry built here.
+        idMenu = Nothing
         idMenu = idMenuGroup.Menus.Add("景觀設施圖庫")
+        If idMenu Is Nothing Then Exit Sub
         idSubMenu = idMenu.AddSubMenu(idMenu.Count + 1, "景觀設施")
         ' Count + 1 appends after everything already in the submenu, so the order of these calls
         ' is the on-screen order and moving a line moves the item. The trailing vbCr acts as

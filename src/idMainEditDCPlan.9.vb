@@ -3,11 +3,13 @@ Partial Module idMainEditDCPlan
 
 
     Private Sub idEditDCPlanMenuXA()
-        ' Errors are ignored, so one failed item does not stop the rest. A failed Menus.Add also
-        ' goes unnoticed.
+        ' Errors are ignored, so one failed item does not stop the rest. A failed Menus.Add ends
+        ' the sub with no items added.
         On Error Resume Next
 
+        idMenu = Nothing
         idMenu = idMenuGroup.Menus.Add("平面拆除圖庫")
+        If idMenu Is Nothing Then Exit Sub
 
         ' Count + 1 appends each item at the end, so the order of these calls is the menu order.
         ' Custom commands carry no Chr(3), so they do not cancel a running command first.
@@ -37,7 +39,9 @@ Partial Module idMainEditDCPlan
     Private Sub idEditDCPlanMenuXB()
         On Error Resume Next
 
+        idMenu = Nothing
         idMenu = idMenuGroup.Menus.Add("天花拆除圖庫")
+        If idMenu Is Nothing Then Exit Sub
 
         idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "拆除區域框示", "idEditDCPXB1" & vbCr)
         idMenuItem.HelpString = idLicenseOrganization
@@ -64,7 +68,9 @@ Partial Module idMainEditDCPlan
     Private Sub idEditDCPlanMenuDraw()
         On Error Resume Next
 
+        idMenu = Nothing
         idMenu = idMenuGroup.Menus.Add("繪製平面圖庫")
+        If idMenu Is Nothing Then Exit Sub
 
         ' Chr(3) twice acts as two Escapes and cancels any active command. In -LAYER, the doubled
         ' spaces accept the default layer list and then end the command. Layer 0 is made current

@@ -13,13 +13,15 @@ Partial Module idMainEditDCPlan
     Private Sub idEditDCPlanMenuH()
         ' On Error Resume Next turns every failing COM call into a silent skip, and no error
         ' reaches the caller. If idMenuGroup is Nothing, no menu is built. If Menus.Add fails,
-        ' idMenu keeps the menu it held before, and the items below are appended to that menu.
+        ' idMenu stays empty and the sub returns without adding any items.
         On Error Resume Next
         ' Each entry below is placed at idMenu.Count + 1, past the current last position, so
         ' entries appear in code order. To insert an item, move code lines rather than edit index
         ' numbers. Each macro is a command name plus vbCr, which acts as Enter, so choosing the
         ' item runs the command at once.
+        idMenu = Nothing
         idMenu = idMenuGroup.Menus.Add("電力設備圖庫")
+        If idMenu Is Nothing Then Exit Sub
         '---------------------------------------------------------------------------------------
         idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "天花電力設備", "idEditDCPH1" & vbCr)
         ' Each HelpString line must stay directly after its AddMenuItem, because the next Add
@@ -85,10 +87,12 @@ Partial Module idMainEditDCPlan
     ''' item order.
     ''' </summary>
     Private Sub idEditDCPlanMenuI()
-        ' This has the same silent-skip behaviour as idEditDCPlanMenuH. If Menus.Add fails, the
-        ' items go onto whichever menu idMenu last held.
+        ' This has the same silent-skip behaviour as idEditDCPlanMenuH. If Menus.Add fails, no
+        ' items are added.
         On Error Resume Next
+        idMenu = Nothing
         idMenu = idMenuGroup.Menus.Add("給水設備圖庫")
+        If idMenu Is Nothing Then Exit Sub
         '-----------------------------------------------------------------------
         idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "天花給水設備", "idEditDCPI1" & vbCr)
         idMenuItem.HelpString = idLicenseOrganization
@@ -150,10 +154,12 @@ Partial Module idMainEditDCPlan
     ''' menus, so its commands run from idEditDCPJ1 to idEditDCPJ21.
     ''' </summary>
     Private Sub idEditDCPlanMenuJ()
-        ' This has the same silent-skip behaviour as the other builders. If Menus.Add fails, the
-        ' items go onto whichever menu idMenu last held.
+        ' This has the same silent-skip behaviour as the other builders. If Menus.Add fails, no
+        ' items are added.
         On Error Resume Next
+        idMenu = Nothing
         idMenu = idMenuGroup.Menus.Add("空調設備圖庫")
+        If idMenu Is Nothing Then Exit Sub
         '---------------------------------------------------------------------------------------
         idMenuItem = idMenu.AddMenuItem(idMenu.Count + 1, "天花空調設備", "idEditDCPJ1" & vbCr)
         idMenuItem.HelpString = idLicenseOrganization

@@ -141,14 +141,21 @@ SelectBlocks:
             Exit Sub
         End If
 
-        ' Err is cleared here so the check below sees only a failure from the rename, and any such
-        ' failure is reported as a duplicate name.
+        ' Err is cleared here so the check below sees only a failure from the rename. A clash with
+        ' an existing name is reported as such, and any other failure shows its description.
         Err.Clear()
 
         ' This renames the block definition itself, so every reference to it takes the new name.
         ThisDrawing.Blocks.Item(idOldBlockNameLabelShow.Text).Name = idNewBlockNameTextBox.Text
 
         If Err.Number <> 0 Then
+            Dim idRenameError As String = Err.Description
+            Err.Clear()
+            Dim idExistingBlock As Object = ThisDrawing.Blocks.Item(idNewBlockNameTextBox.Text)
+            If Err.Number <> 0 Then
+                MsgBox("新的圖塊名稱【" & idNewBlockNameTextBox.Text & "】錯誤！" & vbNewLine & " " & vbNewLine & idRenameError, MsgBoxStyle.Critical, "draleLia室內設計師")
+                Exit Sub
+            End If
             MsgBox("圖塊名稱【" & idNewBlockNameTextBox.Text & "】已經存在！" & vbNewLine & " " & vbNewLine & "圖面無法建立相同的【圖塊名稱】。", MsgBoxStyle.Critical, "draleLia室內設計師")
             Exit Sub
         End If

@@ -92,6 +92,20 @@ Public Class CalculationTests
     End Sub
 
     <Fact>
+    Public Sub RegionAreaFallsBackToTheDefaultWallHeightWhenItsFileIsEmpty()
+        Dim file = host.DataPath("估算名稱\空間牆高.txt")
+        Dim kept = IO.File.ReadAllText(file)
+        Dim region = host.Drawing.ModelSpace.AddEntity(New AcadRegion With {.Area = 90000, .Perimeter = 1200})
+        IO.File.WriteAllText(file, "")
+        Try
+            host.TypeAnswering(Press("OK"), "idCalcAreaRegion", region.Handle, "")
+            Assert.Equal(2.8, CDbl(LastSheet().Cells(2, 9).Value), 4)
+        Finally
+            IO.File.WriteAllText(file, kept)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub BlocksAreCountedByNameAndLayer()
         Dim ms = host.Drawing.ModelSpace
         Dim blocks = {ms.InsertBlock(New Double() {0, 0, 0}, "椅子", 1, 1, 1, 0), ms.InsertBlock(New Double() {50, 0, 0}, "椅子", 1, 1, 1, 0),
@@ -184,6 +198,18 @@ Public Class CalculationTests
     End Sub
 
     <Fact>
+    Public Sub QuittingAfterARefusedNameKeepsTheLayerAlreadyThere()
+        StructureArea()
+        host.Drawing.Layers.Add("Z_結構03-客廳")
+        host.TypeAnswering(AddressOf HostFixture.CloseIt, "idZA03")
+        Dim dia = Opened(Of Global.draleLia.idRegionLayerNameDia)()
+        Find(Of ComboBox)(dia, "idRegionComboBox").Text = "客廳"
+        Answering(Press("OK"), Sub() Find(Of Button)(dia, "idRegionNameOK").PerformClick())
+        Find(Of Button)(dia, "idQuit").PerformClick()
+        Assert.NotNull(Layer("Z_結構03-客廳"))
+    End Sub
+
+    <Fact>
     Public Sub APointOutsideEveryOutlineMakesNoRegion()
         StructureArea()
         host.TypeAnswering(AddressOf HostFixture.CloseIt, "idZA02")
@@ -232,6 +258,18 @@ Public Class CalculationTests
     End Sub
 
     <Fact>
+    Public Sub FrozenCategoryAndObjectLayersAreThawedAndMadeCurrent()
+        host.Drawing.ActiveLayer = host.Drawing.Layers.Item("0")
+        host.Drawing.Layers.Add("Z_門扇").Freeze = True
+        host.Drawing.Layers.Add("Z_門扇07").Freeze = True
+        host.TypeAnswering(Press("OK"), "idCountA06")
+        Assert.Equal("Z_門扇", host.Drawing.ActiveLayer.Name)
+        host.TypeAnswering(AddressOf HostFixture.CloseIt, "idZC07")
+        Assert.Equal("Z_門扇07", host.Drawing.ActiveLayer.Name)
+        Opened(Of Global.draleLia.idObjectLayerNameDia)().Close()
+    End Sub
+
+    <Fact>
     Public Sub EavesCategoryOpensItsObjectList()
         host.TypeAnswering(Press("OK"), "idCountA05")
         host.TypeAnswering(AddressOf HostFixture.CloseIt, "idZC08")
@@ -275,6 +313,23 @@ Public Class CalculationTests
         Find(Of Button)(dia, "idRenameOK").PerformClick()
         Assert.Equal("Z_結構05-主臥室", host.Drawing.ActiveLayer.Name)
         Assert.Equal("Z_結構05-主臥室", room.Layer)
+        dia.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RenamingAfterARefusedPickKeepsThePrefix()
+        StructureArea()
+        Dim wall = Outline("0_結構牆柱", 300, 0, 10, 10)
+        Outline("Z_結構06-客廳", 200, 0, 100, 100)
+        host.Drawing.ActiveLayer = Layer("Z_結構06-客廳")
+        host.TypeAnswering(AddressOf HostFixture.CloseIt, "idRegionLayerRename")
+        Dim dia = Opened(Of Global.draleLia.idRegionLayerRenameDia)()
+        ' A wall of another group is refused; Cancel goes back to the dialog.
+        CommandLine.Feed(wall.Handle)
+        Answering(Press("Cancel"), Sub() Find(Of Button)(dia, "idGetEntity").PerformClick())
+        Find(Of ComboBox)(dia, "idRegionComboBox").SelectedItem = "主臥室"
+        Find(Of Button)(dia, "idRenameOK").PerformClick()
+        Assert.Equal("Z_結構06-主臥室", host.Drawing.ActiveLayer.Name)
         dia.Close()
     End Sub
 

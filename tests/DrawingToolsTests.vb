@@ -111,6 +111,21 @@ Public Class DrawingToolsTests
     End Sub
 
     <Fact>
+    Public Sub AnOverlayColourThatCannotBeReadStopsInsteadOfTakingThePreviousRecords()
+        Dim file = host.DataPath("我的圖面\繪圖參考圖面\DrawRefR_繪圖參考景觀設施.txt")
+        Dim original = IO.File.ReadAllText(file)
+        Layer("R_花台", 3)
+        Try
+            IO.File.WriteAllText(file, """R_水池"",8,""CONTINUOUS"",#TRUE#" & vbCrLf & """R_花台"",綠,""CONTINUOUS"",#TRUE#")
+            Dim messages = host.TypeAnswering(Answer(DialogResult.OK), "idDrawRefR")
+            Assert.Contains("第 2 行錯誤", messages.Single())
+            Assert.Equal(3, CInt(Drawing.Layers.Item("R_花台").color))
+        Finally
+            IO.File.WriteAllText(file, original)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DrawingAWallAppliesTheWallGroup()
         Layer("0_原隔間牆", 5, False)
         host.Type("idDrawA3")
@@ -201,6 +216,16 @@ Public Class DrawingToolsTests
         host.Type("idDrawProjectionSelection", baseLine.Handle, "", picked, "")
         Dim feet = Added(Of AcadLine)(before).Select(Function(l) Math.Round(CType(l.EndPoint, Double())(0), 6)).OrderBy(Function(x) x).ToList()
         Assert.Equal({5.0, 7.0, 9.0, 11.0, 20.0, 30.0, 40.0, 60.0, 80.0, 85.0, 87.0, 93.0}, feet)
+    End Sub
+
+    <Fact>
+    Public Sub ProjectionOfAnEllipseAcrossItsMajorAxisStartsAtItsMinorExtremes()
+        Dim baseLine = AddLine("0", 0, 0, 0, 100)
+        Dim oval = Drawing.ModelSpace.AddEntity(New AcadEllipse With {.Center = New Double() {40, 50, 0}, .MajorRadius = 30, .MinorRadius = 10})
+        Dim before = Drawing.ModelSpace.Count
+        host.Type("idDrawProjectionSelection", baseLine.Handle, "", oval.Handle, "")
+        Dim feet = Added(Of AcadLine)(before).Select(Function(l) Math.Round(CType(l.EndPoint, Double())(1), 6)).OrderBy(Function(y) y).ToList()
+        Assert.Equal({40.0, 60.0}, feet)
     End Sub
 
     ' ---- 5. tables ----

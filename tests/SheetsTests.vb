@@ -104,6 +104,19 @@ Public Class SheetsTests
     End Sub
 
     <Fact>
+    Public Sub ASheetInADrawingWithoutTheNotesLayerMakesItCurrentAndLeavesTheViewportLayerOff()
+        Dim drawing = host.Drawing
+        Try
+            AcadApplication.Instance.Documents.Add()
+            Sheet("idDrawPaperNA0")
+            Assert.Equal("W_圖說", host.Drawing.ActiveLayer.Name)
+            Assert.False(host.Drawing.Layers.Item("W_視埠").LayerOn)
+        Finally
+            AcadApplication.Instance.Documents.ActiveDocument = drawing
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AMissingMarginFileIsWrittenWithZerosAndTheViewportFillsTheSheet()
         Dim margins = SheetFile("idXMview.txt")
         Dim shipped = File.ReadAllText(margins)
@@ -156,6 +169,20 @@ Public Class SheetsTests
     End Sub
 
     <Fact>
+    Public Sub AScaleWithoutTheNotesLayerLeavesTheViewportLayerOffAndNotCurrent()
+        Dim drawing = host.Drawing
+        Try
+            AcadApplication.Instance.Documents.Add()
+            Dim vports = Layer("W_視埠")
+            Typing(DialogResult.OK, "idDrawScale1_100")
+            Assert.False(vports.LayerOn)
+            Assert.Equal("0", host.Drawing.ActiveLayer.Name)
+        Finally
+            AcadApplication.Instance.Documents.ActiveDocument = drawing
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AViewportScaleAsksForTheCentreFirst()
         Dim l = Sheet("idDrawPaperNA1")
         Layer("W_圖說")
@@ -164,6 +191,15 @@ Public Class SheetsTests
         Assert.Equal(0.5, Viewports(l).Single().CustomScale, 6)
         Assert.Equal("acad20.ctb", l.StyleSheet)
         Assert.Equal("W_圖說", host.Drawing.ActiveLayer.Name)
+    End Sub
+
+    <Fact>
+    Public Sub ACancelledCentrePickLeavesTheViewportScaleAsItWas()
+        Dim l = Sheet("idDrawPaperNA1")
+        Dim scale = Viewports(l).Single().CustomScale
+        Assert.Empty(Typing(DialogResult.OK, "idDrawScaleVP1_20", ""))
+        Assert.Equal(scale, Viewports(l).Single().CustomScale)
+        Assert.Equal("acad.ctb", l.StyleSheet)
     End Sub
 
     ' ---- 4. plot style and dimension mode ----
@@ -307,6 +343,42 @@ Public Class SheetsTests
     End Sub
 
     <Fact>
+    Public Sub AnEmptySetFileLeavesLaterTemplatesWorking()
+        Dim setFile = host.DataPath("我的圖紙\我的圖紙組.txt")
+        File.WriteAllText(setFile, "")
+        Try
+            Typing(DialogResult.OK, "idEditPaperHA1")
+        Finally
+            File.WriteAllText(setFile, "我的圖紙")
+        End Try
+        Dim drawing = host.Drawing
+        Try
+            host.Type("idEditPaperHA1")
+            Assert.Equal("A1_橫框圖紙.dwg", AcadApplication.Instance.ActiveDocument.Name)
+        Finally
+            AcadApplication.Instance.Documents.ActiveDocument = drawing
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MarginsSavedToAMissingSetAreNotShownAsSaved()
+        Dim setFile = host.DataPath("我的圖紙\我的圖紙組.txt")
+        File.WriteAllText(setFile, "空圖紙組")
+        Try
+            For Each kind In {"V", "H", "X"}
+                host.Type("idEdit" & kind & "Mview")
+                Dim dialog = Application.OpenForms.Cast(Of Form)().Last(Function(f) f.GetType().Name = "idEdit" & kind & "MviewDia")
+                Find(Of Button)(dialog, "idMviewOK").PerformClick()
+                Dim saved = Find(Of Button)(dialog, "idMviewCompleteButton").Visible
+                dialog.Close()
+                Assert.False(saved, kind)
+            Next
+        Finally
+            File.WriteAllText(setFile, "我的圖紙")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub APaperSizeDrawsItsFrameAndSetsTheLimits()
         Dim before = host.Drawing.ModelSpace.Count
         Dim messages = Typing(DialogResult.OK, "idPaperA2")
@@ -367,6 +439,17 @@ Public Class SheetsTests
         Assert.False(wall.LayerOn)
         Assert.Equal("W_S", host.Drawing.ActiveLayer.Name)
         Assert.Equal("_preview", Since(log).Last())
+    End Sub
+
+    <Fact>
+    Public Sub ACustomPlanPlotWithoutItsOwnLayerLeavesTheDimensionLayerAsItWas()
+        Dim dimensions = Layer("W_標註尺寸", 3, False)
+        host.Drawing.ActiveLayer = host.Drawing.Layers.Item("0")
+        host.Drawing.Layers.Find("W_S")?.Delete()
+        host.Type("idPlotS")
+        Assert.True(dimensions.LayerOn)
+        Assert.Equal(3, CInt(dimensions.color))
+        Assert.Equal("0", host.Drawing.ActiveLayer.Name)
     End Sub
 
     ' ---- 9. reference overlays ----

@@ -171,7 +171,7 @@ Partial Module idMainPaper
         idPaperLayout = ThisDrawing.Layouts.Add("A0_直框圖紙")
         ThisDrawing.ActiveLayout = idPaperLayout
         '----刪除名稱
-        For myCount = ThisDrawing.PaperSpace.Count - 1 To CInt(1) Step -1
+        For myCount = ThisDrawing.PaperSpace.Count - 1 To 1 Step -1
             ThisDrawing.PaperSpace.Item(myCount).Delete()
         Next
 

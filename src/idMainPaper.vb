@@ -104,7 +104,7 @@ Partial Module idMainPaper
         ' Any failure from here on goes to the next statement without stopping the routine.
         On Error Resume Next
         '----讀取檔案-----------------------------
-        Dim idPXX, idPYY As Object
+        Dim idMleftT, idMrightT As Object
         Dim idInsertPoint(2) As Double
         Dim idInsertViewport(2) As Double
         ' Only the first field is read; if the file is missing, idMyPaperName keeps its value from
@@ -271,22 +271,22 @@ Partial Module idMainPaper
         FileClose(1)
         '-----------------------------------------------
         ThisDrawing.ActiveLayout.GetPaperSize(idPaperW, idPaperH)
-        idPXX = idVMview(0)
-        idPYY = idVMview(1)
-        Dim idMleftT As Object = idVMview(2)
-        Dim idMrightT As Object = idVMview(3)
+        idMleftT = idVMview(0)
+        idMrightT = idVMview(1)
+        Dim idMupT As Object = idVMview(2)
+        Dim idMdownT As Object = idVMview(3)
         ' Centre X is the midpoint between the two horizontal margins: with idPaperH 1189,
         ' idVMview(0) 20 and idVMview(1) 10, (1189 + 20 - 10) / 2 = 599.5, and with width 1159 the
         ' edges fall at 20 and 1179.
-        idInsertViewport(0) = ((idPaperH + idPXX) - idPYY) / 2
+        idInsertViewport(0) = ((idPaperH + idMleftT) - idMrightT) / 2
         ' Likewise idVMview(3) is the bottom gap and idVMview(2) the top gap, so all zeros gives a
         ' viewport covering the whole sheet.
-        idInsertViewport(1) = ((idPaperW + idMrightT) - idMleftT) / 2
+        idInsertViewport(1) = ((idPaperW + idMdownT) - idMupT) / 2
         idInsertViewport(2) = 0
         Dim iWid As Double
         Dim iHig As Double
-        iWid = idPaperH - idPXX - idPYY
-        iHig = idPaperW - idMrightT - idMleftT
+        iWid = idPaperH - idMleftT - idMrightT
+        iHig = idPaperW - idMdownT - idMupT
         Dim idViewport As AcadPViewport
         idViewport = ThisDrawing.PaperSpace.AddPViewport(idInsertViewport, iWid, iHig)
         ' Switched on before it is made the active viewport below.

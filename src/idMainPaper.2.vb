@@ -164,61 +164,61 @@ Partial Module idMainPaper
 
         End If
 
-        Input(1, idDocNameStr(0))       '上視
-        Input(1, idDocNameStr(1))       '前視
-        Input(1, idDocNameStr(2))       '後視
-        Input(1, idDocNameStr(3))       '左視
-        Input(1, idDocNameStr(4))       '視左端
-        Input(1, idDocNameStr(5))       '視右端
-        Input(1, idDocNameStr(6))       '視上端
-        Input(1, idDocNameStr(7))       '視下端
-        Input(1, idDocNameStr(8))       '剖上
-        Input(1, idDocNameStr(9))       '剖前
-        Input(1, idDocNameStr(10))      '剖後
-        Input(1, idDocNameStr(11))      '剖左
-        Input(1, idDocNameStr(12))      '剖左端
-        Input(1, idDocNameStr(13))      '剖右端
-        Input(1, idDocNameStr(14))      '剖上端
-        Input(1, idDocNameStr(15))      '剖下端
-        Input(1, idDocNameStr(16))      '3D1上
-        Input(1, idDocNameStr(17))      '3D1前
-        Input(1, idDocNameStr(18))      '3D1後
-        Input(1, idDocNameStr(19))      '3D1左
-        Input(1, idDocNameStr(20))      '3D1角
-        Input(1, idDocNameStr(21))      '3D2上
-        Input(1, idDocNameStr(22))      '3D2前
-        Input(1, idDocNameStr(23))      '3D2後
+        Input(1, idDocNameStr(0))       'A0左端
+        Input(1, idDocNameStr(1))       'A0右端
+        Input(1, idDocNameStr(2))       'A0上端
+        Input(1, idDocNameStr(3))       'A0下端
+        Input(1, idDocNameStr(4))       'A1左端
+        Input(1, idDocNameStr(5))       'A1右端
+        Input(1, idDocNameStr(6))       'A1上端
+        Input(1, idDocNameStr(7))       'A1下端
+        Input(1, idDocNameStr(8))       'A2左端
+        Input(1, idDocNameStr(9))       'A2右端
+        Input(1, idDocNameStr(10))      'A2上端
+        Input(1, idDocNameStr(11))      'A2下端
+        Input(1, idDocNameStr(12))      'A3左端
+        Input(1, idDocNameStr(13))      'A3右端
+        Input(1, idDocNameStr(14))      'A3上端
+        Input(1, idDocNameStr(15))      'A3下端
+        Input(1, idDocNameStr(16))      'A4左端
+        Input(1, idDocNameStr(17))      'A4右端
+        Input(1, idDocNameStr(18))      'A4上端
+        Input(1, idDocNameStr(19))      'A4下端
+        Input(1, idDocNameStr(20))      'A4S左端
+        Input(1, idDocNameStr(21))      'A4S右端
+        Input(1, idDocNameStr(22))      'A4S上端
+        Input(1, idDocNameStr(23))      'A4S下端
 
         FileClose(1)
 
         Dim idsetobjpaperspacewidth As Double
         Dim idsetobjpaperspaceheigth As Double
-        Dim idsetobjmargintop As Object
-        Dim idsetobjmarginright As Object
-        Dim idsetobjmarginbottom As Object
         Dim idsetobjmarginleft As Object
+        Dim idsetobjmarginright As Object
+        Dim idsetobjmargintop As Object
+        Dim idsetobjmarginbottom As Object
 
         ' The first output goes into the height variable and the second into the width variable.
         ThisDrawing.ActiveLayout.GetPaperSize(idsetobjpaperspaceheigth, idsetobjpaperspacewidth)
 
         ' Entries 4 to 7 are used as margins; they are strings converted when the arithmetic runs.
-        idsetobjmargintop = idDocNameStr(4)
+        idsetobjmarginleft = idDocNameStr(4)
         idsetobjmarginright = idDocNameStr(5)
-        idsetobjmarginbottom = idDocNameStr(6)
-        idsetobjmarginleft = idDocNameStr(7)
+        idsetobjmargintop = idDocNameStr(6)
+        idsetobjmarginbottom = idDocNameStr(7)
 
-        ' AddPViewport takes the centre. With width 594, top 10 and right 20: centre x = (594 + 10
+        ' AddPViewport takes the centre. With width 594, left 10 and right 20: centre x = (594 + 10
         ' - 20) / 2 = 292, width = 564, left edge = 10.
-        iduserdefinedpaperoffset(0) = (idsetobjpaperspacewidth + idsetobjmargintop - idsetobjmarginright) / 2
-        iduserdefinedpaperoffset(1) = (idsetobjpaperspaceheigth + idsetobjmarginleft - idsetobjmarginbottom) / 2
+        iduserdefinedpaperoffset(0) = (idsetobjpaperspacewidth + idsetobjmarginleft - idsetobjmarginright) / 2
+        iduserdefinedpaperoffset(1) = (idsetobjpaperspaceheigth + idsetobjmarginbottom - idsetobjmargintop) / 2
         iduserdefinedpaperoffset(2) = 0.0#
 
         '畫視埠
         Dim viewportwidth As Double
         Dim viewportheight As Double
 
-        viewportwidth = idsetobjpaperspacewidth - idsetobjmargintop - idsetobjmarginright
-        viewportheight = idsetobjpaperspaceheigth - idsetobjmarginleft - idsetobjmarginbottom
+        viewportwidth = idsetobjpaperspacewidth - idsetobjmarginleft - idsetobjmarginright
+        viewportheight = idsetobjpaperspaceheigth - idsetobjmarginbottom - idsetobjmargintop
         idpViewport = ThisDrawing.PaperSpace.AddPViewport(iduserdefinedpaperoffset, viewportwidth, viewportheight)
         ' The viewport must be on before it can become the active viewport.
         idpViewport.Display(True)

@@ -24,9 +24,9 @@ Partial Module idMainPaper
         Dim idVPortH As Double
         Dim idVPortW As Double
         Dim idMinX As Object
-        Dim idMinY As Object
-        Dim idMaxX As Object
         Dim idMaxY As Object
+        Dim idMaxX As Object
+        Dim idMinY As Object
         Dim LL As Integer
         Dim i As Integer
         Dim idOriginXY() As Double
@@ -194,16 +194,16 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayout.GetPaperSize(idPaperSizeY, idPaperSizeX)
         idMinX = idVmview(12)
         idMaxX = idVmview(13)
-        idMinY = idVmview(14)
-        idMaxY = idVmview(15)
+        idMaxY = idVmview(14)
+        idMinY = idVmview(15)
         ' Index 12 is the left margin, 13 the right, 15 the bottom and 14 the top. For example,
         ' with X=297, left=10 and right=5, the centre is (297+10-5)/2=151 and the width is 282, so
         ' the viewport spans 10 to 292.
         idPaperPVPortCenter(0) = (idPaperSizeX + idMinX - idMaxX) / 2
-        idPaperPVPortCenter(1) = (idPaperSizeY + idMaxY - idMinY) / 2
+        idPaperPVPortCenter(1) = (idPaperSizeY + idMinY - idMaxY) / 2
         idPaperPVPortCenter(2) = 0
         idVPortW = idPaperSizeX - idMinX - idMaxX
-        idVPortH = idPaperSizeY - idMaxY - idMinY
+        idVPortH = idPaperSizeY - idMinY - idMaxY
 
         idVPort = ThisDrawing.PaperSpace.AddPViewport(idPaperPVPortCenter, idVPortW, idVPortH)
         idVPort.Display(True)

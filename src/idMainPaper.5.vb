@@ -187,22 +187,21 @@ Partial Module idMainPaper
         Dim idPaperHeight As Double = 0
         Dim idPaperWidth As Double = 0
         ThisDrawing.ActiveLayout.GetPaperSize(idPaperWidth, idPaperHeight)
-        ' Only the sixth group of four is used. As Object, the strings read from file become
+        ' Only the fifth group of four is used. As Object, the strings read from file become
         ' numbers at run time in the arithmetic below.
         Dim vviewxl As Object = idVMviews(16)
-        Dim vviewyu As Object = idVMviews(17)
-        Dim vviewxr As Object = idVMviews(18)
+        Dim vviewxr As Object = idVMviews(17)
+        Dim vviewyu As Object = idVMviews(18)
         Dim vviewyd As Object = idVMviews(19)
-        ' Margins act by position, not by name: vviewxl and vviewyu are the gaps at the low and
-        ' high ends across, vviewyd and vviewxr down and up. With height 297, xl 10 and yu 5, the
-        ' centre is 151 and the width 282, spanning 10 to 292.
-        idV(0) = (idPaperHeight + vviewxl - vviewyu) / 2
-        idV(1) = (idPaperWidth + vviewyd - vviewxr) / 2
+        ' vviewxl and vviewxr are the left and right gaps, vviewyd and vviewyu the bottom and top.
+        ' With height 297, xl 10 and xr 5, the centre is 151 and the width 282, spanning 10 to 292.
+        idV(0) = (idPaperHeight + vviewxl - vviewxr) / 2
+        idV(1) = (idPaperWidth + vviewyd - vviewyu) / 2
         idV(2) = 0
 
         '插入視埠
-        idW = idPaperHeight - vviewxl - vviewyu
-        idH = idPaperWidth - vviewyd - vviewxr
+        idW = idPaperHeight - vviewxl - vviewxr
+        idH = idPaperWidth - vviewyd - vviewyu
         idViewPort = ThisDrawing.PaperSpace.AddPViewport(idV, idW, idH)
         idViewPort.Display(True)
 

@@ -192,14 +192,14 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayout.GetPaperSize(plotWrid, plotHegh)
 
         Dim bundary As Object
-        Dim bundaryMin As Object
+        Dim bundaryR As Object
         Dim bundaryT As Object
         Dim bundaryB As Object
 
         ' The margins are read as text. Late-bound arithmetic below converts them to numbers, so a
         ' non-numeric entry cannot give a valid size.
         bundary = dimScaleName(0)
-        bundaryMin = dimScaleName(1)
+        bundaryR = dimScaleName(1)
         bundaryT = dimScaleName(2)
         bundaryB = dimScaleName(3)
 
@@ -207,14 +207,14 @@ Partial Module idMainPaper
         Dim idWid As Double
         Dim idHei As Double
         ' Plot rotation is 90 degrees, so the sheet's horizontal extent is plotHegh. bundary is
-        ' the left margin and bundaryMin the right. With 841 x 1189, left 10 and right 20: centre
+        ' the left margin and bundaryR the right. With 841 x 1189, left 10 and right 20: centre
         ' X = (1189+10-20)/2 = 589.5 and width = 1159, which spans from 10 to 1169.
-        idCenter(0) = (plotHegh + bundary - bundaryMin) / 2
+        idCenter(0) = (plotHegh + bundary - bundaryR) / 2
         ' bundaryB is the bottom margin and bundaryT the top, measured across plotWrid.
         idCenter(1) = (plotWrid + bundaryB - bundaryT) / 2
         idCenter(2) = 0 ' 不使用
 
-        idWid = plotHegh - bundary - bundaryMin
+        idWid = plotHegh - bundary - bundaryR
         idHei = plotWrid - bundaryB - bundaryT
         ' 建立視埠
         Dim idVp1 As AcadPViewport

@@ -111,7 +111,7 @@ Partial Module idMainPaper
 
         ' The margins file holds 24 fields, and only fields 12 to 15 are used below.
         Dim A3VBlockOXY(23) As String
-        Dim DBA3X As Object, DBA3Y As Object, VAcPaperWidth As Double, VAcPaperHeight As Object, VHAcPaperWidth As Double, VHAcPaperHeight As Object
+        Dim DBA3Left As Object, DBA3Right As Object, VAcPaperWidth As Double, DBA3Up As Object, VHAcPaperWidth As Double, DBA3Down As Object
 
         Err.Clear()
         FileOpen(1, "C:\室內設計中心\我的圖紙\" & idMyPaperName & "\idHMview.txt", Microsoft.VisualBasic.OpenMode.Input)
@@ -177,19 +177,19 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayout.GetPaperSize(VHAcPaperWidth, VAcPaperWidth)
         ' These fields are read as text and converted in the arithmetic, so they must hold
         ' numbers.
-        DBA3X = A3VBlockOXY(12)
-        DBA3Y = A3VBlockOXY(13)
-        VAcPaperHeight = A3VBlockOXY(14)
-        VHAcPaperHeight = A3VBlockOXY(15)
+        DBA3Left = A3VBlockOXY(12)
+        DBA3Right = A3VBlockOXY(13)
+        DBA3Up = A3VBlockOXY(14)
+        DBA3Down = A3VBlockOXY(15)
 
-        MoveA3VBlock(0) = (VAcPaperWidth + DBA3X - DBA3Y) / 2
-        MoveA3VBlock(1) = (VHAcPaperWidth + VHAcPaperHeight - VAcPaperHeight) / 2
+        MoveA3VBlock(0) = (VAcPaperWidth + DBA3Left - DBA3Right) / 2
+        MoveA3VBlock(1) = (VHAcPaperWidth + DBA3Down - DBA3Up) / 2
         MoveA3VBlock(2) = 0
 
         Dim PVWidth As Double, PVHeight As Double
 
-        PVWidth = VAcPaperWidth - DBA3X - DBA3Y
-        PVHeight = VHAcPaperWidth - VHAcPaperHeight - VAcPaperHeight
+        PVWidth = VAcPaperWidth - DBA3Left - DBA3Right
+        PVHeight = VHAcPaperWidth - DBA3Down - DBA3Up
 
         Dim PViewPort As AcadPViewport
 

@@ -125,10 +125,10 @@ Partial Module idMainPaper
         'check there is mypaper setting file and set up the parameters
         '''''''''''''''''''''''''''''''''
         Dim idHMview(23) As String
-        Dim idHMx As Object
-        Dim idHMy As Object
-        Dim idHMbaseY As Object
-        Dim idHMbaseX As Object
+        Dim idHMLeft As Object
+        Dim idHMRight As Object
+        Dim idHMTop As Object
+        Dim idHMBottom As Object
         Dim idViewWidth As Double
         Dim idViewHeight As Double
         Dim idPaperWidth As Double
@@ -194,21 +194,20 @@ Partial Module idMainPaper
         FileClose(1)
         'Define new Viewport width and height
         ThisDrawing.ActiveLayout.GetPaperSize(idPaperWidth, idPaperHeight)
-        idHMx = idHMview(20)
-        idHMy = idHMview(21)
-        idHMbaseY = idHMview(22)
-        idHMbaseX = idHMview(23)
+        idHMLeft = idHMview(20)
+        idHMRight = idHMview(21)
+        idHMTop = idHMview(22)
+        idHMBottom = idHMview(23)
 
-        ' idHMx is the left margin, idHMy the right, idHMbaseX the bottom and idHMbaseY the top.
-        ' The centre lies inside them. For example, with a width of 210, left 10 and right 5, the
-        ' centre X is (210+10-5)/2 = 107.5 and the width is 195.
-        idTextViewport(0) = (idPaperWidth + idHMx - idHMy) / 2
-        idTextViewport(1) = (idPaperHeight + idHMbaseX - idHMbaseY) / 2
+        ' The centre lies inside the margins. For example, with a width of 210, left 10 and right 5,
+        ' the centre X is (210+10-5)/2 = 107.5 and the width is 195.
+        idTextViewport(0) = (idPaperWidth + idHMLeft - idHMRight) / 2
+        idTextViewport(1) = (idPaperHeight + idHMBottom - idHMTop) / 2
         idTextViewport(2) = 0
 
 
-        idViewWidth = idPaperWidth - idHMx - idHMy
-        idViewHeight = idPaperHeight - idHMbaseX - idHMbaseY
+        idViewWidth = idPaperWidth - idHMLeft - idHMRight
+        idViewHeight = idPaperHeight - idHMBottom - idHMTop
         idVPort = ThisDrawing.PaperSpace.AddPViewport(idTextViewport, idViewWidth, idViewHeight)
         ' The viewport must be turned on before model space can be activated inside it.
         idVPort.Display(True)

@@ -188,21 +188,21 @@ Partial Module idMainPaper
         FileClose(1)
 
         ThisDrawing.ActiveLayout.GetPaperSize(idpHeigth, idpWidth)
-        Dim idVL, idVB, idVR, idVT As Object
+        Dim idVL, idVR, idVT, idVB As Object
 
         idVL = idFromPaperS(0)
-        idVB = idFromPaperS(1)
-        idVR = idFromPaperS(2)
-        idVT = idFromPaperS(3)
+        idVR = idFromPaperS(1)
+        idVT = idFromPaperS(2)
+        idVB = idFromPaperS(3)
 
         ' On a 1189 x 841 sheet with margins 10, 20, 30, 40, the center is (589.5, 425.5) and the
         ' size is 1159 x 771. With all zeros, the viewport fills the sheet.
-        idCenter(0) = (idpWidth + idVL - idVB) / 2
-        idCenter(1) = (idpHeigth + idVT - idVR) / 2
+        idCenter(0) = (idpWidth + idVL - idVR) / 2
+        idCenter(1) = (idpHeigth + idVB - idVT) / 2
         idCenter(2) = 0
 
-        idOX = idpWidth - idVL - idVB
-        idOY = idpHeigth - idVT - idVR
+        idOX = idpWidth - idVL - idVR
+        idOY = idpHeigth - idVB - idVT
 
         idView = ThisDrawing.PaperSpace.AddPViewport(idCenter, idOX, idOY)
         idView.Display(True)

@@ -141,20 +141,20 @@ Partial Module idMainPaper
             FileSystem.Input(1, idDData(23))
             FileSystem.FileClose(1)
             '-------------------------------------------------
-            Dim idPaperH As Double, idPaperW As Double '圖紙寬、長
+            Dim idPaperH As Double, idPaperW As Double '圖紙長、寬
             Dim idVPoint As Double, idVPointW As Double '視埠框長、視埠框寬
             ThisDrawing.ActiveLayout.GetPaperSize(idPaperW, idPaperH)
-            Dim idR, idL, idT, idB
-            idR = idDData(4) 'Offset right
-            idL = idDData(5) 'Offset left
+            Dim idL, idR, idT, idB
+            idL = idDData(4) 'Offset left
+            idR = idDData(5) 'Offset right
             idT = idDData(6) 'Offset Top 
             idB = idDData(7) 'Offset Bottom 
             ' The horizontal values use idPaperH because the layout is plotted at 90 degrees. The
             ' offsets are strings from the file and are converted to numbers here.
-            idCpoint(0) = (idPaperH + idR - idL) / 2 '視埠點X=圖長+offset右-offset左
+            idCpoint(0) = (idPaperH + idL - idR) / 2 '視埠點X=圖長+offset左-offset右
             idCpoint(1) = (idPaperW + idB - idT) / 2 '視埠點Y=圖寬+offset下-offset上
             idCpoint(2) = 0               '視埠點Z
-            idVPoint = idPaperH - idR - idL '視埠框長＝圖長-offset右-offset左
+            idVPoint = idPaperH - idL - idR '視埠框長＝圖長-offset左-offset右
             idVPointW = idPaperW - idB - idT '視埠框寬＝圖寬-offset下-offset上
             ' Center and size come from the four offsets. With all offsets 10 on 594 x 841 paper,
             ' the center is (420.5, 297) and the viewport is 821 x 574.

@@ -21,11 +21,11 @@ Partial Module idMainPaper
         Dim idPreferences As Interop.AcadPreferencesFiles
         Dim idPnt1(0 To 2) As Double
         Dim idOrigin(0 To 2) As Double
-        Dim idAcadApp As Object
+        Dim idValueDown As Object
         Dim idPlotOrigin As Double()
-        Dim idValue1 As Object
-        Dim idValue2 As Object
-        Dim idValue As Object
+        Dim idValueLeft As Object
+        Dim idValueRight As Object
+        Dim idValueUp As Object
         Dim idPaperWidth As Double
         Dim idPaperHeight As Double
 
@@ -177,25 +177,25 @@ Partial Module idMainPaper
             ThisDrawing.ActiveLayout.GetPaperSize(idPaperWidth, idPaperHeight)
 
 
-            idValue1 = idPSRecord(8)
-            idValue2 = idPSRecord(9)
-            idValue = idPSRecord(10)
-            ' idAcadApp holds record 11 here, a margin string, like the other three Object values.
+            idValueLeft = idPSRecord(8)
+            idValueRight = idPSRecord(9)
+            idValueUp = idPSRecord(10)
+            ' idValueDown holds record 11, a margin string, like the other three Object values.
             ' They become numbers only in the arithmetic below.
-            idAcadApp = idPSRecord(11)
+            idValueDown = idPSRecord(11)
 
             ' With the sheet turned 90 degrees, paper height runs along X and width along Y.
             ' Records 8 and 9 are the X margins, 10 and 11 the Y margins, so the centre sits at
             ' margin plus half the width. For 594 with margins 10 and 20: (594+10-20)/2 = 292,
             ' width 564.
-            idOrigin(0) = (idPaperHeight + idValue1 - idValue2) / 2
-            idOrigin(1) = (idPaperWidth + idAcadApp - idValue) / 2
+            idOrigin(0) = (idPaperHeight + idValueLeft - idValueRight) / 2
+            idOrigin(1) = (idPaperWidth + idValueDown - idValueUp) / 2
             idOrigin(2) = 0
 
             Dim Width1 As Double
             Dim Height1 As Double
-            Width1 = idPaperHeight - idValue1 - idValue2
-            Height1 = idPaperWidth - idAcadApp - idValue
+            Width1 = idPaperHeight - idValueLeft - idValueRight
+            Height1 = idPaperWidth - idValueDown - idValueUp
             idPViewport = ThisDrawing.PaperSpace.AddPViewport(idOrigin, Width1, Height1)
             idPViewport.Display(True)
             ' The viewport must be on before switching to model space and making it the active

@@ -141,19 +141,19 @@ Partial Friend Module idMainPaper
         FileClose(1)
         ThisDrawing.ActiveLayout.GetPaperSize(Width, Height)
 
-        Dim strTop, strBottom, strLeft, strRight
+        Dim strLeft, strRight, strTop, strBottom
         ' Fields 12 to 15 are the only ones used here; they are text and are converted to numbers
         ' in the arithmetic below.
-        strTop = varItem(12)
-        strBottom = varItem(13)
-        strLeft = varItem(14)
-        strRight = varItem(15)
+        strLeft = varItem(12)
+        strRight = varItem(13)
+        strTop = varItem(14)
+        strBottom = varItem(15)
         '視埠中心點座標
-        sptPoint(0) = (Height + strTop - strBottom) / 2
-        sptPoint(1) = (Width + strRight - strLeft) / 2
+        sptPoint(0) = (Height + strLeft - strRight) / 2
+        sptPoint(1) = (Width + strBottom - strTop) / 2
         sptPoint(2) = 0
-        Dim vpWidth As Double = Height - strTop - strBottom
-        Dim vpHeight As Double = Width - strRight - strLeft
+        Dim vpWidth As Double = Height - strLeft - strRight
+        Dim vpHeight As Double = Width - strBottom - strTop
         Dim aViewPort As AcadPViewport = ThisDrawing.PaperSpace.AddPViewport(sptPoint, vpWidth, vpHeight)
         aViewPort.Display(True)
         ThisDrawing.MSpace = True

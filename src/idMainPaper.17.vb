@@ -17,8 +17,8 @@ Partial Module idMainPaper
         Dim idPaperWidth As Double
         Dim idLeftin As Object
         Dim idRightin As Object
-        Dim idBottonin As Object
         Dim idTopin As Object
+        Dim idBottonin As Object
 
         Dim idVPoint(2) As Double
         Dim idV(2) As Double
@@ -162,21 +162,21 @@ Partial Module idMainPaper
         FileClose(1)
 
         ThisDrawing.ActiveLayout.GetPaperSize(idPaperWidth, idPaperHeight)
-        ' Of the 24 stored values, only indices 16 to 19 are used here, as the left, right, bottom
-        ' and top margins.
+        ' Of the 24 stored values, only indices 16 to 19 are used here, as the left, right, top
+        ' and bottom margins.
         idLeftin = idXMarray(16)
         idRightin = idXMarray(17)
-        idBottonin = idXMarray(18)
-        idTopin = idXMarray(19)
+        idTopin = idXMarray(18)
+        idBottonin = idXMarray(19)
 
         ' Horizontal extents use the paper height because the sheet is plotted at 90°. With a 297
         ' mm height, left 10 and right 20, the centre X is (297+10-20)/2 = 143.5 and the width is
         ' 297-10-20 = 267.
         idVPoint(0) = ((idPaperHeight + idLeftin) - idRightin) / 2
-        idVPoint(1) = ((idPaperWidth + idTopin) - idBottonin) / 2
+        idVPoint(1) = ((idPaperWidth + idBottonin) - idTopin) / 2
         idVPoint(2) = 0
         idWidth = idPaperHeight - idLeftin - idRightin
-        idHeight = idPaperWidth - idTopin - idBottonin
+        idHeight = idPaperWidth - idBottonin - idTopin
         idMyViewPort = ThisDrawing.PaperSpace.AddPViewport(idVPoint, idWidth, idHeight)
         ' The viewport is turned on before it is made the active viewport.
         idMyViewPort.Display(True)

@@ -29,7 +29,7 @@ Partial Module idMainPaper
         Dim idPlotOrigin() As Double
         Dim idLayoutPaperXM(23) As String
         Dim idPaperWidth As Double, idPaperHeight As Double
-        Dim idPaperWidthLeft, idPaperWidthRight, idPaperHeightBottom, idPaperHeightTop As Object
+        Dim idPaperWidthLeft, idPaperWidthRight, idPaperHeightTop, idPaperHeightBottom As Object
 
         ' Only the first field is read. If the file is missing, the name left over from an earlier
         ' call in this session is used.
@@ -176,13 +176,13 @@ Partial Module idMainPaper
         idAcadDoc.ActiveLayout.GetPaperSize(idPaperWidth, idPaperHeight)
         idPaperWidthLeft = idLayoutPaperXM(20)   ' 20 X0 邊界左
         idPaperWidthRight = idLayoutPaperXM(21)  ' 21 X1 邊界右
-        idPaperHeightBottom = idLayoutPaperXM(22)  ' 22 Y0 邊界底
-        idPaperHeightTop = idLayoutPaperXM(23)  ' 23 Y1 邊界頂
+        idPaperHeightTop = idLayoutPaperXM(22)  ' 22 Y1 邊界頂
+        idPaperHeightBottom = idLayoutPaperXM(23)  ' 23 Y0 邊界底
         idTraWay(0) = (idPaperWidth + idPaperWidthLeft - idPaperWidthRight) / 2  'X0 邊界左   X1 邊界右
-        idTraWay(1) = (idPaperHeight + idPaperHeightTop - idPaperHeightBottom) / 2  'Y0 邊界底    Y1 邊界頂
+        idTraWay(1) = (idPaperHeight + idPaperHeightBottom - idPaperHeightTop) / 2  'Y0 邊界底    Y1 邊界頂
         idTraWay(2) = 0# 'Z
         idViewWidth = idPaperWidth - idPaperWidthLeft - idPaperWidthRight   ' 邊界 
-        idViewHeight = idPaperHeight - idPaperHeightTop - idPaperHeightBottom ' 邊界 
+        idViewHeight = idPaperHeight - idPaperHeightBottom - idPaperHeightTop ' 邊界 
 
         idAddPort = idAcadDoc.PaperSpace.AddPViewport(idTraWay, idViewWidth, idViewHeight)
         ' The viewport must be on before it can be made the active viewport.

@@ -205,7 +205,7 @@ Module idMain0B
     idMenuItem.HelpString = idLicenseOrganization
     idMenuItem = idMenu.AddSeparator(idMenu.Count + 1)
 
-    ' idSubMenu is reused for every submenu and reassigned again at 189 and 206. Items added
+    ' idSubMenu is reused for every submenu and reassigned for each one below. Items added
     ' through it go to whichever submenu was created last.
     idSubMenu = idMenu.AddSubMenu(idMenu.Count + 1, "標示說明")
 

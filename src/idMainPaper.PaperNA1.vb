@@ -7,7 +7,7 @@ Partial Module idMainPaper
     '圖紙規格
     Sub idDrawPaperNA1()
         ' Errors never stop this routine; each failing statement is skipped, and the Err.Number
-        ' check at 78 depends on that.
+        ' check after the margins file is opened depends on that.
         On Error Resume Next
         Dim idLayer As AcadLayer
         Dim idPaperSpace As AcadLayout

@@ -41,7 +41,7 @@ Partial Module idMainPaper
         '********A1畫框圖紙************************************************************************************************
         If Not My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\" & idMyPaperName & "\A1_橫框圖紙.dwg") Then
             idEditor.WriteMessage(idMyPaperName & " 無【A1_橫框圖紙】！")
-            MsgBox(idMyPaperName & " 無【A1_橫框圖紙】！", 16, "draleLia室內設計師")
+            MsgBox(idMyPaperName & " 無【A1_橫框圖紙】！", MsgBoxStyle.Critical, "draleLia室內設計師")
             Exit Sub
         End If
 
@@ -56,7 +56,7 @@ Partial Module idMainPaper
         ' Add returns the existing layer when it exists. A locked one ends the routine before any
         ' layout is touched.
         If idLayerVP.Lock Then
-            MsgBox("圖紙已鎖護！", 0 + 16, "draleLia室內設計師")
+            MsgBox("圖紙已鎖護！", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "draleLia室內設計師")
             Exit Sub
         End If
 
@@ -65,7 +65,7 @@ Partial Module idMainPaper
             If ThisDrawing.Layouts.Item(idLayoutCount).Name = "A1_橫框圖紙" Then
                 idLayout = ThisDrawing.Layouts.Item("A1_橫框圖紙")
                 ThisDrawing.ActiveLayout = idLayout
-                If MsgBox("已有 A1_橫框圖紙！ 確定更換 A1_橫框圖紙？", 1 + 32, "draleLia室內設計師") = 1 Then
+                If MsgBox("已有 A1_橫框圖紙！ 確定更換 A1_橫框圖紙？", MsgBoxStyle.OkCancel + MsgBoxStyle.Question, "draleLia室內設計師") = MsgBoxResult.Ok Then
                     ' The active layout was set to the found layout just above, so that is the one
                     ' deleted.
                     ThisDrawing.PaperSpace.Layout.Delete()

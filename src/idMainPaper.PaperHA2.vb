@@ -30,7 +30,7 @@ Partial Module idMainPaper
 
         If My.Computer.FileSystem.FileExists("C:\室內設計中心\我的圖紙\" & idMyPaperName & "\A2_橫框圖紙.dwg") = False Then
             idEditor.WriteMessage(idMyPaperName & " 無【A2_橫框圖紙】！")
-            MsgBox(idMyPaperName & " 無【A2_橫框圖紙】！", 16, "draleLia室內設計師")
+            MsgBox(idMyPaperName & " 無【A2_橫框圖紙】！", MsgBoxStyle.Critical, "draleLia室內設計師")
             Exit Sub
         End If
 
@@ -42,7 +42,7 @@ Partial Module idMainPaper
         ' Layers.Add returns the existing layer when there is one; a locked layer stops the
         ' command before any layout is deleted or created.
         If ThisDrawing.Layers.Add("W_視埠").Lock = True Then
-            MsgBox("圖紙已鎖護！", 16, "draleLia室內設計師")
+            MsgBox("圖紙已鎖護！", MsgBoxStyle.Critical, "draleLia室內設計師")
             Exit Sub
         End If
 

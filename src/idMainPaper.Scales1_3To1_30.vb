@@ -45,7 +45,7 @@ Partial Module idMainPaper
         Application.AcadApplication.ZoomAll
         ' Shrinks the sheet view to 95% to leave a margin around it.
         Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative)
-        MsgBox("    出圖比例：1 / 3      ", 0, "draleLia室內設計師")
+        MsgBox("    出圖比例：1 / 3      ", MsgBoxStyle.OkOnly, "draleLia室內設計師")
     End Sub
     Public Sub idDrawScale1_4()
         On Error Resume Next
@@ -72,7 +72,7 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayer = mylay
         Application.AcadApplication.ZoomAll
         Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative)
-        MsgBox("    出圖比例：1 / 4      ", 0, "draleLia室內設計師")
+        MsgBox("    出圖比例：1 / 4      ", MsgBoxStyle.OkOnly, "draleLia室內設計師")
     End Sub
     Public Sub idDrawScale1_5()
         On Error Resume Next
@@ -99,7 +99,7 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayer = mylay
         Application.AcadApplication.ZoomAll
         Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative)
-        MsgBox("    出圖比例：1 / 5      ", 0, "draleLia室內設計師")
+        MsgBox("    出圖比例：1 / 5      ", MsgBoxStyle.OkOnly, "draleLia室內設計師")
     End Sub
     Public Sub idDrawScale1_6()
         On Error Resume Next
@@ -126,7 +126,7 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayer = mylay
         Application.AcadApplication.ZoomAll
         Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative)
-        MsgBox("    出圖比例：1 / 6      ", 0, "draleLia室內設計師")
+        MsgBox("    出圖比例：1 / 6      ", MsgBoxStyle.OkOnly, "draleLia室內設計師")
     End Sub
     Public Sub idDrawScale1_8()
         On Error Resume Next
@@ -153,7 +153,7 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayer = mylay
         Application.AcadApplication.ZoomAll
         Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative)
-        MsgBox("    出圖比例：1 / 8      ", 0, "draleLia室內設計師")
+        MsgBox("    出圖比例：1 / 8      ", MsgBoxStyle.OkOnly, "draleLia室內設計師")
     End Sub
     Public Sub idDrawScale1_10()
         On Error Resume Next
@@ -180,7 +180,7 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayer = mylay
         Application.AcadApplication.ZoomAll
         Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative)
-        MsgBox("    出圖比例：1 / 10     ", 0, "draleLia室內設計師")
+        MsgBox("    出圖比例：1 / 10     ", MsgBoxStyle.OkOnly, "draleLia室內設計師")
     End Sub
     Public Sub idDrawScale1_20()
         On Error Resume Next
@@ -207,7 +207,7 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayer = mylay
         Application.AcadApplication.ZoomAll
         Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative)
-        MsgBox("    出圖比例：1 / 20     ", 0, "draleLia室內設計師")
+        MsgBox("    出圖比例：1 / 20     ", MsgBoxStyle.OkOnly, "draleLia室內設計師")
     End Sub
     Public Sub idDrawScale1_30()
         On Error Resume Next
@@ -234,6 +234,6 @@ Partial Module idMainPaper
         ThisDrawing.ActiveLayer = mylay
         Application.AcadApplication.ZoomAll
         Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative)
-        MsgBox("    出圖比例：1 / 30     ", 0, "draleLia室內設計師")
+        MsgBox("    出圖比例：1 / 30     ", MsgBoxStyle.OkOnly, "draleLia室內設計師")
     End Sub
 End Module

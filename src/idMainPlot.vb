@@ -83,7 +83,7 @@ Module idMainPlot
                 ' earlier records stay changed, the file opens in Notepad, and the PlotYZ file is
                 ' not applied.
                 If Err.Number <> 0 Or idScale = "" Or idLayerColor = 0 Or idLayerlinetype = "" Then
-                    MsgBox(idOpenFileName & " 檔案不正確。" & vbCrLf & "第 " & CStr(idCountLine) & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", 16, "draleLia室內設計師")
+                    MsgBox(idOpenFileName & " 檔案不正確。" & vbCrLf & "第 " & CStr(idCountLine) & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", idOpenFileName)
                     Exit Sub
@@ -107,7 +107,7 @@ Module idMainPlot
         Else
             ' A missing per-type file only shows a warning; the PlotYZ file below is still
             ' applied.
-            MsgBox("" & idOpenFileName & " 檔案不存在。", 16, "draleLia室內設計師")
+            MsgBox("" & idOpenFileName & " 檔案不存在。", MsgBoxStyle.Critical, "draleLia室內設計師")
         End If
 
         ' Applied after every per-type file, so its entries override matching entries from that
@@ -126,7 +126,7 @@ Module idMainPlot
                 Input(1, idLayerOn)
                 idCountLine = idCountLine + 1
                 If Err.Number <> 0 Or idScale = "" Or idLayerColor = 0 Or idLayerlinetype = "" Then
-                    MsgBox(idOpenFileName & " 檔案不正確。" & vbCrLf & "第 " & CStr(idCountLine) & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", 16, "draleLia室內設計師")
+                    MsgBox(idOpenFileName & " 檔案不正確。" & vbCrLf & "第 " & CStr(idCountLine) & " 行錯誤，名稱、顏色、線型項目不可以空白或空行。", MsgBoxStyle.Critical, "draleLia室內設計師")
                     FileClose(1)
                     Process.Start("notepad.exe", idOpenFileName)
                     Exit Sub
@@ -143,7 +143,7 @@ Module idMainPlot
             Loop
             FileClose(1)
         Else
-            MsgBox("" & idOpenFileName & " 檔案不存在。", 16, "draleLia室內設計師")
+            MsgBox("" & idOpenFileName & " 檔案不存在。", MsgBoxStyle.Critical, "draleLia室內設計師")
         End If
     End Sub
 

@@ -61,7 +61,7 @@ Public Class idObjectLayerNameDia
             Case "Z_數量" : idCountFileName = "XC_估算數量" : Me.Text = "draleLia室內設計師 專業版 - 建立【 外部圖面數量】的物件名稱圖層"
             Case "Z_長度" : idCountFileName = "XL_估算長度" : Me.Text = "draleLia室內設計師 專業版 - 建立【 外部圖面長度】的物件名稱圖層"
             ' An unknown category closes the dialog before any file is opened.
-            Case Else : MsgBox("請選擇【估算項目】。", 16, "draleLia室內設計師") : Me.Close() : Exit Sub
+            Case Else : MsgBox("請選擇【估算項目】。", MsgBoxStyle.Critical, "draleLia室內設計師") : Me.Close() : Exit Sub
         End Select
 
         ' This file's first field names the file that holds the room-type list. If the open fails,
@@ -99,7 +99,7 @@ start3: FileClose(1)
         ' "Z_牆柱01-客廳-櫃". A failed rename, such as a name already in use, is reported and the
         ' dialog stays open.
         ThisDrawing.ActiveLayer.Name = idActiveLayerName & "-" & idRegionComboBox.Text & "-" & idObjectComboBox.Text
-        If Err.Number <> 0 Then MsgBox("物件名稱圖層【" & idActiveLayerName & "-" & idRegionComboBox.Text & "-" & idObjectComboBox.Text & "】已經存在！" & vbCrLf & " " & vbCrLf & "圖面無法建立相同的【物件名稱圖層】。", 16, "draleLia室內設計師") : Exit Sub
+        If Err.Number <> 0 Then MsgBox("物件名稱圖層【" & idActiveLayerName & "-" & idRegionComboBox.Text & "-" & idObjectComboBox.Text & "】已經存在！" & vbCrLf & " " & vbCrLf & "圖面無法建立相同的【物件名稱圖層】。", MsgBoxStyle.Critical, "draleLia室內設計師") : Exit Sub
         ' The TopMost dialog is hidden so the point can be picked in the drawing.
         Me.Hide()
 

@@ -65,7 +65,7 @@ Public Class idShapeLayerNameDia
                 Me.Text = "draleLia室內設計師 專業版 - 建立【立面造型】的外形名稱"
 
             Case Else
-                MsgBox("請選擇【外形項目】。", 16, "draleLia室內設計師")
+                MsgBox("請選擇【外形項目】。", MsgBoxStyle.Critical, "draleLia室內設計師")
                 Me.Close()
                 Exit Sub
 
@@ -143,7 +143,7 @@ Public Class idShapeLayerNameDia
 
         If Err.Number <> 0 Then
 
-            MsgBox("建立外形名稱【" & idActiveLayerName & "-" & idRegionComboBox.Text & "-" & idObjectComboBox.Text & "】已經存在！" & vbNewLine & " " & vbNewLine & "圖面無法建立相同的【建立外形名稱】。", 16, "draleLia室內設計師")
+            MsgBox("建立外形名稱【" & idActiveLayerName & "-" & idRegionComboBox.Text & "-" & idObjectComboBox.Text & "】已經存在！" & vbNewLine & " " & vbNewLine & "圖面無法建立相同的【建立外形名稱】。", MsgBoxStyle.Critical, "draleLia室內設計師")
             Exit Sub
 
         End If

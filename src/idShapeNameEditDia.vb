@@ -63,7 +63,7 @@ Public Class idShapeNameEditDia
 
             ' Any other layer closes the dialog before either file is read.
             Case Else
-                MsgBox("請選擇【外形項目】。", 16, "draleLia室內設計師")
+                MsgBox("請選擇【外形項目】。", MsgBoxStyle.Critical, "draleLia室內設計師")
                 Me.Close()
                 Exit Sub
 
@@ -178,12 +178,12 @@ Public Class idShapeNameEditDia
 
         ' Nothing is written unless both values lie between 1 and 99.
         If idFontSizeTextBox.Text < 1 Or idFontSizeTextBox.Text > 99 Then
-            MsgBox("請輸入適當字型大小：1 ~ 99。", 64, "draleLia室內設計師")
+            MsgBox("請輸入適當字型大小：1 ~ 99。", MsgBoxStyle.Information, "draleLia室內設計師")
             Exit Sub
         End If
 
         If idRowSpaceTextBox.Text < 1 Or idRowSpaceTextBox.Text > 99 Then
-            MsgBox("請輸入適當行距大小：1 ~ 99。", 64, "draleLia室內設計師")
+            MsgBox("請輸入適當行距大小：1 ~ 99。", MsgBoxStyle.Information, "draleLia室內設計師")
             Exit Sub
         End If
 

@@ -795,7 +795,7 @@ Module idDrawToolBars
     Public Sub idDrawYZShow()
         On Error Resume Next
 
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = Autodesk.AutoCAD.Interop.Common.AcActiveSpace.acModelSpace
 
         Dim MyLayer As Autodesk.AutoCAD.Interop.Common.AcadLayer
         For Each MyLayer In ThisDrawing.Layers
@@ -889,8 +889,8 @@ Module idDrawToolBars
     Public Sub idDrawViewA()
         On Error Resume Next
 
-        ' 1 is acModelSpace; the layer view is applied in model space.
-        ThisDrawing.ActiveSpace = 1
+        ' The layer view is applied in model space.
+        ThisDrawing.ActiveSpace = Autodesk.AutoCAD.Interop.Common.AcActiveSpace.acModelSpace
 
         Dim MyLayer As Autodesk.AutoCAD.Interop.Common.AcadLayer
         ' Every layer goes off first; only layers matched in the files with a True flag come back
@@ -997,7 +997,7 @@ Module idDrawToolBars
     Public Sub idDrawViewB()
         On Error Resume Next
 
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = Autodesk.AutoCAD.Interop.Common.AcActiveSpace.acModelSpace
 
         Dim MyLayer As Autodesk.AutoCAD.Interop.Common.AcadLayer
         For Each MyLayer In ThisDrawing.Layers
@@ -1104,7 +1104,7 @@ Module idDrawToolBars
     Public Sub idDrawViewC()
         On Error Resume Next
 
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = Autodesk.AutoCAD.Interop.Common.AcActiveSpace.acModelSpace
 
         Dim MyLayer As Autodesk.AutoCAD.Interop.Common.AcadLayer
         For Each MyLayer In ThisDrawing.Layers
@@ -1200,7 +1200,7 @@ Module idDrawToolBars
     Public Sub idDrawViewD()
         On Error Resume Next
 
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = Autodesk.AutoCAD.Interop.Common.AcActiveSpace.acModelSpace
 
         Dim MyLayer As Autodesk.AutoCAD.Interop.Common.AcadLayer
         For Each MyLayer In ThisDrawing.Layers

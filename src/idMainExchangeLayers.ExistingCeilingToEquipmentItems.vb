@@ -21,9 +21,8 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
 
         Dim idXLayer As AcadLayer
-        ' In the AcActiveSpace enumeration, 1 is model space, so the layer is made current while
-        ' model space is active.
-        ThisDrawing.ActiveSpace = 1
+        ' The layer is made current while model space is active.
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         ' Add returns the existing layer when the name is already in the drawing, so running the
         ' command again resets its colour, linetype and visibility instead of failing. Each
         ' command needs its own name, or two commands would overwrite each other's settings.
@@ -47,7 +46,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
 
         Dim idXLayer As AcadLayer
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         idXLayer = ThisDrawing.Layers.Add("0_原造型天花")
         idXLayer.color = 12
         idXLayer.Linetype = "CONTINUOUS"            'Quotes
@@ -61,7 +60,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
 
         Dim idXLayer As AcadLayer
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         idXLayer = ThisDrawing.Layers.Add("0_原暗架天花")
         idXLayer.color = 12
         idXLayer.Linetype = "CONTINUOUS"            'Quotes
@@ -75,7 +74,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
 
         Dim idXLayer As AcadLayer
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         idXLayer = ThisDrawing.Layers.Add("0_原明架天花")
         idXLayer.color = 12
         idXLayer.Linetype = "CONTINUOUS"            'Quotes
@@ -89,7 +88,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
 
         Dim idXLayer As AcadLayer
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         idXLayer = ThisDrawing.Layers.Add("0_原光溝天花")
         idXLayer.color = 12
         idXLayer.Linetype = "CONTINUOUS"            'Quotes
@@ -103,7 +102,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
 
         Dim idXLayer As AcadLayer
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         idXLayer = ThisDrawing.Layers.Add("0_原包樑天花")
         idXLayer.color = 12
         idXLayer.Linetype = "CONTINUOUS"            'Quotes
@@ -117,7 +116,7 @@ Partial Module idMainExchangeLayers
        On Error Resume Next
 
        Dim idXLayer As AcadLayer
-       ThisDrawing.ActiveSpace = 1
+       ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
        idXLayer = ThisDrawing.Layers.Add("0_原天花線板")
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
@@ -131,7 +130,7 @@ Partial Module idMainExchangeLayers
        On Error Resume Next
 
        Dim idXLayer As AcadLayer
-       ThisDrawing.ActiveSpace = 1
+       ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
        idXLayer = ThisDrawing.Layers.Add("0_原天井窗")
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
@@ -145,7 +144,7 @@ Partial Module idMainExchangeLayers
        On Error Resume Next
 
        Dim idXLayer As AcadLayer
-       ThisDrawing.ActiveSpace = 1
+       ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
        idXLayer = ThisDrawing.Layers.Add("0_原窗帘盒")
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
@@ -159,7 +158,7 @@ Partial Module idMainExchangeLayers
        On Error Resume Next
 
        Dim idXLayer As AcadLayer
-       ThisDrawing.ActiveSpace = 1
+       ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
        idXLayer = ThisDrawing.Layers.Add("0_原維修孔")
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
@@ -173,7 +172,7 @@ Partial Module idMainExchangeLayers
        On Error Resume Next
 
        Dim idXLayer As AcadLayer
-       ThisDrawing.ActiveSpace = 1
+       ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
        idXLayer = ThisDrawing.Layers.Add("0_原門扇上框")
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
@@ -187,7 +186,7 @@ Partial Module idMainExchangeLayers
        On Error Resume Next
 
        Dim idXLayer As AcadLayer
-       ThisDrawing.ActiveSpace = 1
+       ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
        idXLayer = ThisDrawing.Layers.Add("B_原天花衛浴設備")
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
@@ -201,7 +200,7 @@ Partial Module idMainExchangeLayers
        On Error Resume Next
 
        Dim idXLayer As AcadLayer
-       ThisDrawing.ActiveSpace = 1
+       ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
        idXLayer = ThisDrawing.Layers.Add("B_原天花廚具設備")
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
@@ -215,7 +214,7 @@ Partial Module idMainExchangeLayers
        On Error Resume Next
 
        Dim idXLayer As AcadLayer
-       ThisDrawing.ActiveSpace = 1
+       ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
        idXLayer = ThisDrawing.Layers.Add("G_原吊式燈")
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
@@ -229,7 +228,7 @@ Partial Module idMainExchangeLayers
        On Error Resume Next
 
        Dim idXLayer As AcadLayer
-       ThisDrawing.ActiveSpace = 1
+       ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
        idXLayer = ThisDrawing.Layers.Add("G_原嵌入燈")
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
@@ -243,7 +242,7 @@ Partial Module idMainExchangeLayers
        On Error Resume Next
 
        Dim idXLayer As AcadLayer
-       ThisDrawing.ActiveSpace = 1
+       ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
        idXLayer = ThisDrawing.Layers.Add("G_原吸頂燈")
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
@@ -257,7 +256,7 @@ Partial Module idMainExchangeLayers
        On Error Resume Next
 
        Dim idXLayer As AcadLayer
-       ThisDrawing.ActiveSpace = 1
+       ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
        idXLayer = ThisDrawing.Layers.Add("G_原軌道燈")
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
@@ -271,7 +270,7 @@ Partial Module idMainExchangeLayers
        On Error Resume Next
 
        Dim idXLayer As AcadLayer
-       ThisDrawing.ActiveSpace = 1
+       ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
        idXLayer = ThisDrawing.Layers.Add("G_原OA燈")
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
@@ -285,7 +284,7 @@ Partial Module idMainExchangeLayers
        On Error Resume Next
 
        Dim idXLayer As AcadLayer
-       ThisDrawing.ActiveSpace = 1
+       ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
        idXLayer = ThisDrawing.Layers.Add("G_原吊扇燈")
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
@@ -301,7 +300,7 @@ Partial Module idMainExchangeLayers
        Dim idXLayer As AcadLayer
        Dim LPP As Integer
        Dim SS As String
-       ThisDrawing.ActiveSpace = 1
+       ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
        ' SS stays empty unless the loop finds the linetype, and that empty value is what triggers
        ' the load below.
        SS = ""
@@ -333,7 +332,7 @@ Partial Module idMainExchangeLayers
        On Error Resume Next
 
        Dim idXLayer As AcadLayer
-       ThisDrawing.ActiveSpace = 1
+       ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
        idXLayer = ThisDrawing.Layers.Add("G_原天花燈具")
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
@@ -347,7 +346,7 @@ Partial Module idMainExchangeLayers
        On Error Resume Next
 
        Dim idXLayer As AcadLayer
-       ThisDrawing.ActiveSpace = 1
+       ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
        idXLayer = ThisDrawing.Layers.Add("B_原天花電力設備")
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
@@ -361,7 +360,7 @@ Partial Module idMainExchangeLayers
        On Error Resume Next
 
        Dim idXLayer As AcadLayer
-       ThisDrawing.ActiveSpace = 1
+       ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
        idXLayer = ThisDrawing.Layers.Add("B_原天花給水設備")
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
@@ -375,7 +374,7 @@ Partial Module idMainExchangeLayers
        On Error Resume Next
 
        Dim idXLayer As AcadLayer
-       ThisDrawing.ActiveSpace = 1
+       ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
        idXLayer = ThisDrawing.Layers.Add("B_原天花空調設備")
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
@@ -389,7 +388,7 @@ Partial Module idMainExchangeLayers
        On Error Resume Next
 
        Dim idXLayer As AcadLayer
-       ThisDrawing.ActiveSpace = 1
+       ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
        idXLayer = ThisDrawing.Layers.Add("B_原天花消防設備")
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
@@ -403,7 +402,7 @@ Partial Module idMainExchangeLayers
        On Error Resume Next
 
        Dim idXLayer As AcadLayer
-       ThisDrawing.ActiveSpace = 1
+       ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
        idXLayer = ThisDrawing.Layers.Add("B_原天花資訊設備")
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
@@ -417,7 +416,7 @@ Partial Module idMainExchangeLayers
        On Error Resume Next
 
        Dim idXLayer As AcadLayer
-       ThisDrawing.ActiveSpace = 1
+       ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
        idXLayer = ThisDrawing.Layers.Add("B_原天花保全設備")
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
@@ -431,7 +430,7 @@ Partial Module idMainExchangeLayers
        On Error Resume Next
 
        Dim idXLayer As AcadLayer
-       ThisDrawing.ActiveSpace = 1
+       ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
        idXLayer = ThisDrawing.Layers.Add("B_原天花視聽設備")
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
@@ -445,7 +444,7 @@ Partial Module idMainExchangeLayers
        On Error Resume Next
 
        Dim idXLayer As AcadLayer
-       ThisDrawing.ActiveSpace = 1
+       ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
        idXLayer = ThisDrawing.Layers.Add("B_原天花指標設備")
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes
@@ -459,7 +458,7 @@ Partial Module idMainExchangeLayers
        On Error Resume Next
 
        Dim idXLayer As AcadLayer
-       ThisDrawing.ActiveSpace = 1
+       ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
        idXLayer = ThisDrawing.Layers.Add("B_原天花招牌設備")
        idXLayer.color = 12
        idXLayer.Linetype = "CONTINUOUS"            'Quotes

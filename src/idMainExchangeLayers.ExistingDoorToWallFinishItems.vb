@@ -16,7 +16,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
         ' ==================設定  0_原  元件圖層參數================
         '     ==========設定0_原落地門圖層參數=========
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim Layer40 As AcadLayer
         ' Add returns the existing layer when the name is already in the drawing, so running this
         ' again re-applies the colour and linetype instead of failing.
@@ -39,7 +39,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
         ' ==================設定  0_原  元件圖層參數================
         '     ==========設定0_原鐵捲門圖層參數=========
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim Layer40 As AcadLayer
         Layer40 = ThisDrawing.Layers.Add("0_原鐵捲門")
         Layer40.Color = 12
@@ -55,7 +55,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
         ' ==================設定  0_原  元件圖層參數================
         '     ==========設定0_原橫開門圖層參數=========
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim Layer40 As AcadLayer
         Layer40 = ThisDrawing.Layers.Add("0_原橫開門")
         Layer40.Color = 12
@@ -71,7 +71,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
         ' ==================設定  0_原  元件圖層參數================
         '     ==========設定0_原旋轉門圖層參數=========
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim Layer40 As AcadLayer
         Layer40 = ThisDrawing.Layers.Add("0_原旋轉門")
         Layer40.Color = 12
@@ -87,7 +87,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
         ' ==================設定  0_原  元件圖層參數================
         '     ==========設定0_原折疊門圖層參數=========
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim Layer40 As AcadLayer
         Layer40 = ThisDrawing.Layers.Add("0_原折疊門")
         Layer40.Color = 12
@@ -103,7 +103,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
         ' ==================設定  0_原  元件圖層參數================
         '     ==========設定0_原門扇圖層參數=========
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim Layer40 As AcadLayer
         Layer40 = ThisDrawing.Layers.Add("0_原門扇")
         Layer40.Color = 12
@@ -119,7 +119,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
         ' ==================設定  0_原  元件圖層參數================
         '     ==========設定0_原外推窗圖層參數=========
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim Layer40 As AcadLayer
         Layer40 = ThisDrawing.Layers.Add("0_原外推窗")
         Layer40.Color = 12
@@ -135,7 +135,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
         ' ==================設定  0_原  元件圖層參數================
         '     ==========設定0_原雙扇窗圖層參數=========
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim Layer40 As AcadLayer
         Layer40 = ThisDrawing.Layers.Add("0_原雙扇窗")
         Layer40.Color = 12
@@ -151,7 +151,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
         ' ==================設定  0_原  元件圖層參數================
         '     ==========設定0_原三扇窗圖層參數=========
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim Layer40 As AcadLayer
         Layer40 = ThisDrawing.Layers.Add("0_原三扇窗")
         Layer40.Color = 12
@@ -167,7 +167,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
         ' ==================設定  0_原  元件圖層參數================
         '     ==========設定0_原四扇窗圖層參數=========
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim Layer40 As AcadLayer
         Layer40 = ThisDrawing.Layers.Add("0_原四扇窗")
         Layer40.Color = 12
@@ -183,7 +183,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
         ' ==================設定  0_原  元件圖層參數================
         '     ==========設定0_原落地窗圖層參數=========
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim Layer40 As AcadLayer
         Layer40 = ThisDrawing.Layers.Add("0_原落地窗")
         Layer40.Color = 12
@@ -199,7 +199,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
         ' ==================設定  0_原  元件圖層參數================
         '     ==========設定0_原鐵鋁窗圖層參數=========
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim Layer40 As AcadLayer
         Layer40 = ThisDrawing.Layers.Add("0_原鐵鋁窗")
         Layer40.Color = 12
@@ -215,7 +215,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
         ' ==================設定  0_原  元件圖層參數================
         '     ==========設定0_原窗戶圖層參數=========
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim Layer40 As AcadLayer
         Layer40 = ThisDrawing.Layers.Add("0_原窗戶")
         Layer40.Color = 12
@@ -234,8 +234,7 @@ Partial Module idMainExchangeLayers
 
 
         On Error Resume Next
-        ' 1 is model space in the ActiveSpace enumeration.
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim i As Integer
         Dim strHidden As String
         strHidden = ""
@@ -273,7 +272,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
         ' ==================設定  0_原  元件圖層參數================
         '     ==========設定0_原拱柱圖層參數=========
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim Layer40 As AcadLayer
         Layer40 = ThisDrawing.Layers.Add("0_原拱柱")
         Layer40.Color = 12
@@ -289,7 +288,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
         ' ==================設定  0_原  元件圖層參數================
         '     ==========設定0_原包柱圖層參數=========
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim Layer40 As AcadLayer
         Layer40 = ThisDrawing.Layers.Add("0_原包柱")
         Layer40.Color = 12
@@ -305,7 +304,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
         ' ==================設定  0_原  元件圖層參數================
         '     ==========設定0_原玻璃磚圖層參數=========
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim Layer40 As AcadLayer
         Layer40 = ThisDrawing.Layers.Add("0_原玻璃磚")
         Layer40.Color = 12
@@ -321,7 +320,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
         ' ==================設定  0_原  元件圖層參數================
         '     ==========設定0_原高玻璃圖層參數=========
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim Layer40 As AcadLayer
         Layer40 = ThisDrawing.Layers.Add("0_原高玻璃")
         Layer40.Color = 12
@@ -337,7 +336,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
         ' ==================設定  0_原  元件圖層參數================
         '     ==========設定0_原中玻璃圖層參數=========
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim Layer40 As AcadLayer
         Layer40 = ThisDrawing.Layers.Add("0_原中玻璃")
         Layer40.Color = 12
@@ -353,7 +352,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
         ' ==================設定  0_原  元件圖層參數================
         '     ==========設定0_原矮玻璃圖層參數=========
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim Layer40 As AcadLayer
         Layer40 = ThisDrawing.Layers.Add("0_原矮玻璃")
         Layer40.Color = 12
@@ -369,7 +368,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
         ' ==================設定  0_原  元件圖層參數================
         '     ==========設定0_原高壁面圖層參數=========
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim Layer40 As AcadLayer
         Layer40 = ThisDrawing.Layers.Add("0_原高壁面")
         Layer40.Color = 12
@@ -385,7 +384,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
         ' ==================設定  0_原  元件圖層參數================
         '     ==========設定0_原中壁面圖層參數=========
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim Layer40 As AcadLayer
         Layer40 = ThisDrawing.Layers.Add("0_原中壁面")
         Layer40.Color = 12
@@ -401,7 +400,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
         ' ==================設定  0_原  元件圖層參數================
         '     ==========設定0_原矮壁面圖層參數=========
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim Layer40 As AcadLayer
         Layer40 = ThisDrawing.Layers.Add("0_原矮壁面")
         Layer40.Color = 12
@@ -419,7 +418,7 @@ Partial Module idMainExchangeLayers
 
 
         On Error Resume Next
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim i As Integer
         Dim strHidden As String
         strHidden = ""
@@ -453,7 +452,7 @@ Partial Module idMainExchangeLayers
 
 
         On Error Resume Next
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim i As Integer
         Dim strHidden As String
         strHidden = ""
@@ -488,7 +487,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
         ' ==================設定  0_原  元件圖層參數================
         '     ==========設定0_原矮線板圖層參數=========
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim Layer40 As AcadLayer
         Layer40 = ThisDrawing.Layers.Add("0_原矮線板")
         Layer40.Color = 12
@@ -504,7 +503,7 @@ Partial Module idMainExchangeLayers
         On Error Resume Next
         ' ==================設定  0_原  元件圖層參數================
         '     ==========設定0_原踢腳板圖層參數=========
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim Layer40 As AcadLayer
         Layer40 = ThisDrawing.Layers.Add("0_原踢腳板")
         Layer40.Color = 12

@@ -8,9 +8,8 @@ Partial Module idMainExchangeLayers
         ' and the active layer stays as it was. The same holds in every sub of this module.
         On Error Resume Next
 
-        ' A value of 1 selects model space (acModelSpace), so the layer work happens while model
-        ' space is current.
-        ThisDrawing.ActiveSpace = 1
+        ' The layer work happens while model space is current.
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim AcadLayer As AcadLayer
         ' Add returns the existing layer when the name is already in the drawing. Running this
         ' again re-applies color, linetype and visibility rather than creating a duplicate.
@@ -25,7 +24,7 @@ Partial Module idMainExchangeLayers
     End Sub
     Public Sub idXLayerA175()
         On Error Resume Next
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim AcadLayer As AcadLayer
         AcadLayer = ThisDrawing.Layers.Add("0_中玻璃")
         AcadLayer.color = acRed
@@ -36,7 +35,7 @@ Partial Module idMainExchangeLayers
     End Sub
     Public Sub idXLayerA176()
         On Error Resume Next
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim AcadLayer As AcadLayer
         AcadLayer = ThisDrawing.Layers.Add("0_矮玻璃")
         AcadLayer.color = acRed
@@ -48,7 +47,7 @@ Partial Module idMainExchangeLayers
 
     Public Sub idXLayerA43()
         On Error Resume Next
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim AcadLayer As AcadLayer
         AcadLayer = ThisDrawing.Layers.Add("0_高壁面")
         AcadLayer.color = acRed
@@ -59,7 +58,7 @@ Partial Module idMainExchangeLayers
     End Sub
     Public Sub idXLayerA44()
         On Error Resume Next
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim AcadLayer As AcadLayer
         AcadLayer = ThisDrawing.Layers.Add("0_中壁面")
         AcadLayer.color = acRed
@@ -70,7 +69,7 @@ Partial Module idMainExchangeLayers
     End Sub
     Public Sub idXLayerA45()
         On Error Resume Next
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim AcadLayer As AcadLayer
         AcadLayer = ThisDrawing.Layers.Add("0_矮壁面")
         AcadLayer.color = acRed
@@ -81,7 +80,7 @@ Partial Module idMainExchangeLayers
     End Sub
     Public Sub idXLayerA46()
         On Error Resume Next
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         '檢查線形中是否有"HIDDEN"
         Dim i As Integer
         Dim LTName As String
@@ -107,7 +106,7 @@ Partial Module idMainExchangeLayers
     End Sub
     Public Sub idXLayerA47()
         On Error Resume Next
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         '檢查線形中是否有"HIDDEN"
         Dim i As Integer
         Dim LTName As String
@@ -126,7 +125,7 @@ Partial Module idMainExchangeLayers
     End Sub
     Public Sub idXLayerA48()
         On Error Resume Next
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim AcadLayer As AcadLayer
         AcadLayer = ThisDrawing.Layers.Add("0_矮線板")
         AcadLayer.color = acRed
@@ -138,7 +137,7 @@ Partial Module idMainExchangeLayers
 
     Public Sub idXLayerA49()
         On Error Resume Next
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim AcadLayer As AcadLayer
         AcadLayer = ThisDrawing.Layers.Add("0_踢腳板")
         AcadLayer.color = acRed
@@ -149,7 +148,7 @@ Partial Module idMainExchangeLayers
     End Sub
     Public Sub idXLayerA50()
         On Error Resume Next
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim AcadLayer As AcadLayer
         AcadLayer = ThisDrawing.Layers.Add("0_窗檯板")
         AcadLayer.color = acRed
@@ -160,7 +159,7 @@ Partial Module idMainExchangeLayers
     End Sub
     Public Sub idXLayerA51()
         On Error Resume Next
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim AcadLayer As AcadLayer
         AcadLayer = ThisDrawing.Layers.Add("0_窗帘")
         AcadLayer.color = acRed
@@ -171,7 +170,7 @@ Partial Module idMainExchangeLayers
     End Sub
     Public Sub idXLayerA52()
         On Error Resume Next
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim i As Integer
         Dim LTName As String
         LTName = ""
@@ -193,7 +192,7 @@ Partial Module idMainExchangeLayers
     ''' </summary>
     Public Sub idXLayerA52_1()
         On Error Resume Next
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim i As Integer
         Dim LTName As String
         LTName = ""
@@ -222,7 +221,7 @@ Partial Module idMainExchangeLayers
     End Sub
     Public Sub idXLayerA53()
         On Error Resume Next
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         '檢查線形中是否有"HIDDEN"
         Dim i As Integer
         Dim LTName As String
@@ -241,7 +240,7 @@ Partial Module idMainExchangeLayers
     End Sub
     Public Sub idXLayerA54()
         On Error Resume Next
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         '檢查線形中是否有"HIDDEN"
         Dim i As Integer
         Dim LTName As String
@@ -261,7 +260,7 @@ Partial Module idMainExchangeLayers
     End Sub
     Public Sub idXLayerA55()
         On Error Resume Next
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim AcadLayer As AcadLayer
         AcadLayer = ThisDrawing.Layers.Add("0_低吊櫃")
         AcadLayer.color = acRed
@@ -272,7 +271,7 @@ Partial Module idMainExchangeLayers
     End Sub
     Public Sub idXLayerA56()
         On Error Resume Next
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim AcadLayer As AcadLayer
         AcadLayer = ThisDrawing.Layers.Add("0_矮櫃")
         AcadLayer.color = acRed
@@ -283,7 +282,7 @@ Partial Module idMainExchangeLayers
     End Sub
     Public Sub idXLayerA57()
         On Error Resume Next
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim i As Integer
         Dim LTName As String
         LTName = ""
@@ -306,7 +305,7 @@ Partial Module idMainExchangeLayers
     End Sub
     Public Sub idXLayerA58()
         On Error Resume Next
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim i As Integer
         Dim LTName As String
         LTName = ""
@@ -327,7 +326,7 @@ Partial Module idMainExchangeLayers
     End Sub
     Public Sub idXLayerA59()
         On Error Resume Next
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         Dim AcadLayer As AcadLayer
         AcadLayer = ThisDrawing.Layers.Add("0_系統高櫃")
         AcadLayer.color = acRed

@@ -244,7 +244,7 @@ Module idMainJ
     Private Sub idDrawJShow()
         On Error Resume Next
         'Layer Show 
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = Interop.Common.AcActiveSpace.acModelSpace
         Dim idLayer As Interop.Common.AcadLayer
 
         For Each idLayer In ThisDrawing.Layers

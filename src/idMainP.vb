@@ -253,8 +253,7 @@ Module idMainP
     Private Sub idDrawPShow()
         Dim idLayer As Ac.AcadLayer
         On Error Resume Next
-        ' 1 selects model space.
-        ThisDrawing.ActiveSpace = 1
+        ThisDrawing.ActiveSpace = Autodesk.AutoCAD.Interop.Common.AcActiveSpace.acModelSpace
         For Each idLayer In ThisDrawing.Layers
             idLayer.LayerOn = False
         Next

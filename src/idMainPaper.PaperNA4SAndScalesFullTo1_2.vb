@@ -40,7 +40,7 @@ Partial Module idMainPaper
         End If
 
         ' Works in paper space, so the layout changes below apply to the sheet.
-        idAcadDoc.ActiveSpace = 0
+        idAcadDoc.ActiveSpace = AcActiveSpace.acPaperSpace
         idAcadDoc.SendCommand("_adcclose" & Chr(13))
 
         ' Stops the new layout from getting a default viewport, because one sized from the margins
@@ -224,7 +224,7 @@ Partial Module idMainPaper
         Dim idAcadApp As AcadApplication = Application.AcadApplication
         Dim idAcadDoc As AcadDocument = idAcadApp.ActiveDocument
 
-        idAcadDoc.ActiveSpace = 0
+        idAcadDoc.ActiveSpace = AcActiveSpace.acPaperSpace
         idAcadDoc.SendCommand("_adcclose" & Chr(13))
 
         '' ==== 關閉當前視埠： 關閉圖層W_視埠，關閉視埠的顯示，則只有圖紙空間，出圖時不出現視埠框。
@@ -257,7 +257,7 @@ Partial Module idMainPaper
         Dim idAcadApp As AcadApplication = Application.AcadApplication
         Dim idAcadDoc As AcadDocument = idAcadApp.ActiveDocument
 
-        idAcadDoc.ActiveSpace = 0
+        idAcadDoc.ActiveSpace = AcActiveSpace.acPaperSpace
         idAcadDoc.SendCommand("_adcclose" & Chr(13))
 
         ' ==== 關閉當前視埠： 關閉圖層W_視埠，關閉視埠的顯示，則只有圖紙空間，出圖時不出現視埠框。
@@ -297,7 +297,7 @@ Partial Module idMainPaper
         Dim idAcadApp As AcadApplication = Application.AcadApplication
         Dim idAcadDoc As AcadDocument = idAcadApp.ActiveDocument
 
-        idAcadDoc.ActiveSpace = 0
+        idAcadDoc.ActiveSpace = AcActiveSpace.acPaperSpace
         idAcadDoc.SendCommand("_adcclose" & Chr(13))
 
         ' ====關閉當前視埠：關閉圖層W_視埠，關閉視埠的顯示，則只有圖紙空間，出圖時不出現視埠框。

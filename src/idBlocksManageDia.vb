@@ -93,8 +93,7 @@ Public Class idBlocksManageDia
         Dim idPromptSelectionResult As PromptSelectionResult = idEditor.SelectAll(filter)
         idSelectionSet = idPromptSelectionResult.Value
 
-        ' 5100 is the value of PromptStatus.OK.
-        If idPromptSelectionResult.Status = 5100 Then
+        If idPromptSelectionResult.Status = PromptStatus.OK Then
             idBlocksQut.Text = ""
             idBlockLayerNameShow.Text = ""
             idOldBlockNameLabelShow.Text = ""
@@ -122,7 +121,7 @@ Public Class idBlocksManageDia
         }
         Dim idPromptSelectionResult As PromptSelectionResult = idEditor.GetSelection(options, filter)
         idSelectionSet = idPromptSelectionResult.Value
-        If idPromptSelectionResult.Status = 5100 Then
+        If idPromptSelectionResult.Status = PromptStatus.OK Then
             idBlocksQut.Text = ""
             idBlockLayerNameShow.Text = ""
             idOldBlockNameLabelShow.Text = ""
@@ -149,7 +148,7 @@ Public Class idBlocksManageDia
         Dim filter As New SelectionFilter(filterType)
         Dim idPromptSelectionResult As PromptSelectionResult = idEditor.SelectAll(filter)
         idSelectionSet = idPromptSelectionResult.Value
-        If idPromptSelectionResult.Status = 5100 Then
+        If idPromptSelectionResult.Status = PromptStatus.OK Then
             idBlocksQut.Text = ""
             idBlockLayerNameShow.Text = ""
             idOldBlockNameLabelShow.Text = ""
@@ -412,7 +411,7 @@ Public Class idBlocksManageDia
         ' The count label is the number of inserts of this block in the whole drawing, over all
         ' layers. It is neither the per-layer count in the list nor the count in the current
         ' selection.
-        If idPromptSelectionResult.Status = 5100 Then
+        If idPromptSelectionResult.Status = PromptStatus.OK Then
             idEditor.Regen()
             Dim idCount As Integer : idCount = 0
             Dim idObjectIDs() As ObjectId = idSelectionSet.GetObjectIds

@@ -90,9 +90,8 @@ Partial Module idMain0A
     AcadApplication.ZoomExtents()
     ' Zoom extents fits every object to the window. Scaling that view by 0.95 leaves a margin so
     ' the outermost objects do not sit on the screen edge before idBlocksManage runs.
-    AcadApplication.ZoomScaled(0.95, 1)
-    ' Regen(0) regenerates only the active viewport.
-    ThisDrawing.Regen(0)
+    AcadApplication.ZoomScaled(0.95, Autodesk.AutoCAD.Interop.Common.AcZoomScaleType.acZoomScaledRelative)
+    ThisDrawing.Regen(Autodesk.AutoCAD.Interop.Common.AcRegenType.acActiveViewport)
 
     idMainCount.idBlocksManage()
   End Sub
@@ -121,8 +120,8 @@ Partial Module idMain0A
 
     ' Same framing as idDraw0A178, applied after the structure layers are on.
     AcadApplication.ZoomExtents()
-    AcadApplication.ZoomScaled(0.95, 1)
-    ThisDrawing.Regen(0)
+    AcadApplication.ZoomScaled(0.95, Autodesk.AutoCAD.Interop.Common.AcZoomScaleType.acZoomScaledRelative)
+    ThisDrawing.Regen(Autodesk.AutoCAD.Interop.Common.AcRegenType.acActiveViewport)
 
     idDrawTools.idTableRegionArea()
   End Sub

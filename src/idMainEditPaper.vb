@@ -503,7 +503,7 @@ Module idMainEditPaper
         ' width of 1189 then spans about 1252 units on screen.
         Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative) '1)比例,2)縮放
         ' A regen type of 0 regenerates only the active viewport.
-        ThisDrawing.Regen(0)
+        ThisDrawing.Regen(AcRegenType.acActiveViewport)
 
         ' The dialog reads the values back from Limits, so it reports what the drawing stored
         ' rather than the constants above. Element 3 is the height and element 2 is the width.
@@ -557,7 +557,7 @@ Module idMainEditPaper
         ThisDrawing.Limits = idPtLR
         Application.AcadApplication.ZoomExtents()
         Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative) '1)比例,2)縮放
-        ThisDrawing.Regen(0)
+        ThisDrawing.Regen(AcRegenType.acActiveViewport)
 
         MsgBox("    圖紙尺寸：" & "A1" & vbNewLine & _
             "    繪圖比例：" & "1/1" & vbNewLine & _
@@ -609,7 +609,7 @@ Module idMainEditPaper
         ThisDrawing.Limits = idPtLR
         Application.AcadApplication.ZoomExtents()
         Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative) '1)比例,2)縮放
-        ThisDrawing.Regen(0)
+        ThisDrawing.Regen(AcRegenType.acActiveViewport)
 
         MsgBox("    圖紙尺寸：" & "A2" & vbNewLine & _
             "    繪圖比例：" & "1/1" & vbNewLine & _
@@ -661,7 +661,7 @@ Module idMainEditPaper
         ThisDrawing.Limits = idPtLR
         Application.AcadApplication.ZoomExtents()
         Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative) '1)比例,2)縮放
-        ThisDrawing.Regen(0)
+        ThisDrawing.Regen(AcRegenType.acActiveViewport)
 
         MsgBox("    圖紙尺寸：" & "A3" & vbNewLine & _
             "    繪圖比例：" & "1/1" & vbNewLine & _
@@ -713,7 +713,7 @@ Module idMainEditPaper
         ThisDrawing.Limits = idPtLR
         Application.AcadApplication.ZoomExtents()
         Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative) '1)比例,2)縮放
-        ThisDrawing.Regen(0)
+        ThisDrawing.Regen(AcRegenType.acActiveViewport)
 
         MsgBox("    圖紙尺寸：" & "A4" & vbNewLine & _
             "    繪圖比例：" & "1/1" & vbNewLine & _
@@ -765,7 +765,7 @@ Module idMainEditPaper
         ThisDrawing.Limits = idPtLR
         Application.AcadApplication.ZoomExtents()
         Application.AcadApplication.ZoomScaled(0.95, AcZoomScaleType.acZoomScaledRelative) '1)比例,2)縮放
-        ThisDrawing.Regen(0)
+        ThisDrawing.Regen(AcRegenType.acActiveViewport)
 
         MsgBox("    圖紙尺寸：" & "A4（直式）" & vbNewLine & _
             "    繪圖比例：" & "1/1" & vbNewLine & _
